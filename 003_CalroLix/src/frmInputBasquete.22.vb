@@ -1,0 +1,4 @@
+Partial Public Class frmInputBasquete
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmInputFutsal
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents pnlEquipeVisitante As System.Windows.Forms.Panel
+    Private WithEvents pnlBotoesInserir As System.Windows.Forms.Panel
+    Private WithEvents pnlBotoesFinais As System.Windows.Forms.Panel
+    Friend WithEvents dgvAcoes As System.Windows.Forms.DataGridView
+    Friend WithEvents btnFaltaVisitante5 As btnPadrao
+    Friend WithEvents btnFaltaVisitante4 As btnPadrao
+    Friend WithEvents btnFaltaVisitante3 As btnPadrao
+    Friend WithEvents btnFaltaVisitante2 As btnPadrao
+    Friend WithEvents btnFaltaVisitante1 As btnPadrao
+    Friend WithEvents lblFaltasVisitante As System.Windows.Forms.Label
+    Friend WithEvents dgvComissaoVisitante As System.Windows.Forms.DataGridView
+    Friend WithEvents btnTempoVisitante2 As btnPadrao
+    Friend WithEvents btnTempoVisitante1 As btnPadrao
+    Friend WithEvents lblTempoVisitante As System.Windows.Forms.Label
+    Friend WithEvents dgvReservaVisitante As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvTitularVisitante As System.Windows.Forms.DataGridView
+    Friend WithEvents lblPeriodoPosterior As System.Windows.Forms.Label
+    Friend WithEvents lblPeriodo As System.Windows.Forms.Label
+    Friend WithEvents btnCartaoVermelho As btnPadrao
+    Friend WithEvents btnGol As btnPadrao
+    Private WithEvents btnViualizarFaltas As btnPadrao
+    Private WithEvents btnInserirRelatorio As btnPadrao
+    Private WithEvents btnDisputaPenalti As btnPadrao
+    Private WithEvents btnSumula As btnPadrao
+    Private WithEvents btnIniciarJogo As btnPadrao
+    Private WithEvents btnObservacao As btnPadrao
+    Private WithEvents btnProtesto As btnPadrao
+    Private WithEvents btnLance As btnPadrao
+    Friend WithEvents btnFaltaDireta As btnPadrao
+    Friend WithEvents btnFaltaVantagem As btnPadrao
+    Friend WithEvents btnFaltaIndireta As btnPadrao
+    Friend WithEvents btnCartaoAmarelo As btnPadrao
+    Private WithEvents pnlCabecario As System.Windows.Forms.Panel
+    Private WithEvents btnPontosEquipeB As System.Windows.Forms.Button
+    Private WithEvents btnPontosEquipeA As System.Windows.Forms.Button
+    Private WithEvents btnEquipeCasa As btnPadrao
+    Private WithEvents btnEquipeVisitante As btnPadrao
+    Friend WithEvents pnlCronometro As System.Windows.Forms.Panel
+    Friend WithEvents lblTempo As System.Windows.Forms.Label
+    Friend WithEvents btnStart As btnPadrao
+    Friend WithEvents btnAddTempo As btnPadrao
+    Friend WithEvents btnRetTempo As btnPadrao
+    Friend WithEvents txtClick As System.Windows.Forms.TextBox
+    Friend WithEvents dgvTitularCasa As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvReservaCasa As System.Windows.Forms.DataGridView
+    Friend WithEvents lblTempoCasa As System.Windows.Forms.Label
+    Friend WithEvents btnTempoCasa1 As btnPadrao
+    Friend WithEvents btnTempoCasa2 As btnPadrao
+    Friend WithEvents dgvComissaoCasa As System.Windows.Forms.DataGridView
+    Friend WithEvents lblFaltasCasa As System.Windows.Forms.Label
+    Friend WithEvents btnFaltaCasa1 As btnPadrao
+    Friend WithEvents btnFaltaCasa2 As btnPadrao
+End Class

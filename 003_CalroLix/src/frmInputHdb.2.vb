@@ -1,0 +1,92 @@
+Imports CalroLix.MGlobal
+Imports GALRANIA
+Imports System.Data.SqlClient
+Imports System.Data
+Partial Public Class frmInputHdb
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Writes the data for match codigo to filename. tipo must be "Lance", "Tempo" or
+    ''' "Substituicao"; any other value throws.
+    ''' </summary>
+    Public Sub GerarXML(ByVal codigo As Integer, ByRef tipo As String)
+        Try
+            ' With internet use off, nothing is queried and no file is written.
+            If __Parametros.UsaInternet Then
+                Dim ds As New DataSet("bancos")
+                Dim dt As DataTable, dt2 As Object
+                Dim timeProxy As New GALRANIA.Dados.csTime
+                Dim atletaProxy As New GALRANIA.Dados.csAtleta
+                If tipo = "Lance" Then
+
+                    Dim acaojogoProxy As New GALRANIA.Dados.csAcaojogo
+                    Dim jogoProxy As New GALRANIA.Dados.csJogo
+                    Dim fundamentoProxy As New GALRANIA.Dados.csFundamento
+
+                    ' The team is reached through the athlete's CODFILIADO, not through the play
+                    ' itself. QTDPONTO becomes 0 when the fundamento has no point value.
+                    dt2 = From AJ In acaojogoProxy.GetDetail(String.Empty) _
+                          Join J In jogoProxy.GetDetail(String.Empty) On AJ.CODJOGO Equals J.PKCODJOGO _
+                          Join F In fundamentoProxy.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals F.PKCODFUNDAMENTO _
+                          Join A In atletaProxy.GetDetail(String.Empty) On AJ.CODATLETA Equals A.PKCODATLETA _
+                          Join T In timeProxy.GetDetail(String.Empty) On A.CODFILIADO Equals T.CODFILIADO _
+                          Where AJ.CODJOGO = codigo _
+                          Select PKCODACAOJOGO = AJ.PKCODACAOJOGO,
+                                 CODJOGO = AJ.CODJOGO,
+                                 QTDTEMPOJOGO = AJ.QTDTEMPOJOGO,
+                                 PKCODTIME = T.PKCODTIME,
+                                 CODATLETA = AJ.CODATLETA,
+                                 CODFUNDAMENTO = AJ.CODFUNDAMENTO,
+                                 NUMETAPA = AJ.NUMETAPA,
+                                 QTDPLACAREQUIPEA = J.QTDPLACAREQUIPEA,
+                                 QTDPLACAREQUIPEB = J.QTDPLACAREQUIPEB,
+                                 INDFALTA = F.INDFALTA,
+                                 DATCTRINCLUSAO = AJ.DATCTRINCLUSAO,
+                                 QTDPONTO = If(IsDBNull(F.QTDPONTO), 0, F.QTDPONTO)
+
+                ElseIf tipo = "Tempo" Then
+
+                    Dim pedidotempoProxy As New GALRANIA.Dados.csPedidotempo
+                    ' CODTIME comes straight from the request, so no team join is needed here.
+                    dt2 = From PT In pedidotempoProxy.GetDetail(String.Empty) Where PT.CODJOGO = codigo _
+                          Select PKCODPEDIDOTEMPO = PT.PKCODPEDIDOTEMPO,
+                                 CODJOGO = PT.CODJOGO,
+                                 CODTIME = PT.CODTIME,
+                                 NUMETAPA = PT.NUMETAPA,
+                                 DATCTRINCLUSAO = PT.DATCTRINCLUSAO
+
+                ElseIf tipo = "Substituicao" Then
+
+                    Dim substituicaoProxy As New GALRANIA.Dados.csSubstituicao
+                    dt2 = From S In substituicaoProxy.GetDetail(String.Empty), A In atletaProxy.GetDetail(String.Empty) _
+                          Join T In timeProxy.GetDetail(String.Empty) On A.CODFILIADO Equals T.CODFILIADO _
+                          Where S.CODJOGO = codigo _
+                          Select PKCODSUBSTITUICAO = S.PKCODSUBSTITUICAO,
+                                 CODJOGO = S.CODJOGO,
+                                 PKCODTIME = T.PKCODTIME,
+                                 CODATLETAENTRADA = S.CODATLETAENTRADA,
+                                 CODATLETASAIDA = S.CODATLETASAIDA,
+                                 NUMETAPA = S.NUMETAPA,
+                                 DATCTRINCLUSAO = S.DATCTRINCLUSAO _
+                          Distinct
+
+                Else
+                    ' This goes through the catch below and is wrapped like any other error.
+                    Throw New Exception("Tipo de ação não encontrado.")
+                End If
+
+                dt = CType(dt2, DataTable)
+                ' The copy belongs to no other DataSet, so adding it to ds cannot clash with an
+                ' existing owner.
+                ds.Tables.Add(dt.Copy)
+                ' The schema is written inline so a reader gets the column types along with the
+                ' rows.
+                ds.WriteXml(filename, XmlWriteMode.WriteSchema)
+            End If
+        Catch ex As Exception
+            ' Only the message text is kept; the original stack trace is not passed on.
+            Throw New Exception(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message & " - GerarXML - linha: " & CStr(Erl()))))
+        End Try
+    End Sub
+
+End Class

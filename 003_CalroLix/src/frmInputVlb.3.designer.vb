@@ -1,0 +1,65 @@
+Partial Class frmInputVlb
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgvComissaoCasa As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvComissaoVisitante As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvTitularCasa As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvTitularVisitante As System.Windows.Forms.DataGridView
+    Private WithEvents btnPeriodoAtual As System.Windows.Forms.Button
+    Friend WithEvents dgvAcoes As System.Windows.Forms.DataGridView
+    Friend WithEvents btnRetardoCasa As System.Windows.Forms.Button
+    Friend WithEvents btnRetardoVisitante As System.Windows.Forms.Button
+    Friend WithEvents dgvCcodProfA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCnomProfA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCiPenalidadeA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCcodProfB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCnomProfB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCiPenalidadeB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents btnPlacarSetB As System.Windows.Forms.Button
+    Private WithEvents btnPlacarSetA As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents pnlParciais As System.Windows.Forms.Panel
+    Friend WithEvents lblParciais As System.Windows.Forms.Label
+    Friend WithEvents pnlPlacar As System.Windows.Forms.Panel
+    Friend WithEvents dgvParcial As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvCcodTitularA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCnumTitularA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCPenalidadeA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCnomTitularA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCcodTitularB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCnumTitularB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCPenalidadeB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCnomTitularB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents btnControleLibero As btnPadrao
+    Friend WithEvents btnRedLiberoVisitante As System.Windows.Forms.Button
+    Friend WithEvents btnRedLiberoCasa As System.Windows.Forms.Button
+    Friend WithEvents pnlCronometro As System.Windows.Forms.Panel
+    Friend WithEvents btnRetTempo As System.Windows.Forms.Button
+    Friend WithEvents lblTempo As System.Windows.Forms.Label
+    Friend WithEvents btnAddTempo As System.Windows.Forms.Button
+    Friend WithEvents btnStart As System.Windows.Forms.Button
+    Friend WithEvents pbSaqueDireita As System.Windows.Forms.PictureBox
+    Friend WithEvents pbSaqueEsquerda As System.Windows.Forms.PictureBox
+    Friend WithEvents dgvCapitaoCasa As System.Windows.Forms.DataGridView
+    Friend WithEvents codCapA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents numA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CapA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCapitaoVisitante As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCCodAJ As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCnumTipoAcao As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnDeletarAcao As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents dgvCEtapa As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCTempo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCFundamento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCNumCamisa As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCTime As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnSubstituicoesCasa As System.Windows.Forms.Button
+    Friend WithEvents btnSubstituicoesVisitante As System.Windows.Forms.Button
+    Friend WithEvents btnSubExcepCasa As System.Windows.Forms.Button
+    Friend WithEvents btnSubExcepVisitante As System.Windows.Forms.Button
+
+End Class
