@@ -5,7 +5,7 @@ using Microsoft.VisualBasic.CompilerServices;
 using System.Data.SQLite;
 
 using GALRANIA.Tools;
-using GALRANIA.Tools.Properties;
+using static GALRANIA.Tools.Properties;
 
 namespace GALRANIA.Dados
 {

@@ -1,7 +1,7 @@
 Imports GALRANIA.Dados
 Imports CB.Reports
 Imports DSSumula
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports System.IO.Path
 Imports System.Reflection
 

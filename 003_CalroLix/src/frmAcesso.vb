@@ -1,5 +1,5 @@
 Imports GALRANIA
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports System.Reflection
 Imports System.IO
 Imports System.IO.File

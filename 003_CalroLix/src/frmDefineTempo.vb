@@ -1,4 +1,4 @@
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 ''' <summary>
 ''' Dialog that asks for the etapa and minute of a substitution, match action or timeout, checks it
 ''' against the person's earlier events, then stores it and updates score and disqualifications.

@@ -1,6 +1,6 @@
 Imports GALRANIA
 Imports GALRANIA.Dados
-Imports CB.Tools
+Imports GALRANIA.Tools
 Public Class frmFaltasFutsal
 
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click

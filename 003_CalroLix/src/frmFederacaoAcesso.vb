@@ -1,4 +1,4 @@
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 
 ''' <summary>
 ''' Dialog for a login that matches more than one account; the caller passes the table of

@@ -1,5 +1,5 @@
 Imports GALRANIA
-Imports CB.Tools
+Imports GALRANIA.Tools
 Public Class frmFimJogo
     Dim frmInput As frmInputFutebol
     Dim frmInputFut7 As frmInputFutebol7

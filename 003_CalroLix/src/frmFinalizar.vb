@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 Public Class frmFinalizar
 

@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 
 Partial Public Class frmInputBasquete
     Inherits System.Windows.Forms.Form

@@ -1,11 +1,11 @@
 Imports GALRANIA.Dados.csUtil
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Imports CB.Tools.Enumeracoes
 
 Partial Public Class frmInputBasquete
     Inherits System.Windows.Forms.Form
 
-    Private Function ObterDataRowAcao(drwNew As DataRow, acao) As DataRow
+    Private Function ObterDataRowAcao(drwNew As DataRow, acao As Object) As DataRow
 
         Dim _time As New GALRANIA.Dados.csTime
         Dim _atleta As GALRANIA.Dados.csAtleta
@@ -71,7 +71,7 @@ Partial Public Class frmInputBasquete
 
     End Function
 
-    Private Function ObterDataRowSubstituicao(drwNew As DataRow, substituicao)
+    Private Function ObterDataRowSubstituicao(drwNew As DataRow, substituicao As Object)
 
         Dim _time As New GALRANIA.Dados.csTime
         Dim _escalacaojogo As New GALRANIA.Dados.csEscalacaojogo

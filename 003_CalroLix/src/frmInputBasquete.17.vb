@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports GALRANIA.Dados
 
 

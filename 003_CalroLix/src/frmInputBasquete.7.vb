@@ -1,4 +1,4 @@
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 Partial Public Class frmInputBasquete
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports CB.Business
 Partial Public Class frmInputFutebol
     Inherits System.Windows.Forms.Form

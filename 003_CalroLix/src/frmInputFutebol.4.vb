@@ -1,7 +1,7 @@
 Option Explicit On
 Imports GALRANIA
 Imports GALRANIA.Dados
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 Partial Public Class frmInputFutebol
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Imports CapaTipos
 Imports GALRANIA.Dados
 

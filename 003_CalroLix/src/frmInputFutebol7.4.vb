@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 Partial Public Class frmInputFutebol7
     Inherits System.Windows.Forms.Form

@@ -3,7 +3,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Linq
 Imports System.Data.SqlClient
 Imports GALRANIA.Dados
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 Partial Public Class frmInputFutebol7
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 
 Partial Public Class frmInputFutebol7
     Inherits System.Windows.Forms.Form

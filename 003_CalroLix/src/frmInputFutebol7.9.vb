@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Imports System.Xml.Serialization
 Imports System.Data.SqlClient
 Imports System.Drawing.Drawing2D

@@ -1,5 +1,5 @@
 #Region "IMPORTS"
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports System.Drawing.Drawing2D
 Imports System.Drawing
 Imports GALRANIA.Dados

@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.Drawing
 Imports GALRANIA.Dados
 Imports CB.Tools.Controles
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 ''' <summary>
 ''' Partial class com eventos disputados no jogo.

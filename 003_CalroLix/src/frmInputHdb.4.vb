@@ -1,4 +1,4 @@
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 
 Partial Public Class frmInputHdb
     Inherits System.Windows.Forms.Form

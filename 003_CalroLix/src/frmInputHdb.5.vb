@@ -1,4 +1,4 @@
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports GALRANIA.Dados
 Imports CalroLix.MRelatoriosBasquete
 

@@ -1,7 +1,7 @@
 Imports GALRANIA.Dados
 Imports CB.Interop.HealthTeam
 Imports System.Drawing.Color
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports System.Windows.Forms
 Imports System.Timers
 Imports System.Timers.Timer

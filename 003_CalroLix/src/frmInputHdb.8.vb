@@ -1,6 +1,6 @@
 Imports System.IO
 Imports GALRANIA.Dados
-Imports __CB = CB.Tools
+Imports __CB = GALRANIA.Tools
 
 Partial Public Class frmInputHdb
     Inherits System.Windows.Forms.Form

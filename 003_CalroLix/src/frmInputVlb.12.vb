@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Imports System.Xml.Linq
 
 Imports GALRANIA
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 Partial Public Class frmInputVlb
     Inherits Form

@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Imports System.Timers
 Partial Public Class frmInputVlb
     Inherits System.Windows.Forms.Form

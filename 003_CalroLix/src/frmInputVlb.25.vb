@@ -2,7 +2,7 @@ Imports System.Net.Mail
 Imports System.IO
 Imports System.Xml
 Imports GALRANIA.Dados
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 
 Partial Public Class frmInputVlb
     Inherits Form

@@ -2,7 +2,7 @@ Imports System.Linq
 
 Imports GALRANIA.Dados
 Imports CL
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports System.Drawing
 Imports System.Windows
 Imports DPUruNet

@@ -1,4 +1,4 @@
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Imports GALRANIA.Dados
 Imports System.Timers
 Imports CalroLix.MGlobal

@@ -1,5 +1,5 @@
 Imports GALRANIA
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Imports CalroLix.MGlobal.__Parametros
 Imports CalroLix.MRelatoriosBasquete
 Imports CalroLix.MRelatoriosVolei

@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 
 Partial Public Class frmListarJogos
     Inherits System.Windows.Forms.Form

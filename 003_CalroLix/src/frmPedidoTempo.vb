@@ -1,7 +1,7 @@
 Imports GALRANIA
 Imports GALRANIA.Dados
 Imports CB.Tools.Objetos
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 Public Class frmPedidoTempo
     Private iCodTime As String = 0 'codigo do time selecionado

@@ -1,6 +1,6 @@
 Imports GALRANIA.Dados
 Imports CB.Business
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports Microsoft.Reporting.WinForms
 
 Partial Public Class frmPreSumula

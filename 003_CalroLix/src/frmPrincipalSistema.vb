@@ -2,7 +2,7 @@ Imports System.ServiceModel
 Imports GALRANIA.Dados
 Imports CalroLix.ConexaoSqlServer
 Imports GALRANIA
-Imports CB.Tools
+Imports GALRANIA.Tools
 
 Public Class frmPrincipalSistema
     Private frmAc As frmAcesso

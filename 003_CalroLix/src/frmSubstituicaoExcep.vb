@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Public Class frmSubstituicaoExcep
     Private iNumEtapa As Integer = 0
     Private iQtdPlacarA As Integer = 0

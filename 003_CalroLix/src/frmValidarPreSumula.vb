@@ -1,5 +1,5 @@
 Imports GALRANIA.Dados
-Imports CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Imports DPUruNet
 Imports System.Security.Cryptography
 Imports System.Runtime.InteropServices

@@ -1,6 +1,6 @@
 Imports GALRANIA.Dados
 Imports System.Text.RegularExpressions
-Imports CB.Tools
+Imports GALRANIA.Tools
 Imports System.Drawing.Printing
 Imports System.Data.SqlClient
 Imports Modelo.ACSMModel

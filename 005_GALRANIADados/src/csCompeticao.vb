@@ -39,7 +39,7 @@ Public Class csCompeticao : Inherits csCompeticaoFields
 
             With cmdSQL
                 Select Case Comp.Status
-                    Case enumDBStatus.Add, enumDBStatus.Update
+                    Case enumDBStatus.Add, enumDBStatus.Edit
                         If Comp.Status = enumDBStatus.Add Then
                             ' The column list and the VALUES list must have the same count and
                             ' order. The parameters further down are matched by name, so the

@@ -10,7 +10,7 @@ Imports DBAccess
 Public Class csDepartamento
     Inherits csDepartamentoFields
 
-    Private ADados As New DBAccess.DBAccess()
+    Private ADados As New DBAccess()
 
 
     Public Sub New()

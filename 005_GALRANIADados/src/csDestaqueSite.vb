@@ -10,7 +10,7 @@ Imports DBAccess
 Public Class csDestaqueSite
     Inherits csDestaqueSiteFields
 
-    Private ADados As New DBAccess.DBAccess()
+    Private ADados As New DBAccess()
 
 
     Public Sub New()

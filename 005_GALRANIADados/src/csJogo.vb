@@ -6,14 +6,14 @@ Public Class csJogo
         Submit(New List(Of csJogoFields) From {Me})
     End Sub
 
-    Public Overloads Sub Submit(ByVal csFieldsClass As Generic.List(Of csJogoFields))
+    Public Overloads Sub Submit(ByVal csFieldsClass As List(Of csJogoFields))
         Dim cmd As System.Data.SQLite.SQLiteCommand
         Dim sParamChar As String = "@"
         For Each l_csFields In csFieldsClass
             cmd = New SQLiteCommand
             With cmd
                 Select Case l_csFields.Status
-                    Case enumDBStatus.Add, enumDBStatus.Update
+                    Case enumDBStatus.Add, enumDBStatus.Edit
                         If l_csFields.Status = enumDBStatus.Add Then
                             .CommandText = "INSERT INTO JOGO(COD_COMPETICAO,NUM_JOGO,COD_LOCAL_COMPETICAO,IND_CANCELADO,DAT_CTR_INCLUSAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO,QTD_PLACAR_EQUIPE_A,QTD_PLACAR_EQUIPE_B,DAT_JOGO,COD_EQUIPE_A,COD_EQUIPE_B,COD_FEDERACAO,NOM_ARQUIVO_SUMULA,DSC_OBSERVACAO,DAT_DOWNLOAD,COD_USUARIO_DOWNLOAD,COD_USUARIO_VALIDACAO_EQUIPE_A,COD_USUARIO_VALIDACAO_EQUIPE_B,COD_USUARIO_VALIDACAO_OFICIAL,DAT_TERMINO,IND_RELATORIO_FISICO,IND_JOGO_INICIADO,DAT_UPLOAD,COD_USUARIO_UPLOAD,NOM_ARQUIVO_RESUMO,NOM_ARQUIVO_LANCE,IND_WO,NOM_EQUIPE_A,NOM_EQUIPE_B,NUM_COLOCACAO_A,NUM_COLOCACAO_B,COD_FASE_COMPETICAO,NOM_ARQUIVO_BORDERO,COD_VERSAO,COD_TIME_SAIDA,IND_JOGO_ONLINE,DSC_RELATORIO_ASSISTENTE,DSC_MOTIVO_ACRESCIMOS,NUM_RODADA,COD_USUARIO_SUMULA_WEB,IMG_UNIFORME_A,IMG_UNIFORME_B,QTD_PLACAR_SITE_A,QTD_PLACAR_SITE_B,COD_VERSAO_BORDERO,DAT_DOWNLOAD_BORDERO,COD_USUARIO_DOWNLOAD_BORDERO,IND_IGNORA_PONTUACAO,DAT_UPLOAD_BORDERO,COD_USUARIO_UPLOAD_BORDERO,NOM_ARQUIVO_PREVIA_BORDERO,COD_CONFEDERACAO)" _
                              & "VALUES (" & sParamChar & "COD_COMPETICAO," & sParamChar & "NUM_JOGO," & sParamChar & "COD_LOCAL_COMPETICAO," & sParamChar & "IND_CANCELADO," & sParamChar & "DAT_CTR_INCLUSAO," & sParamChar & "NOM_CTR_ACESSO," & sParamChar & "NOM_CTR_PROCESSO," & sParamChar & "QTD_PLACAR_EQUIPE_A," & sParamChar & "QTD_PLACAR_EQUIPE_B," & sParamChar & "DAT_JOGO," & sParamChar & "COD_EQUIPE_A," & sParamChar & "COD_EQUIPE_B," & sParamChar & "COD_FEDERACAO," & sParamChar & "NOM_ARQUIVO_SUMULA," & sParamChar & "DSC_OBSERVACAO," & sParamChar & "DAT_DOWNLOAD," & sParamChar & "COD_USUARIO_DOWNLOAD," & sParamChar & "COD_USUARIO_VALIDACAO_EQUIPE_A," & sParamChar & "COD_USUARIO_VALIDACAO_EQUIPE_B," & sParamChar & "COD_USUARIO_VALIDACAO_OFICIAL," & sParamChar & "DAT_TERMINO," & sParamChar & "IND_RELATORIO_FISICO," & sParamChar & "IND_JOGO_INICIADO," & sParamChar & "DAT_UPLOAD," & sParamChar & "COD_USUARIO_UPLOAD," & sParamChar & "NOM_ARQUIVO_RESUMO," & sParamChar & "NOM_ARQUIVO_LANCE," & sParamChar & "IND_WO," & sParamChar & "NOM_EQUIPE_A," & sParamChar & "NOM_EQUIPE_B," & sParamChar & "NUM_COLOCACAO_A," & sParamChar & "NUM_COLOCACAO_B," & sParamChar & "COD_FASE_COMPETICAO," & sParamChar & "NOM_ARQUIVO_BORDERO," & sParamChar & "COD_VERSAO," & sParamChar & "COD_TIME_SAIDA," & sParamChar & "IND_JOGO_ONLINE," & sParamChar & "DSC_RELATORIO_ASSISTENTE," & sParamChar & "DSC_MOTIVO_ACRESCIMOS," & sParamChar & "NUM_RODADA," & sParamChar & "COD_USUARIO_SUMULA_WEB," & sParamChar & "IMG_UNIFORME_A," & sParamChar & "IMG_UNIFORME_B," & sParamChar & "QTD_PLACAR_SITE_A," & sParamChar & "QTD_PLACAR_SITE_B," & sParamChar & "COD_VERSAO_BORDERO," & sParamChar & "DAT_DOWNLOAD_BORDERO," & sParamChar & "COD_USUARIO_DOWNLOAD_BORDERO," & sParamChar & "IND_IGNORA_PONTUACAO," & sParamChar & "DAT_UPLOAD_BORDERO," & sParamChar & "COD_USUARIO_UPLOAD_BORDERO," & sParamChar & "NOM_ARQUIVO_PREVIA_BORDERO," & sParamChar & "COD_CONFEDERACAO);" _
@@ -90,9 +90,9 @@ Public Class csJogo
         Next
     End Sub
 
-    Private Function AtualizaCampos(ByVal dtbAtualiza As DataTable) As Generic.List(Of csJogoFields)
+    Private Function AtualizaCampos(ByVal dtbAtualiza As DataTable) As List(Of csJogoFields)
         Dim l_csFields As csJogoFields
-        Dim l_csFieldsList As Generic.List(Of csJogoFields)
+        Dim l_csFieldsList As List(Of csJogoFields)
 
         Dim l_bMultItens As Boolean = ((New StackTrace(True)).GetFrame(1).GetMethod.GetParameters()(0).Name = "sWhere")
         If l_bMultItens = True Then l_csFieldsList = New System.Collections.Generic.List(Of csJogoFields)
@@ -173,13 +173,13 @@ Public Class csJogo
         dt = ADados.ConsultarSQL(sqlQuery)
         AtualizaCampos(dt)
     End Sub
-    Public Overloads Function GetDetail(ByVal sWhere As String) As Generic.List(Of csJogoFields)
+    Public Overloads Function GetDetail(ByVal sWhere As String) As List(Of csJogoFields)
         Dim sqlQuery As String = "select * from JOGO"
         If Trim(sWhere) <> String.Empty Then sqlQuery += " where " & sWhere
         Dim dt As DataTable = New DataTable
         dt = ADados.ConsultarSQL(sqlQuery)
-        Dim l_lstReturn As Generic.List(Of csJogoFields) = AtualizaCampos(dt)
-        If IsNothing(l_lstReturn) Then l_lstReturn = New Generic.List(Of csJogoFields)
+        Dim l_lstReturn As List(Of csJogoFields) = AtualizaCampos(dt)
+        If IsNothing(l_lstReturn) Then l_lstReturn = New List(Of csJogoFields)
         Return l_lstReturn
     End Function
 

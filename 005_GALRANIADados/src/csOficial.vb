@@ -13,7 +13,7 @@ Public Class csOficial
             cm = New SQLite.SQLiteCommand()
             With cm
                 Select Case fields.Status
-                    Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Change
+                    Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Edit
 
                         If fields.Status = MConfig.enumDBStatus.Add Then
                             .CommandText = "INSERT INTO OFICIAL(" & _

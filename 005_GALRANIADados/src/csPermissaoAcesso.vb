@@ -16,7 +16,7 @@ Public Class csPermissaoAcesso
         Dim oCommand As SQLite.SQLiteCommand
         Dim strPrefix As String = "@"
 
-        For Each dados In csFieldsClass
+        For Each dados As csPermissaoAcessoFields In csFieldsClass
             oCommand = New SQLite.SQLiteCommand
             With oCommand
                 Select Case dados.Status

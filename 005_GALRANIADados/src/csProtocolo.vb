@@ -9,11 +9,11 @@ Public Class csProtocolo
     Inherits csProtocoloFields
 
 
-    Private ADados As DBAccess.DBAccess
+    Private ADados As DBAccess
 
     Sub New()
         MyBase.New()
-        ADados = New DBAccess.DBAccess()
+        ADados = New DBAccess()
     End Sub
 #Region "Submit"
 

@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 
 Public Class csSelecao
     Inherits csSelecaoFields
-    Dim ADados As New DBAccess.DBAccess
+    Dim ADados As New DBAccess
 
     Public Sub Submit()
         Submit((New csSelecaoFields() {Me}).ToList)

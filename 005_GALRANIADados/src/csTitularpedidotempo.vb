@@ -66,7 +66,7 @@ Public Class csTitularpedidotempo
         ' Reads the name of the caller's first parameter. Only GetDetail(sWhere) gets a new object
         ' per row in a list. Any other caller fills Me and gets Nothing back, so renaming that
         ' parameter changes this behaviour.
-        Dim bAchou As Boolean = (New StackTrace(True)).GetFrame(1).GetMethod.GetParameters.Item(0).Name = "sWhere"
+        Dim bAchou As Boolean = (New StackTrace(True)).GetFrame(1).GetMethod.GetParameters(0).Name = "sWhere"
         If bAchou Then retorno = New List(Of csTitularpedidotempoFields)
 
         For Each objRow In dtbAtualiza.Rows

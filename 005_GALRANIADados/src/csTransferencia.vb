@@ -17,7 +17,7 @@ Public Class csTransferencia
 
          With cmd
             Select Case FieldClass.Status
-            Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Update
+            Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Edit
                If FieldClass.Status = MConfig.enumDBStatus.Add Then
                   .CommandText = "INSERT INTO TRANSFERENCIA " & _
                                     "(" & _

@@ -53,7 +53,7 @@ Public Module MSistema
             Sql = "Select Ind_Monitora_Transacao From Rotina_Sistema Where Nom_Rotina_Sistema = '" & cEnc.EncryptString(UCase(sName)) & "' And Ind_Monitora_Transacao = 1"
         End If
 
-        tbDados = ADados.BuscaDadosSQL(Sql).Tables(0)
+        tbDados = ADados.ConsultarSQL(Sql)
 
         Return False
 
@@ -73,7 +73,7 @@ Public Module MSistema
                 "WHERE NOM_PARAMETRO_SISTEMA = '" & Replace(sParName, "'", "''") & "' " & _
                 "And DSC_SISTEMA = '" & Replace(sModulo, "'", "''") & "'"
 
-        tbPSys = ADados.BuscaDadosSQL(Sql).Tables(0)
+        tbPSys = ADados.ConsultarSQL(Sql)
 
         ' Parameters are keyed by name plus module. If several rows match, the first returned is
         ' used. The stored value is decrypted before it is returned.
@@ -90,7 +90,7 @@ Public Module MSistema
               "('" & Replace(sParName, "'", "''") & "','" & Replace(sModulo, "'", "''") & "','" & cEnc.EncryptString(sDefault) & "'," & IIf(IsNumeric(sDefault), "1", "0") & _
               ",0," & IIf(Not IsNumeric(sDefault), "1", "0") & ")"
 
-            ADados.ExecuteQuery(Sql, "Sys:GetParSys", True, IPADDR)
+            ADados.ExecuteCommand(New System.Data.SQLite.SQLiteCommand(Sql), CommandType.Text)
 
             ' The caller's default is returned as given, without reading the new row back.
             Return sDefault
@@ -114,7 +114,7 @@ Public Module MSistema
 
         Sql = "Select Nom_Acesso,Ind_Administrador From Usuario Where Cod_Usuario = " & PkCodUsuario
 
-        tbSysRotina = ADados.BuscaDadosSQL(Sql).Tables(0)
+        tbSysRotina = ADados.ConsultarSQL(Sql)
 
         If tbSysRotina.Rows.Count = 0 Then Return iPermissao.NotLoggedIn
 
@@ -127,7 +127,7 @@ Public Module MSistema
             Sql = "select cod_rotina_sistema from rotina_sistema " & _
                   "where nom_rotina_sistema = '" & cEnc.EncryptString(UCase(sNomRotina)) & "'"
 
-            If ADados.BuscaDadosSQL(Sql).Tables(0).Rows.Count = 0 Then
+            If ADados.ConsultarSQL(Sql).Rows.Count = 0 Then
                 Sql = "insert into rotina_sistema(nom_rotina_sistema, ind_bloqueado, ind_processamento, ind_consulta, ind_cadastro, ind_permissao_interna, dsc_rotina, ind_manutencao, ind_monitora_transacao, dat_ctr_inclusao, nom_ctr_acesso, nom_ctr_processo)  " & _
                     "values ('" & cEnc.EncryptString(UCase(sNomRotina)) & "',0" & _
                     " ," & IIf(Tipo = iTipoAcesso.Processamento, 1, 0) & _
@@ -136,7 +136,7 @@ Public Module MSistema
                     " ," & IIf(Tipo = iTipoAcesso.PermissaoInterna, 1, 0) & _
                     ",'" & Replace(sDscRotina, "'", "''") & "', 0, 0, getdate(), 'Sys:Admin', 'GetPAcesso')"
 
-                ADados.ExecuteQuery(Sql, "Sys:GetPAcesso", True, "127.0.0.1")
+                ADados.ExecuteCommand(New System.Data.SQLite.SQLiteCommand(Sql), CommandType.Text)
             End If
 
             Return iPermissao.AdminOfSystem
@@ -148,7 +148,7 @@ Public Module MSistema
                     " inner join rotina_sistema rs on pa.cod_rotina_sistema = rs.cod_rotina_sistema " & _
                   " where pa.cod_usuario = " & PkCodUsuario & " and rs.nom_rotina_sistema = '" & cEnc.EncryptString(UCase(sNomRotina)) & "'"
 
-            tbRotina = ADados.BuscaDadosSQL(Sql).Tables(0)
+            tbRotina = ADados.ConsultarSQL(Sql)
 
             If tbRotina.Rows.Count > 0 Then
                 Dim drRotina As DataRow
@@ -235,7 +235,7 @@ Public Module MSistema
                     ' cod_rotina_sistema = n".
                     Sql &= ", ind_" & Replace(Tipo.ToString(), "Interna", "_Interna") & " = 1 where cod_rotina_sistema = " & drRotina.Item("cod_rotina_sistema")
 
-                    ADados.ExecuteQuery(Sql, "Sys:GetPAcesso", True, "127.0.0.1")
+                    ADados.ExecuteCommand(New System.Data.SQLite.SQLiteCommand(Sql), CommandType.Text)
                 End If
 
                 drRotina = Nothing
@@ -246,7 +246,7 @@ Public Module MSistema
                 Sql = "select cod_rotina_sistema from rotina_sistema " & _
                         "where nom_rotina_sistema = '" & cEnc.EncryptString(UCase(sNomRotina)) & "'"
 
-                If ADados.BuscaDadosSQL(Sql).Tables(0).Rows.Count = 0 Then
+                If ADados.ConsultarSQL(Sql).Rows.Count = 0 Then
                     Sql = "insert into rotina_sistema(nom_rotina_sistema, ind_bloqueado, ind_processamento, ind_consulta, ind_cadastro, ind_permissao_interna, dsc_rotina, ind_manutencao, ind_monitora_transacao, dat_ctr_inclusao, nom_ctr_acesso, nom_ctr_processo)  " & _
                         "values ('" & cEnc.EncryptString(UCase(sNomRotina)) & "',0" & _
                         " ," & IIf(Tipo = iTipoAcesso.Processamento, 1, 0) & _
@@ -255,7 +255,7 @@ Public Module MSistema
                         " ," & IIf(Tipo = iTipoAcesso.PermissaoInterna, 1, 0) & _
                         ",'" & Replace(sDscRotina, "'", "''") & "', 0, 0, getdate(), 'Sys:Admin', 'GetPAcesso')"
 
-                    ADados.ExecuteQuery(Sql, "Sys:GetPAcesso", True, "127.0.0.1")
+                    ADados.ExecuteCommand(New System.Data.SQLite.SQLiteCommand(Sql), CommandType.Text)
                 End If
 
                 Return iPermissao.Negado
