@@ -145,7 +145,7 @@ Public Class frmPedidoTempo
                             Into Ultimo = Max(PT.PKCODPEDIDOTEMPO) _
                             Select New With {.Ultimo = Ultimo}
                 ' Export failures are swallowed so the success message still appears after Submit.
-                frmInputHdb.GerarXML(lst(0).Ultimo, "Tempo")
+                FuncoesPublicas.GerarXML(lst(0).Ultimo, "Tempo")
             Catch ex As Exception
 
             End Try

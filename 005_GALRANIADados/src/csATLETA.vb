@@ -317,7 +317,7 @@ Public Class csAtleta
 		dtbResult = ADados.ConsultarSQL(strSQL)
 		AtualizaCampos(dtbResult)
 	End Sub
-	Public Function GetDetail(ByVal sWhere As String) As List(Of csAtletaFields)
+	Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csAtletaFields)
 		Dim sqlFrom As String = "select * from ATLETA"
 		If Trim(sWhere) <> String.Empty Then
 			sqlFrom &= " where " & sWhere

@@ -121,7 +121,7 @@ Public Class csEscalaArbitragem
 			AtualizaCampos(dtbAtualiza)
 		End Sub
 		 
-		Public Function GetDetail(sWhere As String) As List(Of csEscalaArbitragemFields)
+		Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEscalaArbitragemFields)
 			Dim sSQL As String = "select * from escala_arbitragem "
 			
 			' sWhere is appended to the SQL exactly as given. A blank or whitespace-only value

@@ -185,7 +185,7 @@ Public Class csEscalacaojogo
 			AtualizaCampos(dtbAtualiza)
 		End Sub
 		 
-		Public Function GetDetail(sWhere As String) As List(Of csEscalacaojogoFields)
+		Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEscalacaojogoFields)
 			Dim sSQL As String = "select * from ESCALACAO_JOGO"
 			
 			' sWhere goes into the SQL exactly as given. A blank or whitespace-only value

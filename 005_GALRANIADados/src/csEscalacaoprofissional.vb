@@ -377,7 +377,7 @@ Public Class csEscalacaoprofissional
     '--------------------------------------------------------------------------------
     'GET ALL DETAiLS - RETORNA UM RECORDCOUNT - Use para consultas simples com UM retorno
     '--------------------------------------------------------------------------------
-    Public Function GetDetail(ByVal sWhere As String) As List(Of csEscalacaoprofissionalFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEscalacaoprofissionalFields)
 
         Dim Result As List(Of csEscalacaoprofissionalFields)
         Dim sSQL As String

@@ -144,7 +144,7 @@ Public Class csEscalaoficial
         AtualizaCampos(dt)
     End Sub
 
-    Public Function GetDetail(ByVal sWhere As String) As List(Of csEscalaoficialFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEscalaoficialFields)
         Dim strSQL As String
         strSQL = "select * from escala_oficial"
         'verifica se tem condicao

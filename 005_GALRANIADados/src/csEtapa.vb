@@ -128,7 +128,7 @@ Public Class csEtapa
         dtbAtualiza = ADados.ConsultarSQL(strSQL)
         AtualizaCampos(dtbAtualiza)
     End Sub
-    Public Function GetDetail(ByVal sWhere As String) As List(Of csEtapaFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEtapaFields)
         Dim strSQL As String = "select * from ETAPA"
         If (Trim(sWhere) <> String.Empty) Then strSQL &= " where " & sWhere
         Dim dtbAtualiza As DataTable = New DataTable()

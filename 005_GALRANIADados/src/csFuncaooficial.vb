@@ -128,7 +128,7 @@ Public Class csFuncaooficial
         AtualizaCampos(dtbDado)
     End Sub
 
-    Public Function GetDetail(ByVal sWhere As String) As List(Of csFuncaooficialFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csFuncaooficialFields)
         Dim sSQL As String = "select * from funcao_oficial"
         If Trim(sWhere) <> String.Empty Then
             sSQL += " where " & sWhere

@@ -113,7 +113,7 @@ Public Class csFundamento
     ''' <summary>
     ''' sWhere goes in as raw SQL after "where". A blank value returns all rows.
     ''' </summary>
-    Public Function GetDetail(ByVal sWhere As String) As List(Of csFundamentoFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csFundamentoFields)
         Dim sSql As String = "select * from fundamento"
         If Trim(sWhere) <> String.Empty Then
             sSql += " where " & sWhere

@@ -173,7 +173,7 @@ Public Class csJogo
         dt = ADados.ConsultarSQL(sqlQuery)
         AtualizaCampos(dt)
     End Sub
-    Public Overloads Function GetDetail(ByVal sWhere As String) As List(Of csJogoFields)
+    Public Overloads Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csJogoFields)
         Dim sqlQuery As String = "select * from JOGO"
         If Trim(sWhere) <> String.Empty Then sqlQuery += " where " & sWhere
         Dim dt As DataTable = New DataTable

@@ -254,7 +254,7 @@ Public Class csOficial
         dtb = ADados.ConsultarSQL(sSQL)
         AtualizaCampos(dtb)
     End Sub
-    Function GetDetail(ByVal sWhere As String) As List(Of csOficialFields)
+    Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csOficialFields)
         Dim sSQL As String = "select * from OFICIAL"
         If Trim(sWhere) <> String.Empty Then
             sSQL &= " where " & sWhere

@@ -173,7 +173,7 @@ Public Class csPedidotempo
     ''' sWhere is raw SQL placed after WHERE; a blank or Nothing filter returns all requests.
     ''' The result is never Nothing.
     ''' </summary>
-    Public Function GetDetail(ByVal sWhere As String) As List(Of csPedidotempoFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csPedidotempoFields)
         Dim strSQL As String
         Dim dtbAtualiza As DataTable
         Dim lstReturn As List(Of csPedidotempoFields)

@@ -114,7 +114,7 @@ Public Class csRedesignacaolibero
 
     End Sub
 
-    Public Overloads Function GetDetail(sWhere As String) As List(Of csRedesignacaoliberoFields)
+    Public Overloads Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csRedesignacaoliberoFields)
         Dim sSQL As String = "select * from REDESIGNACAO_LIBERO"
         If Trim(sWhere) <> String.Empty Then sSQL = sSQL & " where " & sWhere
         Dim dtbDados As New DataTable

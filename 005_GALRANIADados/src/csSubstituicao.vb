@@ -140,7 +140,7 @@ Public Class csSubstituicao
         dtbRecordSet = ADados.ConsultarSQL(str)
         AtualizaCampos(dtbRecordSet)
     End Sub
-    Public Function GetDetail(ByVal sWhere As String) As List(Of csSubstituicaoFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csSubstituicaoFields)
         Dim str As String = "select * from SUBSTITUICAO"
         If Trim(sWhere) <> String.Empty Then
             str &= " where " & sWhere

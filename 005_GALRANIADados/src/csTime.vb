@@ -121,7 +121,7 @@ Public Class csTime
         dtbRecordSet = ADados.ConsultarSQL(str)
         AtualizaCampos(dtbRecordSet)
     End Sub
-    Public Function GetDetail(ByVal sWhere As String) As List(Of csTimeFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csTimeFields)
         Dim str As String = "select * from TIME"
         If Trim(sWhere) <> String.Empty Then
             str &= " where " & sWhere

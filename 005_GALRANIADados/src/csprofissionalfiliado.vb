@@ -185,7 +185,7 @@ Public Class csProfissionalfiliado
 
     End Sub
 
-    Public Function GetDetail(sWhere As String) As List(Of csProfissionalfiliadoFields)
+    Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csProfissionalfiliadoFields)
         Dim sSQL As String = "select * from PROFISSIONAL_FILIADO"
         If Trim(sWhere) <> String.Empty Then sSQL &= " where " & sWhere
         Dim dtbProfissionalfiliado As New DataTable

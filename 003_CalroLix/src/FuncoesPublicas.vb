@@ -2,14 +2,13 @@ Imports CalroLix.MGlobal
 Imports GALRANIA
 Imports System.Data.SqlClient
 Imports System.Data
-Partial Public Class frmInputHdb
-    Inherits System.Windows.Forms.Form
+Public Module FuncoesPublicas
 
     ''' <summary>
-    ''' Writes the data for match codigo to filename. tipo must be "Lance", "Tempo" or
-    ''' "Substituicao"; any other value throws.
+    ''' Writes the data for codigo to XML\<tipo>_<codigo>.xml beside the program. tipo is "Lance", "Tempo",
+    ''' "Substituicao", "Deleta", "InicioJogo" or "FimJogo"; any other value throws.
     ''' </summary>
-    Public Sub GerarXML(ByVal codigo As Integer, ByRef tipo As String)
+    Public Sub GerarXML(ByVal codigo As Integer, ByVal tipo As String)
         Try
             ' With internet use off, nothing is queried and no file is written.
             If __Parametros.UsaInternet Then
@@ -70,17 +69,30 @@ Partial Public Class frmInputHdb
                                  DATCTRINCLUSAO = S.DATCTRINCLUSAO _
                           Distinct
 
+                ElseIf tipo = "Deleta" Then
+
+                    dt2 = From AJ In New GALRANIA.Dados.csAcaojogo().GetDetail(String.Empty) Where AJ.PKCODACAOJOGO = codigo _
+                          Select PKCODACAOJOGO = AJ.PKCODACAOJOGO, CODJOGO = AJ.CODJOGO
+
+                ElseIf tipo = "InicioJogo" Or tipo = "FimJogo" Then
+
+                    dt2 = From J In New GALRANIA.Dados.csJogo().GetDetail(String.Empty) Where J.PKCODJOGO = codigo _
+                          Select PKCODJOGO = J.PKCODJOGO, QTDPLACAREQUIPEA = J.QTDPLACAREQUIPEA, QTDPLACAREQUIPEB = J.QTDPLACAREQUIPEB,
+                                 INDJOGOINICIADO = J.INDJOGOINICIADO, DATTERMINO = J.DATTERMINO
+
                 Else
                     ' This goes through the catch below and is wrapped like any other error.
                     Throw New Exception("Tipo de ação não encontrado.")
                 End If
 
-                dt = CType(dt2, DataTable)
+                dt = ParaDataTable(dt2)
                 ' The copy belongs to no other DataSet, so adding it to ds cannot clash with an
                 ' existing owner.
                 ds.Tables.Add(dt.Copy)
                 ' The schema is written inline so a reader gets the column types along with the
                 ' rows.
+                Dim filename As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "XML", tipo & "_" & codigo & ".xml")
+                IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(filename))
                 ds.WriteXml(filename, XmlWriteMode.WriteSchema)
             End If
         Catch ex As Exception
@@ -89,4 +101,24 @@ Partial Public Class frmInputHdb
         End Try
     End Sub
 
-End Class
+    ''' <summary>A table with one column per property of the query's rows.</summary>
+    Private Function ParaDataTable(ByVal linhas As IEnumerable) As DataTable
+        Dim dt As New DataTable("dados")
+        For Each linha As Object In linhas
+            Dim props = linha.GetType().GetProperties()
+            If dt.Columns.Count = 0 Then
+                For Each p In props
+                    dt.Columns.Add(p.Name, If(Nullable.GetUnderlyingType(p.PropertyType), p.PropertyType))
+                Next
+            End If
+            dt.Rows.Add(props.Select(Function(p) If(p.GetValue(linha, Nothing), DBNull.Value)).ToArray())
+        Next
+        Return dt
+    End Function
+
+    ''' <summary>True when the game already has its database in Bancos (downloaded before by this official).</summary>
+    Public Function verificarDados(ByVal iCodJogo As Integer) As Boolean
+        Return IO.File.Exists(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Bancos", "Jogo_" & iCodJogo & ".db"))
+    End Function
+
+End Module
