@@ -24,4 +24,15 @@ Public Class DadosTests
         Assert.Empty(New csFederacao().GetDetail(""))
     End Sub
 
+    <Fact>
+    Public Sub GetDetailComESemWhere()
+        GameDb.Criar()
+        For Each sNome In {"A", "B"}
+            Dim oTime As New csTime With {.NOMTIME = sNome, .Status = MConfig.enumDBStatus.Add}
+            oTime.Submit()
+        Next
+        Assert.Equal(2, New csTime().GetDetail().Count)
+        Assert.Equal("B", New csTime().GetDetail("NOM_TIME = 'B'").Single().NOMTIME)
+    End Sub
+
 End Class

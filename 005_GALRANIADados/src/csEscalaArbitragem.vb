@@ -30,10 +30,9 @@ Public Class csEscalaArbitragem
 											"VALUES (" & CommandMarker & "COD_JOGO," & _
 											CommandMarker & "DAT_CTR_INCLUSAO," & _
 											CommandMarker & "NOM_CTR_ACESSO," & _
-											CommandMarker & "NOM_CTR_PROCESSO)"
+											CommandMarker & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
 											
 							.Parameters.Add(CommandMarker & "COD_ESCALA_ARBITRAGEM", DbType.Int32)
-							.Parameters(CommandMarker & "COD_ESCALA_ARBITRAGEM").Direction = ParameterDirection.Output
 						Else
 							.CommandText = "UPDATE ESCALA_ARBITRAGEM SET " & _
 											"COD_JOGO = " & CommandMarker & "COD_JOGO," & _
@@ -62,10 +61,10 @@ Public Class csEscalaArbitragem
 						End With
 						
 						' command process
-						ADados.ExecuteCommand(Command, CommandType.Text)
+						Dim iNovaChave As Integer = ADados.ExecuteCommand(Command, CommandType.Text)
 						
 						If item.Status = MConfig.enumDBStatus.Add Then 
-							item.PKCODESCALAARBITRAGEM = Command.Parameters(CommandMarker & "COD_ESCALA_ARBITRAGEM").Value
+							item.PKCODESCALAARBITRAGEM = iNovaChave
 						End If
 						
 						' This line runs only if ExecuteCommand returns normally. An exception

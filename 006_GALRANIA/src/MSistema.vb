@@ -9,6 +9,10 @@ Public Module MSistema
     Private ADados As New GALRANIA.Dados.DBAccess
     Private cEnc As New Security
 
+    Sub New()
+        System.Data.SQLite.SQLiteFunction.RegisterFunction(GetType(SqlGetDate))
+    End Sub
+
     Public Enum iTypeOfLog As Short
         Usuario = 0
         Rotina = 1
@@ -55,7 +59,7 @@ Public Module MSistema
 
         tbDados = ADados.ConsultarSQL(Sql)
 
-        Return False
+        Return tbDados.Rows.Count > 0
 
     End Function
 
@@ -268,7 +272,21 @@ Public Module MSistema
 
     Public Function SendMail(ByVal Servidor As String, ByVal De As String, ByVal Para As String, ByVal CC As String, ByVal CCO As String, ByVal Assunto As String, ByVal Texto As String) As Boolean
 
-        Return False
+        ' Servidor is "host" or "host:port"; failures answer False like SendMail_CDO.
+        Try
+            Using oMail As New MailMessage(De, Para.Replace(";", ","), Assunto, Texto)
+                oMail.IsBodyHtml = True
+                If CC <> "" Then oMail.CC.Add(CC.Replace(";", ","))
+                If CCO <> "" Then oMail.Bcc.Add(CCO.Replace(";", ","))
+                Dim sServidor() As String = Servidor.Split(":"c)
+                Using oSmtp As New SmtpClient(sServidor(0), If(sServidor.Length > 1, CInt(sServidor(1)), 25))
+                    oSmtp.Send(oMail)
+                End Using
+            End Using
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
 
     End Function
     Public Function SendMail_CDO(ByVal Servidor As String, ByVal De As String, ByVal Para As String, ByVal CC As String, ByVal CCO As String, ByVal Assunto As String, ByVal Texto As String) As Boolean
