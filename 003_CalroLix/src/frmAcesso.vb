@@ -2,7 +2,7 @@ Imports GALRANIA
 Imports GALRANIA.Tools
 Imports System.Reflection
 Imports System.IO
-Imports System.IO.File
+Imports File = System.IO.File
 
 Public Class frmAcesso
 
@@ -570,6 +570,9 @@ Public Class frmAcesso
                         End If
 
                     End If
+                Else
+                    Dim frmFederacao As New frmFederacaoAcesso(dsFinal.Tables("usuario"), Me)
+                    frmFederacao.ShowDialog()
                 End If
             End If
         Catch ex As Exception

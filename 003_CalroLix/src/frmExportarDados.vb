@@ -1065,6 +1065,29 @@ Public Class frmExportarDados
         End Try
     End Function
 
+    ''' <summary>
+    ''' Sends a local file to the federation as sRemoto: WriteFile with no data creates it, then the file
+    ''' goes in 81,920-byte pieces appended in order, as frmGerenciaJogo.BackupJogo sends its backups.
+    ''' Federation 10 uses its own service.
+    ''' </summary>
+    Private Sub SubirArquivos(ByVal sRemoto As String, ByVal sLocal As String)
+        Dim wsConexaoMM As CalroLix.ConexaoSqlServer.wsConexaoMMSoapClient = MMProxy.SetProxyWS(New CalroLix.ConexaoSqlServer.wsConexaoMMSoapClient())
+        Dim wsConexaoCYRERO As CalroLix.wsConexaoCYRERO.wsConexaoMMSoapClient = MMProxy.SetProxyWSFMF(New CalroLix.wsConexaoCYRERO.wsConexaoMMSoapClient())
+        Dim bDados As Byte() = Nothing
+        Using fs As New IO.FileStream(sLocal, IO.FileMode.Open, IO.FileAccess.Read)
+            Do
+                If __Parametros.CodFederacao = 10 Then
+                    wsConexaoCYRERO.WriteFile(sID, sRemoto, bDados, bDados IsNot Nothing)
+                Else
+                    wsConexaoMM.WriteFile(sID, sRemoto, bDados, bDados IsNot Nothing)
+                End If
+                Application.DoEvents()
+                ReDim bDados(CInt(Math.Min(81920, fs.Length - fs.Position)) - 1)
+                fs.Read(bDados, 0, bDados.Length)
+            Loop While bDados.Length > 0
+        End Using
+    End Sub
+
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Stop()
         Timer1.Dispose()

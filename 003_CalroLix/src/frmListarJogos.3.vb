@@ -162,27 +162,27 @@ Partial Public Class frmListarJogos
 
     Private Sub frmListarJogos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            If (CodJogo = 0) Then
-                If CodFederacao = 10 Then
+            If (__Parametros.CodJogo = 0) Then
+                If __Parametros.CodFederacao = 10 Then
                     Dim objConexaoMMWSb As New wsConexaoCYRERO.wsConexaoMMSoapClient
                     objConexaoMMWSb = MMProxy.SetProxyWSFMF(objConexaoMMWSb)
-                    If CodOficial <> 0 Then
+                    If __Parametros.CodOficial <> 0 Then
                         'monta a lista de jogos para o oficial logado
                         Dim sKey As String = ((System.DateTime.Now.Year) - 356 + (System.DateTime.Now.Day * 5) - 150) * 115 & "__pkey"
-                        dgvJogos.DataSource = (objConexaoMMWSb.ListarJogos(sKey, CodOficial, CodFederacao))
-                    ElseIf CodFiliado <> 0 Then
+                        dgvJogos.DataSource = (objConexaoMMWSb.ListarJogos(sKey, __Parametros.CodOficial, __Parametros.CodFederacao))
+                    ElseIf __Parametros.CodFiliado <> 0 Then
                         Dim sKey As String = ((System.DateTime.Now.Year) - 356 + (System.DateTime.Now.Day * 5) - 150) * 115 & "__pkey"
-                        dgvJogos.DataSource = (objConexaoMMWSb.ListarJogosFiliado(sKey, CodFiliado))
+                        dgvJogos.DataSource = (objConexaoMMWSb.ListarJogosFiliado(sKey, __Parametros.CodFiliado))
                     End If
                 Else
                     Dim objConexaoMMWSa As New ConexaoSqlServer.wsConexaoMMSoapClient
                     objConexaoMMWSa = MMProxy.SetProxyWS(objConexaoMMWSa)
-                    If CodOficial <> 0 Then
+                    If __Parametros.CodOficial <> 0 Then
                         Dim sKey As String = ((System.DateTime.Now.Year) - 356 + (System.DateTime.Now.Day * 5) - 150) * 115 & "__pkey"
-                        dgvJogos.DataSource = (objConexaoMMWSa.ListarJogos(sKey, CodOficial, CodFederacao))
-                    ElseIf CodFiliado <> 0 Then
+                        dgvJogos.DataSource = (objConexaoMMWSa.ListarJogos(sKey, __Parametros.CodOficial, __Parametros.CodFederacao))
+                    ElseIf __Parametros.CodFiliado <> 0 Then
                         Dim sKey As String = ((System.DateTime.Now.Year) - 356 + (System.DateTime.Now.Day * 5) - 150) * 115 & "__pkey"
-                        dgvJogos.DataSource = (objConexaoMMWSa.ListarJogosFiliado(sKey, CodFiliado))
+                        dgvJogos.DataSource = (objConexaoMMWSa.ListarJogosFiliado(sKey, __Parametros.CodFiliado))
                     End If
                 End If
             Else

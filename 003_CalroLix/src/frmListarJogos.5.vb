@@ -120,6 +120,7 @@ vpulafluxograma:
 
                 Try
                     Dim FatiaArquivo As Byte()
+                    Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "Bancos")
                     Dim streamLarge As New FileStream(destinoConfig, FileMode.Create, FileAccess.Write)
 
                     Application.DoEvents()
