@@ -41,7 +41,7 @@ Partial Public Class frmListarJogos
             Dim bCapitao As Integer = 0
             Dim bLibero As Integer = 0
 
-            objModalidade.GetDetail(CodModalidade)
+            objModalidade.GetDetail(__Parametros.CodModalidade)
             For Each linha As Object In dgvTime.Rows
 
                 sNumeroCamisa = CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(3).ToString()
@@ -58,7 +58,7 @@ Partial Public Class frmListarJogos
                 Next
 
                 'verificação pra banquete se tem tecnico
-                If CodModalidade = 1 And (RetiraAcentuacao(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(2).ToString().Trim()).ToLower() = "tecnico" Or _
+                If __Parametros.CodModalidade = 1 And (RetiraAcentuacao(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(2).ToString().Trim()).ToLower() = "tecnico" Or _
                                           RetiraAcentuacao(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(2).ToString().Trim()).ToLower() = "treinador") Then
                     bTecnico = True
                 End If
@@ -67,7 +67,7 @@ Partial Public Class frmListarJogos
                 bTitular = IIf(IIf(IsDBNull(CType(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(4), Object)), False, CType(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(4), Object)), 1, 0)
                 bCapitao = IIf(IIf(IsDBNull(CType(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(5), Object)), False, CType(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(5), Object)), 1, 0)
 
-                If CodModalidade = 4 Then
+                If __Parametros.CodModalidade = 4 Then
                     bLibero = IIf(IIf(IsDBNull(CType(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(6), Object)), False, CType(CType(dgvTime.Rows(iIndice).DataBoundItem, System.Data.DataRowView)(6), Object)), 1, 0)
                 End If
 
@@ -93,7 +93,7 @@ Partial Public Class frmListarJogos
                     Return False
                 End If
 
-                If CodModalidade = 4 Then
+                If __Parametros.CodModalidade = 4 Then
                     If iQtdLibero > 2 Then
                         sMensagemRetorno = "Você só pode escalar até 2 liberos por equipe."
                         MessageBox.Show(sMensagemRetorno, "Erro.", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -114,10 +114,10 @@ Partial Public Class frmListarJogos
                 iIndice += 1
             Next
 
-            If CodModalidade <> 4 Then
+            If __Parametros.CodModalidade <> 4 Then
                 Dim objJogoA As New Dados.csJogo
                 Dim objCompeticaoA As New Dados.csCompeticao
-                objJogoA.GetDetail(CodJogo)
+                objJogoA.GetDetail(__Parametros.CodJogo)
                 objCompeticaoA.GetDetail(objJogoA.CODCOMPETICAO)
                 If iQtdTitularA < objModalidade.QTDMAXTITULARES And objCompeticaoA.INDACEITATIMEINCOMPLETO = False Then
                     sMensagemRetorno = "Você deve escalar " & objModalidade.QTDMAXTITULARES & " titulares para cada time."
@@ -132,7 +132,7 @@ Partial Public Class frmListarJogos
                 Return False
             End If
 
-            If CodModalidade = 1 And bTecnico = False Then
+            If __Parametros.CodModalidade = 1 And bTecnico = False Then
                 If MessageBox.Show("Um time está sem técnico." & vbCrLf & "Deseja continuar, com o assistente técnico / capitão sendo colocado como técnico?", "Sem Técnico", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Return True
                 End If
@@ -189,19 +189,19 @@ Partial Public Class frmListarJogos
                 Try
                     Dim objJogo As New Dados.csJogo
                     Dim objCompeticao As New Dados.csCompeticao
-                    objJogo.GetDetail(CodJogo)
+                    objJogo.GetDetail(__Parametros.CodJogo)
                     objCompeticao.GetDetail(objJogo.CODCOMPETICAO)
 
                     If objCompeticao.PKCODCOMPETICAO <> 0 Then
                         If objCompeticao.QTDTEMPOPERIODO <> 0 Then
-                            iTempoPeriodo = objCompeticao.QTDTEMPOPERIODO
+                            __Parametros.iTempoPeriodo = objCompeticao.QTDTEMPOPERIODO
                         Else
-                            iTempoPeriodo = 1200
+                            __Parametros.iTempoPeriodo = 1200
                         End If
                         If objCompeticao.QTDTEMPOPRORROGACAO <> 0 Then
-                            iTempoProrrogacao = objCompeticao.QTDTEMPOPRORROGACAO
+                            __Parametros.iTempoProrrogacao = objCompeticao.QTDTEMPOPRORROGACAO
                         Else
-                            iTempoProrrogacao = 300
+                            __Parametros.iTempoProrrogacao = 300
                         End If
                     End If
                 Catch ex As Exception
@@ -224,7 +224,7 @@ Partial Public Class frmListarJogos
                 lblEquipeA.Size = New Size(330, 16)
                 lblEquipeB.Size = New Size(333, 16)
 
-                If CodModalidade = 4 Then
+                If __Parametros.CodModalidade = 4 Then
                     dgvProfissionaisCasa.Columns("LiberoA").Visible = True
                     dgvProfissionaisCasa.Columns("STTitularA").Visible = False
                     dgvProfissionaisVisitante.Columns("LiberoB").Visible = True
@@ -279,12 +279,12 @@ Partial Public Class frmListarJogos
             If VerificaTime(dgvProfissionaisCasa) = False Then
                 Exit Sub
             End If
-            If CodModalidade = 4 Then
-                Dim frmFicha As New frmValidarPreSumulaVolei(CodEquipeA)
+            If __Parametros.CodModalidade = 4 Then
+                Dim frmFicha As New frmValidarPreSumulaVolei(__Parametros.CodEquipeA)
                 frmFicha.Owner = Me
                 frmFicha.ShowDialog()
             Else
-                Dim frmFicha As New frmValidarPreSumula(CodEquipeA)
+                Dim frmFicha As New frmValidarPreSumula(__Parametros.CodEquipeA)
                 frmFicha.Owner = Me
                 frmFicha.ShowDialog()
             End If
@@ -299,12 +299,12 @@ Partial Public Class frmListarJogos
                 Exit Sub
             End If
 
-            If CodModalidade = 4 Then
-                Dim frmFicha As New frmValidarPreSumulaVolei(CodEquipeB)
+            If __Parametros.CodModalidade = 4 Then
+                Dim frmFicha As New frmValidarPreSumulaVolei(__Parametros.CodEquipeB)
                 frmFicha.Owner = Me
                 frmFicha.ShowDialog()
             Else
-                Dim frmFicha As New frmValidarPreSumula(CodEquipeB)
+                Dim frmFicha As New frmValidarPreSumula(__Parametros.CodEquipeB)
                 frmFicha.Owner = Me
                 frmFicha.ShowDialog()
             End If

@@ -36,8 +36,8 @@ Partial Public Class frmListarJogos
                     ' official, while rows with CODJOGO 0 count for every match.
                     Dim i As Integer = (From EO In lu.GetDetail(String.Empty) Join FO In objFuncao.GetDetail(String.Empty)
                      On EO.CODFUNCAOOFICIAL Equals FO.PKCODFUNCAOOFICIAL
-                     Where (EO.CODJOGO = __Parametros.CodJogo And EO.CODOFICIAL = UserToOficial()) _
-                        OrElse (EO.CODJOGO = 0)
+                     Where (EO.CODESCALAARBITRAGEM = lstEscala(0).PKCODESCALAARBITRAGEM And EO.CODOFICIAL = __Parametros.CodOficial) _
+                        OrElse (EO.CODESCALAARBITRAGEM = 0)
                      Select EO, FO).Count
 
                     ilaco = i

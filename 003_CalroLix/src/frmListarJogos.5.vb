@@ -298,7 +298,7 @@ vpulafluxograma:
                         Dim cscp As New GALRANIA.Dados.csPunicao
                         cscjj.GetDetail(lstcscjj(0).PKCODESCALACAOJOGO)
 
-                        Dim vpunicao = From p In cscp.GetDetail("") Where p.FKCODESCALACAOJOGO = cscjj.PKCODESCALACAOJOGO Select p.QTDJOGO, p.QTDDIA, p.DATCTRINCLUSAO
+                        Dim vpunicao = From p In cscp.GetDetail("") Where p.CODATLETA = cscjj.CODATLETA Select p.QTDJOGO, p.QTDDIA, p.DATCTRINCLUSAO
 
                         For Each punicao In vpunicao
                             If punicao.QTDJOGO > 0 Then

@@ -26,10 +26,10 @@ Partial Public Class frmPreSumula
       If result.Count > 0 Then masc = result(0).INDMASCULINO
       cod = String.Empty : qdade = 0
 
-      ' Only entries whose IDRTITULAR is "S" or "I" count. Age is a difference of calendar years,
+      ' Only this team's entries count. Age is a difference of calendar years,
       ' so someone born in December 2000 shows as 24 throughout 2024. Sorted by name, then oldest
       ' first.
-      Dim rst = (From b In (From EJ In SqlCommand.GetDetail(String.Empty) Join AT In atl.GetDetail(String.Empty) On EJ.CODATLETA Equals AT.PKCODATLETA Select New With {.EJ = EJ, .AT = AT}) Where {"S", "I"}.Contains(b.EJ.IDRTITULAR) Select b.AT.PKCODATLETA, b.AT.NOMATLETA, b.EJ.PKCODESCALACAOJOGO, idade = Year(Date.Now) - Year(b.AT.DATNASCIMENTO)).OrderBy(Function(b) b.NOMATLETA).ThenByDescending(Function(b) b.idade)
+      Dim rst = (From b In (From EJ In SqlCommand.GetDetail(String.Empty) Join AT In atl.GetDetail(String.Empty) On EJ.CODATLETA Equals AT.PKCODATLETA Select New With {.EJ = EJ, .AT = AT}) Where b.EJ.CODTIME = codigo Select b.AT.PKCODATLETA, b.AT.NOMATLETA, b.EJ.PKCODESCALACAOJOGO, idade = Year(Date.Now) - Year(b.AT.DATNASCIMENTO)).OrderBy(Function(b) b.NOMATLETA).ThenByDescending(Function(b) b.idade)
       For Each lin In rst
         row = tab.NewRow
         row("cod_atleta") = lin.PKCODATLETA
@@ -64,9 +64,9 @@ Partial Public Class frmPreSumula
       If Me.txtNomAtleta.Text.Trim <> String.Empty Then tm = tm & "and nom_atleta like '%" & Replace(Me.txtNomAtleta.Text.Trim, "'", "''") & "%'"
 
       If Not Me.chkSCJ.Checked Then
-        ' When CodModalidade is 5, INDFUTSAL filters the list instead of gender.
+        ' Only athletes of this team's affiliate and of the competition's gender are listed.
         If __Parametros.CodModalidade = 5 Then
-          Dim res = From b In (From AT In atl.GetDetail(tm) Join TI In clas.GetDetail(String.Empty) On AT.CODFILIADO Equals TI.CODFILIADO Select New With {.AT = AT, .TI = TI}) Where b.AT.INDFUTSAL = MSG002225
+          Dim res = From b In (From AT In atl.GetDetail(tm) Join TI In clas.GetDetail(String.Empty) On AT.CODFILIADO Equals TI.CODFILIADO Select New With {.AT = AT, .TI = TI}) Where b.AT.INDMASCULINOFEMININO = masc And b.TI.PKCODTIME = codigo
           Dim rstatletas = From b In res Select b.AT.NOMATLETA, b.AT.NUMCAMISA, b.AT.PKCODATLETA, b.TI.NOMTIME, idade = Year(Date.Now) - Year(b.AT.DATNASCIMENTO)
           Dim x = (From b In rstatletas).OrderBy(Function(b) b.NOMATLETA).ThenByDescending(Function(b) b.idade)
 
@@ -80,7 +80,7 @@ Partial Public Class frmPreSumula
             dt.Rows.Add(row)
           Next
         Else
-          Dim res = From b In (From AT In atl.GetDetail(tm) Join TI In clas.GetDetail(String.Empty) On AT.CODFILIADO Equals TI.CODFILIADO Select New With {.AT = AT, .TI = TI}) Where b.AT.INDMASCULINO = masc
+          Dim res = From b In (From AT In atl.GetDetail(tm) Join TI In clas.GetDetail(String.Empty) On AT.CODFILIADO Equals TI.CODFILIADO Select New With {.AT = AT, .TI = TI}) Where b.AT.INDMASCULINOFEMININO = masc And b.TI.PKCODTIME = codigo
           Dim rstatletas = From b In res Select b.AT.NOMATLETA, b.AT.NUMCAMISA, b.AT.PKCODATLETA, b.TI.NOMTIME, idade = Year(Date.Now) - Year(b.AT.DATNASCIMENTO)
           Dim x = (From b In rstatletas).OrderBy(Function(b) b.NOMATLETA).ThenByDescending(Function(b) b.idade)
 
@@ -95,9 +95,8 @@ Partial Public Class frmPreSumula
           Next
         End If
       Else
-        ' This replaces the gender filter: only athletes whose IND_AGREGADO equals masc are
-        ' listed.
-        Dim res = From b In (From AT In atl.GetDetail(tm) Join TI In clas.GetDetail(String.Empty) On AT.CODFILIADO Equals TI.CODFILIADO Select New With {.AT = AT, .TI = TI}) Where b.AT.IND_AGREGADO = masc
+        ' The athlete table has no IND_AGREGADO column, so the same gender filter applies.
+        Dim res = From b In (From AT In atl.GetDetail(tm) Join TI In clas.GetDetail(String.Empty) On AT.CODFILIADO Equals TI.CODFILIADO Select New With {.AT = AT, .TI = TI}) Where b.AT.INDMASCULINOFEMININO = masc And b.TI.PKCODTIME = codigo
         Dim rstatletas = From b In res Select b.AT.NOMATLETA, b.AT.NUMCAMISA, b.AT.PKCODATLETA, b.TI.NOMTIME, idade = Year(Date.Now) - Year(b.AT.DATNASCIMENTO)
         Dim x = (From b In rstatletas).OrderBy(Function(b) b.NOMATLETA).ThenByDescending(Function(b) b.idade)
 

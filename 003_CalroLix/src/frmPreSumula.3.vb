@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Imports CalroLix.CB.Tools
 Imports CalroLix.CB.Tools.Impressao
 Imports CalroLix.CB.Tools.Mail
-Imports CalroLix.CB.Tools.Properties
+Imports GALRANIA.Tools.Properties
 Imports Microsoft.Reporting.WinForms
 
 Partial Public Class frmPreSumula

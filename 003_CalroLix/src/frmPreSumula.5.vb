@@ -156,15 +156,15 @@ Partial Public Class frmPreSumula
                     And Not temPunicao Then
                     Dim objP As New csPunicao
 
-                    ' The first lineup record found supplies the game (CODJOGO) that the
+                    ' The first lineup record found supplies the athlete (CODATLETA) that the
                     ' punishments are matched against.
                     objEsc.GetDetail(lstEsc(0).PKCODESCALACAOJOGO)
 
                     ' qtd jogo e qtd dia
                     Dim objLstPunicao = From q In objP.GetDetail(String.Empty)
-                                         Where q.CODREGRA Is Nothing _
-                                            And q.PKCODPUNICAO = codigo _
-                                            And q.CODJOGO = objEsc.CODJOGO
+                                         Where q.CODATLETA = objEsc.CODATLETA _
+                                            And Not q.INDABSOLVIDO _
+                                            And Not q.INDCUMPRIDA
                                          Select q.QTDJOGO, q.QTDDIA, q.DATCTRINCLUSAO
 
                     ' A punishment counts as active if it has any game count at all, or if its day

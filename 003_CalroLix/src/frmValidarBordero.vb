@@ -112,7 +112,7 @@ Public Class frmValidarBordero
                     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
                     With (New csBordero)
-                        .GetDetail("cod_jogo = " & __Parametros.CodJogo)
+                        .GetDetail(.GetDetail("cod_jogo = " & __Parametros.CodJogo)(0).PKCODBORDERO)
                         .CODOFICIAL = ListaUsuario(0).CODOFICIAL
                         .Submit()
                     End With

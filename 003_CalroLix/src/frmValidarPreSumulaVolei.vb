@@ -202,12 +202,12 @@ Public Class frmValidarPreSumulaVolei
                 Dim Ti = Ft.GetDetail("nom_funcao_tecnica like 'TECNICO' or nom_funcao_tecnica like 'TÉCNICO' or nom_funcao_tecnica like 'TREINADOR' or nom_funcao_tecnica like 'ASSISTENTE TÉCNICO' or nom_funcao_tecnica like 'ASSISTENTE TECNICO'")
                 If Ti.Count > 0 AndAlso It(0).CODPROFISSIONALFILIADO <> 0 Then
                     U.LimpaVar()
-                    Dim UU = U.GetDetail
+                    Dim UU = U.GetDetail(String.Empty)
                     Dim V = From User In UU
                             Where _
                             User.CODFEDERACAO = __Parametros.CodFederacao And
                             User.NOMACESSO Like Me.txtLogin.Text And
-                            User.CODFILIADO = T.CODFILIADO
+                            User.CODFILIADO = filiado
                             Select User.INDBLOQUEIO, User.INDADMINISTRADOR, User.ENDEMAIL, User.NOMACESSO
 
                     If V.Count > 0 Then
@@ -268,12 +268,12 @@ Public Class frmValidarPreSumulaVolei
                 Dim Ti = Ft.GetDetail("nom_funcao_tecnica like 'TECNICO' or nom_funcao_tecnica like 'TÉCNICO' or nom_funcao_tecnica like 'TREINADOR' or nom_funcao_tecnica like 'ASSISTENTE TÉCNICO' or nom_funcao_tecnica like 'ASSISTENTE TECNICO'")
                 If Ti.Count > 0 AndAlso It(0).CODPROFISSIONALFILIADO <> 0 Then
                     U.LimpaVar()
-                    Dim UU = U.GetDetail
+                    Dim UU = U.GetDetail(String.Empty)
                     Dim V = From User In UU
                             Where _
                             User.CODFEDERACAO = __Parametros.CodFederacao And
                             User.NOMACESSO Like Me.txtLoginCap.Text And
-                            User.CODFILIADO = T.CODFILIADO
+                            User.CODFILIADO = filiado
                             Select User.INDBLOQUEIO, User.INDADMINISTRADOR, User.ENDEMAIL, User.NOMACESSO
 
                     If V.Count > 0 Then
@@ -465,7 +465,7 @@ Public Class frmValidarPreSumulaVolei
                                             Continue While
                                         ElseIf result2.Indexes.Length >= 1 Then
                                             BeginInvoke(Function()
-                                                            LogIn(userIdList1(result2.Indexes(0)(0)))
+                                                            txtLogin.Text = userIdList1(result2.Indexes(0)(0))
                                                             Return True
                                                         End Function)
                                             Threading.Thread.Sleep(1000)
@@ -484,7 +484,7 @@ Public Class frmValidarPreSumulaVolei
                                         Else
                                             If result2.Indexes.Length >= 1 Then
                                                 BeginInvoke(Function()
-                                                                LogIn(userIdList2(result2.Indexes(0)(0)))
+                                                                txtLoginCap.Text = userIdList2(result2.Indexes(0)(0))
                                                                 Return True
                                                             End Function)
                                                 Threading.Thread.Sleep(1000)
