@@ -112,10 +112,10 @@ Partial Public Class frmPreSumula
                         Exit Sub
                     End If
 
-                    ' The shirt number is read from column index 4 and the athlete code from index
-                    ' 5. Reordering the grid's columns changes what is stored.
-                    If drv.Cells(4).Value.ToString <> String.Empty Then
-                        cod = drv.Cells(4).Value.ToString
+                    ' The shirt number is read from column index 6 ("numero") and the athlete code
+                    ' from index 0 ("Cod"). Reordering the grid's columns changes what is stored.
+                    If drv.Cells(6).Value.ToString <> String.Empty Then
+                        cod = drv.Cells(6).Value.ToString
                     End If
 
                     Dim objEscalacaojogo As New csEscalacaojogo()
@@ -123,7 +123,7 @@ Partial Public Class frmPreSumula
                     With objEscalacaojogo
                         .LimpaVar()
                         .CODJOGO = __Parametros.CodJogo
-                        .CODATLETA = drv.Cells(5).Value.ToString
+                        .CODATLETA = drv.Cells(0).Value.ToString
                         .DATCTRINCLUSAO = Date.Now
                         .NOMCTRACESSO = __Parametros.NomAcesso
                         .NOMCTRPROCESSO = "ESUMULA"

@@ -95,7 +95,7 @@ Public Class frmProtestos
             End If
 
             Dim loginFiltro As String = EscapeLike(txtLogin.Text.ToUpper)
-            Dim lstUsu = usu.GetDetail("nom_acesso like '" & loginFiltro & "'" & prtxt)
+            Dim lstUsu = usu.GetDetail("nom_acesso like '" & loginFiltro & "' escape '\'" & prtxt)
 
 30:         If lstUsu.Count = 0 Then
 40:             MessageBox.Show("Usuário não encontrado", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -104,7 +104,7 @@ Public Class frmProtestos
 50:             Return
             End If
             usu.LimpaVar()
-            Dim lstUsuSenha = usu.GetDetail("nom_acesso like '" & loginFiltro & "'" & prtxt & _
+            Dim lstUsuSenha = usu.GetDetail("nom_acesso like '" & loginFiltro & "' escape '\'" & prtxt & _
                                 " and dsc_senha = '" & security.EncryptString(txtSenha.Text) & "'")
 
 290:        If lstUsuSenha.Count = 0 Then
@@ -212,7 +212,7 @@ Public Class frmProtestos
     End Sub
 
     Private Function EscapeLike(ByVal valor As String) As String
-        Return valor.Replace("[", "[[]").Replace("%", "[%]").Replace("_", "[_]")
+        Return valor.Replace("\", "\\").Replace("%", "\%").Replace("_", "\_")
     End Function
 
 #End Region
