@@ -40,9 +40,9 @@ Partial Public Class frmInputBasquete
 
             Dim iCodFundamento As Integer
             ' The fundamento is matched by a case-insensitive substring of tipo in its
-            ' description, and the first match wins. If nothing matches, iCodFundamento stays 0
+            ' sigla, and the first match wins. If nothing matches, iCodFundamento stays 0
             ' and the action is saved with 0.
-            Dim cLista = (From FU In csListaFundamento.GetDetail(String.Empty) Where FU.DESFUNDAMENTO.ToUpper.Contains(tipo.ToUpper) Select FU.PKCODFUNDAMENTO)
+            Dim cLista = (From FU In csListaFundamento.GetDetail(String.Empty) Where FU.SGLFUNDAMENTO.ToUpper.Contains(tipo.ToUpper) Select FU.PKCODFUNDAMENTO)
             If cLista.Count > 0 Then
                 iCodFundamento = cLista(0)
             End If
@@ -157,13 +157,13 @@ Partial Public Class frmInputBasquete
                 If iCodTecnico = CodTecnicoA Then
                     If bCapitaoTecnicoA = False Then
                         Dim cListaResult As Integer = (From AJ In csListaAcao.GetDetail(String.Empty) Join FU In csListaFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                                           Join EP In csListaEscalacaoTec.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where EP.INDEXCLUSAO = False Select AJ.PKCODACAOJOGO).Count
+                                                           Join EP In csListaEscalacaoTec.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where FU.SGLFUNDAMENTO Like "C*" And AJ.CODPROFISSIONALFILIADO = iCodTecnico Select AJ.PKCODACAOJOGO).Count
                         Dim cListaResultB As Integer = (From AJ In csListaAcao.GetDetail(String.Empty) Join FU In csListaFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                                             Join EP In csListaEscalacaoTec.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where EP.INDEXCLUSAO = True Select AJ.PKCODACAOJOGO).Count
+                                                             Join EP In csListaEscalacaoTec.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where FU.SGLFUNDAMENTO Like "B*" And AJ.CODPROFISSIONALFILIADO = iCodTecnico Select AJ.PKCODACAOJOGO).Count
 
                         ' The order of checks matters: three bench fouls first, then two coach
                         ' fouls, then one coach plus two bench. Coach and bench fouls are told
-                        ' apart by INDEXCLUSAO on the joined lineup row. For example, coach 1 and
+                        ' apart by the sigla (C* coach, B* bench) and counted for this coach only. For example, coach 1 and
                         ' bench 2 reaches only the third message. Counts are compared with =, so
                         ' each message appears only at that exact total.
                         If cListaResultB = 3 Then
@@ -188,9 +188,9 @@ Partial Public Class frmInputBasquete
                 Else
                     If bCapitaoTecnicoB = False Then
                         Dim cListaResult As Integer = (From AJ In csListaAcao.GetDetail(String.Empty) Join FU In csListaFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                                           Join EP In csListaEscalacaoTec.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where EP.INDEXCLUSAO = False Select AJ.PKCODACAOJOGO).Count
+                                                           Join EP In csListaEscalacaoTec.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where FU.SGLFUNDAMENTO Like "C*" And AJ.CODPROFISSIONALFILIADO = iCodTecnico Select AJ.PKCODACAOJOGO).Count
                         Dim cListaResultB As Integer = (From AJ In csListaAcao.GetDetail(String.Empty) Join FU In csListaFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                                             Join EP In csListaEscalacaoTec.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where EP.INDEXCLUSAO = True Select AJ.PKCODACAOJOGO).Count
+                                                             Join EP In csListaEscalacaoTec.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where FU.SGLFUNDAMENTO Like "B*" And AJ.CODPROFISSIONALFILIADO = iCodTecnico Select AJ.PKCODACAOJOGO).Count
 
                         If cListaResultB = 3 Then
                             MsgBox("O Banco cometeu 3 faltas, é preciso excluir o tecnico do jogo!")

@@ -159,7 +159,7 @@ Partial Public Class frmInputBasquete
                 From AJ In cAcaoJogo.GetDetail(String.Empty)
                  Join FU In csFund.GetDetail(String.Empty)
                     On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
-                 Where AJ.CODJOGO = CodJogo _
+                 Where AJ.CODJOGO = __Parametros.CodJogo _
                  And AJ.NUMETAPA = iCodEtapa
                  Order By AJ.QTDTEMPOJOGO Descending
                  Select _
@@ -171,7 +171,7 @@ Partial Public Class frmInputBasquete
                      AJ.CODTIME, _
                      AJ.DATCTRINCLUSAO
 
-            For Each Tempo In query
+            For Each Tempo As Object In query
                 Dim row As DataRow = dtb.NewRow()
                 row = ObterDataRowAcao(row, Tempo)
                 dtb.Rows.Add(row)
@@ -179,7 +179,7 @@ Partial Public Class frmInputBasquete
 
             Dim queryS =
                 From S In cSubstituicao.GetDetail(String.Empty)
-                Where S.CODJOGO = CodJogo _
+                Where S.CODJOGO = __Parametros.CodJogo _
                 And S.NUMETAPA = iCodEtapa
                 Order By S.DATTEMPOJOGO Descending
                 Select _
@@ -189,7 +189,7 @@ Partial Public Class frmInputBasquete
                     S.CODATLETASAIDA, _
                     S.DATCTRINCLUSAO
 
-            For Each Tempo In queryS
+            For Each Tempo As Object In queryS
                 Dim row As DataRow = dtb.NewRow()
                 row = ObterDataRowSubstituicao(row, Tempo)
                 dtb.Rows.Add(row)

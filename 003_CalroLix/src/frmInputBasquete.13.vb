@@ -161,7 +161,7 @@ Partial Public Class frmInputBasquete
 
                             If bFaltaDesq Then
                                 Dim CsSubstituicao As New GALRANIA.Dados.csSubstituicao
-                                Dim lcsSubConhec = CsSubstituicao.GetDetail(String.Empty).Where(Function(S) S.CODATLETASAI = lAcao(0).CODATLETA).Select(Function(S) S.PKCODSUBSTITUICAO)
+                                Dim lcsSubConhec = CsSubstituicao.GetDetail(String.Empty).Where(Function(S) S.CODATLETASAIDA = lAcao(0).CODATLETA).Select(Function(S) S.PKCODSUBSTITUICAO)
 
                                 ' With no recorded substitution, the player is given back starter
                                 ' status only while the team has fewer than five starters who are

@@ -75,9 +75,9 @@ Partial Public Class frmInputBasquete
                     dataCointeiro = Format(Date.Today, "yyyy-MM-dd") & " " & IIf(horasCorridas.ToString.Length = 1, "0" & horasCorridas.ToString, horasCorridas) & ":" & IIf(minutosCorridos.ToString.Length = 1, "0" & minutosCorridos.ToString, minutosCorridos) & ":" & IIf(segundosCorridos.ToString.Length = 1, "0" & segundosCorridos.ToString, segundosCorridos)
                 End If
                 sData = String.Empty
-                ' The fundamental is the one whose CODACAO equals the points scored. For example,
-                ' a 3-point basket takes the fundamental with CODACAO 3.
-                Dim ifundamento As IEnumerable(Of Integer) = oAcaoJogoFund.GetDetail("").Where(Function(FU) FU.CODACAO = iQuantidade).[Select](Function(FU) FU.PKCODFUNDAMENTO)
+                ' The fundamental is the one whose QTDPONTO equals the points scored. For example,
+                ' a 3-point basket takes the fundamental with QTDPONTO 3.
+                Dim ifundamento As IEnumerable(Of Integer) = oAcaoJogoFund.GetDetail("").Where(Function(FU) FU.QTDPONTO = iQuantidade).[Select](Function(FU) FU.PKCODFUNDAMENTO)
 
                 With oAcaoJogo
                     .LimpaVar()

@@ -27,33 +27,33 @@ Partial Public Class frmInputBasquete
                 ' no row there is not counted.
                 Dim QtdFaltaPessoal = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where AJ.CODFUNDAMENTO = GALRANIA.Dados.cs_fundamento.PESSOAL _
-                                      And AJ.COD_ESCALACAOJOGO = LocalCodAtleta _
+                                      Where FU.SGLFUNDAMENTO Like "P*" _
+                                      And AJ.CODATLETA = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim QtdFaltaDecisoria = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where AJ.CODFUNDAMENTO = GALRANIA.Dados.cs_fundamento.DECISORIA _
-                                      And AJ.COD_ESCALACAOJOGO = LocalCodAtleta _
+                                      Where FU.SGLFUNDAMENTO Like "D*" _
+                                      And AJ.CODATLETA = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim QtdFaltaTecnica = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where AJ.CODFUNDAMENTO = GALRANIA.Dados.cs_fundamento.TÉCNICA _
-                                      And AJ.COD_ESCALACAOJOGO = LocalCodAtleta _
+                                      Where FU.SGLFUNDAMENTO Like "T*" _
+                                      And AJ.CODATLETA = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim QtdFaltaDesportiva = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where AJ.CODFUNDAMENTO = GALRANIA.Dados.cs_fundamento.DESPORTIVA _
-                                      And AJ.COD_ESCALACAOJOGO = LocalCodAtleta _
+                                      Where FU.SGLFUNDAMENTO Like "U*" _
+                                      And AJ.CODATLETA = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim result = csEscalacao.GetDetail("cod_atleta = " & LocalCodAtleta)
 
-                ' A player is disqualified by one technical foul, one disqualifying foul, two
-                ' unsportsmanlike fouls, or more than four personal fouls (that is, the fifth).
-                If QtdFaltaTecnica = 1 Or QtdFaltaDecisoria = 1 Or QtdFaltaDesportiva = 2 Or QtdFaltaPessoal > 4 Then
+                ' A player is disqualified by one disqualifying foul, two technical or unsportsmanlike
+                ' fouls together, or five fouls of these kinds (as DeletarAcao counts them).
+                If QtdFaltaTecnica + QtdFaltaDesportiva >= 2 Or QtdFaltaDecisoria >= 1 Or QtdFaltaPessoal + QtdFaltaTecnica + QtdFaltaDesportiva > 4 Then
                     ' With no lineup row for this code nothing is written; with several rows, only
                     ' the first one is updated.
                     If result.Count > 0 Then
@@ -80,26 +80,26 @@ Partial Public Class frmInputBasquete
 
                 Dim QtdFaltaPessoal = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                       Where AJ.CODFUNDAMENTO = GALRANIA.Dados.cs_fundamento.PESSOAL _
-                                      And AJ.COD_ESCALACAOJOGO = LocalCodAtleta _
+                                       Where FU.SGLFUNDAMENTO Like "P*" _
+                                      And AJ.CODPROFISSIONALFILIADO = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim QtdFaltaDecisoria = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where AJ.CODFUNDAMENTO = GALRANIA.Dados.cs_fundamento.DECISORIA _
-                                      And AJ.COD_ESCALACAOJOGO = LocalCodAtleta _
+                                      Where FU.SGLFUNDAMENTO Like "D*" _
+                                      And AJ.CODPROFISSIONALFILIADO = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim QtdFaltaTecnica = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where AJ.CODFUNDAMENTO = GALRANIA.Dados.cs_fundamento.TÉCNICA _
-                                      And AJ.COD_ESCALACAOJOGO = LocalCodAtleta _
+                                      Where FU.SGLFUNDAMENTO Like "T*" _
+                                      And AJ.CODPROFISSIONALFILIADO = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim QtdFaltaDesportiva = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where AJ.CODFUNDAMENTO = GALRANIA.Dados.cs_fundamento.DESPORTIVA _
-                                      And AJ.COD_ESCALACAOJOGO = LocalCodAtleta _
+                                      Where FU.SGLFUNDAMENTO Like "U*" _
+                                      And AJ.CODPROFISSIONALFILIADO = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim result = csEscalacaoprofissional.GetDetail("cod_profissional_filiado = " & LocalCodAtleta)

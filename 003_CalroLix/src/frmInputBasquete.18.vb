@@ -151,18 +151,17 @@ Partial Public Class frmInputBasquete
             Dim cor As Color
 
 
-            ' This compares the home counter's text, even when codigoTime is the visiting
-            ' team.
-            If btnQtdPedidoTempoCasa.Text >= quantidadePedidoTempoNoPeriodo Then
+            ' This compares the counter of the team given by codigoTime.
+            If If(codigoTime = CodTimeA, btnQtdPedidoTempoCasa, btnQtdPedidoTempoVisitante).Text >= quantidadePedidoTempoNoPeriodo Then
                 cor = Color.Red
             ElseIf etapa <> 4 Then
                 cor = Color.White
 
             Else
-                ' Reached only in period 4 while below 3. Turns red once any two records exist
-                ' for period 4, matching the lowered limit of 2 used when registering.
+                ' Reached only in period 4 while below 3. Turns red once two records of this team
+                ' exist for period 4, matching the lowered limit of 2 used when registering.
                 Dim pedidoTempo As New GALRANIA.Dados.csPedidotempo
-                Dim lsPT = (From PT In pedidoTempo.GetDetail(String.Empty) Where PT.PERIODO = etapa Select PT.PKCODPEDIDOTEMPO).Count
+                Dim lsPT = (From PT In pedidoTempo.GetDetail(String.Empty) Where PT.NUMETAPA = etapa And PT.CODTIME = codigoTime Select PT.PKCODPEDIDOTEMPO).Count
                 If lsPT >= 2 Then
                     cor = Color.Red
                 Else
@@ -225,14 +224,14 @@ Partial Public Class frmInputBasquete
         Dim listaPeriodos = New List(Of Integer)
 
         listaPeriodos.Add(iNumEtapa)
-        ' Up to period 4, the previous period's records also count against the current limit.
+        ' Up to period 4, the other period of the same half also counts against the current limit.
         ' From period 5 on, only the current period counts.
-        If Not ignorarVerificacao Then listaPeriodos.Add(iNumEtapa - 1)
+        If Not ignorarVerificacao Then listaPeriodos.Add(If(iNumEtapa Mod 2 = 0, iNumEtapa - 1, iNumEtapa + 1))
 
-        ' Counts every pedido de tempo record returned for the listed periods, whatever
-        ' codigoTime is. Example: in period 2, with one record in period 1 and one in period
-        ' 2, lsPT = 2, which meets the limit of 2, so the request is refused.
-        Dim lsPT = (From PT In pedidoTempo.GetDetail(String.Empty) Where listaPeriodos.Contains(PT.PERIODO) Select PT.PKCODPEDIDOTEMPO).Count
+        ' Counts this team's pedido de tempo records for the listed periods. Example: in period
+        ' 2, with one record in period 1 and one in period 2, lsPT = 2, which meets the limit
+        ' of 2, so the request is refused.
+        Dim lsPT = (From PT In pedidoTempo.GetDetail(String.Empty) Where listaPeriodos.Contains(PT.NUMETAPA) And PT.CODTIME = codigoTime Select PT.PKCODPEDIDOTEMPO).Count
 
         If lsPT >= quantidadePedidoTempoNoPeriodo Then
             MsgBox("Pedidos de tempo esgotados!")

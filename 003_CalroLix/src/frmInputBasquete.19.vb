@@ -295,13 +295,13 @@ Partial Public Class frmInputBasquete
             Dim oAcao As New Dados.csAcaojogo
             Dim oSubstituicao As New GALRANIA.Dados.csSubstituicao()
             oSubstituicao.GetDetail(iCodSubstituicao)
-            ' Blocks deletion when any recorded action has CODACAOJOGO equal to this
-            ' substitution's code. All actions are loaded and then filtered in memory.
-            Dim ostjj = From AJ In oAcao.GetDetail(String.Empty) Where AJ.CODACAOJOGO = iCodSubstituicao Select AJ.PKCODACAOJOGO
+            ' Blocks deletion when any action of either player of this substitution was recorded
+            ' after it. All actions are loaded and then filtered in memory.
+            Dim ostjj = From AJ In oAcao.GetDetail(String.Empty) Where (AJ.CODATLETA = oSubstituicao.CODATLETAENTRADA Or AJ.CODATLETA = oSubstituicao.CODATLETASAIDA) And AJ.DATCTRINCLUSAO > oSubstituicao.DATCTRINCLUSAO Select AJ.PKCODACAOJOGO
             If ostjj.Count > 0 Then Return False
             ' Blocks deletion when either player of this substitution appears as the entering
-            ' player of any substitution.
-            Dim osubstt = From S In oSubst.GetDetail(String.Empty) Where S.COD_ENTRADA = oSubstituicao.CODATLETAENTRADA Or S.COD_ENTRADA = oSubstituicao.CODATLETASAIDA Select S.PKCODSUBSTITUICAO
+            ' player of a later substitution.
+            Dim osubstt = From S In oSubst.GetDetail(String.Empty) Where (S.CODATLETAENTRADA = oSubstituicao.CODATLETAENTRADA Or S.CODATLETAENTRADA = oSubstituicao.CODATLETASAIDA) And S.PKCODSUBSTITUICAO > iCodSubstituicao Select S.PKCODSUBSTITUICAO
             If osubstt.Count > 0 Then Return False
 
 
@@ -340,7 +340,7 @@ Partial Public Class frmInputBasquete
     Private Sub dvgAcoes_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dvgAcoes.CellContentClick
         Try
             If e.RowIndex > -1 Then
-                If e.ColumnIndex = 0 Then
+                If e.ColumnIndex = btnDeletarAcao.Index Then
                     ' The finish button is disabled in every finishing branch, so a disabled
                     ' button is what marks the game as closed to edits.
                     If Not btnFinalizarJogo.Enabled Then

@@ -160,8 +160,8 @@ Partial Public Class frmInputBasquete
     End Sub
 
     ''' <summary>
-    ''' Removes the most recent open timeout request of this game, meaning the latest by
-    ''' DATCTRINCLUSAO with both end times empty.
+    ''' Removes the most recent timeout request of the home team in this game, meaning the
+    ''' latest by DATCTRINCLUSAO.
     ''' </summary>
     Private Sub BtnExcluirTempo1_Click(sender As System.Object, e As System.EventArgs) Handles BtnExcluirTempo1.Click
         Try
@@ -170,15 +170,15 @@ Partial Public Class frmInputBasquete
             Dim oJogo As New GALRANIA.Dados.csJogo
             oJogo.GetDetail(__Parametros.CodJogo)
             Dim pedidosTempo = (From PT In oPedidoTempo.GetDetail(String.Empty)
-                       Where PT.TMPFIMEQUIPEA Is Nothing _
-                   And PT.TMPFIMEQUIPEB Is Nothing And PT.CODJOGO = oJogo.PKCODJOGO _
+                       Where PT.CODTIME = CodTimeA _
+                   And PT.CODJOGO = oJogo.PKCODJOGO _
                        Order By PT.DATCTRINCLUSAO Descending Select PT.PKCODPEDIDOTEMPO)
             ' With no open request, nothing is deleted and the counter is left unchanged.
             If pedidosTempo.Count > 0 Then
                 Dim titulares = (From TPT In oPT.GetDetail(String.Empty) Where TPT.CODPEDIDOTEMPO = pedidosTempo(0) Select TPT.PKCODTITULARPEDIDOTEMPO)
                 ' The holder rows pointing at the request are deleted before the request itself.
                 ' LimpaVar resets the reused object before each load.
-                For Each int In titulares
+                For Each int As Integer In titulares
                     With oPT
                         .LimpaVar()
                         .GetDetail(int)
@@ -226,12 +226,12 @@ Partial Public Class frmInputBasquete
             Dim oJogo As New GALRANIA.Dados.csJogo
             oJogo.GetDetail(__Parametros.CodJogo)
             Dim pedidosTempo = (From PT In oPedidoTempo.GetDetail(String.Empty) _
-                        Where PT.TMPFIMEQUIPEA Is Nothing _
-                    And PT.TMPFIMEQUIPEB Is Nothing And PT.CODJOGO = oJogo.PKCODJOGO _
+                        Where PT.CODTIME = CodTimeB _
+                    And PT.CODJOGO = oJogo.PKCODJOGO _
                         Order By PT.DATCTRINCLUSAO Descending Select PT.PKCODPEDIDOTEMPO)
             If pedidosTempo.Count > 0 Then
                 Dim titulares = (From TPT In oPT.GetDetail(String.Empty) Where TPT.CODPEDIDOTEMPO = pedidosTempo(0) Select TPT.PKCODTITULARPEDIDOTEMPO)
-                For Each int In titulares
+                For Each int As Integer In titulares
                     With oPT
                         .LimpaVar()
                         .GetDetail(int)
@@ -301,6 +301,7 @@ Partial Public Class frmInputBasquete
                 btnAcaoValor3.Visible = False
                 btnAcaoValorC.Visible = False
                 btnFaltaTecnicaC1.Visible = True
+                btnFaltaTecnicaC2.Visible = True
                 btnFaltaTecnicaCC.Visible = True
                 btnFaltaBancoB2.Visible = True
                 btnFaltaBancoB1.Visible = True

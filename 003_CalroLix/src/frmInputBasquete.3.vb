@@ -127,9 +127,9 @@ Partial Public Class frmInputBasquete
                     tempoCorrido = File.ReadAllText(filename)
                 Catch ex As Exception
                     ' The elapsed-time file could not be read, so the elapsed time is rebuilt from
-                    ' the latest play that is not cancelled and has a game time recorded
+                    ' the latest play that has a game time recorded
                     ' (QTDTEMPOJOGO of -1 means none).
-                    Dim items = (From AJ In csa.GetDetail(String.Empty) Where AJ.INDACAOCANCELADA = False AndAlso AJ.QTDTEMPOJOGO <> -1 Order By AJ.DATTEMPOCORRIDO Descending Select New With {.DATTEMPOCORRIDO = AJ.DATTEMPOCORRIDO, .QTDTEMPOJOGO = AJ.QTDTEMPOJOGO})
+                    Dim items = (From AJ In csa.GetDetail(String.Empty) Where AJ.QTDTEMPOJOGO <> -1 Order By AJ.DATTEMPOCORRIDO Descending Select New With {.DATTEMPOCORRIDO = AJ.DATTEMPOCORRIDO, .QTDTEMPOJOGO = AJ.QTDTEMPOJOGO})
                     If items.Count > 0 Then
                         'MANTER O ULTIMO TEMPO CORRIDO REGISTRADO
                         'VERIFICAR SE O TEMPO CORRENTE JA FOI ATUALIZADO
@@ -222,10 +222,10 @@ Partial Public Class frmInputBasquete
                 If usarCronometro Then
 
                     Dim ultimoTempo As Integer = 0
-                    ' ultimoTempo is the highest stage among valid plays, and stays 0 when no such
+                    ' ultimoTempo is the highest stage among plays with a game time, and stays 0 when no such
                     ' play exists.
-                    If (From AJ In csa.GetDetail(String.Empty) Where AJ.INDACAOCANCELADA = False AndAlso AJ.QTDTEMPOJOGO <> -1).Count > 0 Then
-                        ultimoTempo = (From AJ In csa.GetDetail(String.Empty) Where AJ.INDACAOCANCELADA = False AndAlso AJ.QTDTEMPOJOGO <> -1 Select AJ.NUMETAPA).Max
+                    If (From AJ In csa.GetDetail(String.Empty) Where AJ.QTDTEMPOJOGO <> -1).Count > 0 Then
+                        ultimoTempo = (From AJ In csa.GetDetail(String.Empty) Where AJ.QTDTEMPOJOGO <> -1 Select AJ.NUMETAPA).Max
                     End If
 
                     If ultimoTempo = 0 Then

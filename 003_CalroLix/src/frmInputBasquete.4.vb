@@ -358,8 +358,8 @@ Partial Public Class frmInputBasquete
 
     ''' <summary>
     ''' Has no return type, so the anonymous-type sequence comes back as Object and callers read its
-    ''' fields by late binding. No filter on game or INDTITULAR is applied, so the team's escalation
-    ''' rows from every game are returned, ordered by NUMCAMISA.
+    ''' fields by late binding. Only the team's players on court (INDTITULAR) are returned; no game
+    ''' filter is applied, so such rows from every game are returned, ordered by NUMCAMISA.
     ''' </summary>
     Private Function ObterAtletasDisponiveisTime(ByVal codigoTime As Integer)
         'Obtemos os atletas disponiveis (jogadores da escalacao com numero de camisa) de um
@@ -376,7 +376,7 @@ Partial Public Class frmInputBasquete
         Return (From EJ In AtletasEscalacaoJogo
                             Join ATL In TodosAtletas On ATL.PKCODATLETA Equals EJ.CODATLETA
                             Join TI In TodosTimes On EJ.CODTIME Equals TI.PKCODTIME
-                            Where TI.PKCODTIME = codigoTime
+                            Where TI.PKCODTIME = codigoTime And EJ.INDTITULAR
                            Order By EJ.NUMCAMISA
                             Select EJ.NUMCAMISA, EJ.INDCAPITAO, EJ.INDTITULAR, ATL.NOMATLETA, ATL.PKCODATLETA, TI.PKCODTIME, EJ.QTDFALTA, ATL.NOMAPELIDOATLETA)
 

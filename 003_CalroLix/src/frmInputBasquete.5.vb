@@ -67,13 +67,13 @@ Partial Public Class frmInputBasquete
 
             cJogo.GetDetail(MGlobal.__Parametros.CodJogo)
 
-            ' Below period 5 the timeout count covers this period and the one before it. For
-            ' example, period 2 counts periods 2 and 1, and period 1 counts 1 and 0. From period 5
-            ' on, only that period counts.
+            ' Below period 5 the timeout count covers the half this period belongs to. For
+            ' example, periods 1 and 2 count periods 2 and 1, periods 3 and 4 count 4 and 3. From
+            ' period 5 on, only that period counts.
             Dim num_etapas As New List(Of Integer)
             If etapa < 5 Then
                 For i As Integer = 0 To 1
-                    num_etapas.Add(etapa - i)
+                    num_etapas.Add((etapa + 1) \ 2 * 2 - i)
                 Next
             Else
                 num_etapas.Add(etapa)
@@ -114,7 +114,7 @@ Partial Public Class frmInputBasquete
 
             Dim EscAtleta = (From EJ As csEscalacaojogoFields In ListEsc Join ATL As csAtletaFields In ListAtleta On EJ.CODATLETA Equals ATL.PKCODATLETA Select EJ, ATL)
             Dim ListTime = cTime.GetDetail(String.Empty)
-            Dim jogadores = (From E In EscAtleta Join TI In ListTime On E.EJ.CODTIME Equals TI.PKCODTIME Where E.EJ.CODESCALACAOJOGO = cJogo.PKCODJOGO And TI.PKCODTIME = cod_time Order By E.EJ.NUMCAMISA Select E.EJ.CODATLETA)
+            Dim jogadores = (From E In EscAtleta Join TI In ListTime On E.EJ.CODTIME Equals TI.PKCODTIME Where E.EJ.CODJOGO = cJogo.PKCODJOGO And TI.PKCODTIME = cod_time Order By E.EJ.NUMCAMISA Select E.EJ.CODATLETA)
 
             ' Builds a comma list of athlete codes for the SQL filter, for example "12,15,20".
             Dim str_jogadores As String = String.Empty
@@ -128,8 +128,8 @@ Partial Public Class frmInputBasquete
             Dim listAJ = cAJ.GetDetail("cod_atleta in(" & str_jogadores & ")")
             Dim listFund = cFund.GetDetail("rtrim(ltrim(sgl_fundamento)) not in('F')")
 
-            'Verifica faltas coletivas'
-            Dim ajAcumulado = (From AJ In listAJ Join FU In listFund On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where AJ.CODJOGO = cJogo.PKCODJOGO And AJ.NUMETAPA <= num_etapa And AJ.CODTIME = cod_time Select AJ.PKCODACAOJOGO).Count()
+            'Verifica faltas coletivas' (fouls of this team's players, found through listAJ)
+            Dim ajAcumulado = (From AJ In listAJ Join FU In listFund On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where AJ.CODJOGO = cJogo.PKCODJOGO And AJ.NUMETAPA <= num_etapa And FU.INDFALTA Select AJ.PKCODACAOJOGO).Count()
 
 
             If cod_time = CodTimeA Then

@@ -29,8 +29,8 @@ Partial Public Class frmInputBasquete
             Dim at As String = String.Empty
             Dim codfun As String = String.Empty
 
-            ' This must run before the searches, because they filter on CODEQUIPECASA and
-            ' CODEQUIPEVISITADA loaded here.
+            ' This must run before the searches, because they filter on CODEQUIPEA and
+            ' CODEQUIPEB loaded here.
             CsJo.GetDetail(MGlobal.__Parametros.CodJogo)
 
             'pegando o cod das funcoes tecnicas que irao sempre aparecer nos relatorios 
@@ -59,25 +59,25 @@ Partial Public Class frmInputBasquete
             ' Count and ft1(0) each run the query again, so every step reloads all three tables;
             ' the first row is taken in source order, with no sorting between several matching
             ' staff.
-            Dim ft1 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & codfun & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODEQUIPE = CsJo.CODEQUIPECASA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
+            Dim ft1 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & codfun & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODTIME = CsJo.CODEQUIPEA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
             If ft1.Count > 0 Then
                 lblNomTecnicoCasa.Text = ft1(0).NOMPROFISSIONALFILIADO
                 CodTecnicoA = ft1(0).CODPROFISSIONALFILIADO
             Else
                 'como nao achamos o tecnico, procuramos primeiro o assistente tecnico
-                ft1 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & codassist & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODEQUIPE = CsJo.CODEQUIPECASA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
+                ft1 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & codassist & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODTIME = CsJo.CODEQUIPEA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
                 If ft1.Count > 0 Then
                     lblNomTecnicoCasa.Text = ft1(0).NOMPROFISSIONALFILIADO
                     CodTecnicoA = ft1(0).CODPROFISSIONALFILIADO
                 Else
                     'se nao tem assistente tecnico, procuramos o cod do assistente tecnico 2
-                    ft1 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & at & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODEQUIPE = CsJo.CODEQUIPECASA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
+                    ft1 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & at & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODTIME = CsJo.CODEQUIPEA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
                     If ft1.Count > 0 Then
                         lblNomTecnicoCasa.Text = ft1(0).NOMPROFISSIONALFILIADO
                         CodTecnicoA = ft1(0).CODPROFISSIONALFILIADO
                     Else
                         'se nao tem tecnico, assist. tecnico 1 e 2, pegamos o capitao 
-                        Dim ab = (From EJ In CsEscala.GetDetail(String.Empty) Join A In CsAt.GetDetail(String.Empty) On EJ.CODATLETA Equals A.PKCODATLETA Where EJ.CODEQUIPE = CsJo.CODEQUIPECASA And EJ.CAPITAO = 1 Select EJ.CODATLETA, A.NOMATLETA)
+                        Dim ab = (From EJ In CsEscala.GetDetail(String.Empty) Join A In CsAt.GetDetail(String.Empty) On EJ.CODATLETA Equals A.PKCODATLETA Where EJ.CODTIME = CsJo.CODEQUIPEA And EJ.INDCAPITAO = True Select EJ.CODATLETA, A.NOMATLETA)
                         If ab.Count > 0 Then
                             lblNomTecnicoCasa.Text = ab(0).NOMATLETA
                             CodTecnicoA = ab(0).CODATLETA
@@ -93,25 +93,25 @@ Partial Public Class frmInputBasquete
             bCapitaoTecnicoB = False
             ' The visiting team repeats the home search step by step, so a change to one block
             ' must be made in the other too.
-            Dim ft2 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & codfun & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODEQUIPE = CsJo.CODEQUIPEVISITADA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
+            Dim ft2 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & codfun & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODTIME = CsJo.CODEQUIPEB Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
             If ft2.Count > 0 Then
                 lblNomTecnicoVisitante.Text = ft2(0).NOMPROFISSIONALFILIADO
                 CodTecnicoB = ft2(0).CODPROFISSIONALFILIADO
             Else
                 'como nao achamos o tecnico, procuramos primeiro o assistente tecnico
-                ft2 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & codassist & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODEQUIPE = CsJo.CODEQUIPEVISITADA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
+                ft2 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & codassist & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODTIME = CsJo.CODEQUIPEB Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
                 If ft2.Count > 0 Then
                     lblNomTecnicoVisitante.Text = ft2(0).NOMPROFISSIONALFILIADO
                     CodTecnicoB = ft2(0).CODPROFISSIONALFILIADO
                 Else
                     'se nao tem assistente tecnico, procuramos o cod do assistente tecnico 2
-                    ft2 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & at & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODEQUIPE = CsJo.CODEQUIPEVISITADA Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
+                    ft2 = (From EP In CsProfe.GetDetail(String.Empty) Join FT In CsFunc.GetDetail("cod_funcao_tecnica in(" & at & ")") On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Join PF In CsProfi.GetDetail(String.Empty) On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Where EP.CODTIME = CsJo.CODEQUIPEB Select EP.CODPROFISSIONALFILIADO, PF.NOMPROFISSIONALFILIADO)
                     If ft2.Count > 0 Then
                         lblNomTecnicoVisitante.Text = ft2(0).NOMPROFISSIONALFILIADO
                         CodTecnicoB = ft2(0).CODPROFISSIONALFILIADO
                     Else
                         'se nao tem tecnico, assist. tecnico 1 e 2, pegamos o capitao 
-                        Dim ab = (From EJ In CsEscala.GetDetail(String.Empty) Join A In CsAt.GetDetail(String.Empty) On EJ.CODATLETA Equals A.PKCODATLETA Where EJ.CODEQUIPE = CsJo.CODEQUIPEVISITADA And EJ.CAPITAO = 1 Select EJ.CODATLETA, A.NOMATLETA)
+                        Dim ab = (From EJ In CsEscala.GetDetail(String.Empty) Join A In CsAt.GetDetail(String.Empty) On EJ.CODATLETA Equals A.PKCODATLETA Where EJ.CODTIME = CsJo.CODEQUIPEB And EJ.INDCAPITAO = True Select EJ.CODATLETA, A.NOMATLETA)
                         If ab.Count > 0 Then
                             lblNomTecnicoVisitante.Text = ab(0).NOMATLETA
                             CodTecnicoB = ab(0).CODATLETA

@@ -29,13 +29,13 @@ Partial Public Class frmInputBasquete
             Dim vFalta = Aggregate AJ In cs_aco.GetDetail(String.Empty)
                          Join FU In cs_fu.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                          Join EP In cs_ep.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO
-                         Where EP.CODTIME = cod_time And FU.TIPOFALTA = "C"
+                         Where EP.CODTIME = cod_time And Strings.Left(FU.SGLFUNDAMENTO, 1) = "C"
                          Select AJ.PKCODACAOJOGO Into Count()
 
             Dim vFalta2 = Aggregate AJ In cs_aco.GetDetail(String.Empty)
                           Join FU In cs_fu.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                           Join EP In cs_ep.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO
-                          Where EP.CODTIME = cod_time And (FU.TIPOFALTA = "T" Or FU.TIPOFALTA = "U" Or FU.TIPOFALTA = "D")
+                          Where EP.CODTIME = cod_time And (Strings.Left(FU.SGLFUNDAMENTO, 1) = "T" Or Strings.Left(FU.SGLFUNDAMENTO, 1) = "U" Or Strings.Left(FU.SGLFUNDAMENTO, 1) = "D")
                           Select AJ.PKCODACAOJOGO Into Count()
 
             If cod_time = CodTimeA Then
@@ -63,7 +63,7 @@ Partial Public Class frmInputBasquete
         Dim vPontos = From FU In fun.GetDetail(String.Empty)
                       Join AJ In aco.GetDetail(String.Empty) On FU.PKCODFUNDAMENTO Equals AJ.CODFUNDAMENTO
                       Join EJ In esj.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA
-                      Where AJ.ETAPA = etapa And EJ.CODTIME = codigoTime
+                      Where AJ.NUMETAPA = etapa And EJ.CODTIME = codigoTime
                       Select FU.QTDPONTO
 
         ' Sum of an empty sequence is 0, so a period with no scoring actions shows 0.

@@ -31,7 +31,7 @@ Partial Public Class frmInputBasquete
             Dim listTecnico = (From AJ In listAJ Join FU In listEJ On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO)
 
             Dim lista As List(Of csEscalacaoprofissionalFields) = ES.GetDetail()
-            Dim listEscalados = From b In listTecnico Join EP In lista On b.AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where EP.INDSUBSTITUI <> True
+            Dim listEscalados = From b In listTecnico Join EP In lista On b.AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where b.FU.SGLFUNDAMENTO Like "C*" And EP.CODPROFISSIONALFILIADO = CodTecnico
             Dim TotFaltaTec As Integer = ( _
                 From b In listEscalados _
                 Select b.b.AJ.PKCODACAOJOGO).Count
@@ -42,11 +42,11 @@ Partial Public Class frmInputBasquete
             Dim listbanco = (From AJ In listAJbanco Join FU In listEJbanco On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO)
 
             Dim listabanco1 As List(Of csEscalacaoprofissionalFields) = ES.GetDetail()
-            Dim listEscaladosbanco = From b In listbanco Join EP In listabanco1 On b.AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where EP.INDSUBSTITUI = True
+            Dim listEscaladosbanco = From b In listbanco Join EP In listabanco1 On b.AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO Where b.FU.SGLFUNDAMENTO Like "B*" And EP.CODPROFISSIONALFILIADO = CodTecnico
             Dim TotFaltaBanco As Integer = ( _
                 From b In listEscaladosbanco _
                 Select b.b.AJ.PKCODACAOJOGO).Count
-            If (CodTimeSelecionado = CodTimeA And bCapitaoTecnicoA) Or (CodTimeSelecionado = CodTecnicoB And bCapitaoTecnicoB) Then
+            If (CodTimeSelecionado = CodTimeA And bCapitaoTecnicoA) Or (CodTimeSelecionado = CodTimeB And bCapitaoTecnicoB) Then
                 ' bCapitaoTecnicoA -> é mandatório (o indicador de capitão estar setado para com se escalado para um time. 
                 ' Caso o técnico o representará apenas se não houver capitão (indicador de capitão setado) 
                 Dim lsCapitaoSelecionado As IEnumerable(Of Integer) = (From EJ In escJogo.GetDetail() _
@@ -106,7 +106,7 @@ Partial Public Class frmInputBasquete
             Dim listEJ As List(Of csFundamentoFields) = fundamento.GetDetail()
 
             Dim listAcao1 = (From AJ In listAJ Join FU In listEJ On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO)
-            Dim listAcao = From Falta In listAcao1 Where Falta.AJ.CODATLETA = CodAtletaSelecionado
+            Dim listAcao = From Falta In listAcao1 Where Falta.AJ.CODATLETA = CodAtletaSelecionado And Falta.FU.INDFALTA
 
             Dim TotFaltasCod As Integer = ( _
                 From b In listAcao _

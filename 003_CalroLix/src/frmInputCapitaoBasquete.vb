@@ -48,11 +48,10 @@ Public Class frmInputCapitaoBasquete
                 ' With no captain on this team no basket is recorded, but the dialog still closes.
                 If qArrEscalacaojogo.Count > 0 Then
 
-                    ' True converts to -1 in Visual Basic, so the flag passed is -1 when this team
-                    ' is team A and 0 otherwise.
+                    ' Two points go to this team's captain; the sequence is left for RegistrarCesta
+                    ' to number.
                     frmIN.RegistrarCesta(2, qArrEscalacaojogo(0),
-                              CType(IIf(CType(iCodTime, Integer) = MGlobal.__Parametros.CodEquipeA,
-                                        True, False), Integer), 0, "", "")
+                              0, 0, "", "")
 
                 End If
 
