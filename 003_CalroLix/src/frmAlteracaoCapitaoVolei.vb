@@ -3,10 +3,10 @@ Imports System.Windows.Forms
 Public Class frmAlteracaoCapitaoVolei
     Dim sNom_Equipe As String = String.Empty
     Dim iCodTime As String = 0
-    Dim frmIN As Form
+    Dim frmIN As frmInputVlb
     Dim listaAtletas As List(Of clsAtletasVolei)
 
-    Public Sub New(ByVal sNom_EquipeInput As String, ByVal iCodEquipe As Integer, ByRef frmInput As Form, ByVal lAtletas As List(Of clsAtletasVolei))
+    Public Sub New(ByVal sNom_EquipeInput As String, ByVal iCodEquipe As Integer, ByRef frmInput As frmInputVlb, ByVal lAtletas As List(Of clsAtletasVolei))
         InitializeComponent()
         sNom_Equipe = sNom_EquipeInput
         iCodTime = iCodEquipe

@@ -33,7 +33,7 @@ Partial Public Class frmInputVlb
 
             ' Indexing a query gives its first match, or 0 when it is empty, so an old libero with
             ' no matching team loads team 0.
-            Dim iRow As IEnumerable(Of Integer) = From TI In tim.GetDetail(String.Empty) Where TI.PKCODTIME = at.CODTIME Select TI.PKCODTIME
+            Dim iRow As IEnumerable(Of Integer) = From TI In tim.GetDetail(String.Empty) Where TI.PKCODTIME = esc.GetDetail(String.Empty).Where(Function(EJ) EJ.CODATLETA = at.PKCODATLETA And EJ.CODJOGO = ltm.PKCODJOGO).Select(Function(EJ) EJ.CODTIME).FirstOrDefault() Select TI.PKCODTIME
             tim.GetDetail(iRow(0))
 
             Dim oLista As List(Of clsAtletasVolei)

@@ -119,10 +119,10 @@ Partial Public Class frmInputVlb
                     Dim dr As DataRow = dtCapitao.NewRow
                     dr("cod") = obj.codAtleta
                     dr("nom") = obj.nomAtleta
-                    ' The shirt number comes from the type 2 lineup row for this game, team, set
+                    ' The shirt number comes from the lineup row for this game, team
                     ' and athlete. It is 0 when there is no such row.
                     Dim lAux = From EJ In objEsc.GetDetail(String.Empty) _
-                                                Where EJ.CODJOGO = __Parametros.codjogo And EJ.CODEQUIPE = iCodTime And EJ.CODTIPOESCALACAO = 2 And EJ.NUMETAPA = iNumEtapa And EJ.CODATLETA = obj.codAtleta _
+                                                Where EJ.CODJOGO = __Parametros.codjogo And EJ.CODTIME = iCodTime And EJ.CODATLETA = obj.codAtleta _
                                                 Select EJ.NUMCAMISA
                     If lAux.Count > 0 Then
                         dr("num") = lAux(0)
@@ -237,10 +237,10 @@ Partial Public Class frmInputVlb
                     b1ParadaTec = True
                     b2ParadaTec = True
             End Select
-            ' Takes the first non-libero type 1 lineup entry of team A in set 1, whatever the
+            ' Takes the first non-libero lineup entry of the serving team, whatever the
             ' current set. iCodSaque is unchanged when there is none.
             Dim lEsc = From EJ In objEsc.GetDetail(String.Empty) Where EJ.CODJOGO = __Parametros.codjogo And _
-                EJ.CODTIPOESCALACAO = 1 And EJ.CODEQUIPE = __Parametros.codequipeA And EJ.NUMETAPA = 1 And EJ.INDLIBERO = False _
+                EJ.CODTIME = IIf(pbSaqueEsquerda.Visible, lAuxEtapa(0).CODTIMEESQUERDA, lAuxEtapa(0).CODTIMEDIREITA) And EJ.INDLIBERO = False _
                 Select EJ.CODATLETA, EJ.INDLIBERO
             If lEsc.Count > 0 Then iCodSaque = lEsc(0).CODATLETA
             VerificaCapQuadra(__Parametros.CodEquipeA)

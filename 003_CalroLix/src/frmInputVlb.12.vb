@@ -69,7 +69,7 @@ Partial Public Class frmInputVlb
                 With ItAtleta
 
                     Dim ListaRedlib = From rl In oRedLib.GetDetail("")
-                                      Where rl.CODATLETA = eItem.CODATLETA _
+                                      Where rl.CODANTIGOLIBERO = eItem.CODATLETA _
                                       And rl.CODJOGO = __Parametros.CodJogo _
                                       Select rl.PKCODREDESIGNACAOLIBERO
 

@@ -50,7 +50,7 @@ Partial Public Class frmInputVlb
                                                  Select AJ, TI) _
                                       Join FU In csFu.GetDetail() _
                                       On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where b.TI.PKCODTIME = iCodTime And b.TI.NUMETAPA = c _
+                                      Where b.TI.PKCODTIME = iCodTime And b.AJ.NUMETAPA = c _
                                       Select FU.QTDPONTO).Sum
 
                     ' The other side is every team other than iCodTime that has actions recorded
@@ -59,7 +59,7 @@ Partial Public Class frmInputVlb
                                              Select AJ, TI) _
                                   Join FU In csFu.GetDetail() _
                                   On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                  Where b.TI.PKCODTIME <> iCodTime And b.TI.NUMETAPA = c _
+                                  Where b.TI.PKCODTIME <> iCodTime And b.AJ.NUMETAPA = c _
                                   Select FU.QTDPONTO).Sum
 
                     ' A set counts as won only with strictly more points than the other side, so a
@@ -107,18 +107,18 @@ Partial Public Class frmInputVlb
                       Join FU In csFu.GetDetail() _
                       On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
                       Where b.TI.PKCODTIME = iCodTime _
-                                And b.TI.NUMETAPA = iEtapa _
+                                And b.AJ.NUMETAPA = iEtapa And b.AJ.CODFUNDAMENTO <> 75 _
                       Select FU.QTDPONTO).Sum
 
             Dim Ptsolos = (From b In csAj.GetDetail() _
-                                Where b.CODTIME = iCodTime _
+                                Where b.CODTIME <> iCodTime _
                                 And b.CODJOGO = csJo.PKCODJOGO _
-                                And b.DIF = "1" _
+                                And b.CODFUNDAMENTO = 75 And b.NUMETAPA = iEtapa _
                                 Select b).Count
 
             Dim intRtn As Integer
 
-            ' Actions with DIF = "1" add one point each beyond the first. Three such actions add 2
+            ' The opponent's improper requests (75, saved with the requesting team) in this set add one point each beyond the first. Three such actions add 2
             ' points.
             If Ptsolos > 1 Then
                 intRtn = (dt + (Ptsolos - 1))

@@ -1,4 +1,4 @@
-Imports CalroLix.CB.Dados
+Imports GALRANIA.Dados
 Partial Public Class frmInputVlb
     Inherits System.Windows.Forms.Form
 
@@ -61,7 +61,7 @@ Partial Public Class frmInputVlb
                       From AJ In oAcao.GetDetail(String.Empty) _
                       Where ((etapas(0).CODTIMEDIREITA = Jogo.CODEQUIPEA And etapas(0).CODTIMEESQUERDA = Jogo.CODEQUIPEB) Or _
                              (etapas(0).CODTIMEDIREITA = Jogo.CODEQUIPEB And etapas(0).CODTIMEESQUERDA = Jogo.CODEQUIPEA)) And _
-                             AJ.NUMEXEC = i _
+                             AJ.NUMETAPA = i _
                       Order By AJ.NUMSEQUENCIA Descending
                 Dim scores = From AJ In query _
                              Select QTDPLACAREQUIPEA = AJ.QTDPLACAREQUIPEA, _
@@ -122,8 +122,8 @@ Partial Public Class frmInputVlb
                                             Join EJsai In Escl.GetDetail(String.Empty) On SU.CODATLETASAIDA Equals EJsai.CODATLETA _
                                             Where EJsai.CODTIME = etapas(0).CODTIMEESQUERDA And SU.NUMETAPA = iNumEtapa).Count
 
-                btnSubstituicoesCasa.Text = "Substituições neste Set: " & VisitanteEntra
-                btnSubstituicoesVisitante.Text = "Substituições neste Set: " & CasaEntra
+                btnSubstituicoesCasa.Text = "Substituições neste Set: " & CasaEntra
+                btnSubstituicoesVisitante.Text = "Substituições neste Set: " & VisitanteEntra
 
             End If
         Catch ex As Exception

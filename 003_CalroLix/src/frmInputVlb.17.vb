@@ -37,7 +37,7 @@ Partial Public Class frmInputVlb
 
             osJogo.GetDetail(__Parametros.CodJogo)
             Dim osEtapa As IEnumerable(Of GALRANIA.Dados.csEtapaFields)
-            osEtapa = oET.GetDetail(String.Empty).Where(Function(ET) ET.CODETAPA = osJogo.CODETAPA)
+            osEtapa = oET.GetDetail(String.Empty).Where(Function(ET) ET.CODJOGO = osJogo.PKCODJOGO And ET.NUMETAPA = iNumEtapa)
 
             ' CODTIMEESQUERDA of the first stage row decides the side. The left team uses
             ' btnPontosEquipeA, dgvTitularCasa and the pb*C boxes; any other team uses the
@@ -55,9 +55,9 @@ Partial Public Class frmInputVlb
                     osAcaoJogo.GetDetail(iCod)
                     osProfissional.GetDetail(osAcaoJogo.CODPROFISSIONALFILIADO)
 
-                    ' The A or B staff list is chosen by comparing the first team registered for
-                    ' the stage with CODEQUIPEA, not by the professional's own team.
-                    listaTimes = oTI.GetDetail(String.Empty).Where(Function(TI) TI.CODETAPA = osJogo.CODETAPA).Select(Function(TI) TI.PKCODTIME)
+                    ' The A or B staff list is chosen by the professional's own team in this game
+                    ' (its lineup row), compared with CODEQUIPEA.
+                    listaTimes = oTI.GetDetail(String.Empty).Where(Function(TI) TI.PKCODTIME = osProfissionalJogo.GetDetail(String.Empty).Where(Function(EP) EP.CODPROFISSIONALFILIADO = osProfissional.PKCODPROFISSIONALFILIADO And EP.CODJOGO = osJogo.PKCODJOGO).Select(Function(EP) EP.CODTIME).FirstOrDefault()).Select(Function(TI) TI.PKCODTIME)
 
                     If listaTimes(0) = osJogo.CODEQUIPEA Then
                         listaProf = lProfissionaisA
@@ -158,11 +158,11 @@ Partial Public Class frmInputVlb
                     If iLinhaGrid = Me.dgvAcoes.Rows.Count Then
                         Exit Sub
                     End If
-                    iCod = CType(Me.dgvAcoes.Rows(iLinhaGrid).Cells(1).Value, Integer)
-                    ' Cells(1) holds the action code and Cells(4) the description. The description
+                    iCod = CType(Me.dgvAcoes.Rows(iLinhaGrid).Cells(0).Value, Integer)
+                    ' Cells(0) holds the action code and Cells(5) the description. The description
                     ' is passed through RetiraAcentuacao, Trim and ToLower because the Case labels
                     ' are lowercase and unaccented.
-                    sTipoAcao = Trim(RetiraAcentuacao(Me.dgvAcoes.Rows(iLinhaGrid).Cells(4).Value.ToString)).ToLower
+                    sTipoAcao = Trim(RetiraAcentuacao(Me.dgvAcoes.Rows(iLinhaGrid).Cells(5).Value.ToString)).ToLower
                     If sTipoAcao = "ponto" Or sTipoAcao = "penalidade" Then
                         DesfazerAcao(sTipoAcao, iCod, iLinhaGrid)
                     End If
@@ -173,7 +173,7 @@ Partial Public Class frmInputVlb
                         osAtleta.GetDetail(osAcaoJogo.CODATLETA)
                         osFiliado.GetDetail(osAtleta.CODFILIADO)
 
-                        listaTimes = oTI.GetDetail(String.Empty).Where(Function(Ti) Ti.CODETAPA = osJogo.CODETAPA).Select(Function(Ti) Ti.PKCODTIME)
+                        listaTimes = oTI.GetDetail(String.Empty).Where(Function(Ti) Ti.PKCODTIME = osAcaoJogo.CODTIME Or Ti.PKCODTIME = osAtletaJogo.GetDetail(String.Empty).Where(Function(EJ) EJ.CODATLETA = osAtleta.PKCODATLETA And EJ.CODJOGO = osJogo.PKCODJOGO).Select(Function(EJ) EJ.CODTIME).FirstOrDefault()).Select(Function(Ti) Ti.PKCODTIME)
                         oTI.GetDetail(listaTimes(0))
 
                         If oTI.PKCODTIME = osJogo.CODEQUIPEA Then
@@ -224,10 +224,10 @@ Partial Public Class frmInputVlb
                     Dim lista2 As List(Of GALRANIA.Dados.csFundamentoFields) = osFundamento.GetDetail(String.Empty)
 
                     Dim linha = From AJ In lista1 Join FU In lista2 On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Select AJ, FU
-                    ' Only actions whose fundamento has PONTOQUADRA = False count as a point here.
-                    ' A code matching a PONTOQUADRA = True fundamento leaves through Exit Sub
+                    ' Only rally points (fundamento 48) count as a point here.
+                    ' A penalty point (51) leaves through Exit Sub
                     ' without deleting anything; those are handled under "penalidade".
-                    Dim lTotalPonto = linha.Where(Function(ET) ET.AJ.PKCODACAOJOGO = iCod And ET.FU.PONTOQUADRA = False).Count
+                    Dim lTotalPonto = linha.Where(Function(ET) ET.AJ.PKCODACAOJOGO = iCod And ET.FU.PKCODFUNDAMENTO = 48).Count
 
                     If lTotalPonto = 0 Then
                         Exit Sub
@@ -268,9 +268,9 @@ Partial Public Class frmInputVlb
                     Dim lista2 As List(Of GALRANIA.Dados.csFundamentoFields) = osFundamento.GetDetail(String.Empty)
 
                     Dim linha = From AJ In lista1 Join FU In lista2 On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Select AJ, FU
-                    ' This is the reverse of the "ponto" filter: only PONTOQUADRA = True actions
+                    ' This is the reverse of the "ponto" filter: only penalty points (51)
                     ' are undone as a penalty.
-                    Dim lTotalPonto = linha.Where(Function(ET) ET.AJ.PKCODACAOJOGO = iCod And ET.FU.PONTOQUADRA = True).Count
+                    Dim lTotalPonto = linha.Where(Function(ET) ET.AJ.PKCODACAOJOGO = iCod And ET.FU.PKCODFUNDAMENTO = 51).Count
 
                     If lTotalPonto = 0 Then
                         Exit Sub
@@ -376,8 +376,8 @@ Partial Public Class frmInputVlb
                     If iLinhaGrid = Me.dgvAcoes.Rows.Count Then
                         Exit Sub
                     End If
-                    iCod = CType(Me.dgvAcoes.Rows(iLinhaGrid).Cells(1).Value, Integer)
-                    sTipoAcao = Trim(RetiraAcentuacao(Me.dgvAcoes.Rows(iLinhaGrid).Cells(4).Value.ToString)).ToLower
+                    iCod = CType(Me.dgvAcoes.Rows(iLinhaGrid).Cells(0).Value, Integer)
+                    sTipoAcao = Trim(RetiraAcentuacao(Me.dgvAcoes.Rows(iLinhaGrid).Cells(5).Value.ToString)).ToLower
 
                     If sTipoAcao = "substituicao" Then
                         osSubstituicao.GetDetail(iCod)
@@ -441,8 +441,8 @@ Partial Public Class frmInputVlb
                         iLinhaGrid = iLinhaGrid + 1
 
                         If Not (iLinhaGrid = Me.dgvAcoes.Rows.Count) Then
-                            iCod = CType(Me.dgvAcoes.Rows(iLinhaGrid).Cells(1).Value, Integer)
-                            sTipoAcao = Trim(RetiraAcentuacao(Me.dgvAcoes.Rows(iLinhaGrid).Cells(4).Value.ToString)).ToLower
+                            iCod = CType(Me.dgvAcoes.Rows(iLinhaGrid).Cells(0).Value, Integer)
+                            sTipoAcao = Trim(RetiraAcentuacao(Me.dgvAcoes.Rows(iLinhaGrid).Cells(5).Value.ToString)).ToLower
 
                             ' The sanction that follows is undone together with the substitution.
                             ' Disqualification clears INDDESQUALIFICADO and removes 3 penalty
@@ -454,7 +454,7 @@ Partial Public Class frmInputVlb
                                 osAtleta.GetDetail(osAcaoJogo.CODATLETA)
                                 osFiliado.GetDetail(osAtleta.CODFILIADO)
 
-                                Dim osTimes As IEnumerable(Of Integer) = oTI.GetDetail(String.Empty).Where(Function(Ti) Ti.CODETAPA = osJogo.CODETAPA).Select(Function(Ti) Ti.PKCODTIME)
+                                Dim osTimes As IEnumerable(Of Integer) = oTI.GetDetail(String.Empty).Where(Function(Ti) Ti.PKCODTIME = osAtletaJogo.GetDetail(String.Empty).Where(Function(EJ) EJ.CODATLETA = osAtleta.PKCODATLETA And EJ.CODJOGO = osJogo.PKCODJOGO).Select(Function(EJ) EJ.CODTIME).FirstOrDefault()).Select(Function(Ti) Ti.PKCODTIME)
                                 oTI.GetDetail(osTimes(0))
 
                                 Dim osAtlet As List(Of GALRANIA.Dados.csEscalacaojogoFields) = osAtletaJogo.GetDetail("cod_atleta = " & osAtleta.PKCODATLETA & " and cod_jogo = " & osJogo.PKCODJOGO)
@@ -512,7 +512,7 @@ Partial Public Class frmInputVlb
                                                 osAtleta.GetDetail(osLPontoJogo2(0).codEntra)
                                                 osFiliado.GetDetail(osAtleta.CODFILIADO)
 
-                                                Dim osTimes1 As IEnumerable(Of Integer) = oTI.GetDetail(String.Empty).Where(Function(Ti) Ti.CODETAPA = osJogo.CODETAPA).Select(Function(Ti) Ti.PKCODTIME)
+                                                Dim osTimes1 As IEnumerable(Of Integer) = oTI.GetDetail(String.Empty).Where(Function(Ti) Ti.PKCODTIME = osAtletaJogo.GetDetail(String.Empty).Where(Function(EJ) EJ.CODATLETA = osAtleta.PKCODATLETA And EJ.CODJOGO = osJogo.PKCODJOGO).Select(Function(EJ) EJ.CODTIME).FirstOrDefault()).Select(Function(Ti) Ti.PKCODTIME)
                                                 oTI.GetDetail(osTimes1(0))
 
                                                 If oTI.PKCODTIME = osJogo.CODEQUIPEA Then

@@ -14,9 +14,9 @@ Partial Public Class frmInputVlb
             Dim sNomfundamento As String = String.Empty
             Dim i As Integer = 0
 
-            iCodAcao = dgvAcoes.Rows(i).Cells(1).Value
+            iCodAcao = dgvAcoes.Rows(i).Cells(0).Value
             ' Compared trimmed and lower-cased, so the markers below must be written in that form.
-            sNomfundamento = Trim(RetiraAcentuacao(dgvAcoes.Rows(i).Cells(4).Value.ToString())).ToLower
+            sNomfundamento = Trim(RetiraAcentuacao(dgvAcoes.Rows(i).Cells(5).Value.ToString())).ToLower
 
             If iCodAcao = Nothing Or sNomfundamento = String.Empty Then
 
@@ -30,8 +30,8 @@ Partial Public Class frmInputVlb
                     ' leaves quietly.
                     If i = dgvAcoes.Rows.Count Then Exit Sub
 
-                    iCodAcao = dgvAcoes.Rows(i).Cells(1).Value
-                    sNomfundamento = Trim(RetiraAcentuacao(dgvAcoes.Rows(i).Cells(4).Value.ToString())).ToLower
+                    iCodAcao = dgvAcoes.Rows(i).Cells(0).Value
+                    sNomfundamento = Trim(RetiraAcentuacao(dgvAcoes.Rows(i).Cells(5).Value.ToString())).ToLower
 
                 Loop
 

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Timers
-Imports CB = DBEsumula.CBVolei
+Imports CB = GALRANIA
 Imports System.Threading
 
 Partial Public Class frmInputVlb

@@ -120,7 +120,7 @@ Partial Public Class frmInputVlb
                 ' recorded now. It spans every set of the match, not only the current one.
                 ' Example: with one earlier delay for team A, Pontos = 1 and team B gets action
                 ' 51. With none or with two, only the 54 is stored.
-                Dim Pontos As Integer = (From ET In .GetDetail() Where ET.CODJOGO = oJogo.PKCODJOGO And ET.CODACAO = 54 And ET.CODTIME = __Parametros.CodEquipeA).Count()
+                Dim Pontos As Integer = (From ET In .GetDetail() Where ET.CODJOGO = oJogo.PKCODJOGO And ET.CODFUNDAMENTO = 54 And ET.CODTIME = __Parametros.CodEquipeA).Count()
                 InserirAcao(54, -1)
 
                 ' Only a count of exactly one awards the opposing point. Either way,
@@ -148,7 +148,7 @@ Partial Public Class frmInputVlb
             With New csAcaojogo
                 Dim oJogo As New csJogo
                 oJogo.GetDetail(__Parametros.CodJogo)
-                Dim Pontos As Integer = (From ET In .GetDetail() Where ET.CODJOGO = oJogo.PKCODJOGO And ET.CODACAO = 54 And ET.CODTIME = __Parametros.CodEquipeB).Count()
+                Dim Pontos As Integer = (From ET In .GetDetail() Where ET.CODJOGO = oJogo.PKCODJOGO And ET.CODFUNDAMENTO = 54 And ET.CODTIME = __Parametros.CodEquipeB).Count()
                 InserirAcao(54, -1)
 
                 If Pontos = 1 Then

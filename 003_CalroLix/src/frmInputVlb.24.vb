@@ -133,7 +133,7 @@ Partial Public Class frmInputVlb
             If CInt(btnQtdPedidoTempoCasa.Text) = 0 And CInt(btnQtdPedidoTempoVisitante.Text) = 0 Then
 
                 Dim objTrocaAtleta As New csSubstituicao
-                Dim cont = Aggregate ST As csSubstituicaoFields In objTrocaAtleta.GetDetail("") Where ST.NUMSET = objJogo.NUMSETATUAL Into Count()
+                Dim cont = Aggregate ST As csSubstituicaoFields In objTrocaAtleta.GetDetail("") Where ST.NUMETAPA = iNumEtapa Into Count()
 
                 ' Undo is refused only when the current set has no substitutions and no actions.
                 If cont = 0 Then
@@ -146,7 +146,7 @@ Partial Public Class frmInputVlb
                     ' An inner join, so only actions whose fundamento exists are counted.
                     Dim pontoAdv = From AJ As csAcaojogoFields In ACAJ
                                    Join FU As csFundamentoFields In FUND On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
-                                   Where AJ.NUMSET = objJogo.NUMSETATUAL Select AJ, FU
+                                   Where AJ.NUMETAPA = iNumEtapa Select AJ, FU
 
                     Dim ContPontos = Aggregate PT In pontoAdv Into Count()
 

@@ -57,9 +57,9 @@ Partial Public Class frmInputVlb
             Dim J As New csJogo
             J.GetDetail(__Parametros.CodJogo)
 
-            ' The team code is the right-side team of the stage that has no parent stage. Both
+            ' The team code is the right-side team of the current set. Both
             ' swap paths pass it to Substituicao.
-            Dim IdEquipeMandante As IEnumerable(Of Integer) = From ET In CET.GetDetail Where ET.CODETAPAMAE Is Nothing Select ET.CODTIMEDIREITA
+            Dim IdEquipeMandante As IEnumerable(Of Integer) = From ET In CET.GetDetail Where ET.CODJOGO = __Parametros.CodJogo And ET.NUMETAPA = iNumEtapa Select ET.CODTIMEDIREITA
             If (iCodReservaSelecionado > 0 And iCodAtletaSelecionado > 0) Then
                 'Ja deu uma entrada de atleta e deseja saida
 
@@ -168,11 +168,11 @@ Partial Public Class frmInputVlb
         Dim CET As New csEtapa
         Dim J As New csJogo
         J.GetDetail(__Parametros.CodJogo)
-        Dim EtapaDireita = From ET As csEtapaFields In CET.GetDetail Where ET.CODETAPAMAE Is Nothing Select ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA
+        Dim EtapaDireita = From ET As csEtapaFields In CET.GetDetail Where ET.CODJOGO = __Parametros.CodJogo And ET.NUMETAPA = iNumEtapa Select ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA
 
         'ele esta duplicando as linhas dos atletas
         For i = 0 To dgvTitularCasa.Rows.Count - 1
-            ' lAtletasA is used when the left-side team of the stage without a parent is team A.
+            ' lAtletasA is used when the left-side team of the current set is team A.
             ' Otherwise lAtletasB is used.
             For Each EJ As clsAtletasVolei In IIf(CInt(EtapaDireita(0).CODTIMEESQUERDA) = J.CODEQUIPEA, lAtletasA, lAtletasB)
                 If EJ.codAtleta = dgvTitularCasa.Rows(i).Cells(0).Value Then

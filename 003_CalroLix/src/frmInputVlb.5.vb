@@ -71,7 +71,7 @@ Partial Public Class frmInputVlb
                     ' The dialog must have saved at least one substitution for this team in this
                     ' set. The last row is taken as the one just made.
                     Dim cods = From CODSUB In cSubs.GetDetail("") _
-                                  Where CODSUB.CODJOGO = __Parametros.CodJogo And CODSUB.NUMETAPA = iNumEtapa And CODSUB.CODEQUIPE = qtdet(0).CODTIMEESQUERDA
+                                  Where CODSUB.CODJOGO = __Parametros.CodJogo And CODSUB.NUMETAPA = iNumEtapa And cEscalacao.GetDetail("").Any(Function(EJ) EJ.CODATLETA = CODSUB.CODATLETAENTRADA And EJ.CODTIME = qtdet(0).CODTIMEESQUERDA)
 
                     For Each item In _atletas
 
@@ -111,7 +111,7 @@ Partial Public Class frmInputVlb
                 LblC1.Text = LblC2.Text
 
                 Dim escalacao = (From EJ In cEscalacao.GetDetail("") _
-                     Where EJ.CODETAPA = iNumEtapa And EJ.CODJOGO = __Parametros.CodJogo And EJ.CODTIME = qtdet(0).CODTIMEDIREITA _
+                     Where EJ.CODJOGO = __Parametros.CodJogo And EJ.CODTIME = qtdet(0).CODTIMEESQUERDA _
                       Select EJ.CODATLETA, EJ.INDLIBERO)
 
                 If escalacao.Count > 0 Then
@@ -213,7 +213,7 @@ Partial Public Class frmInputVlb
                     cfg.ShowDialog()
 
                     Dim cods = From CODSUB In cSubs.GetDetail("") _
-                                  Where CODSUB.CODJOGO = __Parametros.CodJogo And CODSUB.NUMETAPA = iNumEtapa And CODSUB.CODEQUIPE = qtdet(0).CODTIMEDIREITA
+                                  Where CODSUB.CODJOGO = __Parametros.CodJogo And CODSUB.NUMETAPA = iNumEtapa And cEscalacao.GetDetail("").Any(Function(EJ) EJ.CODATLETA = CODSUB.CODATLETAENTRADA And EJ.CODTIME = qtdet(0).CODTIMEDIREITA)
 
                     For Each item In _atletas
 
@@ -247,7 +247,7 @@ Partial Public Class frmInputVlb
                 LblV1.Text = LblV2.Text
 
                 Dim escalacao = (From EJ In cEscalacao.GetDetail("") _
-                     Where EJ.CODETAPA = iNumEtapa And EJ.CODJOGO = __Parametros.CodJogo And EJ.CODTIME = qtdet(0).CODTIMEDIREITA _
+                     Where EJ.CODJOGO = __Parametros.CodJogo And EJ.CODTIME = qtdet(0).CODTIMEDIREITA _
                       Select EJ.CODATLETA, EJ.INDLIBERO)
 
                 If escalacao.Count > 0 Then

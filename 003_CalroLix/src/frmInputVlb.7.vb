@@ -35,7 +35,7 @@ Partial Public Class frmInputVlb
             Dim querysaques = From AJ In acao.GetDetail("")
                               Join EJsaque In esc.GetDetail("") On AJ.CODATLETASAQUE Equals EJsaque.CODATLETA
                               Join FU In fun.GetDetail("") On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
-                              Where ScoutException(AJ, EJsaque, FU)
+                              Where ScoutException(AJ, EJsaque, FU) And AJ.CODTIME = tm.PKCODTIME
 
 
             ' Count enumerates the query once and For Each enumerates it again, so ScoutException
@@ -84,7 +84,7 @@ Partial Public Class frmInputVlb
             Dim querysaques1 = From AJ In acao.GetDetail("")
                                Join EJsaque In esc.GetDetail("") On AJ.CODATLETASAQUE Equals EJsaque.CODATLETA
                                Join FU In fun.GetDetail("") On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
-                               Where ScoutException(AJ, EJsaque, FU)
+                               Where ScoutException(AJ, EJsaque, FU) And AJ.CODTIME = tm.PKCODTIME
 
 
             If querysaques1.Count > 0 Then
@@ -161,5 +161,20 @@ Partial Public Class frmInputVlb
             Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message).ToString)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A rally point (48) or penalty point (51) of this game and set won by the team that was not
+    ''' serving: a side-out, after which the winning team rotates.
+    ''' </summary>
+    Private Function ScoutException(ByVal AJ As csAcaojogoFields, ByVal EJsaque As csEscalacaojogoFields, ByVal FU As csFundamentoFields) As Boolean
+        Return ScoutExceptionSaque(AJ) AndAlso EJsaque.CODJOGO = AJ.CODJOGO AndAlso EJsaque.CODTIME <> AJ.CODTIME
+    End Function
+
+    ''' <summary>
+    ''' A rally point (48) or penalty point (51) of this game and set; its team serves next.
+    ''' </summary>
+    Private Function ScoutExceptionSaque(ByVal AJ As csAcaojogoFields) As Boolean
+        Return AJ.CODJOGO = __Parametros.CodJogo AndAlso AJ.NUMETAPA = iNumEtapa AndAlso (AJ.CODFUNDAMENTO = 48 OrElse AJ.CODFUNDAMENTO = 51)
+    End Function
 
 End Class

@@ -239,7 +239,7 @@ Partial Public Class frmInputVlb
 
             ' Any redesignation already recorded for this team stops the check here, because only
             ' one is allowed.
-            lRL = From RL In csRL.GetDetail(String.Empty) Where RL.COD_TIME = ltg.PKCODTIME
+            lRL = From RL In csRL.GetDetail(String.Empty) Where RL.CODTIME = ltg.PKCODTIME
 
             'Primeiro teste para ver se já houve Redesignação de Libero      
             If lRL.Count > 0 Then
