@@ -38,7 +38,7 @@ Partial Public Module MRelatoriosBasquete
         Dim lFullAcaoJogo2 = From b In lFullAcaoJogo1
                              Join ATL In lAtletaList
                              On b.b.AJ.CODATLETASAQUE Equals ATL.PKCODATLETA
-                             Where b.b.AJ.CODACAOJOGO = iCodAcaoJogo
+                             Where b.b.AJ.PKCODACAOJOGO = iCodAcaoJogo
 
         Dim lAssit = lFullAcaoJogo2.OrderBy(Function(b) b.b.b.AJ.DATCTRINCLUSAO).
             Select(Function(b) New With {b.b.b.AJ.PKCODACAOJOGO,

@@ -1,4 +1,4 @@
-Imports CalroLix.CB.Dados
+Imports GALRANIA.Dados
 
 Partial Public Module MRelatoriosBasquete
 
@@ -21,7 +21,7 @@ Partial Public Module MRelatoriosBasquete
 		Dim ListaFT = Funcao.GetDetail(String.Empty)
 		' Roles come only from team A's staff list, so a role staffed only by team B gets no row;
 		' Distinct keeps one row per role.
-		Dim funcoes = From b In (ListaEP.Join(ListaFT, Function(EP) EP.CODFUNCAOTECNICA, Function(FT) FT.PKCODFUNCAOTECNICA, Function(EP, FT) New With {EP, FT})) Where b.EP.CODEQUIPE = QuadraA.CODEQUIPE Select b.FT.PKCODFUNCAOTECNICA, b.FT.NOMFUNCAOTECNICA Distinct
+		Dim funcoes = From b In (ListaEP.Join(ListaFT, Function(EP) EP.CODFUNCAOTECNICA, Function(FT) FT.PKCODFUNCAOTECNICA, Function(EP, FT) New With {EP, FT})) Where b.EP.CODTIME = QuadraA.PKCODTIME Select b.FT.PKCODFUNCAOTECNICA, b.FT.NOMFUNCAOTECNICA Distinct
 		For Each f In funcoes
 			' At most five roles are listed; any later roles are dropped.
 			If Contador = 5 Then Exit For
@@ -29,8 +29,8 @@ Partial Public Module MRelatoriosBasquete
 			novaLinha = Tabela.NewRow
 			novaLinha.Item("NrIndex") = Contador
 			novaLinha.Item("SglFuncao") = f.NOMFUNCAOTECNICA
-			Dim SQLCMDA = From b In (Escalacao.GetDetail(String.Empty).Join(Prof.GetDetail(String.Empty), Function(EP) EP.CODPROFISSIONALFILIADO, Function(PF) PF.PKCODPROFISSIONALFILIADO, Function(EP, PF) New With {EP, PF})) Where b.EP.CODPROFISSIONALFILIADO = b.PF.PKCODPROFISSIONALFILIADO And b.EP.CODEQUIPE = QuadraA.CODEQUIPE And b.EP.CODFUNCAOTECNICA = f.PKCODFUNCAOTECNICA Select b.PF.NOMPROFISSIONALFILIADO, b.PF.PKCODPROFISSIONALFILIADO
-			Dim SQLCMDB = From b In (Escalacao.GetDetail(String.Empty).Join(Prof.GetDetail(String.Empty), Function(EP) EP.CODPROFISSIONALFILIADO, Function(PF) PF.PKCODPROFISSIONALFILIADO, Function(EP, PF) New With {EP, PF})) Where b.EP.CODPROFISSIONALFILIADO = b.PF.PKCODPROFISSIONALFILIADO And b.EP.CODEQUIPE = QuadraB.CODEQUIPE And b.EP.CODFUNCAOTECNICA = f.PKCODFUNCAOTECNICA Select b.PF.NOMPROFISSIONALFILIADO, b.PF.PKCODPROFISSIONALFILIADO
+			Dim SQLCMDA = From b In (Escalacao.GetDetail(String.Empty).Join(Prof.GetDetail(String.Empty), Function(EP) EP.CODPROFISSIONALFILIADO, Function(PF) PF.PKCODPROFISSIONALFILIADO, Function(EP, PF) New With {EP, PF})) Where b.EP.CODPROFISSIONALFILIADO = b.PF.PKCODPROFISSIONALFILIADO And b.EP.CODTIME = QuadraA.PKCODTIME And b.EP.CODFUNCAOTECNICA = f.PKCODFUNCAOTECNICA Select b.PF.NOMPROFISSIONALFILIADO, b.PF.PKCODPROFISSIONALFILIADO
+			Dim SQLCMDB = From b In (Escalacao.GetDetail(String.Empty).Join(Prof.GetDetail(String.Empty), Function(EP) EP.CODPROFISSIONALFILIADO, Function(PF) PF.PKCODPROFISSIONALFILIADO, Function(EP, PF) New With {EP, PF})) Where b.EP.CODPROFISSIONALFILIADO = b.PF.PKCODPROFISSIONALFILIADO And b.EP.CODTIME = QuadraB.PKCODTIME And b.EP.CODFUNCAOTECNICA = f.PKCODFUNCAOTECNICA Select b.PF.NOMPROFISSIONALFILIADO, b.PF.PKCODPROFISSIONALFILIADO
 			' Only the first matching staff member of each team is shown, with the name shortened
 			' to a limit of 15.
 			If SQLCMDA.Count > 0 Then novaLinha.Item("NmProfissionalA") = AbreviaNome(RetornaStringPrimeiraUpper(SQLCMDA(0).NOMPROFISSIONALFILIADO), 15)

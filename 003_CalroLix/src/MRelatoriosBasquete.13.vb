@@ -1,4 +1,4 @@
-Imports CalroLix.CB.Dados
+Imports GALRANIA.Dados
 
 Partial Public Module MRelatoriosBasquete
 
@@ -76,7 +76,7 @@ Partial Public Module MRelatoriosBasquete
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.ESCALACAO = True And EJ.TITULAR = True
+                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
 
             Dim iniciantes2 = From ET In clsetapa.GetDetail("")
@@ -86,7 +86,7 @@ Partial Public Module MRelatoriosBasquete
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.ESCALACAO = True And EJ.TITULAR = True
+                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes3 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
@@ -95,7 +95,7 @@ Partial Public Module MRelatoriosBasquete
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.ESCALACAO = True And EJ.TITULAR = True
+                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes4 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
@@ -104,7 +104,7 @@ Partial Public Module MRelatoriosBasquete
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.ESCALACAO = True And EJ.TITULAR = True
+                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes5 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
@@ -113,7 +113,7 @@ Partial Public Module MRelatoriosBasquete
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.ESCALACAO = True And EJ.TITULAR = True
+                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes6 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
@@ -122,7 +122,7 @@ Partial Public Module MRelatoriosBasquete
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.ESCALACAO = True And EJ.TITULAR = True
+                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
 
             ' 0 marks a slot with no starter. Each substitution block below is skipped for a 0

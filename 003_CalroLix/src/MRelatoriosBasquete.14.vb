@@ -59,14 +59,14 @@ Partial Public Module MRelatoriosBasquete
             Dim SubsA = (From SU In __Substituicao.GetDetail(String.Empty)
                          Join ATL In __Atleta.GetDetail(String.Empty) On SU.CODATLETAENTRADA Equals ATL.PKCODATLETA
                            Where SU.CODJOGO = __Jogo.PKCODJOGO And
-                            SU.CODEQUIPE = TimeA.PKCODTIME And
+                            ATL.CODFILIADO = TimeA.CODFILIADO And
                             SU.NUMETAPA = ETAPA.NUMETAPA
                            Select SU.CODATLETAENTRADA).Count
 
             Dim SubsB = (From SU In __Substituicao.GetDetail(String.Empty)
                          Join ATL In __Atleta.GetDetail(String.Empty) On SU.CODATLETAENTRADA Equals ATL.PKCODATLETA
                            Where SU.CODJOGO = __Jogo.PKCODJOGO And
-                            SU.CODEQUIPE = TimeB.PKCODTIME And
+                            ATL.CODFILIADO = TimeB.CODFILIADO And
                             SU.NUMETAPA = ETAPA.NUMETAPA
                            Select SU.CODATLETAENTRADA).Count
 
@@ -75,14 +75,14 @@ Partial Public Module MRelatoriosBasquete
 
             Dim TempoA = (From PT In __PedidoTempo.GetDetail(String.Empty)
                           Where PT.CODJOGO = __Jogo.PKCODJOGO And
-                          PT.CODEQUIPE = TimeA.PKCODTIME And
+                          PT.CODTIME = TimeA.PKCODTIME And
                           PT.NUMETAPA = ETAPA.NUMETAPA
                           Select PT.PKCODPEDIDOTEMPO).Count
 
 
             Dim TempoB = (From PT In __PedidoTempo.GetDetail(String.Empty)
                           Where PT.CODJOGO = __Jogo.PKCODJOGO And
-                          PT.CODEQUIPE = TimeB.PKCODTIME And
+                          PT.CODTIME = TimeB.PKCODTIME And
                           PT.NUMETAPA = ETAPA.NUMETAPA
                           Select PT.PKCODPEDIDOTEMPO).Count
 
@@ -105,10 +105,8 @@ Partial Public Module MRelatoriosBasquete
             '-------------------------------------------------------------------------------------
             ' Inserindo Duração da ETAPA
             Dim DurCol = (From ET In __Etapa.GetDetail(String.Empty)
-                          Where ET.CODEVENTO = __Jogo.CODEVENTO And
-                              ET.CODCATEGORIA = __Jogo.CODCATEGORIA And
-                              ET.CODFASE = __Jogo.CODFASE And
-                              ET.NRODIAEVENTO = __Jogo.NRODIAEVENTO
+                          Where ET.CODJOGO = __Jogo.PKCODJOGO And
+                              ET.NUMETAPA = ETAPA.NUMETAPA
                           Take 1
                           Select ET.DATFIM, ET.DATINICIO)
 

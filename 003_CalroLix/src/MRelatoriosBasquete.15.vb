@@ -27,7 +27,7 @@ Partial Module MRelatoriosBasquete
                          On ET.CODJOGO Equals JO.PKCODJOGO
                          Join CO In _csCompeticao.GetDetail(String.Empty)
                          On JO.CODCOMPETICAO Equals CO.PKCODCOMPETICAO
-                         Where ((Not ET.EXCLUIDO) AndAlso (ET.CODJOGO = _csJogo.PKCODJOGO))
+                         Where ((ET.CODJOGO = _csJogo.PKCODJOGO))
                          Select ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA, ET.NUMETAPA
 
         For Each lTime In Resultado1
@@ -43,7 +43,7 @@ Partial Module MRelatoriosBasquete
         For I = 1 To 5
             ' Deferred LINQ query: Count() and every ResultadoSET(0) below re-run it.
             Dim ResultadoSET = From ET In _csEtapa.GetDetail(String.Empty)
-                               Where ((Not ET.EXCLUIDO) AndAlso (ET.CODJOGO = _csJogo.PKCODJOGO) AndAlso (ET.NUMETAPA = I))
+                               Where ((ET.CODJOGO = _csJogo.PKCODJOGO) AndAlso (ET.NUMETAPA = I))
                                Select ET.DATINICIO, ET.DATFIM, ET.CODTIMEA, ET.CODTIMEB, ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA, ET.CODTIMESAQUE
 
             If (ResultadoSET.Count() > 0) Then

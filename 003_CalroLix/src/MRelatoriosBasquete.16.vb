@@ -40,7 +40,7 @@ Partial Public Module MRelatoriosBasquete
 
         '---PEGO O NUMERO DA FASE / ETAPA
         Dim PossuiTimeOficial = From ET In oEtapa.GetDetail("") _
-                                Where ET.NRORODADA = iNumEtapa _
+                                Where ET.NUMETAPA = iNumEtapa _
                                 Select New With {ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA}
 
         If PossuiTimeOficial.Count > 0 Then
@@ -96,7 +96,7 @@ Partial Public Module MRelatoriosBasquete
                               Where _
                           AJ.CODTIME = oTime.PKCODTIME _
                           And AJ.CODJOGO = oJogo.PKCODJOGO _
-                          And AJ.NROSET = nrsetp _
+                          And AJ.NUMETAPA = nrsetp _
                           And FU.INDFALTA = True
                               Select FU.INDFALTA
 
@@ -106,7 +106,7 @@ Partial Public Module MRelatoriosBasquete
                               Where _
                           AJ.CODTIME = oTime.PKCODTIME _
                           And AJ.CODJOGO = oJogo.PKCODJOGO _
-                          And AJ.NROSET = nrsetp2 _
+                          And AJ.NUMETAPA = nrsetp2 _
                           And FU.INDFALTA = True
                               Select FU.INDFALTA
 
@@ -117,7 +117,7 @@ Partial Public Module MRelatoriosBasquete
                               Where _
                           AJ.CODTIME = oTime.PKCODTIME _
                           And AJ.CODJOGO = oJogo.PKCODJOGO _
-                          And AJ.NROSET = nrsetp3 _
+                          And AJ.NUMETAPA = nrsetp3 _
                           And FU.INDFALTA = True
                               Select FU.INDFALTA
 
@@ -127,7 +127,7 @@ Partial Public Module MRelatoriosBasquete
                               Where _
                           AJ.CODTIME = oTime.PKCODTIME _
                           And AJ.CODJOGO = oJogo.PKCODJOGO _
-                          And AJ.NROSET = nrsetp4 _
+                          And AJ.NUMETAPA = nrsetp4 _
                           And FU.INDFALTA = True
                               Select FU.INDFALTA
 

@@ -24,7 +24,7 @@ Partial Public Module MRelatoriosBasquete
         Competicao.GetDetail(Jogo.CODCOMPETICAO)
 
         Dim DataInicio = (From ET In Etapas.GetDetail("")
-            Where ET.CODCOMPETICAO = Jogo.CODCOMPETICAO
+            Where ET.CODJOGO = Jogo.PKCODJOGO
                           Select ET.DATINICIO)
 
         Dim dthrInicio As DateTime
@@ -38,10 +38,10 @@ Partial Public Module MRelatoriosBasquete
             ' Without an end time on the match, the end comes from the stage with the highest
             ' number.
             Dim Numetapa As Integer = (From ET In Etapas.GetDetail("")
-                      Where ET.CODCOMPETICAO = Jogo.CODCOMPETICAO
+                      Where ET.CODJOGO = Jogo.PKCODJOGO
                       Select NumEtapaMax = ET.NUMETAPA).Max()
             Dim DataFim = (From ET In Etapas.GetDetail("")
-                Where ET.CODCOMPETICAO = Jogo.CODCOMPETICAO AndAlso ET.NUMETAPA = Numetapa
+                Where ET.CODJOGO = Jogo.PKCODJOGO AndAlso ET.NUMETAPA = Numetapa
                                        Select ET.DATFIM)
             dthrFim = DateTime.Today.AddHours(Convert.ToDateTime(DataFim(0)).Hour).AddMinutes(Convert.ToDateTime(DataFim(0)).Minute).AddSeconds(Convert.ToDateTime(DataFim(0)).Second)
         End If
@@ -63,7 +63,7 @@ Partial Public Module MRelatoriosBasquete
         ' Each distinct stage number of the competition counts as one set, taken in ascending
         ' order.
         Dim Numsetas = (From ET In Etapas.GetDetail("")
-                        Where ET.CODCOMPETICAO = Jogo.CODCOMPETICAO
+                        Where ET.CODJOGO = Jogo.PKCODJOGO
                         Select ET.NUMETAPA).OrderBy(Function(NUMETAPA) NUMETAPA).Distinct()
 
         For Each NumSet As Integer In Numsetas
@@ -111,7 +111,7 @@ Partial Public Module MRelatoriosBasquete
         Etapas.GetDetail(Jogo.CODCOMPETICAO)
 
         Dim CodTimes = (From ET In EtapasJogo.GetDetail("")
-                Where ET.CODCOMPETICAO = Etapas.PKCODCOMPETICAO
+                Where ET.CODJOGO = Jogo.PKCODJOGO
                     Select ET.CODTIMEA, ET.CODTIMEB)
 
         ' Any value other than "A" selects team B.
@@ -127,11 +127,9 @@ Partial Public Module MRelatoriosBasquete
 
         Dim Acao = (From AJ As csAcaojogoFields In LstAcaosjogo
                     Join FU As csFundamentoFields In Fundamento_ On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
-                Where AJ.PKCODCOMPETICAO = Etapas.PKCODCOMPETICAO AndAlso
-                      AJ.PKCODJOGO = __Parametros.CodJogo AndAlso
-                      AJ.PKCODETAPAJOGO = __Parametros.Etapa AndAlso
-                      AJ.ORIGATIVO = False AndAlso
-                      AJ.CODJOGADOR = 0
+                Where AJ.CODJOGO = __Parametros.CodJogo AndAlso
+                      AJ.NUMETAPA = Etapas.QTDPERIODOS AndAlso
+                      AJ.CODATLETA = 0
             Select New With {
                              .PKCODACAOJOGO = AJ.PKCODACAOJOGO,
                              .QTDPLACAREQUIPEA = AJ.QTDPLACAREQUIPEA,
@@ -209,9 +207,8 @@ Partial Public Module MRelatoriosBasquete
         Dim Acao = (From AJ As csAcaojogoFields In sets
                     Join FU As csFundamentoFields In Fundamento_ On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                     Join TI As csTimeFields In time.GetDetail("") On AJ.CODTIME Equals TI.PKCODTIME
-                    Where AJ.PKCODCOMPETICAO = __Parametros.Competicao AndAlso
-                          AJ.PKCODJOGO = __Parametros.CodJogo AndAlso
-                          AJ.PKCODETAPAJOGO = iNumEtapa AndAlso
+                    Where AJ.CODJOGO = __Parametros.CodJogo AndAlso
+                          AJ.NUMETAPA = iNumEtapa AndAlso
                           TI.CODFILIADO = CodFilidado
                     Select FU.QTDPONTO)
 

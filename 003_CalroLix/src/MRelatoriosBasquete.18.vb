@@ -34,39 +34,39 @@ Partial Public Module MRelatoriosBasquete
                 ' Take 2 matches the columns suffixed 1 and 2. Fewer records leave the later
                 ' columns DBNull. Scores 5 and 3 become "5:3".
                 Dim pontosSet1 = From item In PT.GetDetail() Where (item.NUMETAPA = Etapa And _
-                                                                    item.CODJOGO = T.CODJOGO And _
-                                                                    item.SET = 1) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
+                                                                    item.CODJOGO = T.PKCODJOGO And _
+                                                                    item.CODTIME = ETAPAS(0).CODTIMEDIREITA) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
 
                 For Conta = 1 To pontosSet1.Count
                     linha.Item("tmpX" & Conta) = pontosSet1(Conta - 1).QTDPLACAREQUIPEA & ":" & pontosSet1(Conta - 1).QTDPLACAREQUIPEB
                 Next
 
                 Dim pontosSet2 = From item In PT.GetDetail() Where (item.NUMETAPA = Etapa And _
-                                                                    item.CODJOGO = T.CODJOGO And _
-                                                                    item.SET = 2) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
+                                                                    item.CODJOGO = T.PKCODJOGO And _
+                                                                    item.CODTIME = ETAPAS(0).CODTIMEESQUERDA) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
                 For Conta = 1 To pontosSet2.Count
                     linha.Item("tmpXX" & Conta) = pontosSet2(Conta - 1).QTDPLACAREQUIPEA & ":" & pontosSet2(Conta - 1).QTDPLACAREQUIPEB
                 Next
 
                 Dim pontosSet3 = From item In PT.GetDetail() Where (item.NUMETAPA = Etapa And _
-                                                                    item.CODJOGO = T.CODJOGO And _
-                                                                    item.SET = 3) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
+                                                                    item.CODJOGO = T.PKCODJOGO And _
+                                                                    item.CODTIME = ETAPAS(0).CODTIMEDIREITA) Skip 2 Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
 
                 For Conta = 1 To pontosSet3.Count
                     linha.Item("tmpXXX" & Conta) = pontosSet3(Conta - 1).QTDPLACAREQUIPEA & ":" & pontosSet3(Conta - 1).QTDPLACAREQUIPEB
                 Next
             Else
                 Dim pontosEquipeA = From item In PT.GetDetail() Where (item.NUMETAPA = Etapa And _
-                                                                       item.CODJOGO = T.CODJOGO And _
-                                                                       item.SET = 1) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
+                                                                       item.CODJOGO = T.PKCODJOGO And _
+                                                                       item.CODTIME = T.CODEQUIPEA) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
 
                 For Conta = 1 To pontosEquipeA.Count
                     linha.Item("tmp" & Etapa & "A" & Conta) = pontosEquipeA(Conta - 1).QTDPLACAREQUIPEA & ":" & pontosEquipeA(Conta - 1).QTDPLACAREQUIPEB
                 Next
 
                 Dim pontosEquipeB = From item In PT.GetDetail() Where (item.NUMETAPA = Etapa And _
-                                                                       item.CODJOGO = T.CODJOGO And _
-                                                                       item.SET = 2) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
+                                                                       item.CODJOGO = T.PKCODJOGO And _
+                                                                       item.CODTIME = T.CODEQUIPEB) Take 2 Select item.QTDPLACAREQUIPEA, item.QTDPLACAREQUIPEB
 
                 For ContaB As Integer = 1 To pontosEquipeB.Count
                     ' Team B's columns put B's score first, so A 10 and B 12 is stored as "12:10".
@@ -92,7 +92,7 @@ Partial Public Module MRelatoriosBasquete
 
         ' Only the first four lineup entries are read. CODEQUIPEA entries fill NrA then NrA2, and
         ' any other team fills NrB then NrB2, so extra entries for a team are dropped.
-        Dim Jogadores = From jog In EJ.GetDetail() Where jog.CODJOGO = T.CODJOGO Take 4 Select jog.NUMCAMISA, jog.CODTIME
+        Dim Jogadores = From jog In EJ.GetDetail() Where jog.CODJOGO = T.PKCODJOGO Take 4 Select jog.NUMCAMISA, jog.CODTIME
 
         For i As Integer = 0 To Jogadores.Count - 1
             If Jogadores(i).CODTIME = T.CODEQUIPEA Then
@@ -121,7 +121,7 @@ Partial Public Module MRelatoriosBasquete
         Next
 
         ' Only the first record whose SET equals the period count is used to pick sides.
-        Dim ETS = (From item In ET.GetDetail() Where (item.CODJOGO = T.CODJOGO And item.SET = C.QTDPERIODOS) Select item.CODTIMEDIREITA, item.CODTIMEESQUERDA)
+        Dim ETS = (From item In ET.GetDetail() Where (item.CODJOGO = T.PKCODJOGO And item.NUMETAPA = C.QTDPERIODOS) Select item.CODTIMEDIREITA, item.CODTIMEESQUERDA)
         If ETS.Count > 0 Then
 
 

@@ -22,20 +22,20 @@ Partial Public Module MRelatoriosBasquete
 
 
         Dim lsPedidoTempo1 = From b In cePedidos.GetDetail(String.Empty)
-                             Where (b.TEMPO = 1 Or b.TEMPO = 2 And b.PRIMEIROTEMPO = 1 And b.CODEQUIPE = ceTime.PKCODEQUIPE)
+                             Where (b.NUMETAPA = 1 And b.CODTIME = ceTime.PKCODTIME)
 
 
         Dim lsPedidoTempo2 = From b In cePedidos.GetDetail(String.Empty)
-                             Where (b.TEMPO = 2 And b.CODEQUIPE = ceTime.PKCODEQUIPE)
+                             Where (b.NUMETAPA = 2 And b.CODTIME = ceTime.PKCODTIME)
 
 
         'PRIMEIRO TEMPO
         Dim lsAcoes2 = From b In ceAcoes.GetDetail(String.Empty)
               Join a In ceAtleta.GetDetail(String.Empty)
               On b.CODATLETA Equals a.PKCODATLETA
-              Where (b.TEMPO = 1) And
-                      (b.CODANOTACAO = 1047) And
-                      b.CODEQUIPE = ceTime.PKCODEQUIPE
+              Where (b.NUMETAPA = 1) And
+                      (b.CODFUNDAMENTO = 45) And
+                      b.CODTIME = ceTime.PKCODTIME
                       Select AJ = b, ATL = a Take 5
                       Order By AJ.DATCTRINCLUSAO Ascending
 
@@ -48,9 +48,9 @@ Partial Public Module MRelatoriosBasquete
         Dim lsAcoes3 = From b In ceAcoes.GetDetail(String.Empty)
               Join a In ceAtleta.GetDetail(String.Empty)
               On b.CODATLETA Equals a.PKCODATLETA
-              Where (b.TEMPO = 2) And
-                      b.CODANOTACAO = 1047 And
-                      b.CODEQUIPE = ceTime.PKCODEQUIPE
+              Where (b.NUMETAPA = 2) And
+                      b.CODFUNDAMENTO = 45 And
+                      b.CODTIME = ceTime.PKCODTIME
                       Select AJ = b, ATL = a Take 5
                       Order By AJ.DATCTRINCLUSAO Ascending
 

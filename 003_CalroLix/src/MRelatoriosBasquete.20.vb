@@ -87,7 +87,7 @@ Partial Public Module MRelatoriosBasquete
 
             ' oConfig(0) assumes the game's competition exists.
             Dim oConfig = (From CO In csC.GetDetail(String.Empty)
-                           Where CO.PKCODCOMPETICAO = GALRANIA.BaseDeDados.Funcoes.RetornaCodCompeticaoPorCodJogo(__Parametros.CodJogo)
+                           Where CO.PKCODCOMPETICAO = csJ.CODCOMPETICAO
                            Select CO.QTDTEMPOPERIODO,
                                   CO.QTDTEMPOPRORROGACAO,
                                   CO.QTDPERIODOS)

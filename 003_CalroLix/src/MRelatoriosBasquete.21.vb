@@ -34,7 +34,7 @@ Partial Public Module MRelatoriosBasquete
 
             ' Take 5 comes before Order By, so the five rows are taken in the order GetDetail
             ' returns them and only then sorted by inclusion time.
-            Dim dado = (From EJ In dadosEscalacao Join ATL In dadosAtleta On EJ.CODATLETA Equals ATL.PKCODATLETA Where EJ.CODEQECAM = objtime.PKCODEQUIPE And EJ.CODCAM = CInt(__Parametros.CodCampeonato) Take 5 Order By EJ.DATCTRINCLUSAO Select EJ.NUMCAMISA, ATL.PKCODATLETA)
+            Dim dado = (From EJ In dadosEscalacao Join ATL In dadosAtleta On EJ.CODATLETA Equals ATL.PKCODATLETA Where EJ.CODTIME = objtime.PKCODTIME And EJ.CODJOGO = CInt(__Parametros.CodJogo) Take 5 Order By EJ.DATCTRINCLUSAO Select EJ.NUMCAMISA, ATL.PKCODATLETA)
 
             If dado.Count > 0 Then
                 Dim IniciantesIncio1 As Integer = CInt(dado(0).NUMCAMISA)
@@ -77,8 +77,8 @@ Partial Public Module MRelatoriosBasquete
                                         On ATLEntr.CODATLETA Equals ATL1.PKCODATLETA _
                             Join ATL2 In objatleta.GetDetail(String.Empty) _
                                         On ATLSai.CODATLETA Equals ATL2.PKCODATLETA _
-                            Where SU.CODEQUIPE = objtime.PKCODEQUIPE _
-                                        And SU.CODCAM = CInt(__Parametros.CodCampeonato) _
+                            Where ATLEntr.CODTIME = objtime.PKCODTIME _
+                                        And SU.CODJOGO = CInt(__Parametros.CodJogo) _
                             Order By SU.DATCTRINCLUSAO _
                             Select CamisaEntra = ATLEntr.NUMCAMISA, CamisaSai = ATLSai.NUMCAMISA
 

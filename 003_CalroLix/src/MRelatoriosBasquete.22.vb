@@ -32,7 +32,7 @@ Partial Public Module MRelatoriosBasquete
         Dim AcoesTempoNormal = From AJ In DadosAcaoJogo.GetDetail(String.Empty)
                                Join FU In DadosFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                Where
-                                   AJ.IDTEMPO = 1 And
+                                   AJ.NUMETAPA = 1 And
                                    AJ.CODJOGO = __Parametros.CodJogo
                                Select AJ.CODFUNDAMENTO, AJ.CODTIME
 
@@ -78,7 +78,7 @@ Partial Public Module MRelatoriosBasquete
         Dim AcoesPrimeiroTempo = From AJ In DadosAcaoJogo.GetDetail(String.Empty)
                                  Join FU In DadosFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                  Where
-                                     AJ.IDTEMPO = 2 And
+                                     AJ.NUMETAPA = 2 And
                                      AJ.CODJOGO = __Parametros.CodJogo
                                  Select AJ.CODFUNDAMENTO, AJ.CODTIME
 
@@ -114,7 +114,7 @@ Partial Public Module MRelatoriosBasquete
         Dim AcoesProrrogacao = From AJ In DadosAcaoJogo.GetDetail(String.Empty)
                                  Join FU In DadosFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                  Where
-                                     AJ.IDTEMPO = 3 And
+                                     AJ.NUMETAPA = 3 And
                                      AJ.CODJOGO = __Parametros.CodJogo
                                  Select AJ.CODFUNDAMENTO, AJ.CODTIME
 
@@ -150,7 +150,7 @@ Partial Public Module MRelatoriosBasquete
         Dim AcoesPenalti = From AJ In DadosAcaoJogo.GetDetail(String.Empty)
                                  Join FU In DadosFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                  Where
-                                     AJ.IDTEMPO = 4 And
+                                     AJ.NUMETAPA = 4 And
                                      AJ.CODJOGO = __Parametros.CodJogo
                                  Select AJ.CODFUNDAMENTO, AJ.CODTIME
 

@@ -51,7 +51,7 @@ Partial Public Module MRelatoriosBasquete
         Dim joinTime = From EJ In joinEscalacao
                        Join TI In times
                        On EJ.EJ.CODTIME Equals TI.PKCODTIME
-                       Where TI.PKCODTIME = cls2.CODTIMEA Or TI.PKCODTIME = cls2.CODTIMEB
+                       Where TI.PKCODTIME = cls2.CODEQUIPEA Or TI.PKCODTIME = cls2.CODEQUIPEB
                        Select EJ, TI
 
         Dim dfgd = From a In joinTime

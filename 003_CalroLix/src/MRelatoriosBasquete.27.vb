@@ -52,9 +52,9 @@ Partial Public Module MRelatoriosBasquete
                     SumulaFutebol(85.039370000, 85.077165354)
                     _Modalidade = "Futebol"
                 Case 7 ' FUTEBOL DE 7
-                    ' Football 7 reuses the football layout builder with the same sizes, but it
-                    ' loads its own report from the Fut7 folder.
-                    SumulaFutebol(85.039370000, 85.077165354)
+                    ' Football 7 has its own layout builder (as ucSumula) and loads its own report
+                    ' from the Fut7 folder.
+                    SumulaFut7(85.039370000, 85.077165354)
                     _Modalidade = "Fut7"
             End Select
 
@@ -559,10 +559,7 @@ Partial Public Module MRelatoriosBasquete
                 With psDeposito
                     .PaperSize = New System.Drawing.Printing.PaperSize(
                             "Custom", 16, 12)
-                    .Margins.Left = 0
-                    .Margins.Top = 0
-                    .Margins.Right = 0
-                    .Margins.Bottom = 0
+                    .Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
                     .Landscape = True
                 End With
 

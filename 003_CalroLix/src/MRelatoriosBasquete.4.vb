@@ -37,7 +37,7 @@ Partial Public Module MRelatoriosBasquete
 
         ' Actions are matched through the lineup by athlete, so an action counts once for each
         ' lineup row of that athlete in this team.
-        Dim dAcao = From AJ In objAcao.GetDetail(String.Empty) Join EJ In objEscalacao.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA Where EJ.CODEQUIPE = codEquipe Select AJ.CODFUNDAMENTO
+        Dim dAcao = From AJ In objAcao.GetDetail(String.Empty) Join EJ In objEscalacao.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA Where EJ.CODTIME = codEquipe Select AJ.CODFUNDAMENTO
 
         For Each cod In dAcao
             If cod = 35 Then
@@ -50,7 +50,7 @@ Partial Public Module MRelatoriosBasquete
         Dim objPedTempo As New GALRANIA.Dados.csPedidotempo
 
         Dim pedidos = From P In objPedTempo.GetDetail(String.Empty)
-                      Where P.CODEQUIPE = codEquipe
+                      Where P.CODTIME = codEquipe
                       Order By P.DATTEMPOJOGO
                       Select P.DATTEMPOJOGO, P.NUMETAPA
 
@@ -146,7 +146,7 @@ Partial Public Module MRelatoriosBasquete
         Dim rDados = From EP In objEscalacao.GetDetail(String.Empty)
                      Join PF In objFiliado.GetDetail(String.Empty)
                      On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO
-                     Where EP.CODEQUIPE = codEquipe
+                     Where EP.CODTIME = codEquipe
                      Select PF.NOMPROFISSIONALFILIADO, PF.PKCODPROFISSIONALFILIADO, PF.NUMREGISTROFEDERACAO, PF.NUMREGISTROPROFISSIONAL
 
         tt.Columns.Add("Reg_Profissional", Type.GetType("System.String"))

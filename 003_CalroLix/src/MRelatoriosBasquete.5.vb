@@ -29,7 +29,7 @@ Partial Module MRelatoriosBasquete
         ' shirt number.
         Dim lstenum = From EJ In escala.GetDetail()
                       Join A In atleta.GetDetail() On EJ.CODATLETA Equals A.PKCODATLETA
-                      Where EJ.INDRELATORIO = True And EJ.CODEQUIPE = codEquipe
+                      Where EJ.INDRELATORIO = True And EJ.CODTIME = codEquipe
                       Order By EJ.NUMCAMISA
                       Select A.NOMATLETA, A.CODREGISTROFMB, A.PKCODATLETA, EJ.NUMCAMISA, EJ.INDRELATORIO
 
@@ -113,7 +113,7 @@ Partial Module MRelatoriosBasquete
         leg.GetDetail(__Parametros.CodModalidade)
         Dim qtd_jogadores As Integer = leg.QTDMAXJOGADORES
 
-        Dim lst = objFMod.GetDetail.Where(Function(FM) FM.CODMODALIDADEESPORTIVA = __Parametros.CodModalidade And FM.CODFEDERACAO = __Parametros.CodFederacao).Select(Function(FM) FM.QTDMAXJOGADORES)
+        Dim lst = objFMod.GetDetail("").Where(Function(FM) FM.CODMODALIDADEESPORTIVA = __Parametros.CodModalidade And FM.CODFEDERACAO = __Parametros.CodFederacao).Select(Function(FM) FM.QTDMAXJOGADORES)
         ' The federation's own limit replaces the modality default only when a row exists and its
         ' value is above zero.
         If lst.Count > 0 Then

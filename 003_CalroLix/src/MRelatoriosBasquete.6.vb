@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 
 
 Imports System.Data.OleDb
-Imports CalroLix.CB.Dados
+Imports GALRANIA.Dados
 
 Partial Public Module MRelatoriosBasquete
 
@@ -63,7 +63,7 @@ Partial Public Module MRelatoriosBasquete
             ' found; with no matching action the Sum is 0.
             Dim ResultTempoA = (From b In Temp
                                Join ATL As csAtletaFields In Ata On b.AJ.CODATLETA Equals ATL.PKCODATLETA
-                               Where b.AJ.CODEQUIPE = oJogo.CODEQUIPEA
+                               Where b.AJ.CODTIME = oJogo.CODEQUIPEA
                                Select b.FU.QTDPONTO).Sum()
 
             Dim AcaoB = oAcaojogo.GetDetail(String.Empty)
@@ -76,7 +76,7 @@ Partial Public Module MRelatoriosBasquete
 
             Dim ResultTempoB = (From b In TempB
                               Join ATL As csAtletaFields In AtaB On b.AJ.CODATLETA Equals ATL.PKCODATLETA
-                              Where b.AJ.CODEQUIPE = oJogo.CODEQUIPEB
+                              Where b.AJ.CODTIME = oJogo.CODEQUIPEB
                               Select b.FU.QTDPONTO).Sum()
 
 

@@ -20,8 +20,7 @@ Partial Public Module MRelatoriosBasquete
         ' Each distinct NUMETAPA, in ascending order, picks which columns its points go to. Values
         ' 1 to 4 use the numbered columns and any higher value goes to the extra-time columns.
         For Each p In From AJ In objAJ.GetDetail(String.Empty) Order By AJ.NUMETAPA Select AJ.NUMETAPA Distinct
-            ' Home points add up QTDPONTO for the actions whose fundamento has a TIPOPONTO above 1
-            ' and at most 3.
+            ' Home points add up QTDPONTO for this period's actions of team A (AJ.CODTIME).
             Dim ptEC As Integer = (From b In (
                                                 From b In (From AJ In objAJ.GetDetail(String.Empty)
                                                 Join EJ In objEJ.GetDetail(String.Empty)
@@ -30,8 +29,8 @@ Partial Public Module MRelatoriosBasquete
                                                 Join FU In objFND.GetDetail(String.Empty)
                                                 On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                                 Select New With {.b = b, .FU = FU}) Where _
-                                                b.FU.TIPOPONTO > 1 AndAlso b.FU.TIPOPONTO <= 3).Select(Function(b) b.FU.QTDPONTO).Sum()
-            ' Visiting points use a TIPOPONTO above 3 and at most 5.
+                                                b.b.AJ.NUMETAPA = p AndAlso b.b.AJ.CODTIME = objJogo.CODEQUIPEA).Select(Function(b) b.FU.QTDPONTO).Sum()
+            ' Visiting points are those of team B in the same period.
             Dim ptEV As Integer = (From b In (
                                                 From b In (From AJ In objAJ.GetDetail(String.Empty)
                                                 Join EJ In objEJ.GetDetail(String.Empty)
@@ -40,7 +39,7 @@ Partial Public Module MRelatoriosBasquete
                                                 Join FU In objFND.GetDetail(String.Empty)
                                                 On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                                 Select New With {.b = b, .FU = FU}) Where _
-                                                b.FU.TIPOPONTO > 3 AndAlso b.FU.TIPOPONTO <= 5).Select(Function(b) b.FU.QTDPONTO).Sum()
+                                                b.b.AJ.NUMETAPA = p AndAlso b.b.AJ.CODTIME = objJogo.CODEQUIPEB).Select(Function(b) b.FU.QTDPONTO).Sum()
 
             ' Only periods below 5 add into the totals, so EquipeCasaT and EquipeVisitanteT leave
             ' out extra time. For example, periods of 10, 12, 8 and 15 plus 6 in extra time give a
@@ -68,7 +67,7 @@ Partial Public Module MRelatoriosBasquete
                        Join FU In objFND.GetDetail(String.Empty)
                        On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                        Select New With {.AJ = AJ, .FU = FU}) Where _
-                       objJogo.filtroTempoNormal(New GALRANIA.Dados.csAcaojogo) Order By b.AJ.DATCTRINCLUSAO).Select(Function(b) b.AJ)
+                       objJogo.filtroTempoNormal(b.AJ) Order By b.AJ.DATCTRINCLUSAO).Select(Function(b) b.AJ)
             ' Rows are ordered by DATCTRINCLUSAO, so the first and last rows give the earliest and
             ' latest action times as 24-hour HH:mm. The first-half start also serves as the match
             ' start.
@@ -88,7 +87,7 @@ Partial Public Module MRelatoriosBasquete
                        Join FU In objFND.GetDetail(String.Empty)
                        On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                        Select New With {.AJ = AJ, .FU = FU}) Where _
-                       objJogo.filtroTempoSegundo(New GALRANIA.Dados.csAcaojogo) Order By b.AJ.DATCTRINCLUSAO).Select(Function(b) b.AJ)
+                       objJogo.filtroTempoSegundo(b.AJ) Order By b.AJ.DATCTRINCLUSAO).Select(Function(b) b.AJ)
             If Not IsNothing(dt(0)) Then
                 row("HorarioInicioSegundoTempo") = dt(0).DATCTRINCLUSAO.ToString("HH:mm")
                 row("HorarioFimSegundoTempo") = dt(dt.Count - 1).DATCTRINCLUSAO.ToString("HH:mm")
@@ -106,7 +105,7 @@ Partial Public Module MRelatoriosBasquete
                        Join FU In objFND.GetDetail(String.Empty)
                        On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                        Select New With {.AJ = AJ, .FU = FU}) Where _
-                       objJogo.filtroTempoExtra(New GALRANIA.Dados.csAcaojogo) Order By b.AJ.DATCTRINCLUSAO).Select(Function(b) b.AJ)
+                       objJogo.filtroTempoExtra(b.AJ) Order By b.AJ.DATCTRINCLUSAO).Select(Function(b) b.AJ)
             If Not IsNothing(dt(0)) Then
                 row("HorarioInicioTempoExtra") = dt(0).DATCTRINCLUSAO.ToString("HH:mm")
                 row("HorarioFimTempoExtra") = dt(dt.Count - 1).DATCTRINCLUSAO.ToString("HH:mm")
@@ -120,7 +119,7 @@ Partial Public Module MRelatoriosBasquete
 
             'HorarioInicioPenaltys, HorarioFimPenaltys
             Dim dtP = (From AJ In objAJ.GetDetail(String.Empty)
-                Where objJogo.filtroTDS(New GALRANIA.Dados.csAcaojogo) Order By AJ.NUMSEQUENCIA Select _
+                Where objJogo.filtroTDS(AJ) Order By AJ.NUMSEQUENCIA Select _
                AJ.DATCTRINCLUSAO, AJ.DATTEMPOCORRIDO)
             If Not IsNothing(dtP(0)) Then
                 row("HorarioInicioPenaltys") = dtP(0).DATCTRINCLUSAO.ToString("HH:mm")

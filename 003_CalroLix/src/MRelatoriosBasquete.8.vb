@@ -38,7 +38,7 @@ Partial Public Module MRelatoriosBasquete
         Dim celAtleta As New GALRANIA.Dados.csAtleta
         Dim celTime As New GALRANIA.Dados.csTime
 
-        ' Fundamentos are filtered by FU.NUMETAPA: when the modality is 1, only those up to 6 are
+        ' Actions are filtered by AJ.NUMETAPA: when the modality is 1, only periods up to 6 are
         ' kept; otherwise the limit is 99.
         If __Parametros.CodModalidade = 1 Then
             qtdfundamento = 6
@@ -49,7 +49,7 @@ Partial Public Module MRelatoriosBasquete
         '-------------------------------------------------------
         'COLETA DE DADOS PARA PROCESSAMENTO LOCAL PARA SER IGUAL AO FUTSAL
         '-------------------------------------------------------
-        Dim rsLance = From AJ In celAcaoJogo.GetDetail(String.Empty) Join FU In celFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where FU.NUMETAPA <= qtdfundamento Order By AJ.DATCTRINCLUSAO Select AJ.NUMETAPA, FU.NOMFUNDAMENTO, AJ.QTDPONTO, AJ.DATCTRINCLUSAO, ind_acao = AJ.INDACAO, qtd_tempo = Format(AJ.DATTEMPOJOGO, "mm:ss"), AJ.CODATLETA, AJ.CODPROFISSIONALFILIADO, CODTIME = AJ.CODEQUIPE, FU.PKCODFUNDAMENTO, AJ.QTDTEMPOJOGO
+        Dim rsLance = From AJ In celAcaoJogo.GetDetail(String.Empty) Join FU In celFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where AJ.NUMETAPA <= qtdfundamento Order By AJ.DATCTRINCLUSAO Select AJ.NUMETAPA, FU.NOMFUNDAMENTO, FU.QTDPONTO, AJ.DATCTRINCLUSAO, ind_acao = FU.INDPONTO, qtd_tempo = Format(AJ.DATTEMPOCORRIDO, "mm:ss"), AJ.CODATLETA, AJ.CODPROFISSIONALFILIADO, CODTIME = AJ.CODTIME, FU.PKCODFUNDAMENTO, AJ.QTDTEMPOJOGO
 
         ' Working copy of the actions. nom_atleta, num_camisa and cod_time are completed after the
         ' batched lookups below.
@@ -404,7 +404,7 @@ Partial Public Module MRelatoriosBasquete
             For Each rwsAtualizacaoPlacar In (
                                                 From AJ In celAcaoJogo.GetDetail(String.Empty) Join FU In celFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                                 Join EJ In celEscalacaoJogo.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA
-                                                Where AJ.NUMETAPA <= intReposicaoNumEtapaUltimoLance And AJ.DATTEMPOJOGO <= intReposicaoQtdTempoJogo
+                                                Where AJ.NUMETAPA <= intReposicaoNumEtapaUltimoLance And AJ.QTDTEMPOJOGO <= intReposicaoQtdTempoJogo
                                                 Select FU.QTDPONTO, EJ.CODTIME
                                              )
 

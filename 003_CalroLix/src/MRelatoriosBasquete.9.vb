@@ -150,7 +150,7 @@ Partial Public Module MRelatoriosBasquete
                 Join ATL In ocsAtleta.GetDetail(String.Empty) On AJ.CODATLETASAQUE Equals ATL.PKCODATLETA
                 Where AJ.CODTIME = oCSTime.PKCODTIME And
                        AJ.CODJOGO = oCSJogo.PKCODJOGO And
-                       AJ.NUMERIODASACAO = iNumEtapa And
+                       AJ.NUMETAPA = iNumEtapa And
                        IIf(oCSTime.PKCODTIME = JO.CODEQUIPEA, AJ.QTDPLACAREQUIPEA, AJ.QTDPLACAREQUIPEB) >= quadro
                 Order By AJ.DATCTRINCLUSAO
                 Select New With {AJ.PKCODACAOJOGO, AJ.CODATLETASAQUE, AJ.QTDPLACAREQUIPEA, AJ.QTDPLACAREQUIPEB, JO.CODEQUIPEA, JO.CODEQUIPEB})

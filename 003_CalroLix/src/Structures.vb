@@ -90,4 +90,14 @@ Public Module Structures
         Tecnico = 3
     End Enum
 
+    ''' <summary>Sport codes as __Parametros.CodModalidade holds them (MODALIDADE_ESPORTIVA).</summary>
+    Public Enum ModalidadeDeEsporte
+        Basquete = 1
+        Handebol = 2
+        Futsal = 3
+        Volei = 4
+        Futebol = 5
+        Fut7 = 7
+    End Enum
+
 End Module

@@ -9,8 +9,8 @@ Public Class frmRelResumoTecnico
         Me.ComponenteBancoCasaBindingSource.DataSource = MRelatoriosBasquete.montarComponenteBancoBasquete("A")
         Me.ComponenteBancoVisitanteBindingSource.DataSource = MRelatoriosBasquete.montarComponenteBancoBasquete("B")
         Me.PontuacaoPorPeriodoBindingSource.DataSource = MRelatoriosBasquete.montarPontuacaoPeriodo()
-        Me.PedidoTempoCasaBindingSource.DataSource = MRelatoriosBasquete.montarPedidoTempoBasquete("A")
-        Me.PedidoTempoVisitanteBindingSource.DataSource = MRelatoriosBasquete.montarPedidoTempoBasquete("B")
+        Me.PedidoTempoCasaBindingSource.DataSource = MRelatoriosBasquete.montarPedidoTempo("A")
+        Me.PedidoTempoVisitanteBindingSource.DataSource = MRelatoriosBasquete.montarPedidoTempo("B")
 
         Dim caminho As String
 

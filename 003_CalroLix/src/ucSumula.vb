@@ -43,10 +43,7 @@ Public Class ucSumula
 90:             Dim printDocument1 As New PageSettings()
                 With printDocument1
                     .PaperSize = New PaperSize("Custom", 16, 12)
-                    .Margins.Left = 0
-                    .Margins.Top = 0
-                    .Margins.Right = 0
-                    .Margins.Bottom = 0
+                    .Margins = New Margins(0, 0, 0, 0)
                     .Landscape = True
                 End With
                 Try
@@ -74,7 +71,7 @@ Public Class ucSumula
     End Sub
 
 
-    Private Sub SumulaVolei(ByVal dHeight As Double, ByVal dWidth As Double)
+    Friend Sub SumulaVolei(ByVal dHeight As Double, ByVal dWidth As Double)
 
         Try
             Dim csCompeticao As New GALRANIA.Dados.csCompeticao
@@ -239,7 +236,7 @@ Public Class ucSumula
     End Sub
 
 
-    Private Sub SumulaFutsal(ByVal dHeight As Double, ByVal dWidth As Double)
+    Friend Sub SumulaFutsal(ByVal dHeight As Double, ByVal dWidth As Double)
 
         Try
 10:         JogoCampeonatoBindingSource.DataSource = MRelatoriosBasquete.montarCabecalhoJogo(dHeight, dWidth)
@@ -267,7 +264,7 @@ Public Class ucSumula
         End Try
     End Sub
 
-    Private Sub SumulaHandebol(ByVal dHeight As Double, ByVal dWidth As Double)
+    Friend Sub SumulaHandebol(ByVal dHeight As Double, ByVal dWidth As Double)
 
         Try
 10:         JogoCampeonatoBindingSource.DataSource = MRelatoriosBasquete.montarCabecalhoJogo(dHeight, dWidth)
@@ -285,7 +282,7 @@ Public Class ucSumula
         End Try
     End Sub
 
-    Private Sub SumulaBasquete(ByVal dHeight As Double, ByVal dWidth As Double)
+    Friend Sub SumulaBasquete(ByVal dHeight As Double, ByVal dWidth As Double)
 
         Try
 10:         JogoCampeonatoBindingSource.DataSource = MRelatoriosBasquete.montarCabecalhoJogo(dHeight, dWidth) '1
@@ -314,7 +311,7 @@ Public Class ucSumula
                 ContagemPontosVisitante4.DataSource = dsPontosB.Tables(3)
             End If
 
-            PontuacaoPeriodobindingSource.DataSource = MRelatoriosBasquete.montarPontuacaoPeriodoBasquete()
+            PontuacaoPeriodobindingSource.DataSource = MRelatoriosBasquete.montarPontuacaoPeriodo()
             ResultadoJogoBindingSource.DataSource = MRelatoriosBasquete.montarResultadoJogoBasquete()
 
         Catch ex As Exception
@@ -322,7 +319,7 @@ Public Class ucSumula
         End Try
     End Sub
 
-    Private Sub SumulaFutebol(ByVal dHeight As Double, ByVal dWidth As Double)
+    Friend Sub SumulaFutebol(ByVal dHeight As Double, ByVal dWidth As Double)
 
         Try
 
@@ -352,7 +349,7 @@ Public Class ucSumula
     End Sub
 
 
-    Private Sub SumulaFut7(ByVal dHeight As Double, ByVal dWidth As Double)
+    Friend Sub SumulaFut7(ByVal dHeight As Double, ByVal dWidth As Double)
 
         Try
 10:         JogoCampeonatoBindingSource.DataSource = MRelatoriosBasquete.montarCabecalhoJogo(dHeight, dWidth) '1
