@@ -35,7 +35,7 @@ Partial Public Class frmInputHdb
                           Join T In oTime.GetDetail(String.Empty) _
                           On EJ.CODTIME Equals T.PKCODTIME
                           Where J.PKCODJOGO = MGlobal.__Parametros.CodJogo _
-                          Select AJ.Tempo, AJ.PKCODACAOJOGO, AJ.CODATLETA, T.NOMTIME, AJ.NUMCAMISA, F.NOMFUNDAMENTO, AJ.NUMSEQUENCIA, A.NOMATLETA _
+                          Select Tempo = Format(AJ.QTDTEMPOJOGO \ 60, "00") & ":" & Format(AJ.QTDTEMPOJOGO Mod 60, "00"), AJ.PKCODACAOJOGO, AJ.CODATLETA, T.NOMTIME, EJ.NUMCAMISA, F.NOMFUNDAMENTO, AJ.NUMSEQUENCIA, A.NOMATLETA _
                           Order By NUMSEQUENCIA Descending
 
             For Each c In lstAcao
@@ -55,9 +55,9 @@ Partial Public Class frmInputHdb
             ' whether a row counts as marked.
             For Each row In dgvAcoes.Rows
                 If CType(row.Cells(0).Style.Forecolor, System.Drawing.Color) = Color.Red Then
-                    ' The fourth cell's values are joined with commas, then split again below to
+                    ' The second cell's values (action codes) are joined with commas, then split again below to
                     ' find the same rows after the reload.
-                    Faltas = Faltas & IIf(Faltas = String.Empty, row.cells(3).value, "," & row.cells(3).value)
+                    Faltas = Faltas & IIf(Faltas = String.Empty, row.cells(1).value, "," & row.cells(1).value)
                 End If
             Next
 
@@ -72,7 +72,7 @@ Partial Public Class frmInputHdb
             If Faltas <> String.Empty Then
                 For Each row In dgvAcoes.Rows
                     For Each str As String In Faltas.Split(",")
-                        If (row.cells(3).value = str) Then
+                        If (row.cells(1).value = str) Then
                             ' Every column is colored, so the first cell is red again for the next
                             ' reload.
                             For intColuna As Integer = 0 To dgvAcoes.ColumnCount - 1

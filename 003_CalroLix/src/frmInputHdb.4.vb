@@ -177,7 +177,7 @@ Partial Public Class frmInputHdb
             Dim Ojogadores = From EJ As GALRANIA.Dados.csEscalacaojogoFields In escalacao.GetDetail(String.Empty), _
                         A As GALRANIA.Dados.csAtletaFields In atleta.GetDetail(String.Empty), _
                         T As GALRANIA.Dados.csTimeFields In Time.GetDetail(String.Empty) _
-                        Where EJ.CODATLETA = A.PKCODATLETA And A.CODTIME = T.PKCODTIME And T.PKCODTIME = iCodTime _
+                        Where EJ.CODATLETA = A.PKCODATLETA And EJ.CODTIME = T.PKCODTIME And T.PKCODTIME = iCodTime _
                         Select EJ.NUMCAMISA, A.NOMATLETA, T.NOMTIME, CODATLETA = A.PKCODATLETA Order By NUMCAMISA
 
             For Each r In Ojogadores
@@ -296,7 +296,7 @@ Partial Public Class frmInputHdb
                         Join EJ As GALRANIA.Dados.csEscalacaojogoFields In Oescalacao _
                         On AJ.CODATLETA Equals EJ.CODATLETA _
                         Where EJ.CODTIME = iCodTime And _
-                            (AJ.CODFUNDAMENTO = 70 Or AJ.CODFUNDAMENTO = 71)
+                            AJ.CODFUNDAMENTO = 37
 
             iFaltas = OPontos.Count
 

@@ -21,7 +21,7 @@ Partial Public Class frmInputHdb
             Dim l = From EP In EscalacaoProfissional.GetDetail(String.Empty)
                     From PF In ProfissionalFiliado.GetDetail("cod_profissional_filiado = " & EP.codprofissionalfiliado)
                     From FT In FuncaoTecnica.GetDetail("cod_funcao_tecnica = " & EP.codfuncaotecnica)
-                    Where EP.coditem = iCodTime
+                    Where EP.CODTIME = iCodTime
                     Select PKCODPROFISSIONALFILIADO = PF.PKCODPROFISSIONALFILIADO, NOMFUNCAOTECNICA = FT.NOMFUNCAOTECNICA, NOMPROFISSIONALFILIADO = PF.NOMPROFISSIONALFILIADO Order By NOMPROFISSIONALFILIADO
 
             Dim da As New DataTable

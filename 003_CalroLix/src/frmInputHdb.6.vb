@@ -70,7 +70,7 @@ Partial Public Class frmInputHdb
                     atleta.GetDetail(iCodAtleta)
                     ' Takes the key of the team whose key equals the athlete's CODTIME. u(0)
                     ' throws if no team row matches.
-                    Dim u = (From TI In equipeAtleta.GetDetail(String.Empty) Where TI.PKCODTIME = atleta.CODTIME Take 1).Select(Function(TI) TI.PKCODTIME)
+                    Dim u = (From TI In equipeAtleta.GetDetail(String.Empty) Where TI.PKCODTIME = query(0).CODTIME Take 1).Select(Function(TI) TI.PKCODTIME)
                     Dim iCodEquipe As Integer = u(0)
 
                     If iCodEquipe = __Parametros.CodEquipeA Then
@@ -176,7 +176,7 @@ Partial Public Class frmInputHdb
                     ' the action record. iCodAtletaSelecionado must therefore still be set when
                     ' this runs.
                     atleta.GetDetail(iCodAtletaSelecionado)
-                    Dim u = (From TI In equipeAtleta.GetDetail(String.Empty) Where TI.PKCODTIME = atleta.CODTIME Take 1).Select(Function(TI) TI.PKCODTIME)
+                    Dim u = (From TI In equipeAtleta.GetDetail(String.Empty) Where TI.PKCODTIME = query(0).CODTIME Take 1).Select(Function(TI) TI.PKCODTIME)
                     Dim iCodEquipe As Integer = u(0)
 
                     ' True repaints the row black, removing the yellow-card color.
@@ -332,11 +332,11 @@ Partial Public Class frmInputHdb
     ''' These handlers set the cursor on the whole form, so each MouseLeave must restore
     ''' Cursors.Default.
     ''' </summary>
-    Private Sub btnPeriodoAtual_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPeriodoAtual_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPeriodoAtual.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
 
-    Private Sub btnPeriodoAtual_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPeriodoAtual_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPeriodoAtual.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -344,13 +344,13 @@ Partial Public Class frmInputHdb
     ''' Widths are reapplied after every bind. The grid needs at least four columns, and column 0 is
     ''' left untouched.
     ''' </summary>
-    Private Sub DtgTimeA_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs)
+    Private Sub DtgTimeA_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles DtgTimeA.DataBindingComplete
         DtgTimeA.Columns(1).Width = 25
         DtgTimeA.Columns(2).Width = 166
         DtgTimeA.Columns(3).Width = 46
     End Sub
 
-    Private Sub DtgTimeB_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs)
+    Private Sub DtgTimeB_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles DtgTimeB.DataBindingComplete
         DtgTimeB.Columns(1).Width = 25
         DtgTimeB.Columns(2).Width = 166
         DtgTimeB.Columns(3).Width = 46
@@ -360,157 +360,157 @@ Partial Public Class frmInputHdb
     ''' Clearing CurrentCell on each layout pass keeps a cell from appearing selected after the grid
     ''' is redrawn.
     ''' </summary>
-    Private Sub DtgTimeA_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs)
+    Private Sub DtgTimeA_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles DtgTimeA.Layout
         DtgTimeA.CurrentCell = Nothing
     End Sub
-    Private Sub DtgTimeB_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs)
+    Private Sub DtgTimeB_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles DtgTimeB.Layout
         DtgTimeB.CurrentCell = Nothing
     End Sub
 
-    Private Sub BtnGol_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnGol_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGol.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub BtnGol_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnGol_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGol.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Btn7Certo_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn7Certo_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn7Certo.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub Btn7Certo_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn7Certo_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn7Certo.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Btn7Errado_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn7Errado_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn7Errado.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub Btn7Errado_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn7Errado_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn7Errado.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub BtnAdvertencia_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnAdvertencia_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdvertencia.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub BtnAdvertencia_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnAdvertencia_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdvertencia.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub BtnExclusao_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExclusao_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExclusao.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub BtnExclusao_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExclusao_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExclusao.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub BtnDesqualificacao_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDesqualificacao_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDesqualificacao.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub BtnDesqualificacao_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDesqualificacao_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDesqualificacao.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnEquipeCasa_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEquipeCasa_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEquipeCasa.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnEquipeCasa_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEquipeCasa_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEquipeCasa.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnEquipeVisitante_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEquipeVisitante_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEquipeVisitante.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnEquipeVisitante_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEquipeVisitante_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEquipeVisitante.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnStart_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnStart_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnStart_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnStart_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnLanceALance_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLanceALance_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLanceALance.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnLanceALance_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLanceALance_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLanceALance.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnVisualizarSumula_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnVisualizarSumula_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisualizarSumula.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnVisualizarSumula_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnVisualizarSumula_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisualizarSumula.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnObservacao_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnObservacao_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnObservacao.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnObservacao_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnObservacao_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnObservacao.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnProtesto_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProtesto_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProtesto.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnProtesto_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProtesto_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProtesto.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnFinalizarJogo_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFinalizarJogo_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinalizarJogo.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnFinalizarJogo_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFinalizarJogo_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinalizarJogo.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub BtnNovoAtleta_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNovoAtleta_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNovoAtleta.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub BtnNovoAtleta_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNovoAtleta_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNovoAtleta.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnTotalPedidoTempoEquipeB_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTotalPedidoTempoEquipeB_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTotalPedidoTempoEquipeB.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnTotalPedidoTempoEquipeB_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTotalPedidoTempoEquipeB_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTotalPedidoTempoEquipeB.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub BtnExcluirTempo2_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExcluirTempo2_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExcluirTempo2.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub BtnExcluirTempo2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExcluirTempo2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExcluirTempo2.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnTotalPedidoTempoEquipeA_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTotalPedidoTempoEquipeA_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTotalPedidoTempoEquipeA.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnTotalPedidoTempoEquipeA_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTotalPedidoTempoEquipeA_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTotalPedidoTempoEquipeA.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub BtnExcluirTempo1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExcluirTempo1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExcluirTempo1.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub BtnExcluirTempo1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExcluirTempo1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExcluirTempo1.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnAddTempo_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddTempo_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddTempo.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnAddTempo_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddTempo_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddTempo.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub btnRetTempo_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRetTempo_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRetTempo.MouseEnter
         Me.Cursor = Cursors.Hand
     End Sub
-    Private Sub btnRetTempo_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRetTempo_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRetTempo.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -77,7 +77,7 @@ Partial Public Class frmInputHdb
                 Dim comp As New GALRANIA.Dados.csCompeticao
                 Dim lstc = comp.GetDetail("")
                 Dim lst = From C In lstc _
-                          From J In CType(GALRANIA.Dados.RetornoDados.DuplicarLista(jvh), List(Of GALRANIA.Dados.csJogoFields)) _
+                          From J In jvh.GetDetail("") _
                           Where C.PKCODCOMPETICAO = J.CODCOMPETICAO _
                           And J.PKCODJOGO = __Parametros.CodJogo _
                           Select QTDTEMPOPERIODO = C.QTDTEMPOPERIODO, QTDPERIODOS = C.QTDPERIODOS
@@ -101,7 +101,7 @@ Partial Public Class frmInputHdb
 #End Region
 
 
-    Private Sub BtnGol_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnGol_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGol.Click
         Try
             If iCodAtletaSelecionado > 0 Then
                 If Not VerificaPunicao(iCodAtletaSelecionado, False) Then
@@ -127,7 +127,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub Btn7Certo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btn7Certo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn7Certo.Click
         Try
             If iCodAtletaSelecionado > 0 Then
                 If Not VerificaPunicao(iCodAtletaSelecionado, False) Then
@@ -147,7 +147,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub Btn7Errado_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btn7Errado_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn7Errado.Click
         Try
             If iCodAtletaSelecionado > 0 Then
                 If Not VerificaPunicao(iCodAtletaSelecionado, False) Then
@@ -167,7 +167,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub BtnAdvertencia_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnAdvertencia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdvertencia.Click
         Try
             If iCodAtletaSelecionado > 0 Then
                 If Not VerificaPunicao(iCodAtletaSelecionado, False) Then
@@ -206,7 +206,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub BtnExclusao_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnExclusao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnExclusao.Click
         Try
 
             ' Exclusions are refused while the clock runs, so the two-minute count starts from a

@@ -10,7 +10,7 @@ Partial Public Class frmInputHdb
 
 #End Region
 
-    Private Sub BtnDesqualificacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDesqualificacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDesqualificacao.Click
         Try
             ' Disqualification is blocked while the clock runs, so it is recorded only against a
             ' stopped clock.
@@ -97,7 +97,7 @@ Partial Public Class frmInputHdb
         End Try
     End Sub
 
-    Private Sub btnAddTempo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddTempo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddTempo.Click
         Try
             ' Stepping stops exactly at the period length, so this button never pushes iTempo past
             ' iTempoTotal.
@@ -141,7 +141,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnRetTempo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRetTempo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRetTempo.Click
         Try
             ' Zero is the lower bound, so iTempo never goes negative.
             If iTempo = 0 Then
@@ -180,7 +180,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         Try
             ' The manual step buttons are disabled while the timer runs, so only the timer changes
             ' iTempo, and they are re-enabled when it stops.
@@ -204,12 +204,12 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvAcoes.CellContentClick
         Try
-            ' A header click arrives with RowIndex -1 and is ignored. Column 0 is the delete
+            ' A header click arrives with RowIndex -1 and is ignored. Column 3 is the delete
             ' column.
             If e.RowIndex = -1 Then Exit Sub
-            If e.ColumnIndex = 0 Then
+            If e.ColumnIndex = 3 Then
                 If Timer1.Enabled Then
                     MessageBox.Show("O cronometro está rodando. Por favor, pare-o e execute a ação novamente", "Tempo rodando", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     txtClick.Focus() : Exit Sub
@@ -217,8 +217,8 @@ Partial Public Class frmInputHdb
                     txtClick.Focus() : Exit Sub
                 End If
 
-                ' Column 3 of the current row holds the action code.
-                Dim iCodAcao As Integer = dgvAcoes.CurrentRow.Cells(3).Value
+                ' Column 1 of the current row holds the action code.
+                Dim iCodAcao As Integer = dgvAcoes.CurrentRow.Cells(1).Value
                 Dim objTime As New csTime
                 Dim objAtleta As New csAtleta
                 Dim objAcaojogo As New csAcaojogo
@@ -236,7 +236,7 @@ Partial Public Class frmInputHdb
 
                 ' The lists are fetched before DeletarAcao runs, so the team of the deleted action
                 ' can still be resolved afterwards to recompute its accumulated fouls.
-                Dim Join3 = From jt In Join2 Where jt.j.AJ.CODACAOJOGO = iCodAcao Select jt.TI.PKCODTIME
+                Dim Join3 = From jt In Join2 Where jt.j.AJ.PKCODACAOJOGO = iCodAcao Select jt.TI.PKCODTIME
 
                 DeletarAcao(iCodAcao)
                 carregaAcao(dgvAcoes.SelectedRows(0).Index)
@@ -253,7 +253,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnTotalPedidoTempoEquipeA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTotalPedidoTempoEquipeA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTotalPedidoTempoEquipeA.Click
         Try
             ' The dialog receives the current stage, both scores and the clock. CInt throws if a
             ' score button does not hold a number.
@@ -269,7 +269,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnTotalPedidoTempoEquipeB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTotalPedidoTempoEquipeB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTotalPedidoTempoEquipeB.Click
         Try
             Dim frm As New frmPedidoTempo(Me, __Parametros.CodEquipeB, iNumEtapa, CInt(btnPontosEquipeA.Text), CInt(btnPontosEquipeB.Text), iTempo, iTempoTotal)
             frm.ShowDialog()
@@ -282,7 +282,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnEquipeCasa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEquipeCasa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEquipeCasa.Click
         Try
             ' Clicking the already selected team clears the selection to 0. Selecting one team
             ' resets the other button's image, so at most one is highlighted.
@@ -302,7 +302,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnEquipeVisitante_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEquipeVisitante_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEquipeVisitante.Click
         Try
             If iCodTimeSelecionado = __Parametros.CodEquipeB Then
                 Me.btnEquipeVisitante.BackgroundImage = My.Resources.btn_equipe
@@ -320,7 +320,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnObservacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnObservacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnObservacao.Click
         Try
             Dim frm As New frmObservacao
             frm.ShowDialog()
@@ -331,7 +331,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnProtesto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnProtesto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProtesto.Click
         Try
             Dim frm As New frmProtestos
             frm.ShowDialog()
@@ -342,7 +342,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub BtnExcluirTempo1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExcluirTempo1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExcluirTempo1.Click
         Try
             ' This is the same call as after a team A timeout, but with the last argument True.
             PedidoTempo(__Parametros.CodEquipeA, True, True)

@@ -9,7 +9,7 @@ Imports GALRANIA.Tools.Properties
 Partial Public Class frmInputHdb
     Inherits System.Windows.Forms.Form
 
-    Private Sub BtnExcluirTempo2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExcluirTempo2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExcluirTempo2.Click
         Try
             PedidoTempo(__Parametros.CodEquipeB, False, True)
             MessageBox.Show("Pedido excluido com sucesso.")
@@ -19,7 +19,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub BtnNovoAtleta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNovoAtleta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNovoAtleta.Click
         Try
             ' Zero means no player row has been selected yet, so the target team is unknown.
             If iCodTimeSelecionado = 0 Or IsNothing(iCodTimeSelecionado) Then
@@ -34,7 +34,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnVisualizarSumula_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnVisualizarSumula_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisualizarSumula.Click
         Try
             ' Reports open only while the clock is stopped.
             If Timer1.Enabled Then
@@ -50,7 +50,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnLanceALance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLanceALance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLanceALance.Click
         Try
             If Timer1.Enabled Then
                 MessageBox.Show("O cronometro está rodando. Por favor, pare-o e execute a ação novamente", "Tempo rodando", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -65,7 +65,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnFinalizarJogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFinalizarJogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinalizarJogo.Click
         Try
             ' Only the current period's clock is checked, so finishing early in any stage asks
             ' for confirmation.
@@ -163,7 +163,7 @@ Partial Public Class frmInputHdb
         End Try
     End Sub
 
-    Private Sub DtgTimeA_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DtgTimeA_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtgTimeA.SelectionChanged
         Try
             ' bMontaTela suppresses selection handling for team A while the screen is being
             ' built.
@@ -180,7 +180,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub DtgTimeB_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DtgTimeB_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DtgTimeB.SelectionChanged
         Try
             If DtgTimeB.SelectedRows.Count = 1 Then
                 iCodAtletaSelecionado = DtgTimeB.SelectedRows.Item(0).Cells.Item(0).Value
@@ -192,7 +192,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub txtClick_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtClick_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtClick.KeyDown
         Try
             ' Key value 17 is the Ctrl key, which works as a shortcut for the start button.
             If e.KeyValue = "17" Then
@@ -207,7 +207,7 @@ Partial Public Class frmInputHdb
         End Try
     End Sub
 
-    Private Sub dgvAcoes_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvAcoes_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvAcoes.CellDoubleClick
         Try
             ' Double-clicking toggles every cell of the selected rows between red and black.
             ' Only the display changes.
@@ -226,7 +226,7 @@ Partial Public Class frmInputHdb
         End Try
     End Sub
 
-    Private Sub btnFaltas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFaltas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFaltas.Click
         Try
             Dim frm As New frmFaltasHandebol
             frm.ShowDialog()
@@ -236,7 +236,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub btnPeriodoAtual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPeriodoAtual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPeriodoAtual.Click
         Try
             ' A new period can start only after the current one has run its full time.
             If iTempo <> iTempoTotal Then
@@ -309,7 +309,7 @@ Partial Public Class frmInputHdb
         End Try
     End Sub
 
-    Private Sub BtnDisputa7Metros_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDisputa7Metros_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDisputa7Metros.Click
         Try
             ' The button caption decides the action. Any caption other than these two does
             ' nothing.

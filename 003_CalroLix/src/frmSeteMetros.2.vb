@@ -97,7 +97,7 @@ Partial Public Class frmSeteMetros
             dtbTimeB.DefaultView.Sort = "ind_batedor asc"
 
             'RECUPERAR todos OS JOGADORES QUE AINDA NAO BATERAM NO TIME A, ESTABELECIDOS PELO TÉCNICO
-            Dim _tA_ As List(Of csAtletaFields) = _clsAtleta.GetDetail("cod_atleta not in(" & sCodsA & ")")
+            Dim _tA_ As List(Of csAtletaFields) = _clsAtleta.GetDetail("cod_atleta not in(" & If(sCodsA, "0") & ")")
             ' This holds team A's squad minus the players listed in sCodsA, ordered by shirt
             ' number.
             Dim _tA_Escalados = From _a In _tA_
@@ -110,7 +110,7 @@ Partial Public Class frmSeteMetros
             Select _a.PKCODATLETA, _a.NOMATLETA
             '***************************************
 
-            Dim _tB_ As List(Of csAtletaFields) = _clsAtleta.GetDetail("cod_atleta not in(" & sCodsB & ")")
+            Dim _tB_ As List(Of csAtletaFields) = _clsAtleta.GetDetail("cod_atleta not in(" & If(sCodsB, "0") & ")")
             Dim _tB_Escalados = From _a In _tB_
                 Join _escal In _clsEscalacao.GetDetail(String.Empty)
                 On _a.PKCODATLETA Equals _escal.CODATLETA
