@@ -874,7 +874,7 @@ Public Class frmDefineTempo
             ' The stored motive description is both the displayed text and the value, and it is
             ' what Acao saves as DSCMOTIVO. Binding a DataSource replaces the items set in the
             ' designer.
-            Dim dtMAs = (From MA In dtMA.GetDetail Select MA.DSCMOTIVOAMARELO)
+            Dim dtMAs = (From MA In dtMA.GetDetail(String.Empty) Select MA.DSCMOTIVOAMARELO)
 
             For Each dsc In dtMAs
                 row = TableC.NewRow
@@ -1095,11 +1095,11 @@ Public Class frmDefineTempo
                                     .Add("nome", Type.GetType("System.String"))
                                     .Add("cod", Type.GetType("System.Int32"))
                                 End With
-                                ' Counts code 84 actions stored in etapa 1 and in etapa 2. Five or
-                                ' more in one period leaves only the other period in the combo.
-                                ' Five or more in both closes the dialog.
-                                Dim iCod1Tempo As Integer = (From AJ In dtAJ.GetDetail Where AJ.CODFUNDAMENTO = 84 And AJ.NUMETAPA = 1 Select AJ.PKCODACAOJOGO).Count
-                                Dim iCod2Tempo As Integer = (From AJ In dtAJ.GetDetail Where AJ.CODFUNDAMENTO = 84 And AJ.NUMETAPA = 2 Select AJ.PKCODACAOJOGO).Count
+                                ' Counts this team's code 84 actions stored in etapa 1 and in etapa 2.
+                                ' Five or more in one period leaves only the other period in the
+                                ' combo. Five or more in both closes the dialog.
+                                Dim iCod1Tempo As Integer = (From AJ In dtAJ.GetDetail Where AJ.CODFUNDAMENTO = 84 And AJ.CODTIME = iCodTime And AJ.NUMETAPA = 1 Select AJ.PKCODACAOJOGO).Count
+                                Dim iCod2Tempo As Integer = (From AJ In dtAJ.GetDetail Where AJ.CODFUNDAMENTO = 84 And AJ.CODTIME = iCodTime And AJ.NUMETAPA = 2 Select AJ.PKCODACAOJOGO).Count
                                 If iCod1Tempo >= 5 And iCod2Tempo >= 5 Then
                                     MessageBox.Show("Já foram cadastradas 5 faltas coletivas para este time no 1º e no 2º tempo. Por favor, informe o ShootOut.", "Aviso!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                     ' Closing from Load ends the dialog before the user can enter

@@ -188,10 +188,13 @@ Public Class frmFimJogo
                     Next
                     With igp
                         .DSCMOTIVOACRESCIMOS = txtMotivoAcréscimos.Text.Replace("'", """")
+                        .DATTERMINO = Date.Now
                         .Submit()
                     End With
 
                     MessageBox.Show("Tempos de Fim Jogo inseridos com sucesso.", "Sucesso", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    If Not IsNothing(frmInput) Then frmInput.finalizarJogo()
+                    If Not IsNothing(frmInputFut7) Then frmInputFut7.finalizarJogo()
                     Me.Close()
                 Else
                     MessageBox.Show("Você não tem permissão para inserir esses dados.", "Sem permissão", MessageBoxButtons.OK, MessageBoxIcon.Error)

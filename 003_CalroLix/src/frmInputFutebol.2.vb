@@ -60,16 +60,15 @@ Partial Public Class frmInputFutebol
             oJogo.GetDetail(__Parametros.CodJogo)
             oCompeticao.GetDetail(oJogo.CODCOMPETICAO)
 
-            ' Counts substitutions whose entering athlete's CODFILIADO matches the home team's.
-            ' Only CODCOMPETICAO filters the substitutions, so every game of the competition
-            ' counts, not just this one.
+            ' Counts substitutions whose entering athlete's CODFILIADO matches the home team's,
+            ' in this game only; the start-of-match rows (CODATLETASAIDA = 0) are not counted.
             Dim lstSubsCasa = (From SU In oSubs.GetDetail(String.Empty) Join ATL In oJuca.GetDetail(String.Empty) On SU.CODATLETAENTRADA Equals ATL.PKCODATLETA _
                               Join TI In oTime.GetDetail(String.Empty) On ATL.CODFILIADO Equals TI.CODFILIADO _
-                              Where TI.PKCODTIME = __Parametros.CodEquipeA And SU.CODCOMPETICAO = oJogo.CODCOMPETICAO).Count
+                              Where TI.PKCODTIME = __Parametros.CodEquipeA And SU.CODJOGO = oJogo.PKCODJOGO And SU.CODATLETASAIDA <> 0).Count
 
             Dim lstSubsFora = (From SU In oSubs.GetDetail(String.Empty) Join ATL In oJuca.GetDetail(String.Empty) On SU.CODATLETAENTRADA Equals ATL.PKCODATLETA _
                               Join TI In oTime.GetDetail(String.Empty) On ATL.CODFILIADO Equals TI.CODFILIADO _
-                              Where TI.PKCODTIME = __Parametros.CodEquipeB And SU.CODCOMPETICAO = oJogo.CODCOMPETICAO).Count
+                              Where TI.PKCODTIME = __Parametros.CodEquipeB And SU.CODJOGO = oJogo.PKCODJOGO And SU.CODATLETASAIDA <> 0).Count
 
 
             lblSubsCasa.Text = "Substituições: " & lstSubsCasa
@@ -101,8 +100,8 @@ Partial Public Class frmInputFutebol
     End Sub
 
     ''' <summary>
-    ''' Score for iCodTime: its action rows in this game, plus the QTDPONTO of fundamento 67 actions
-    ''' recorded for the opposing team.
+    ''' Score for iCodTime: its goals (68, 70, 71) in this game outside the shoot-out, plus the
+    ''' QTDPONTO of fundamento 67 actions recorded for the opposing team.
     ''' </summary>
     Private Sub carregaPontos(ByVal iCodTime As Integer)
         Try
@@ -119,9 +118,9 @@ Partial Public Class frmInputFutebol
             oJogo.GetDetail(__Parametros.CodJogo)
 
 
-            ' Each action counts once per lineup row with the same CODATLETA.
+            ' Each goal counts once per lineup row with the same CODATLETA.
             Dim lstCasa = From AJ In oAJ.GetDetail(String.Empty) Join EJ In oEJ.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA
-                              Where AJ.CODTIME = iCodTime And AJ.CODJOGO = oJogo.PKCODJOGO
+                              Where AJ.CODTIME = iCodTime And AJ.CODJOGO = oJogo.PKCODJOGO And (AJ.CODFUNDAMENTO = 68 Or AJ.CODFUNDAMENTO = 70 Or AJ.CODFUNDAMENTO = 71) And AJ.NOMCTRPROCESSO <> "frmSeteMetros"
             Dim SumAcao = (From b In lstCasa Select b.AJ).Count
             Dim SomaAjustefora As Object
 
@@ -130,7 +129,7 @@ Partial Public Class frmInputFutebol
 
                 Dim lstAjuste = From AJ In oAJ.GetDetail(String.Empty) Join FU In oFU.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                 Where AJ.CODFUNDAMENTO = 67 And AJ.CODTIME = __Parametros.CodEquipeB
-                ' Example: 3 actions plus two opponent rows of QTDPONTO 1 shows 5.
+                ' Example: 3 goals plus two opponent rows of QTDPONTO 1 shows 5.
                 SomaAjustefora = (From b In lstAjuste Select b.FU.QTDPONTO).Sum()
                 btnPontosEquipeA.Text = SumAcao
                 ' When the sum is Nothing, the score is the action count alone.

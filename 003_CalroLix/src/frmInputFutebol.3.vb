@@ -35,7 +35,7 @@ Partial Public Class frmInputFutebol
                             On ESC.CODATLETA Equals A.PKCODATLETA
                             Join T In tmo.GetDetail(String.Empty)
                             On ESC.CODTIME Equals T.PKCODTIME
-                            Where ESC.CODTIME = iCodTime
+                            Where ESC.CODTIME = iCodTime And ESC.INDTITULAR
                             Select ESC.NUMCAMISA, CODATLETA = A.PKCODATLETA, A.NOMATLETA
                             Order By NUMCAMISA)
 
@@ -89,14 +89,14 @@ Partial Public Class frmInputFutebol
                                                                                                        End Function).ToList Order By x.numAtleta).ToList)
             End If
 
-            ' Same query as the first loop, so every line-up row is added a second time, here
-            ' flagged as a substitute.
+            ' Same query as the first loop for the line-up rows that are not starters, flagged as
+            ' substitutes.
             For Each EJ In (From ESC In ejo.GetDetail(String.Empty)
                                 Join A In ato.GetDetail(String.Empty)
                                 On ESC.CODATLETA Equals A.PKCODATLETA
                                 Join T In tmo.GetDetail(String.Empty)
                                 On ESC.CODTIME Equals T.PKCODTIME
-                                Where ESC.CODTIME = iCodTime
+                                Where ESC.CODTIME = iCodTime And Not ESC.INDTITULAR
                                 Select ESC.NUMCAMISA, CODATLETA = A.PKCODATLETA, A.NOMATLETA
                                 Order By NUMCAMISA)
 

@@ -29,6 +29,7 @@ Partial Public Class frmInputFutebol
             itensCompeticao.GetDetail(itens_Jogo.CODCOMPETICAO)
 
             itens_rAtlres = itensRAtl.GetDetail("cod_atleta = " & iCodReservaSelecionado)
+            iCodTimeSelecionado = If(itens_rAtlres.Count > 0, itens_rAtlres(0).CODTIME, 0)
             itens_rAtl = itensRAtl.GetDetail("cod_atleta = " & iCodAtletaSelecionado)
 
             ' If either player has no lineup row, or the two belong to different teams, nothing
@@ -72,6 +73,21 @@ Partial Public Class frmInputFutebol
             Throw New Exception(ex.InnerException.Message.ToString)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A substitution of this game (not a start-of-match row) whose entering athlete plays for the
+    ''' reserve's team (iCodTimeSelecionado, set by Substituicao).
+    ''' </summary>
+    Private Function itt(ByVal b As Object) As Boolean
+        Return b.SU.CODJOGO = __Parametros.CodJogo And b.SU.CODATLETASAIDA <> 0 And b.TI.PKCODTIME = iCodTimeSelecionado
+    End Function
+
+    ''' <summary>
+    ''' A substitution of this game in which the selected starter or the selected reserve went off.
+    ''' </summary>
+    Private Function itu(ByVal SU As csSubstituicaoFields) As Boolean
+        Return SU.CODJOGO = __Parametros.CodJogo And SU.CODATLETASAIDA <> 0 And (SU.CODATLETASAIDA = iCodAtletaSelecionado Or SU.CODATLETASAIDA = iCodReservaSelecionado)
+    End Function
 
     ''' <summary>
     ''' Undoes a substitution. The entering player goes back to reserve, the leaving player goes

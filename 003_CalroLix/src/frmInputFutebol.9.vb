@@ -426,8 +426,8 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            ' Column 0 is the delete button, so clicks on other columns are ignored.
-            If e.ColumnIndex = 0 Then
+            ' Column 2 is the delete button, so clicks on other columns are ignored.
+            If e.ColumnIndex = 2 Then
                 Dim r1 As New DialogResult
                 r1 = MessageBox.Show("Deseja deletar esta ação?", "Deletando Ação", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
@@ -436,14 +436,14 @@ Partial Public Class frmInputFutebol
                     Exit Sub
                 End If
 
-                ' Column 6 tells the kind of logged action: 0 is deleted outright and 1 is undone
-                ' as a substitution, both keyed by the id in column 1. Any other value deletes
+                ' Column 1 tells the kind of logged action: 0 is deleted outright and 1 is undone
+                ' as a substitution, both keyed by the id in column 0. Any other value deletes
                 ' nothing, and the list is simply reloaded.
-                If dgvAcoes.CurrentRow.Cells(6).Value = 0 Then
-                    DeletarAcao(dgvAcoes.CurrentRow.Cells(1).Value)
-                ElseIf dgvAcoes.CurrentRow.Cells(6).Value = 1 Then
+                If dgvAcoes.CurrentRow.Cells(1).Value = 0 Then
+                    DeletarAcao(dgvAcoes.CurrentRow.Cells(0).Value)
+                ElseIf dgvAcoes.CurrentRow.Cells(1).Value = 1 Then
 
-                    DesfazSubstituicao(dgvAcoes.CurrentRow.Cells(1).Value)
+                    DesfazSubstituicao(dgvAcoes.CurrentRow.Cells(0).Value)
 
                 End If
                 ' The action list is reloaded after either branch so that it shows the change.

@@ -73,9 +73,9 @@ Partial Public Class frmInputFutebol7
             Dim lista As List(Of Dados.csAcaojogoFields) = acao.GetDetail(String.Empty)
             Dim lEsc As List(Of Dados.csEscalacaojogoFields) = cs.GetDetail(String.Empty)
 
-            ' Each action of this team whose athlete has a lineup row counts as one point,
-            ' whatever its fundamento; an action is counted once per matching lineup row.
-            Dim ljoin = From AJ In lista Join EJ In lEsc On AJ.CODATLETA Equals EJ.CODATLETA Where AJ.CODTIME = iCodTime Select AJ
+            ' Each goal (80, 82) of this team outside the shoot-out whose athlete has a lineup row
+            ' counts as one point; a goal is counted once per matching lineup row.
+            Dim ljoin = From AJ In lista Join EJ In lEsc On AJ.CODATLETA Equals EJ.CODATLETA Where AJ.CODTIME = iCodTime And (AJ.CODFUNDAMENTO = 80 Or AJ.CODFUNDAMENTO = 82) And AJ.NOMCTRPROCESSO <> "frmSeteMetros" Select AJ
 
             Dim iPontc As Integer = ljoin.Count
             Dim iPontv As Object

@@ -37,7 +37,7 @@ Partial Public Class frmInputFutebol7
 
             Dim Results = From EP In dtgEscalacao Join _
                            PF In dtgPF On EP.CODPROFISSIONALFILIADO Equals PF.PKCODPROFISSIONALFILIADO Join _
-                           FT In dtgFT On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Where CBool(iCodTime = __Parametros.CodEquipeA) _
+                           FT In dtgFT On EP.CODFUNCAOTECNICA Equals FT.PKCODFUNCAOTECNICA Where EP.CODTIME = iCodTime _
                            Select PF.PKCODPROFISSIONALFILIADO, FT.NOMFUNCAOTECNICA, PF.NOMPROFISSIONALFILIADO _
                            Order By NOMPROFISSIONALFILIADO
 
@@ -56,7 +56,7 @@ Partial Public Class frmInputFutebol7
                 dtgAJ = oAJ.GetDetail(String.Empty)
                 Dim VarQueryAJ = From AJ In dtgAJ Where _
                                AJ.CODJOGO = __Parametros.CodJogo And _
-                               AJ.PKCODEVENTO = r.PKCODPROFISSIONALFILIADO
+                               AJ.CODPROFISSIONALFILIADO = r.PKCODPROFISSIONALFILIADO
                 Dim ResultAJ = From AJ In VarQueryAJ Select AJ.CODFUNDAMENTO
 
                 For Each rAJ In ResultAJ

@@ -39,12 +39,11 @@ Partial Public Class frmInputFutebol7
             End If
 
 
-            ' The query only selects actions that match this team, have FALTACOLET1TC = 1, and
-            ' have both HORAJUSTESMFINALIZADO and NUMFALTACOLETIVA unset. The loop bound evaluates
-            ' Count once.
+            ' The query only selects this game's collective fouls (84) of this team in the first
+            ' half. The loop bound evaluates Count once.
             Dim oAcaoJogo = From AJ In dAcoes.GetDetail()
-                            Where AJ.HORAJUSTESMFINALIZADO Is Nothing And AJ.NUMEQUIPE = iCodTime _
-                            And AJ.NUMFALTACOLETIVA Is Nothing And AJ.FALTACOLET1TC = 1
+                            Where AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = iCodTime _
+                            And AJ.CODFUNDAMENTO = 84 And AJ.NUMETAPA = 1
 
             If oAcaoJogo.Count = 0 Then
             Else
@@ -85,10 +84,10 @@ Partial Public Class frmInputFutebol7
             End If
 
 
-            ' This is the same filter as the first half, except it checks FALTACOLET2TC.
+            ' This is the same filter as the first half, for the second half.
             Dim oAcaoJogo2 = From AJ In dAcoes.GetDetail()
-                            Where AJ.HORAJUSTESMFINALIZADO Is Nothing And AJ.NUMEQUIPE = iCodTime _
-                            And AJ.NUMFALTACOLETIVA Is Nothing And AJ.FALTACOLET2TC = 1
+                            Where AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = iCodTime _
+                            And AJ.CODFUNDAMENTO = 84 And AJ.NUMETAPA = 2
 
             ' Returning here also skips the focus move at the end, so txtClick only gets focus
             ' when second-half matches exist.

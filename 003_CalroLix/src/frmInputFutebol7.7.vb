@@ -274,7 +274,7 @@ Partial Public Class frmInputFutebol7
                 finalizarJogo()
             End If
 
-            Dim csC = From C In (New csCompeticao).GetDetail()
+            Dim csC = From C In (New csCompeticao).GetDetail(String.Empty)
                       Where C.PKCODCOMPETICAO = csJogo.CODCOMPETICAO
                       Select C.QTDPERIODOS, C.QTDPRORROGACAO
 

@@ -132,8 +132,8 @@ Partial Public Class frmInputFutebol7
 
             ' Row index -1 is the header row.
             If e.RowIndex = -1 Then Exit Sub
-            ' Column 0 is the delete cell, so clicks on any other column do nothing.
-            If e.ColumnIndex = 0 Then
+            ' Column 2 is the delete cell, so clicks on any other column do nothing.
+            If e.ColumnIndex = 2 Then
 
                 If MessageBox.Show("Deseja deletar esta ação?", "Deletando Ação", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
 
@@ -142,13 +142,13 @@ Partial Public Class frmInputFutebol7
 
                 End If
 
-                ' Only rows whose column 6 is 0 are deleted, using the action code in column
-                ' 1. The row comes from CurrentRow, not e.RowIndex.
-                Select Case dgvAcoes.CurrentRow.Cells(6).Value
+                ' Only rows whose column 1 is 0 are deleted, using the action code in column
+                ' 0. The row comes from CurrentRow, not e.RowIndex.
+                Select Case dgvAcoes.CurrentRow.Cells(1).Value
 
                     Case 0
 
-                        DeletarAcao(Me.dgvAcoes.CurrentRow.Cells(1).Value)
+                        DeletarAcao(Me.dgvAcoes.CurrentRow.Cells(0).Value)
 
                 End Select
                 ' The grid is reloaded even when nothing was deleted.
