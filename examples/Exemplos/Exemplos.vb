@@ -17,8 +17,9 @@ Module Exemplos
             Case "permissoes" : Permissoes()
             Case "email" : Email()
             Case "dados" : DadosExemplo()
+            Case "wsgrey" : Wsgrey()
             Case Else
-                Console.WriteLine("Uso: Exemplos.exe parametros | permissoes | email | dados")
+                Console.WriteLine("Uso: Exemplos.exe parametros | permissoes | email | dados | wsgrey")
                 Return 1
         End Select
         Return 0
@@ -82,6 +83,33 @@ Module Exemplos
         oLida.Status = MConfig.enumDBStatus.Delete
         oLida.Submit()
         Console.WriteLine("Excluída: restam " & New csFederacao().GetDetail("").Count & " federações")
+    End Sub
+
+    ''' <summary>
+    ''' The wsgrey SOAP client against the federation stand-in (stubs/FederacaoServico, started beforehand): blocking
+    ''' calls of each result kind, then an asynchronous call with its Completed event.
+    ''' </summary>
+    Sub Wsgrey()
+        Dim ws As New eSumulaSync.ServicoEsumula.wsgrey
+        Dim sId As String = ((Date.Now.Year - 356) + Date.Now.Day * 5 - 150) * 115 & "__pkey"
+        Console.WriteLine("retornaVersao (String): " & ws.retornaVersao())
+        Dim bTexto As Byte() = Text.Encoding.UTF8.GetBytes("Súmula do jogo 1")
+        ws.WriteFile(sId, "exemplos\\sumula.txt", bTexto, False, "")
+        Console.WriteLine("WriteFile (sem resultado): gravados " & bTexto.Length & " bytes")
+        Dim sErro As String = ""
+        Dim bLidos As Byte() = ws.DownloadFile(sId, 0, 15, sErro, True, "1")
+        Console.WriteLine("DownloadFile (Byte(), ByRef texto): início do banco do jogo 1 = '" & Text.Encoding.ASCII.GetString(bLidos) & "', erro: '" & sErro & "'")
+        Console.WriteLine("RetornaTamanhoArquivo (Integer): " & ws.RetornaTamanhoArquivo("exemplos\\sumula.txt"))
+        Console.WriteLine("listFiles (DataTable): " & ws.listFiles(sId, "exemplos", ".txt").Rows.Count & " arquivo(s)")
+        Console.WriteLine("ReadLog (String()): " & String.Join(" | ", ws.ReadLog(sId, "exemplos\\sumula.txt")))
+        Console.WriteLine("gerarLance (Boolean): " & ws.gerarLance("exemplos\\sumula.txt"))
+        Dim pronto As New Threading.ManualResetEvent(False)
+        AddHandler ws.retornaVersaoCompleted, Sub(o, e)
+                                                   Console.WriteLine("retornaVersaoAsync (Completed): " & If(e.Error Is Nothing, e.Result, e.Error.Message))
+                                                   pronto.Set()
+                                               End Sub
+        ws.retornaVersaoAsync()
+        pronto.WaitOne(10000)
     End Sub
 
     ''' <summary>Runs SQL with @p0, @p1... on the example database; answers the first value.</summary>
