@@ -24,7 +24,7 @@ Partial Public Class frmInputFutsal
     ''' </summary>
     Private Sub limparGrids()
         Try
-            iCodAtletaSelecionado = 0 / iCodTimeSelecionado = 0
+            iCodAtletaSelecionado = 0 : iCodTimeSelecionado = 0
             iCodTecnicoSelecionado = 0
             ' The count check guards Rows(0). Indexing row 0 of an empty grid throws, which would
             ' jump to the Catch and skip the remaining grids.

@@ -29,14 +29,14 @@ Partial Public Class frmInputFutsal
             Dim vwTitular = From EJ In dbEscJogo.GetDetail(String.Empty)
                 Join A In dbAtleta.GetDetail(String.Empty) On EJ.CODATLETA Equals A.PKCODATLETA
                 Join T In dbTime.GetDetail(String.Empty) On EJ.CODTIME Equals T.PKCODTIME
-                Where T.PKCODTIME = iCodTime
+                Where T.PKCODTIME = iCodTime And EJ.INDTITULAR
                 Select NUMCAMISA = EJ.NUMCAMISA, Penalidade = "02:00", CODATLETA = A.PKCODATLETA, EJ.INDDESQUALIFICADO
                 Order By NUMCAMISA
 
             'Verifica faltas
             Dim vwFaltas = From AJ In dbAtaJogo.GetDetail(String.Empty)
                 Join EJ In dbEscJogo.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA
-                Where ((AJ.PKCODACAOJOGO = GALRANIA.Dados.eAcaoJogo.OITAVA_FALTA_YELLOW OrElse AJ.PKCODACAOJOGO = GALRANIA.Dados.eAcaoJogo.SUSPENSAO_TEMPORARIA OrElse AJ.PKCODACAOJOGO = GALRANIA.Dados.eAcaoJogo.FALTA_AMARELO_COM_DIREITO Or AJ.PKCODACAOJOGO = GALRANIA.Dados.eAcaoJogo.EXPULSAO) AndAlso EJ.CODTIME = iCodTime)
+                Where ((AJ.CODFUNDAMENTO = GALRANIA.Dados.eAcaoJogo.OITAVA_FALTA_YELLOW OrElse AJ.CODFUNDAMENTO = GALRANIA.Dados.eAcaoJogo.SUSPENSAO_TEMPORARIA OrElse AJ.CODFUNDAMENTO = GALRANIA.Dados.eAcaoJogo.FALTA_AMARELO_COM_DIREITO Or AJ.CODFUNDAMENTO = GALRANIA.Dados.eAcaoJogo.EXPULSAO) AndAlso EJ.CODTIME = iCodTime)
                 Select EJ.INDDESQUALIFICADO, EJ.CODATLETA, AJ.PKCODACAOJOGO
 
             'preenchimento
@@ -120,7 +120,7 @@ proxNovo:
             Dim vwReserva = From EJ In dbEscJogo.GetDetail(String.Empty)
                 Join A In dbAtleta.GetDetail(String.Empty) On EJ.CODATLETA Equals A.PKCODATLETA
                 Join T In dbTime.GetDetail(String.Empty) On EJ.CODTIME Equals T.PKCODTIME
-                Where T.PKCODTIME = iCodTime
+                Where T.PKCODTIME = iCodTime And Not EJ.INDTITULAR
                 Select NUMCAMISA = EJ.NUMCAMISA, CODATLETA = A.PKCODATLETA
                 Order By NUMCAMISA
 
@@ -175,7 +175,8 @@ proxNovo:
         End Try
     End Sub
     ''' <summary>
-    ''' Counts the team's FALTA actions and marks one button per foul, up to five.
+    ''' Counts the team's FALTA actions of the current half (extra time goes on from the second) and
+    ''' marks one button per foul, up to five.
     ''' </summary>
     Private Sub FaltasAcumulada(ByVal iCodTime As Integer, ByVal bEquipeCasa As Boolean)
         Try
@@ -187,7 +188,7 @@ proxNovo:
 
             Dim vwFaltaTime = From AJ In dbAcaoJogo.GetDetail(String.Empty)
                 Join EJ In dbEscJogo.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA
-                Where AJ.PKCODACAOJOGO = GALRANIA.Dados.eAcaoJogo.FALTA AndAlso EJ.CODTIME = iCodTime
+                Where (AJ.CODFUNDAMENTO = GALRANIA.Dados.eAcaoJogo.FALTA OrElse AJ.CODFUNDAMENTO = GALRANIA.Dados.eAcaoJogo.FALTA_VANTAGEM) AndAlso EJ.CODTIME = iCodTime AndAlso Math.Min(AJ.NUMETAPA, 2) = Math.Min(iNumEtapa, 2)
 
             iFaltasAcumuladas = vwFaltaTime.Count
             If bEquipeCasa Then
