@@ -21,6 +21,8 @@ Public Module MGlobal
     ''' </summary>
     <System.STAThread()> _
     Public Sub Main()
+        ' The web service replies must not wait for the UI thread that is blocked waiting for them (Mono).
+        System.Windows.Forms.WindowsFormsSynchronizationContext.AutoInstall = False
         Try
             ' Brazilian culture is set before any form opens, so numbers and dates format and
             ' parse as, for example, 1.234,50 and dd/MM/yyyy.

@@ -27,6 +27,7 @@ Partial Public Module MRelatoriosBasquete
             End Using
             Return True
         Catch ex As Net.WebException When ex.Response IsNot Nothing
+            ex.Response.Close()
             Return True
         Catch
             Return False

@@ -99,7 +99,7 @@ Partial Public Module Servico
                 Executar("UPDATE USUARIO SET DAT_ULTIMO_ACESSO = @p0 WHERE COD_USUARIO = @p1", Now, N(p, "iCodUsuario"))
                 Return {}
             Case "AlteraSenha"
-                Return R(sOp, AlterarSenha(S(p, "sUser"), If(S(p, "sSenhaAntiga"), ""), If(S(p, "sSenhaNova"), "")))
+                Return R(sOp, AlterarSenha(S(p, "sUser"), If(S(p, "sSenhaAntiga"), ""), If(S(p, "sSenhaNova"), ""), iFed))
             Case "AtualizaJogo"
                 JogoDoServico(N(p, "iCodJogo"), iFed)
                 Executar("UPDATE JOGO SET DAT_DOWNLOAD = @p0, COD_USUARIO_DOWNLOAD = @p1, COD_VERSAO = @p2 WHERE COD_JOGO = @p3",
@@ -276,13 +276,13 @@ Partial Public Module Servico
     End Function
 
     ' "OK" when the password was changed; otherwise the reason. Both passwords come as EncryptString, like LogIN's.
-    Private Function AlterarSenha(ByVal sUsuario As String, ByVal sAntiga As String, ByVal sNova As String) As String
+    Private Function AlterarSenha(ByVal sUsuario As String, ByVal sAntiga As String, ByVal sNova As String, ByVal iFed As Integer) As String
         If sNova = "" Then Return "A nova senha não pode ser vazia."
         If sNova = sAntiga Then Return "A nova senha deve ser diferente da atual."
         Dim n As Integer = Executar("UPDATE USUARIO SET DSC_SENHA = @p0," &
             " DAT_EXPIRACAO_SENHA = datetime('now', 'localtime', '+' || ifnull(nullif(QTD_DIA_TROCA_SENHA, 0), 90) || ' days')," &
             " DAT_ALTERA_SENHA = datetime('now', 'localtime', '+' || ifnull(nullif(QTD_DIA_TROCA_SENHA, 0), 90) || ' days')" &
-            " WHERE lower(trim(NOM_ACESSO)) = lower(trim(@p1)) AND DSC_SENHA = @p2", sNova, If(sUsuario, ""), sAntiga)
+            " WHERE lower(trim(NOM_ACESSO)) = lower(trim(@p1)) AND DSC_SENHA = @p2 AND (@p3 = 0 OR COD_FEDERACAO = @p3)", sNova, If(sUsuario, ""), sAntiga, iFed)
         Return If(n > 0, "OK", "Usuário e/ou senha atual incorretos.")
     End Function
 

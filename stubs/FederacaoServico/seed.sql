@@ -9,7 +9,7 @@
 --   admin            fed 1, administrator (club 9, sede)         admin123       GERENCIAMENTO as ADMINISTRADOR (export/import)
 --   bloqueado        fed 1, official 2, blocked                  bloqueado123   "Usuário bloqueado! Motivo: ..."
 --   expirado         fed 1, official 3, password expired         expirado123    "Sua senha está expirada!" (AlteraSenha)
---   paulo.duarte     fed 1 (official 4) and fed 10 (official 11) paulo123       one login in two federations
+--   paulo.duarte     fed 1 (official 4) and fed 2 (official 11)  paulo123       one login in two federations (frmFederacaoAcesso)
 --   cyrero           fed 10, official 10, referee of game 10     cyrero123      federation 10 through the CYRERO URL
 --   tecnico.aurora   fed 1, head coach of Aurora (staff 11)      tecnico123     pre-súmula validation by the coach (team A)
 --   tecnico.boavista fed 1, head coach of Boa Vista (staff 21)   tecnico123     pre-súmula validation by the coach (team B)
@@ -21,6 +21,7 @@
 INSERT INTO FEDERACAO (COD_FEDERACAO, NOM_RAZAO_SOCIAL, NOM_FANTASIA, NOM_PRESIDENTE, DSC_EMAIL_TECNICO, COD_CONFEDERACAO,
     COD_CPF_CNPJ, QTD_DIAS_DOWNLOAD_JOGO, NUM_ULTIMO_BID, IND_LIGA, DAT_CTR_INCLUSAO, NOM_CTR_ACESSO) VALUES
  (1, 'FEDERAÇÃO PAULISTANA DE ESPORTES COLETIVOS', 'FPEC', 'Helena Prado', 'tecnico@fpec.org.br', NULL, '11.111.111/0001-11', 7, 0, 0, datetime('now', 'localtime'), 'seed'),
+ (2, 'FEDERAÇÃO LITORÂNEA DE BASQUETEBOL', 'FLB', 'Marta Souza', 'tecnico@flb.org.br', NULL, '22.222.222/0001-22', 7, 0, 0, datetime('now', 'localtime'), 'seed'),
  (10, 'FEDERAÇÃO CYRERO DE BASQUETEBOL', 'CYRERO', 'Otávio Reis', 'tecnico@cyrero.org.br', NULL, '10.101.010/0001-10', 7, 0, 0, datetime('now', 'localtime'), 'seed');
 
 INSERT INTO FEDERACAO_R_MODALIDADE (COD_FEDERACAO, COD_MODALIDADE_ESPORTIVA, DAT_CTR_INCLUSAO, NOM_CTR_ACESSO)
@@ -171,7 +172,7 @@ INSERT INTO USUARIO (COD_USUARIO, NOM_USUARIO, NOM_ACESSO, DSC_SENHA, END_EMAIL,
      datetime('now', 'localtime', '-1 day'), datetime('now', 'localtime', '+180 days'), 90, 0, 0, 0, 0, 0, datetime('now', 'localtime'), 'seed'),
  (6, 'PAULO DUARTE ROCHA', 'paulo.duarte', 'paulo123', 'paulo.duarte@fpec.org.br', 1, 4, NULL, NULL, 0, 0, NULL, NULL,
      datetime('now', 'localtime', '+180 days'), datetime('now', 'localtime', '+180 days'), 90, 0, 0, 0, 0, 0, datetime('now', 'localtime'), 'seed'),
- (7, 'PAULO DUARTE ROCHA', 'paulo.duarte', 'paulo123', 'paulo.duarte@fpec.org.br', 10, 11, NULL, NULL, 0, 0, NULL, NULL,
+ (7, 'PAULO DUARTE ROCHA', 'paulo.duarte', 'paulo123', 'paulo.duarte@fpec.org.br', 2, 11, NULL, NULL, 0, 0, NULL, NULL,
      datetime('now', 'localtime', '+180 days'), datetime('now', 'localtime', '+180 days'), 90, 0, 0, 0, 0, 0, datetime('now', 'localtime'), 'seed'),
  (8, 'JORGE ALMEIDA SANTOS', 'cyrero', 'cyrero123', 'jorge.almeida@cyrero.org.br', 10, 10, NULL, NULL, 0, 0, NULL, NULL,
      datetime('now', 'localtime', '+180 days'), datetime('now', 'localtime', '+180 days'), 90, 0, 0, 0, 0, 0, datetime('now', 'localtime'), 'seed');
