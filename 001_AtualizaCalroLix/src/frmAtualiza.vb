@@ -36,7 +36,7 @@ Public Class frmAtualiza
             IO.File.AppendAllText(sFileLog, "Iniciando processo de atualização" & vbCrLf & vbCrLf)
             IO.File.AppendAllText(sFileLog, "Terminando o processo CalroLix.exe" & vbCrLf)
 
-30:         For Each processo As Process In Process.GetProcessesByName("CalroLix")
+30:         For Each processo As Process In Process.GetProcessesByName("CalroLix").Concat(ProcessosMono("CalroLix.exe"))
 40:             processo.Kill()
             Next
             IO.File.AppendAllText(sFileLog, "Processo(s) terminado(s)" & vbCrLf & vbCrLf)
@@ -108,6 +108,22 @@ Public Class frmAtualiza
             Throw New Exception("Erro. Linha - " & Erl() & If(ex.InnerException, ex).Message.ToString)
         End Try
     End Sub
+    ''' <summary>
+    ''' Under Mono a program started by another one is named "mono-sgen", not after its .exe: on Linux the
+    ''' mono processes running sExe are found by their command line.
+    ''' </summary>
+    Private Function ProcessosMono(ByVal sExe As String) As List(Of Process)
+        Dim lista As New List(Of Process)
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then Return lista
+        For Each processo As Process In Process.GetProcessesByName("mono-sgen").Concat(Process.GetProcessesByName("mono"))
+            Try
+                Dim args As String() = IO.File.ReadAllText("/proc/" & processo.Id & "/cmdline").Split(Chr(0))
+                If args.Any(Function(a) IO.Path.GetFileName(a.Replace("", "/")).ToLower = sExe.ToLower) Then lista.Add(processo)
+            Catch ex As Exception
+            End Try
+        Next
+        Return lista
+    End Function
     Private Sub AlteraArquivos(ByVal sPastaOrigem As String, ByVal sPastaDestino As String)
         Try
             Dim fileInfo As FileInfo

@@ -8,11 +8,11 @@ Public Class frmAtualizaVersao
 
     Private Sub DeletaArquivos()
         Try
-            If File.Exists("CalroLix\CalroLix_" & sVersao & ".rar") Then
-                File.Delete("CalroLix\CalroLix_" & sVersao & ".rar")
+            If File.Exists("CalroLix\CalroLix_" & sVersao & ".zip") Then
+                File.Delete("CalroLix\CalroLix_" & sVersao & ".zip")
             End If
-            If File.Exists(Path.GetTempPath & "CalroLix_" & sVersao & ".rar") Then
-                File.Delete(Path.GetTempPath & "CalroLix_" & sVersao & ".rar")
+            If File.Exists(Path.GetTempPath & "CalroLix_" & sVersao & ".zip") Then
+                File.Delete(Path.GetTempPath & "CalroLix_" & sVersao & ".zip")
             End If
             If File.Exists(Path.GetTempPath & "86112F79943476DE4D809700BE100EC0.txt") Then
                 File.Delete(Path.GetTempPath & "86112F79943476DE4D809700BE100EC0.txt")
@@ -64,11 +64,12 @@ Public Class frmAtualizaVersao
 
             ' Realiza a atualização do CalroLix
             File.AppendAllText(sLogPath, "Inicia o processo do .exe. " & vbCrLf)
-            Process.Start(pathAplicacao)
+            Dim pAtualiza As Process = Process.Start(pathAplicacao)
             File.AppendAllText(sLogPath, "Processo iniciado. " & vbCrLf)
             File.AppendAllText(sLogPath, "Cria um array de processo AtualizaCalroLix.exe. " & vbCrLf)
+            ' Under Mono the updater runs as "mono-sgen" and is not found by name: the started process counts too.
             Dim procList() As Process = Process.GetProcessesByName("AtualizaCalroLix")
-            If procList.Length > 0 Then
+            If procList.Length > 0 OrElse Not pAtualiza.HasExited Then
                 File.AppendAllText(sLogPath, "Fecha a aplicação. " & vbCrLf)
                 If File.Exists(sLogPath) Then
                     File.Delete(sLogPath)
