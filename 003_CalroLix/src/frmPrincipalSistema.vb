@@ -134,8 +134,10 @@ Public Class frmPrincipalSistema
     End Sub
 
     Private Sub VoltarAcesso()
-       ' Restarting the application is how the user returns to the access screen.
+       ' Restarting the application is how the user returns to the access screen. Under Mono the hidden
+       ' access screen keeps this process alive after Restart, so it is ended here.
        Application.Restart()
+       Environment.Exit(0)
     End Sub
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
         Try
@@ -147,11 +149,11 @@ Public Class frmPrincipalSistema
                 Dim vJogo As New csJogo
                 ' The game is read before the prompt so that its finish date can decide whether a
                 ' second warning is needed.
-                vJogo.GetDetail("cod_jogo = " & __Parametros.CodJogo)
+                vJogo.GetDetail(__Parametros.CodJogo)
                 If MessageBox.Show("Deseja realmente sair do sistema?", "Encerrando sistema", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    ' A DBNull finish date is treated as a game still in progress, so leaving
-                    ' needs a second confirmation.
-                    If IsDBNull(vJogo.DATTERMINO) Then
+                    ' No finish date means a game still in progress, so leaving needs a second
+                    ' confirmation.
+                    If vJogo.DATTERMINO = DateTime.MinValue Then
                         If MessageBox.Show("O jogo não foi finalizado. Deseja sair?", "Jogo em Andamento", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
                             VoltarAcesso()
                         End If
