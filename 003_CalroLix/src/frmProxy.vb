@@ -151,6 +151,8 @@ Public Class frmProxy
             ' Reached only after the parameters were saved; a failed check exits earlier, and an
             ' exception in DefineProxy skips the restart.
             Application.Restart()
+            ' Under Mono the access screen's dialog keeps this process alive after Restart.
+            Environment.Exit(0)
 
         Catch ex As Exception
             Windows.Forms.MessageBox.Show(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message & " - btnSalvar_Click - linha: " & Erl)), "Salvar", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
