@@ -31,12 +31,12 @@ Partial Public Class frmListarJogos
                     Dim ofc As New csOficial
 
                     Dim ilaco As Integer = 0
-                    ' Scale rows are counted only when they join to an official function. Rows
-                    ' for this match count only when they belong to the current user's
-                    ' official, while rows with CODJOGO 0 count for every match.
+                    ' Scale rows are counted only when they join to an official function. Every
+                    ' official on this match's scale counts, while rows with no scale count for
+                    ' every match.
                     Dim i As Integer = (From EO In lu.GetDetail(String.Empty) Join FO In objFuncao.GetDetail(String.Empty)
                      On EO.CODFUNCAOOFICIAL Equals FO.PKCODFUNCAOOFICIAL
-                     Where (EO.CODESCALAARBITRAGEM = lstEscala(0).PKCODESCALAARBITRAGEM And EO.CODOFICIAL = __Parametros.CodOficial) _
+                     Where (EO.CODESCALAARBITRAGEM = lstEscala(0).PKCODESCALAARBITRAGEM) _
                         OrElse (EO.CODESCALAARBITRAGEM = 0)
                      Select EO, FO).Count
 
