@@ -279,6 +279,7 @@ Partial Public Class frmInputBasquete
                 ' the team foul totals for both teams.
                 If lAcao(0).INDPONTO Then
                     Call CarregarPontos(iNumEtapa)
+                    Call ResumoPontuacao(iNumEtapa)
                 Else
                     If lAcao(0).CODATLETA <> 0 Then
                         VerificaFaltas(iCodAcaoJogo, lAcao(0).CODATLETA, True)

@@ -73,7 +73,7 @@ Partial Public Class frmInputBasquete
             Dim num_etapas As New List(Of Integer)
             If etapa < 5 Then
                 For i As Integer = 0 To 1
-                    num_etapas.Add((etapa + 1) \ 2 * 2 - i)
+                    num_etapas.Add(((etapa + 1) \ 2) * 2 - i)
                 Next
             Else
                 num_etapas.Add(etapa)
@@ -129,7 +129,7 @@ Partial Public Class frmInputBasquete
             Dim listFund = cFund.GetDetail("rtrim(ltrim(sgl_fundamento)) not in('F')")
 
             'Verifica faltas coletivas' (fouls of this team's players, found through listAJ)
-            Dim ajAcumulado = (From AJ In listAJ Join FU In listFund On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where AJ.CODJOGO = cJogo.PKCODJOGO And AJ.NUMETAPA <= num_etapa And FU.INDFALTA Select AJ.PKCODACAOJOGO).Count()
+            Dim ajAcumulado = (From AJ In listAJ Join FU In listFund On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where AJ.CODJOGO = cJogo.PKCODJOGO And Math.Min(AJ.NUMETAPA, 4) = Math.Min(num_etapa, 4) And FU.INDFALTA Select AJ.PKCODACAOJOGO).Count()
 
 
             If cod_time = CodTimeA Then
@@ -151,7 +151,8 @@ Partial Public Class frmInputBasquete
 
             Dim ajList = cAJ.GetDetail(String.Empty)
             Dim fundAj = cFund.GetDetail(String.Empty)
-            ' Unlike the count above, this counts only the given period.
+            ' Like the count above, this counts only the given period (the count above takes
+            ' overtime as part of the fourth period).
             Dim qtdFaltasAj = (From AJ In ajList Join F In fundAj On AJ.CODFUNDAMENTO Equals F.PKCODFUNDAMENTO Where AJ.NUMETAPA = num_etapa And AJ.CODTIME = cod_time Select AJ.PKCODACAOJOGO).Count()
 
             If cod_time = CodTimeA Then

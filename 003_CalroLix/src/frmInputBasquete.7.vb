@@ -78,8 +78,9 @@ Partial Public Class frmInputBasquete
             Dim EscalacaoJogo As New GALRANIA.Dados.csEscalacaojogo
 
 
-            Dim resultadoA As Integer = ObterTotalPontosEtapaTime(etapa, CodTimeA)
-            Dim resultadoB As Integer = ObterTotalPontosEtapaTime(etapa, CodTimeB)
+            ' The scoreboard shows the game score: the points of every period up to this one.
+            Dim resultadoA As Integer = Enumerable.Range(1, etapa).Sum(Function(i) ObterTotalPontosEtapaTime(i, CodTimeA))
+            Dim resultadoB As Integer = Enumerable.Range(1, etapa).Sum(Function(i) ObterTotalPontosEtapaTime(i, CodTimeB))
 
             btnPontosEquipeA.Text = resultadoA
             btnPontosEquipeB.Text = resultadoB
