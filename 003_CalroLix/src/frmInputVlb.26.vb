@@ -101,7 +101,8 @@ Partial Public Class frmInputVlb
                         ' straight away.
                         If ListSubs.Count = 0 Then
                             If MessageBox.Show("Deseja substituir o atleta nº " & Jogador_saida(0).NUMCAMISA & " pelo atleta nº " & Jogador_entrada(0).NUMCAMISA & "?" & IIf(bSaiuCapitao = True, " Caso sim, deverá escolher um novo capitão.", ""), "Substituição", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                                Substituicao(IdEquipeMandante(0), False)
+                                ' BeginInvoke: the bench grid is rebound after its mouse-down ends (rebinding inside it crashes Mono's DataGridView).
+                                BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
                             Else
                                 limparGrids()
                             End If
@@ -112,7 +113,7 @@ Partial Public Class frmInputVlb
                             'Verifica se já trocou o atleta titular por um reserva anteriormente
                             If sbReserva.Count > 0 Then
                                 If MessageBox.Show("Deseja substituir o atleta nº " & Jogador_saida(0).NUMCAMISA & " pelo atleta nº " & Jogador_entrada(0).NUMCAMISA & "?" & IIf(bSaiuCapitao = True, " Caso sim, deverá escolher um novo capitão.", ""), "Substituição", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                                    Substituicao(IdEquipeMandante(0), False)
+                                    BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
                                 Else
                                     limparGrids()
                                 End If
@@ -147,7 +148,7 @@ Partial Public Class frmInputVlb
                             ' The player who came in becomes the outgoing athlete, so Substituicao
                             ' swaps the pair back.
                             iCodAtletaSelecionado = LastSub(LastSub.Count - 1).CodEntrada
-                            Substituicao(IdEquipeMandante(0), False)
+                            BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
                         End If
                     End If
                 End If

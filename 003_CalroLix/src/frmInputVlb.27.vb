@@ -84,7 +84,8 @@ Partial Public Class frmInputVlb
                 If ReservaEntra.Count > 0 And TitularEntra.Count > 0 Then
                     If ReservaEntra(0).CODTIME = TitularEntra(0).CODTIME Then
                         If MessageBox.Show("Deseja substituir o atleta nº " & TitularEntra(0).NUMCAMISA & " pelo atleta nº " & ReservaEntra(0).NUMCAMISA & "?" & IIf(bCapitao = True, " Caso sim, deverá escolher um novo capitão.", ""), "Substituição", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                            Call Substituicao(CodTimes(0), False)
+                            ' BeginInvoke: the bench grid is rebound after its mouse-down ends (rebinding inside it crashes Mono's DataGridView).
+                            Call BeginInvoke(New Action(Sub() Substituicao(CodTimes(0), False)))
                         Else
                             Me.limparGrids()
                         End If
@@ -117,7 +118,7 @@ Partial Public Class frmInputVlb
                             ' The player who came in becomes the one going off, so Substituicao
                             ' reverses the earlier swap.
                             iCodAtletaSelecionado = qSubs(qSubs.Count - 1).CodEntrada
-                            Call Substituicao(CodTimes(0), False)
+                            Call BeginInvoke(New Action(Sub() Substituicao(CodTimes(0), False)))
                         End If
                     End If
                 End If
@@ -162,9 +163,9 @@ Partial Public Class frmInputVlb
     Private Sub dgvComissaoCasa_SelectionChanged(sender As Object, e As EventArgs) Handles dgvComissaoCasa.SelectionChanged
         Try
             If dgvComissaoCasa.SelectedRows.Count = 1 Then
-                ' Column 1 is the staff penalty level; from 2 the member is excluded. The handler
+                ' Column 2 is the staff penalty level; from 2 the member is excluded. The handler
                 ' exits before any id changes, so the earlier choice stays.
-                If dgvComissaoCasa.SelectedRows(0).Cells(1).Value >= 2 Then
+                If dgvComissaoCasa.SelectedRows(0).Cells(2).Value >= 2 Then
                     MessageBox.Show("Este membro da comissão está excluido do jogo.", "Irregular", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
@@ -217,7 +218,7 @@ Partial Public Class frmInputVlb
 
     Private Sub dgvComissaoVisitante_SelectionChanged(sender As Object, e As EventArgs) Handles dgvComissaoVisitante.SelectionChanged
         If dgvComissaoVisitante.SelectedRows.Count = 1 Then
-            If dgvComissaoVisitante.SelectedRows(0).Cells(1).Value >= 2 Then
+            If dgvComissaoVisitante.SelectedRows(0).Cells(2).Value >= 2 Then
                 MessageBox.Show("Este membro da comissão está excluido do jogo.", "Irregular", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
