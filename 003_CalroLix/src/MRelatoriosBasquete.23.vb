@@ -28,6 +28,7 @@ Partial Public Module MRelatoriosBasquete
         Dim joinAcaoFundamento = From AJ In acoes
                                  Join FU In fund
                                  On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
+                                 Where FU.INDPONTO
                                  Select AJ, FU
 
         Dim atleta = clsAtleta.GetDetail(String.Empty)

@@ -2,7 +2,7 @@ Partial Public Module MRelatoriosBasquete
 
 
     ''' <summary>
-    ''' iCodFundamento must hold at least six codes, at indices 0 to 5, or the queries throw. Rows
+    ''' iCodFundamento holds up to six codes; missing ones (callers pass one or two) count as 0. Rows
     ''' come out grouped by query in the order 0-1, 2, 3, 4-5. Only the middle two groups are sorted
     ''' by elapsed time.
     ''' </summary>
@@ -26,6 +26,8 @@ Partial Public Module MRelatoriosBasquete
         ' always ends with one unused trailing zero, or two when nothing matched. Example: three
         ' actions give length 4, with the last slot 0.
         Dim aryFundamentos As Integer() = New Integer(1) {}
+
+        ReDim Preserve iCodFundamento(Math.Max(5, iCodFundamento.Length - 1))
 
         'OBTEM PARAMETROS DA SUMULA
         objJogo.GetDetail(MGlobal.__Parametros.CodJogo)
