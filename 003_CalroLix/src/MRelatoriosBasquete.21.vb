@@ -34,9 +34,9 @@ Partial Public Module MRelatoriosBasquete
 
             ' Take 5 comes before Order By, so the five rows are taken in the order GetDetail
             ' returns them and only then sorted by inclusion time.
-            Dim dado = (From EJ In dadosEscalacao Join ATL In dadosAtleta On EJ.CODATLETA Equals ATL.PKCODATLETA Where EJ.CODTIME = objtime.PKCODTIME And EJ.CODJOGO = CInt(__Parametros.CodJogo) Take 5 Order By EJ.DATCTRINCLUSAO Select EJ.NUMCAMISA, ATL.PKCODATLETA)
+            Dim dado = (From EJ In dadosEscalacao Join ATL In dadosAtleta On EJ.CODATLETA Equals ATL.PKCODATLETA Where EJ.CODTIME = objtime.PKCODTIME And EJ.CODJOGO = CInt(__Parametros.CodJogo) And EJ.INDTITULARENTRADA Take 5 Order By EJ.DATCTRINCLUSAO Select EJ.NUMCAMISA, ATL.PKCODATLETA)
 
-            If dado.Count > 0 Then
+            If dado.Count > 4 Then
                 Dim IniciantesIncio1 As Integer = CInt(dado(0).NUMCAMISA)
                 Dim IniciantesIncio2 As Integer = CInt(dado(1).NUMCAMISA)
                 Dim IniciantesIncio3 As Integer = CInt(dado(2).NUMCAMISA)
@@ -207,7 +207,7 @@ Partial Public Module MRelatoriosBasquete
                     dtFaltas.Rows.Add(dr)
                 Next
             Else
-                ' With no starters found, the result is a single dash row and is not padded.
+                ' With fewer than five starters, the result is a single dash row and is not padded.
                 dr = dtFaltas.NewRow
                 dr("Index") = 1
                 dr("Jogador1") = "-"
