@@ -46,9 +46,12 @@ Public Class RelatoriosTests
 
     Private Const FundBasquete As String = "INSERT OR IGNORE INTO FUNDAMENTO (COD_FUNDAMENTO, NOM_FUNDAMENTO, SGL_FUNDAMENTO, IND_FALTA, IND_PONTO, QTD_PONTO) VALUES (2, 'ARREMESSO 2 PONTOS', 'A2', 0, 1, 2), (3, 'ARREMESSO 3 PONTOS', 'A3', 0, 1, 3), (4, 'FALTA PESSOAL', 'P', 1, 0, 0)"
 
-    ''' <summary>Alfa scores 2 in period 1 and 3 in period 2, Beta 3 in period 2; Ana fouls in period 1; Beta calls a time-out.</summary>
+    ''' <summary>
+    ''' Alfa scores 2 in period 1 and 3 in period 2, Beta 3 in period 2; Ana fouls in period 1; Beta
+    ''' calls a time-out. Baskets and fouls carry no team, as the basketball screen saves them.
+    ''' </summary>
     Private Sub CriaJogoBasquete()
-        CriaJogo(1, FundBasquete, Acao(2, 1, 1, 10, 30), Acao(4, 1, 1, 10, 40), Acao(3, 2, 2, 10, 50), Acao(3, 2, 3, 20, 70),
+        CriaJogo(1, FundBasquete, Acao(2, 1, 1, 0, 30), Acao(4, 1, 1, 0, 40), Acao(3, 2, 2, 0, 50), Acao(3, 2, 3, 0, 70),
                  "INSERT INTO PEDIDO_TEMPO (COD_JOGO, COD_TIME, NUM_ETAPA, DAT_TEMPO_JOGO, QTD_PLACAR_EQUIPE_A, QTD_PLACAR_EQUIPE_B) VALUES (1, 20, 3, '2026-12-14 00:04:10', 5, 3)")
     End Sub
 

@@ -11,6 +11,19 @@ Partial Public Module MRelatoriosBasquete
         Return If(UCase(Trim(sSigla)) = "A", oJogo.CODEQUIPEA, oJogo.CODEQUIPEB)
     End Function
 
+    ''' <summary>
+    ''' The team of an action: its CODTIME, else the team of its athlete (line-up) or of its staff
+    ''' member in the current game (baskets and fouls are saved without CODTIME).
+    ''' </summary>
+    Private Function TimeDaAcao() As Func(Of csAcaojogoFields, Integer)
+        Dim dAtletas As Dictionary(Of Integer, Integer) = New csEscalacaojogo().GetDetail(String.Empty).Where(Function(e) e.CODJOGO = __Parametros.CodJogo).
+            GroupBy(Function(e) e.CODATLETA).ToDictionary(Function(g) g.Key, Function(g) g.First().CODTIME)
+        Dim dComissao As Dictionary(Of Integer, Integer) = New csEscalacaoprofissional().GetDetail(String.Empty).Where(Function(e) e.CODJOGO = __Parametros.CodJogo).
+            GroupBy(Function(e) e.CODPROFISSIONALFILIADO).ToDictionary(Function(g) g.Key, Function(g) g.First().CODTIME)
+        Return Function(a) If(a.CODTIME <> 0, a.CODTIME, If(dAtletas.ContainsKey(a.CODATLETA), dAtletas(a.CODATLETA),
+                                                           If(dComissao.ContainsKey(a.CODPROFISSIONALFILIADO), dComissao(a.CODPROFISSIONALFILIADO), 0)))
+    End Function
+
     ''' <summary>One member of a team's staff in the current game.</summary>
     Private Class MembroComissao
         Public Cod As Integer
@@ -264,9 +277,10 @@ Partial Public Module MRelatoriosBasquete
         If MembroPorFuncao(lComissao, "ASSISTENTE TECNICO 2") IsNot Nothing Then dr("AssistenteTecnico2") = MembroPorFuncao(lComissao, "ASSISTENTE TECNICO 2").Nome
         dr("PossuiProtesto") = False
 
+        Dim fTime As Func(Of csAcaojogoFields, Integer) = TimeDaAcao()
         Dim lAcoes = (From AJ In New csAcaojogo().GetDetail(String.Empty)
                       Join FU In New csFundamento().GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
-                      Where AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = iCodTime And FU.INDFALTA
+                      Where AJ.CODJOGO = __Parametros.CodJogo And fTime(AJ) = iCodTime And FU.INDFALTA
                       Order By AJ.DATCTRINCLUSAO, AJ.PKCODACAOJOGO Select AJ, FU).ToList()
         ' Team fouls: the players' fouls (not the fight foul F), four boxes per period.
         For p As Integer = 1 To 4
@@ -319,7 +333,7 @@ Partial Public Module MRelatoriosBasquete
         For Each C In From AJ In New csAcaojogo().GetDetail(String.Empty)
                       Join FU In New csFundamento().GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                       Join EJ In New csEscalacaojogo().GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA
-                      Where AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = iCodTime And FU.INDPONTO And FU.QTDPONTO > 0 And EJ.CODJOGO = __Parametros.CodJogo
+                      Where AJ.CODJOGO = __Parametros.CodJogo And EJ.CODTIME = iCodTime And FU.INDPONTO And FU.QTDPONTO > 0 And EJ.CODJOGO = __Parametros.CodJogo
                       Order By AJ.DATCTRINCLUSAO, AJ.PKCODACAOJOGO
                       Select AJ.NUMETAPA, FU.QTDPONTO, EJ.NUMCAMISA
             For n As Integer = 1 To C.QTDPONTO

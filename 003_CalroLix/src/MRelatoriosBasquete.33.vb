@@ -114,14 +114,15 @@ Partial Public Module MRelatoriosBasquete
         Dim lEscalacao As List(Of csEscalacaojogoFields) = New csEscalacaojogo().GetDetail(String.Empty)
         Dim lAtletas As List(Of csAtletaFields) = New csAtleta().GetDetail(String.Empty)
         Dim lTimes As List(Of csTimeFields) = New csTime().GetDetail()
+        Dim fTime As Func(Of csAcaojogoFields, Integer) = TimeDaAcao()
         Dim i As Integer = 0
         For Each AJ In From A In New csAcaojogo().GetDetail(String.Empty)
-                       Where A.CODJOGO = __Parametros.CodJogo And A.CODFUNDAMENTO = iCodFundamento And (iCodTime = 0 Or A.CODTIME = iCodTime)
+                       Where A.CODJOGO = __Parametros.CodJogo And A.CODFUNDAMENTO = iCodFundamento And (iCodTime = 0 Or fTime(A) = iCodTime)
                        Order By A.NUMETAPA, A.DATTEMPOCORRIDO, A.PKCODACAOJOGO
             Dim iCodAtleta As Integer = AJ.CODATLETA
             Dim oEJ As csEscalacaojogoFields = lEscalacao.FirstOrDefault(Function(e) e.CODATLETA = iCodAtleta And e.CODJOGO = __Parametros.CodJogo)
             Dim oAtleta As csAtletaFields = lAtletas.FirstOrDefault(Function(a) a.PKCODATLETA = iCodAtleta)
-            Dim iTime As Integer = If(AJ.CODTIME <> 0 Or oEJ Is Nothing, AJ.CODTIME, oEJ.CODTIME)
+            Dim iTime As Integer = fTime(AJ)
             i += 1
             Dim dr As DataRow = dt.NewRow
             dr("IndComissao") = False

@@ -20,7 +20,8 @@ Partial Public Module MRelatoriosBasquete
         ' Each distinct NUMETAPA, in ascending order, picks which columns its points go to. Values
         ' 1 to 4 use the numbered columns and any higher value goes to the extra-time columns.
         For Each p In From AJ In objAJ.GetDetail(String.Empty) Order By AJ.NUMETAPA Select AJ.NUMETAPA Distinct
-            ' Home points add up QTDPONTO for this period's actions of team A (AJ.CODTIME).
+            ' Home points add up QTDPONTO for this period's actions of team A's athletes (an own goal,
+            ' fundamento 53, counts for the other side); shoot-out kicks are left out.
             Dim ptEC As Integer = (From b In (
                                                 From b In (From AJ In objAJ.GetDetail(String.Empty)
                                                 Join EJ In objEJ.GetDetail(String.Empty)
@@ -29,7 +30,7 @@ Partial Public Module MRelatoriosBasquete
                                                 Join FU In objFND.GetDetail(String.Empty)
                                                 On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                                 Select New With {.b = b, .FU = FU}) Where _
-                                                b.b.AJ.NUMETAPA = p AndAlso b.b.AJ.CODTIME = objJogo.CODEQUIPEA).Select(Function(b) b.FU.QTDPONTO).Sum()
+                                                b.b.AJ.NUMETAPA = p AndAlso (b.b.EJ.CODTIME = objJogo.CODEQUIPEA) <> (b.b.AJ.CODFUNDAMENTO = 53) AndAlso Not EhDisputa(b.b.AJ)).Select(Function(b) b.FU.QTDPONTO).Sum()
             ' Visiting points are those of team B in the same period.
             Dim ptEV As Integer = (From b In (
                                                 From b In (From AJ In objAJ.GetDetail(String.Empty)
@@ -39,7 +40,7 @@ Partial Public Module MRelatoriosBasquete
                                                 Join FU In objFND.GetDetail(String.Empty)
                                                 On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                                 Select New With {.b = b, .FU = FU}) Where _
-                                                b.b.AJ.NUMETAPA = p AndAlso b.b.AJ.CODTIME = objJogo.CODEQUIPEB).Select(Function(b) b.FU.QTDPONTO).Sum()
+                                                b.b.AJ.NUMETAPA = p AndAlso (b.b.EJ.CODTIME = objJogo.CODEQUIPEB) <> (b.b.AJ.CODFUNDAMENTO = 53) AndAlso Not EhDisputa(b.b.AJ)).Select(Function(b) b.FU.QTDPONTO).Sum()
 
             ' Only periods below 5 add into the totals, so EquipeCasaT and EquipeVisitanteT leave
             ' out extra time. For example, periods of 10, 12, 8 and 15 plus 6 in extra time give a
