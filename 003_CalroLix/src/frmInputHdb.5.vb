@@ -114,18 +114,18 @@ Partial Public Class frmInputHdb
 110:                        sTempoMinAdd = MRelatoriosBasquete.ModificaTempo(item.Tempo, bTempoZerado)
 120:                        item.Tempo = sTempoMinAdd
 
-                            ' The redraw runs on the UI thread, and EndInvoke waits until it has
-                            ' finished.
-                            Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub()
+                            ' The redraw runs on the UI thread, and Invoke waits until it has finished
+                            ' (EndInvoke(BeginInvoke(...)) called on the UI thread hangs under Mono).
+                            Me.Invoke(New MethodInvoker(Sub()
                                                                               RefreshGrid(DtgTimeA)
-                                                                          End Sub)))
+                                                                          End Sub))
                         Else
 140:                        sTempoMinAdd = MRelatoriosBasquete.ModificaTempo(item.Tempo, 120)
 150:                        item.Tempo = sTempoMinAdd
 
-                            Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub()
+                            Me.Invoke(New MethodInvoker(Sub()
                                                                               RefreshGrid(DtgTimeA)
-                                                                          End Sub)))
+                                                                          End Sub))
                         End If
 
                         '---> Verifica tempo. Zerado finaliza a punição
@@ -146,9 +146,9 @@ Partial Public Class frmInputHdb
 230:                        item.Tempo = "02:00"
                             ' Tempo is reset to "02:00" before this redraw, so the row shows the
                             ' full suspension time again.
-                            Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub()
+                            Me.Invoke(New MethodInvoker(Sub()
                                                                               RefreshGrid(DtgTimeA)
-                                                                          End Sub)))
+                                                                          End Sub))
 250:                        TimerAtleta(iCodAtleta, True)
                         End If
 
@@ -167,16 +167,16 @@ Partial Public Class frmInputHdb
 330:                        sTempoMinAdd = MRelatoriosBasquete.ModificaTempo(item.Tempo, bTempoZerado)
 340:                        item.Tempo = sTempoMinAdd
 
-                            Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub()
+                            Me.Invoke(New MethodInvoker(Sub()
                                                                               RefreshGrid(DtgTimeB)
-                                                                          End Sub)))
+                                                                          End Sub))
                         Else
 360:                        sTempoMinAdd = MRelatoriosBasquete.ModificaTempo(item.Tempo, 120)
 370:                        item.Tempo = sTempoMinAdd
 
-                            Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub()
+                            Me.Invoke(New MethodInvoker(Sub()
                                                                               RefreshGrid(DtgTimeB)
-                                                                          End Sub)))
+                                                                          End Sub))
                         End If
 
                         '---> Verifica tempo. Zerado finaliza a punição
@@ -192,9 +192,9 @@ Partial Public Class frmInputHdb
 
 440:                        MudarCorGrid(iCodAtleta, iCodTime, True)
 450:                        item.Tempo = "02:00"
-                            Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub()
+                            Me.Invoke(New MethodInvoker(Sub()
                                                                               RefreshGrid(DtgTimeB)
-                                                                          End Sub)))
+                                                                          End Sub))
 470:                        TimerAtleta(iCodAtleta, True)
                         End If
 

@@ -115,11 +115,11 @@ Partial Public Class frmInputHdb
                             End If
                         Next
 
-                        ' EndInvoke blocks until RefreshGrid has run on the grid's thread, so the
+                        ' Invoke blocks until RefreshGrid has run on the grid's thread, so the
                         ' grid shows the new Tempo before the action is deleted.
-                        Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub()
+                        Me.Invoke(New MethodInvoker(Sub()
                                                                           RefreshGrid(DtgTimeA)
-                                                                      End Sub)))
+                                                                      End Sub))
                     Else
                         ' Team B follows the same rollback against lAtletasB and timerFaltaTimeB.
                         For Each c In lAtletasB
@@ -151,9 +151,9 @@ Partial Public Class frmInputHdb
                             End If
                         Next
 
-                        Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub()
+                        Me.Invoke(New MethodInvoker(Sub()
                                                                           RefreshGrid(DtgTimeB)
-                                                                      End Sub)))
+                                                                      End Sub))
                     End If
 
                     acao.GetDetail(iCodAcaoJogo)
