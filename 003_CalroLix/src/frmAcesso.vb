@@ -415,7 +415,7 @@ Public Class frmAcesso
             Dim dsGARROTIX As DataSet
             Try
                 Dim wsGARROTIX As wsConexaoCYRERO.wsConexaoMMSoapClient = SetProxyWSFMF(New wsConexaoCYRERO.wsConexaoMMSoapClient)
-                dsGARROTIX = wsGARROTIX.LogIN(((((Date.Now.Year - 356) + Date.Now.Day * 5) - 150) * 115).ToString + "__pkey", txtLogin.Text, cEnc.EncryptString(txtSenha.Text), 0)
+                dsGARROTIX = If(login <> String.Empty, LogINDigital(wsGARROTIX.LogINBiometria(((((Date.Now.Year - 356) + Date.Now.Day * 5) - 150) * 115).ToString + "__pkey", txtLogin.Text, 0)), wsGARROTIX.LogIN(((((Date.Now.Year - 356) + Date.Now.Day * 5) - 150) * 115).ToString + "__pkey", txtLogin.Text, cEnc.EncryptString(txtSenha.Text), 0))
             Catch xx As Exception
                 dsGARROTIX = Nothing
             End Try
@@ -433,7 +433,7 @@ Public Class frmAcesso
             If IsNothing(dsGARROTIX) Then
                 Try
 30:                 Dim ws As ConexaoSqlServer.wsConexaoMMSoapClient = SetProxyWS(New ConexaoSqlServer.wsConexaoMMSoapClient)
-                    ds = ws.LogIN(((((Date.Now.Year - 356) + Date.Now.Day * 5) - 150) * 115).ToString + "__pkey", txtLogin.Text, cEnc.EncryptString(txtSenha.Text), 0)
+                    ds = If(login <> String.Empty, LogINDigital(ws.LogINBiometria(((((Date.Now.Year - 356) + Date.Now.Day * 5) - 150) * 115).ToString + "__pkey", txtLogin.Text, 0)), ws.LogIN(((((Date.Now.Year - 356) + Date.Now.Day * 5) - 150) * 115).ToString + "__pkey", txtLogin.Text, cEnc.EncryptString(txtSenha.Text), 0))
                 Catch xx As Exception
                     ds = Nothing
                 End Try
@@ -813,7 +813,7 @@ Public Class frmAcesso
         'Connect to a companion reader
         fpReader = DPUruNet.ReaderCollection.GetReaders().Item(0)
         If fpReader Is Nothing Then
-            MessageBox.Show("Could not enumerate sensor.  Please verify a DigitalPersona sensor is connected and try again.")
+            Me.BeginInvoke(Sub() MessageBox.Show("Could not enumerate sensor.  Please verify a DigitalPersona sensor is connected and try again."))
             Me.BeginInvoke(Function()
                                Me.Close()
                                Return True
@@ -839,7 +839,7 @@ Public Class frmAcesso
             'Get status.
             result = fpReader.GetStatus()
             If result <> DPUruNet.Constants.ResultCode.DP_SUCCESS Then
-                MessageBox.Show("Capture failed.")
+                Me.BeginInvoke(Sub() MessageBox.Show("Capture failed."))
                 Me.BeginInvoke(Function()
                                    Me.Close()
                                    Return True
@@ -848,15 +848,15 @@ Public Class frmAcesso
             End If
 
             If fpReader.Status.Status = DPUruNet.Constants.ReaderStatuses.DP_STATUS_BUSY Then
-                MessageBox.Show("Device Busy.  Try again.")
+                Me.BeginInvoke(Sub() MessageBox.Show("Device Busy.  Try again."))
             ElseIf fpReader.Status.Status = DPUruNet.Constants.ReaderStatuses.DP_STATUS_NEED_CALIBRATION Then
                 fpReader.Calibrate()
             ElseIf fpReader.Status.Status <> DPUruNet.Constants.ReaderStatuses.DP_STATUS_READY Then
-                MessageBox.Show("Device not ready.  Try again.")
+                Me.BeginInvoke(Sub() MessageBox.Show("Device not ready.  Try again."))
             Else
                 Dim resultCapture As DPUruNet.CaptureResult = fpReader.Capture(DPUruNet.Constants.Formats.Fid.ISO, DPUruNet.Constants.CaptureProcessing.DP_IMG_PROC_DEFAULT, -1, fpReader.Capabilities.Resolutions(0))
                 If resultCapture.ResultCode <> DPUruNet.Constants.ResultCode.DP_SUCCESS Then
-                    MessageBox.Show("Capture failed.")
+                    Me.BeginInvoke(Sub() MessageBox.Show("Capture failed."))
                     Me.BeginInvoke(Function()
                                        Me.Close()
                                        Return True
@@ -869,18 +869,18 @@ Public Class frmAcesso
                 End If
 
                 If resultCapture.Quality = DPUruNet.Constants.CaptureQuality.DP_QUALITY_NO_FINGER Or resultCapture.Quality = DPUruNet.Constants.CaptureQuality.DP_QUALITY_TIMED_OUT Then
-                    MessageBox.Show("Capture timed out.")
+                    Me.BeginInvoke(Sub() MessageBox.Show("Capture timed out."))
                     Exit While
                 End If
 
                 If resultCapture.Quality = DPUruNet.Constants.CaptureQuality.DP_QUALITY_FAKE_FINGER Then
-                    MessageBox.Show("Possible fake finger was detected.  Try again.")
+                    Me.BeginInvoke(Sub() MessageBox.Show("Possible fake finger was detected.  Try again."))
                 Else
                     Dim bmpCaptura As Bitmap = CreateBitmap(resultCapture.Data.Views(0).RawImage, resultCapture.Data.Views(0).Width, resultCapture.Data.Views(0).Height)
-                    pbPrint.Image = New Bitmap(bmpCaptura, pbPrint.Width, pbPrint.Height)
+                    Me.BeginInvoke(Sub() pbPrint.Image = New Bitmap(bmpCaptura, pbPrint.Width, pbPrint.Height))
                     Dim resultConversion As DPUruNet.DataResult(Of DPUruNet.Fmd) = DPUruNet.FeatureExtraction.CreateFmdFromFid(resultCapture.Data, DPUruNet.Constants.Formats.Fmd.ISO)
                     If resultConversion.ResultCode <> DPUruNet.Constants.ResultCode.DP_SUCCESS Then
-                        MessageBox.Show("Could not create Fmd.  Try again.")
+                        Me.BeginInvoke(Sub() MessageBox.Show("Could not create Fmd.  Try again."))
                     Else
                         Me.BeginInvoke(Function()
                                            lblInfo.Text = "Identificando ..."
@@ -890,7 +890,7 @@ Public Class frmAcesso
 
                             identifyResult = DPUruNet.Comparison.Identify(resultConversion.Data, 0, fmdListPrint1, 21475, 4)
                             If identifyResult.ResultCode <> DPUruNet.Constants.ResultCode.DP_SUCCESS Then
-                                MessageBox.Show("Identification failure.")
+                                Me.BeginInvoke(Sub() MessageBox.Show("Identification failure."))
                                 Me.BeginInvoke(Function()
                                                    lblInfo.Text = "Identificar Digital"
                                                    timer1.Tag = "Identificar Digital"
@@ -917,7 +917,7 @@ Public Class frmAcesso
                             identifyResult = DPUruNet.Comparison.Identify(resultConversion.Data, 0, fmdListPrint2, 21475, 4)
 
                             If identifyResult.ResultCode <> DPUruNet.Constants.ResultCode.DP_SUCCESS Then
-                                MessageBox.Show("Identification failure.")
+                                Me.BeginInvoke(Sub() MessageBox.Show("Identification failure."))
                             Else
                                 If identifyResult.Indexes.Length = 0 Then
                                     Me.BeginInvoke(Function()
@@ -988,7 +988,8 @@ Public Class frmAcesso
                         strDigital = csUsu.DSCDIGITALDEDO1
                         fmdListPrint1.Add(DPUruNet.Fmd.DeserializeXml(strDigital))
                         userIdList1.Add(csUsu.NOMACESSO)
-                    ElseIf csUsu.DSCDIGITALDEDO2 <> String.Empty Then
+                    End If
+                    If csUsu.DSCDIGITALDEDO2 <> String.Empty Then
                         strDigital = csUsu.DSCDIGITALDEDO2
                         fmdListPrint2.Add(DPUruNet.Fmd.DeserializeXml(strDigital))
                         userIdList2.Add(csUsu.NOMACESSO)
@@ -1027,7 +1028,7 @@ Public Class frmAcesso
             Dim bmp As New Bitmap(width, height, Imaging.PixelFormat.Format24bppRgb)
             Dim bmpData As Imaging.BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), Imaging.ImageLockMode.WriteOnly, Imaging.PixelFormat.Format24bppRgb)
             For i As Integer = 0 To bmp.Height - 1
-                Dim p As IntPtr = New IntPtr(bmpData.Scan0.ToInt32() + bmpData.Stride * i)
+                Dim p As IntPtr = New IntPtr(bmpData.Scan0.ToInt64() + bmpData.Stride * i)
                 System.Runtime.InteropServices.Marshal.Copy(rgbbytes, i * bmp.Width * 3, p, bmp.Width * 3)
             Next
             bmp.UnlockBits(bmpData)
@@ -1036,6 +1037,14 @@ Public Class frmAcesso
             Return Nothing
         End Try
 
+    End Function
+
+    ' A finger identified by IdentifyThread logs in through the service's biometric login, which takes no
+    ' password (as the offline path takes the stored one); its user table goes in a DataSet like LogIN's.
+    Private Function LogINDigital(ByVal dt As DataTable) As DataSet
+        Dim ds As New DataSet
+        If Not IsNothing(dt) Then ds.Tables.Add(dt.Copy())
+        Return ds
     End Function
 
     Private Sub llEsqueciMinhaSenha_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llEsqueciMinhaSenha.LinkClicked

@@ -42,9 +42,9 @@ Public Class frmInsereDigital
         End Try
     End Sub
 
-    Private Sub EnrollmentThread()
+    Private Sub EnrollmentThread(ByVal ckbClicada As Object)
         Dim btnEnroll As CheckBox
-        If ckbLeftIndex.Enabled = False And ckbLeftIndex.Checked = False Then
+        If ckbClicada Is ckbLeftIndex Then
             btnEnroll = ckbLeftIndex
         Else
             btnEnroll = ckbRightIndex
@@ -55,8 +55,8 @@ Public Class frmInsereDigital
         Dim features As List(Of Fmd) = New List(Of Fmd)()
 
         If fpReader Is Nothing Then
-            MessageBox.Show("Could not enumerate sensor.  Please verify a DigitalPersona sensor is connected and try again.")
             Me.BeginInvoke(Sub()
+                               MessageBox.Show("Could not enumerate sensor.  Please verify a DigitalPersona sensor is connected and try again.")
                                If ckbLeftIndex.Checked = False Then ckbLeftIndex.Enabled = True
                                If ckbRightIndex.Checked = False Then ckbRightIndex.Enabled = True
                            End Sub)
@@ -157,7 +157,9 @@ Public Class frmInsereDigital
                 iTries += 1
 
                 Dim bm As Bitmap = CreateBitmap(View.Data.Views(0).RawImage, View.Data.Views(0).Width, View.Data.Views(0).Height)
-                Select Case (4 - countPrint)
+                Dim iPrint As Integer = 4 - countPrint
+                Me.BeginInvoke(Sub()
+                Select Case iPrint
                     Case 0
                         Me.pbPrint1.Image = New Bitmap(bm, pbPrint1.Width, pbPrint1.Height)
                     Case 1
@@ -167,6 +169,7 @@ Public Class frmInsereDigital
                     Case 3
                         Me.pbPrint4.Image = New Bitmap(bm, pbPrint4.Width, pbPrint4.Height)
                 End Select
+                               End Sub)
 
                 Dim fid As DataResult(Of Fmd) = FeatureExtraction.CreateFmdFromFid(View.Data, Constants.Formats.Fmd.ISO)
                 If fid.ResultCode <> 0 Then
@@ -257,7 +260,7 @@ Public Class frmInsereDigital
 
         enrollThread = New Threading.Thread(AddressOf EnrollmentThread)
         enrollThread.IsBackground = True
-        enrollThread.Start()
+        enrollThread.Start(ckbLeftIndex)
     End Sub
 
     Private Sub ckbRightIndex_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ckbRightIndex.CheckedChanged
@@ -276,7 +279,7 @@ Public Class frmInsereDigital
 
         enrollThread = New Threading.Thread(AddressOf EnrollmentThread)
         enrollThread.IsBackground = True
-        enrollThread.Start()
+        enrollThread.Start(ckbRightIndex)
     End Sub
 
     Private Sub btnSubmit_Click(sender As System.Object, e As System.EventArgs) Handles btnSubmit.Click
@@ -346,7 +349,7 @@ Public Class frmInsereDigital
         Dim bmData As Imaging.BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), Imaging.ImageLockMode.WriteOnly, Imaging.PixelFormat.Format24bppRgb)
 
         For i As Integer = 0 To bmp.Height - 1
-            Dim p As IntPtr = New IntPtr(bmData.Scan0.ToInt32() + bmData.Stride * i)
+            Dim p As IntPtr = New IntPtr(bmData.Scan0.ToInt64() + bmData.Stride * i)
             Marshal.Copy(rgbData, i * bmp.Width * 3, p, bmp.Width * 3)
         Next
 
@@ -464,7 +467,7 @@ Public Class frmInsereDigital
 
             Dim ds As DataSet = ServicoMM.LogIN(sID, txtLogin.Text, cEnc.EncryptString(txtSenha.Text), 0)
 
-            If IsNothing(ds.Tables(0)) Then
+            If IsNothing(ds.Tables(0)) OrElse ds.Tables(0).Rows.Count = 0 Then
 300:            MessageBox.Show("Usuário e/ou Senha incorreto para este usuário!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtSenha.Clear()
                 txtSenha.Focus()

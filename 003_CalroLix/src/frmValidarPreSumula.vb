@@ -326,7 +326,7 @@ Public Class frmValidarPreSumula
         Try
             fpReader = ReaderCollection.GetReaders().Item(0)
             If (fpReader Is Nothing) Then
-                MessageBox.Show("Could not enumerate sensor.  Please verify a DigitalPersona sensor is connected and try again.")
+                Me.BeginInvoke(Sub() MessageBox.Show("Could not enumerate sensor.  Please verify a DigitalPersona sensor is connected and try again."))
                 Me.BeginInvoke(Function()
                                    Close()
                                    Return True
@@ -352,24 +352,24 @@ Public Class frmValidarPreSumula
 
                 ri = fpReader.GetStatus()
                 If (ri <> Constants.ResultCode.DP_SUCCESS) Then
-                    MessageBox.Show("Capture failed.")
+                    Me.BeginInvoke(Sub() MessageBox.Show("Capture failed."))
                     Me.BeginInvoke(Function()
                                        Close()
                                        Return True
                                    End Function)
                     Exit While
                 ElseIf (fpReader.Status.Status = Constants.ReaderStatuses.DP_STATUS_BUSY) Then
-                    MessageBox.Show("Device Busy.  Try again.")
+                    Me.BeginInvoke(Sub() MessageBox.Show("Device Busy.  Try again."))
                 ElseIf (fpReader.Status.Status = Constants.ReaderStatuses.DP_STATUS_NEED_CALIBRATION) Then
                     fpReader.Calibrate()
                 ElseIf (fpReader.Status.Status <> Constants.ReaderStatuses.DP_STATUS_READY) Then
-                    MessageBox.Show("Device not ready.  Try again.")
+                    Me.BeginInvoke(Sub() MessageBox.Show("Device not ready.  Try again."))
                 Else
                     'Aguardando digital
                     'Get Fid
                     Dim rc As CaptureResult = fpReader.Capture(Constants.Formats.Fid.ISO, Constants.CaptureProcessing.DP_IMG_PROC_DEFAULT, -1, fpReader.Capabilities.Resolutions(0))
                     If (rc.ResultCode <> Constants.ResultCode.DP_SUCCESS) Then
-                        MessageBox.Show("Capture failed.")
+                        Me.BeginInvoke(Sub() MessageBox.Show("Capture failed."))
                         Me.BeginInvoke(Function()
                                            Close()
                                            Return True
@@ -381,28 +381,29 @@ Public Class frmValidarPreSumula
                         Exit While
                     ElseIf (rc.Quality = Constants.CaptureQuality.DP_QUALITY_NO_FINGER Or rc.Quality = Constants.CaptureQuality.DP_QUALITY_TIMED_OUT) Then
                         'no finger
-                        MessageBox.Show("Capture timed out.")
+                        Me.BeginInvoke(Sub() MessageBox.Show("Capture timed out."))
                         Exit While
                     ElseIf (rc.Quality = Constants.CaptureQuality.DP_QUALITY_FAKE_FINGER) Then
-                        MessageBox.Show("Possible fake finger was detected.  Try again.")
+                        Me.BeginInvoke(Sub() MessageBox.Show("Possible fake finger was detected.  Try again."))
                     Else
                         Dim bm As Bitmap = CreateBitmap(rc.Data.Views(0).RawImage, rc.Data.Views(0).Width, rc.Data.Views(0).Height)
 
                         Dim rcFmd As DataResult(Of Fmd) = FeatureExtraction.CreateFmdFromFid(rc.Data, Constants.Formats.Fmd.ISO)
                         If (rcFmd.ResultCode <> Constants.ResultCode.DP_SUCCESS) Then
-                            MessageBox.Show("Could not create Fmd.  Try again.")
+                            Me.BeginInvoke(Sub() MessageBox.Show("Could not create Fmd.  Try again."))
                         Else
                             'Carrega digitais cadastradas
                             If fmdListPrint1.Count > 0 Then
                                 result = Comparison.Identify(rcFmd.Data, 0, fmdListPrint1, 21475, 4)
 
                                 If (result.ResultCode <> Constants.ResultCode.DP_SUCCESS) Then
-                                    MessageBox.Show("Identification failure.")
+                                    Me.BeginInvoke(Sub() MessageBox.Show("Identification failure."))
                                     Continue While
                                 End If
 
                                 If (result.Indexes.Length >= 1) Then
                                     Me.BeginInvoke(Function()
+                                                       txtSenha.Text = SenhaDigital(userIdList1(result.Indexes(0)(0)))
                                                        LogIn(userIdList1(result.Indexes(0)(0)))
                                                        Return True
                                                    End Function)
@@ -415,7 +416,7 @@ Public Class frmValidarPreSumula
                                 result = Comparison.Identify(rcFmd.Data, 0, fmdListPrint2, 21475, 4)
 
                                 If (result.ResultCode <> Constants.ResultCode.DP_SUCCESS) Then
-                                    MessageBox.Show("Identification failure.")
+                                    Me.BeginInvoke(Sub() MessageBox.Show("Identification failure."))
                                     Continue While
                                 End If
 
@@ -429,6 +430,7 @@ Public Class frmValidarPreSumula
 
                                 If (result.Indexes.Length >= 1) Then
                                     Me.BeginInvoke(Function()
+                                                       txtSenha.Text = SenhaDigital(userIdList2(result.Indexes(0)(0)))
                                                        LogIn(userIdList2(result.Indexes(0)(0)))
                                                        Return True
                                                    End Function)
@@ -485,7 +487,8 @@ Public Class frmValidarPreSumula
                         fmdString = User.DSCDIGITALDEDO1
                         fmdListPrint1.Add(Fmd.DeserializeXml(fmdString))
                         userIdList1.Add(User.NOMACESSO)
-                    ElseIf User.DSCDIGITALDEDO2 <> String.Empty Then
+                    End If
+                    If User.DSCDIGITALDEDO2 <> String.Empty Then
                         fmdString = User.DSCDIGITALDEDO2
                         fmdListPrint2.Add(Fmd.DeserializeXml(fmdString))
                         userIdList2.Add(User.NOMACESSO)
@@ -505,6 +508,15 @@ Public Class frmValidarPreSumula
 
     End Sub
 
+    ''' <summary>
+    ''' A finger identified by IdentifyThread stands for the password: the user's stored one (as frmAcesso's
+    ''' offline fingerprint login does), for LogIn's check.
+    ''' </summary>
+    Private Function SenhaDigital(ByVal login As String) As String
+        Dim Lo_User = New GALRANIA.Dados.csUsuario().GetDetail(String.Empty).Where(Function(u) u.NOMACESSO = login).ToList()
+        Return If(Lo_User.Count = 0, String.Empty, New GALRANIA.Security().DecryptString(Lo_User(0).DSCSENHA))
+    End Function
+
     Private Function CreateBitmap(ByVal bytes() As Byte, ByVal width As Integer, ByVal height As Integer) As Bitmap
         Try
             Dim rgbBytes((bytes.Length * 3) - 1) As Byte
@@ -519,7 +531,7 @@ Public Class frmValidarPreSumula
 
             For i As Integer = 0 To bmp.Height - 1
 
-                Dim tempIntPtr As New System.IntPtr(data.Scan0.ToInt32 + data.Stride * i)
+                Dim tempIntPtr As New System.IntPtr(data.Scan0.ToInt64 + data.Stride * i)
                 System.Runtime.InteropServices.Marshal.Copy(rgbBytes, i * bmp.Width * 3, tempIntPtr, bmp.Width * 3)
 
             Next

@@ -390,7 +390,7 @@ Public Class frmValidarPreSumulaVolei
         Try
             fpReader = ReaderCollection.GetReaders()(0)
             If fpReader Is Nothing Then
-                MessageBox.Show("Could not enumerate sensor.  Please verify a DigitalPersona sensor is connected and try again.")
+                BeginInvoke(Sub() MessageBox.Show("Could not enumerate sensor.  Please verify a DigitalPersona sensor is connected and try again."))
                 BeginInvoke(Function()
                                 Me.Close()
                                 Return True
@@ -412,7 +412,7 @@ Public Class frmValidarPreSumulaVolei
 
                         readerStatus = fpReader.GetStatus()
                         If readerStatus <> Constants.ResultCode.DP_SUCCESS Then
-                            MessageBox.Show("Capture failed.")
+                            BeginInvoke(Sub() MessageBox.Show("Capture failed."))
                             BeginInvoke(Function()
                                             Me.Close()
                                             Return True
@@ -421,15 +421,15 @@ Public Class frmValidarPreSumulaVolei
                         End If
 
                         If fpReader.Status.Status = Constants.ReaderStatuses.DP_STATUS_BUSY Then
-                            MessageBox.Show("Device Busy.  Try again.")
+                            BeginInvoke(Sub() MessageBox.Show("Device Busy.  Try again."))
                         ElseIf fpReader.Status.Status = Constants.ReaderStatuses.DP_STATUS_NEED_CALIBRATION Then
                             fpReader.Calibrate()
                         ElseIf fpReader.Status.Status <> Constants.ReaderStatuses.DP_STATUS_READY Then
-                            MessageBox.Show("Device not ready.  Try again.")
+                            BeginInvoke(Sub() MessageBox.Show("Device not ready.  Try again."))
                         Else
                             Dim captureResult = fpReader.Capture(Constants.Formats.Fid.ISO, Constants.CaptureProcessing.DP_IMG_PROC_DEFAULT, -1, fpReader.Capabilities.Resolutions(0))
                             If captureResult.ResultCode <> Constants.ResultCode.DP_SUCCESS Then
-                                MessageBox.Show("Capture failed.")
+                                BeginInvoke(Sub() MessageBox.Show("Capture failed."))
                                 BeginInvoke(Function()
                                                 Me.Close()
                                                 Return True
@@ -442,30 +442,30 @@ Public Class frmValidarPreSumulaVolei
                             End If
 
                             If captureResult.Quality = Constants.CaptureQuality.DP_QUALITY_NO_FINGER Or captureResult.Quality = Constants.CaptureQuality.DP_QUALITY_TIMED_OUT Then
-                                MessageBox.Show("Capture timed out.")
+                                BeginInvoke(Sub() MessageBox.Show("Capture timed out."))
                                 Exit While
                             End If
 
                             If captureResult.Quality = Constants.CaptureQuality.DP_QUALITY_FAKE_FINGER Then
-                                MessageBox.Show("Possible fake finger was detected.  Try again.")
+                                BeginInvoke(Sub() MessageBox.Show("Possible fake finger was detected.  Try again."))
                             Else
                                 Dim bmp As Bitmap = CreateBitmap(captureResult.Data.Views(0).RawImage, captureResult.Data.Views(0).Width, captureResult.Data.Views(0).Height)
 
                                 Dim resultConversion As DataResult(Of Fmd) = FeatureExtraction.CreateFmdFromFid(captureResult.Data, Constants.Formats.Fmd.ISO)
 
                                 If (resultConversion.ResultCode <> Constants.ResultCode.DP_SUCCESS) Then
-                                    MessageBox.Show("Could not create Fmd.  Try again.")
+                                    BeginInvoke(Sub() MessageBox.Show("Could not create Fmd.  Try again."))
 
                                 Else
                                     If fmdListPrint1.Count > 0 Then
 
                                         result2 = Comparison.Identify(resultConversion.Data, 0, fmdListPrint1, 21475, 4)
                                         If result2.ResultCode <> Constants.ResultCode.DP_SUCCESS Then
-                                            MessageBox.Show("Identification failure.")
+                                            BeginInvoke(Sub() MessageBox.Show("Identification failure."))
                                             Continue While
                                         ElseIf result2.Indexes.Length >= 1 Then
                                             BeginInvoke(Function()
-                                                            txtLogin.Text = userIdList1(result2.Indexes(0)(0))
+                                                            DigitalIdentificada(userIdList1(result2.Indexes(0)(0)))
                                                             Return True
                                                         End Function)
                                             Threading.Thread.Sleep(1000)
@@ -475,7 +475,7 @@ Public Class frmValidarPreSumulaVolei
                                     If fmdListPrint2.Count > 0 Then
                                         result2 = Comparison.Identify(resultConversion.Data, 0, fmdListPrint2, 21475, 4)
                                         If result2.ResultCode <> Constants.ResultCode.DP_SUCCESS Then
-                                            MessageBox.Show("Identification failure.")
+                                            BeginInvoke(Sub() MessageBox.Show("Identification failure."))
                                         ElseIf (result2.Indexes.Length = 0) Then
                                             BeginInvoke(Function()
                                                             Return True
@@ -484,7 +484,7 @@ Public Class frmValidarPreSumulaVolei
                                         Else
                                             If result2.Indexes.Length >= 1 Then
                                                 BeginInvoke(Function()
-                                                                txtLoginCap.Text = userIdList2(result2.Indexes(0)(0))
+                                                                DigitalIdentificada(userIdList2(result2.Indexes(0)(0)))
                                                                 Return True
                                                             End Function)
                                                 Threading.Thread.Sleep(1000)
@@ -541,7 +541,8 @@ Public Class frmValidarPreSumulaVolei
                         strXML = Us.DSCDIGITALDEDO1
                         fmdListPrint1.Add(Fmd.DeserializeXml(strXML))
                         userIdList1.Add(Us.NOMACESSO)
-                    ElseIf Us.DSCDIGITALDEDO2 <> String.Empty Then
+                    End If
+                    If Us.DSCDIGITALDEDO2 <> String.Empty Then
                         strXML = Us.DSCDIGITALDEDO2
                         fmdListPrint2.Add(Fmd.DeserializeXml(strXML))
                         userIdList2.Add(Us.NOMACESSO)
@@ -559,6 +560,23 @@ Public Class frmValidarPreSumulaVolei
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A finger identified by IdentifyThread fills the first empty login (coach, then captain) with the user's
+    ''' stored password (as frmAcesso's offline fingerprint login does); with both filled, the validation runs.
+    ''' </summary>
+    Private Sub DigitalIdentificada(ByVal login As String)
+        Dim Lo_User = New GALRANIA.Dados.csUsuario().GetDetail(String.Empty).Where(Function(u) u.NOMACESSO = login).ToList()
+        Dim senha As String = If(Lo_User.Count = 0, String.Empty, New GALRANIA.Security().DecryptString(Lo_User(0).DSCSENHA))
+        If txtLogin.Text = String.Empty Then
+            txtLogin.Text = login
+            txtSenha.Text = senha
+        ElseIf txtLoginCap.Text = String.Empty AndAlso txtLogin.Text <> login Then
+            txtLoginCap.Text = login
+            txtSenhaCap.Text = senha
+        End If
+        If txtLoginCap.Text <> String.Empty Then btnValidar_Click(Nothing, Nothing)
+    End Sub
+
     Private Function CreateBitmap(ByVal bytes() As Byte, ByVal width As Integer, ByVal height As Integer) As Bitmap
         Try
             Dim rgbBytes((bytes.Length * 3) - 1) As Byte
@@ -570,7 +588,7 @@ Public Class frmValidarPreSumulaVolei
             Dim bmp As New Bitmap(width, height, Imaging.PixelFormat.Format24bppRgb)
             Dim data As Imaging.BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), Imaging.ImageLockMode.WriteOnly, Imaging.PixelFormat.Format24bppRgb)
             For i As Integer = 0 To bmp.Height - 1
-                Dim p As New IntPtr(data.Scan0.ToInt32() + data.Stride * i)
+                Dim p As New IntPtr(data.Scan0.ToInt64() + data.Stride * i)
                 System.Runtime.InteropServices.Marshal.Copy(rgbBytes, i * bmp.Width * 3, p, bmp.Width * 3)
             Next
             bmp.UnlockBits(data)

@@ -40,15 +40,17 @@ Partial Public Module Servico
         Select Case sOp
             Case "ConsultaVersao"
                 Return R(sOp, Versoes())
-            Case "LogIN"
+            Case "LogIN", "LogINBiometria"
                 Dim dt As DataTable = Tabela("usuario", "SELECT U.COD_USUARIO, U.NOM_ACESSO, U.NOM_USUARIO, U.IND_BLOQUEIO, U.DSC_MOTIVO_BLOQUEIO," &
                     " U.DAT_EXPIRACAO_SENHA, U.DAT_ALTERA_SENHA, U.COD_OFICIAL, U.COD_FILIADO, U.IND_ADMINISTRADOR, F.NOM_RAZAO_SOCIAL," &
                     " U.COD_FEDERACAO AS FEDERACAO, F.COD_CONFEDERACAO AS CONFEDERACAO, U.COD_FEDERACAO, U.END_EMAIL" &
                     " FROM USUARIO U LEFT JOIN FEDERACAO F ON F.COD_FEDERACAO = U.COD_FEDERACAO" &
                     " WHERE (@p0 = 0 OR U.COD_FEDERACAO = @p0) AND (@p1 = 0 OR U.COD_FEDERACAO = @p1) AND lower(trim(U.NOM_ACESSO)) = lower(trim(@p2))" &
-                    " AND (U.DSC_SENHA = @p3 OR (@p3 = '' AND ifnull(U.DSC_DIGITAL_DEDO1, '') || ifnull(U.DSC_DIGITAL_DEDO2, '') <> ''))" &
+                    If(sOp = "LogIN", " AND U.DSC_SENHA = @p3", " AND ifnull(U.DSC_DIGITAL_DEDO1, '') || ifnull(U.DSC_DIGITAL_DEDO2, '') <> ''") &
                     " ORDER BY U.COD_FEDERACAO", iFed, N(p, "iCodFederacao"), S(p, "sUser"), If(S(p, "sSenha"), ""))
                 SemNulos(dt, "IND_BLOQUEIO", "IND_ADMINISTRADOR", "COD_OFICIAL", "COD_FILIADO", "CONFEDERACAO", "NOM_RAZAO_SOCIAL", "DSC_MOTIVO_BLOQUEIO")
+                ' LogINBiometria: a finger identified on the client, for a user with a stored fingerprint; no password.
+                If sOp = "LogINBiometria" Then Return R(sOp, dt)
                 Dim ds As New DataSet("usuarios")
                 ds.Tables.Add(dt)
                 Return R(sOp, ds)
