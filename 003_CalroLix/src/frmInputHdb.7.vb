@@ -48,7 +48,7 @@ Partial Public Class frmInputHdb
             End If
 
             ' The saved clock file takes priority over starting a new period. Its text must have
-            ' at least three dash-separated parts: part 0 is ignored, part 1 is the clock and part
+            ' at least three dash-separated parts: part 0 is the period label (P1, E2), part 1 is the clock and part
             ' 2 is the period. Fewer parts, or non-numeric ones, throw and end up in the error box
             ' below.
             If System.IO.File.Exists(filename) Then
@@ -65,7 +65,7 @@ Partial Public Class frmInputHdb
                     iTempoTotal = __Parametros.iTempoPeriodo
                 End If
 
-                btnPeriodoAtual.Text = "P" & iNumEtapa
+                btnPeriodoAtual.Text = str.Split(splitchr)(0)
                 ' The decrement is paired with the direct Timer1_Tick call. Timer1_Tick is called
                 ' with Nothing for sender and e, so it must not use either. Keep the two lines
                 ' together.

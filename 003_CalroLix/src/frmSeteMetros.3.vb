@@ -275,7 +275,10 @@ Partial Public Class frmSeteMetros
                 txtSenha.Text = String.Empty
                 Exit Sub
             End If
-            frmIN.FechaDisputa(Me)
+            ' The calling screen finishes the match once this dialog has left its modal loop (disposing
+            ' it inside the loop leaves the other windows disabled under Mono).
+            CType(frmIN, Control).BeginInvoke(New MethodInvoker(Sub() frmIN.FechaDisputa(Me)))
+            Me.Close()
         Catch ex As Exception
             MessageBox.Show(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message & " - btnValidar_Click - linha: " & Erl())), "Validação", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
