@@ -186,19 +186,19 @@ Public Class frmInsereAtleta
                         End If
 
                         'verifica se o número da camisa foi digitado
-                        If IsDBNull(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(0).Value) Then
+                        If IsDBNull(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(2).Value) Then
                             MessageBox.Show("Informe o número da camisa.", "Erro!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return
                         End If
 
                         'verifica se o número da camisa foi digitado
-                        If dgvJogadoresNaoJogam.Rows(RowIndex).Cells(0).Value.ToString() = String.Empty Then
+                        If dgvJogadoresNaoJogam.Rows(RowIndex).Cells(2).Value.ToString() = String.Empty Then
                             MessageBox.Show("Informe o número da camisa.", "Erro!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return
                         End If
 
                         'verifica se o valor digitado para a camisa não é 0 ou texto
-                        If Not IsNumeric(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(0).Value) Or CInt(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(0).Value).ToString = "0" Then
+                        If Not IsNumeric(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(2).Value) Or CInt(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(2).Value).ToString = "0" Then
                             MessageBox.Show("Número da camisa inválido.", "Erro!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return
                         End If
@@ -208,7 +208,7 @@ Public Class frmInsereAtleta
                         For Each dRow In dgvJogadoresJogam.Rows()
                             'verifica se já não existe jogodr com o número de camisa que está tentando colocar
                             'em campo
-                            If dRow.Cells(3).Value.ToString = dgvJogadoresNaoJogam.Rows(RowIndex).Cells(0).Value.ToString Then
+                            If dRow.Cells(2).Value.ToString = dgvJogadoresNaoJogam.Rows(RowIndex).Cells(2).Value.ToString Then
                                 MessageBox.Show("Número da camisa repetido.", "Erro!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 Return
                             End If
@@ -222,11 +222,11 @@ Public Class frmInsereAtleta
                             ''codigo da pre-sumula
                             .CODJOGO = __Parametros.CodJogo
 
-                            .CODATLETA = CInt(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(1).Value.ToString)
+                            .CODATLETA = CInt(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(0).Value.ToString)
 
                             .CODTIME = codigo
 
-                            .NUMCAMISA = CInt(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(0).Value.ToString)
+                            .NUMCAMISA = CInt(dgvJogadoresNaoJogam.Rows(RowIndex).Cells(2).Value.ToString)
 
                             ' preenchendo o controle de sistema
                             .DATCTRINCLUSAO = Date.Now
