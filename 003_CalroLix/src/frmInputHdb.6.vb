@@ -32,7 +32,7 @@ Partial Public Class frmInputHdb
 
             ' Actions are joined to the lineup by athlete code only, and the rest of the method
             ' uses just the first joined row.
-            Dim query = (From AJ In acao.GetDetail(String.Empty) Join EJ In equipe.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA Where AJ.PKCODACAOJOGO = iCodAcaoJogo Select AJ.PKCODACAOJOGO, AJ.CODFUNDAMENTO, EJ.CODTIME, EJ.PKCODESCALACAOJOGO)
+            Dim query = (From AJ In acao.GetDetail(String.Empty) Join EJ In equipe.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA Where AJ.PKCODACAOJOGO = iCodAcaoJogo Select AJ.PKCODACAOJOGO, AJ.CODFUNDAMENTO, EJ.CODTIME, EJ.PKCODESCALACAOJOGO, AJ.CODATLETA)
 
             If query.Count > 0 Then
 
@@ -172,15 +172,14 @@ Partial Public Class frmInputHdb
 
                     Dim atleta As New csAtleta()
                     Dim equipeAtleta As New csTime()
-                    ' The yellow-card branch takes the player from the current selection, not from
-                    ' the action record. iCodAtletaSelecionado must therefore still be set when
-                    ' this runs.
-                    atleta.GetDetail(iCodAtletaSelecionado)
+                    ' The yellow-card branch takes the player from the action record, so the mark is
+                    ' taken back whatever row is selected when the delete column is clicked.
+                    atleta.GetDetail(query(0).CODATLETA)
                     Dim u = (From TI In equipeAtleta.GetDetail(String.Empty) Where TI.PKCODTIME = query(0).CODTIME Take 1).Select(Function(TI) TI.PKCODTIME)
                     Dim iCodEquipe As Integer = u(0)
 
                     ' True repaints the row black, removing the yellow-card color.
-                    GridCartaoAmarelo(iCodAtletaSelecionado, iCodEquipe, True)
+                    GridCartaoAmarelo(query(0).CODATLETA, iCodEquipe, True)
 
                     acao.GetDetail(iCodAcaoJogo)
                     acao.DeleteRecord()
