@@ -65,8 +65,8 @@ Partial Public Class frmInputHdb
             dgvAcoes.ClearSelection()
 
             If dgvAcoes.Rows.Count > 0 Then
-                ' index must be less than the row count; only an empty grid is skipped.
-                dgvAcoes.Rows.Item(index).Selected = True
+                ' An index past the last row (the deleted last action) selects the new last row.
+                dgvAcoes.Rows.Item(Math.Min(index, dgvAcoes.Rows.Count - 1)).Selected = True
             End If
 
             If Faltas <> String.Empty Then
