@@ -118,7 +118,7 @@ Public Class frmAtualiza
         For Each processo As Process In Process.GetProcessesByName("mono-sgen").Concat(Process.GetProcessesByName("mono"))
             Try
                 Dim args As String() = IO.File.ReadAllText("/proc/" & processo.Id & "/cmdline").Split(Chr(0))
-                If args.Any(Function(a) IO.Path.GetFileName(a.Replace("", "/")).ToLower = sExe.ToLower) Then lista.Add(processo)
+                If args.Any(Function(a) IO.Path.GetFileName(a.Replace("\", "/")).ToLower = sExe.ToLower) Then lista.Add(processo)
             Catch ex As Exception
             End Try
         Next
