@@ -30,7 +30,7 @@ Partial Public Class frmInputVlb
             ' eTimes(0) is read below without a check, so at least one stage must match the game
             ' here or an exception is raised.
             Dim eTimes = (From ET In Etapa.GetDetail(String.Empty)
-                          Where ET.PKCODETAPA = DadosJogo.PKCODJOGO).Select(Function(ET) New With {ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA})
+                          Where ET.CODJOGO = DadosJogo.PKCODJOGO And ET.NUMETAPA = iNumEtapa).Select(Function(ET) New With {ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA})
 
             'VErifica qual é o time que vai verificar
             If bCasa Then
@@ -60,7 +60,7 @@ Partial Public Class frmInputVlb
                                    On AJ.CODATLETA Equals ATL.PKCODATLETA
                                    Join FU In Fundamento.GetDetail(String.Empty)
                                    On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
-                                   Where FU.INDPONTO = True And (FU.NOMFUNDAMENTO = "DESQUALIFICAÇÃO" Or FU.NOMFUNDAMENTO = "EXCLUSÃO" Or FU.NOMFUNDAMENTO = "PENALIDADE" Or FU.NOMFUNDAMENTO = "RETARDO")
+                                   Where AJ.CODATLETA = iCodAtleta And FU.INDPONTO = True And (FU.NOMFUNDAMENTO = "DESQUALIFICAÇÃO" Or FU.NOMFUNDAMENTO = "EXCLUSÃO" Or FU.NOMFUNDAMENTO = "PENALIDADE" Or FU.NOMFUNDAMENTO = "RETARDO")
                                    Select FU.INDPONTO, FU.NOMFUNDAMENTO, AJ.NUMETAPA
 
 

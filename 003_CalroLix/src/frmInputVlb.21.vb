@@ -381,7 +381,7 @@ Partial Public Class frmInputVlb
                 Next
 
                 For iAux = 0 To dgvParcial.Rows.Count - 1
-                    dgvParcial.Rows(iAux).Height = 16
+                    dgvParcial.Rows(iAux).Height = 20
                 Next
 
             End If

@@ -66,7 +66,7 @@ Partial Public Class frmInputVlb
                 btnFaltaPVisitante_Click(Nothing, Nothing)
             End If
 
-            ModificaPorPunicao(iCodAtleta, True)
+            ModificaPorPunicao(iCodAtleta, False)
 
             bMontaTela = False
 
@@ -183,7 +183,7 @@ Partial Public Class frmInputVlb
     End Sub
     ''' <summary>
     ''' Same flow as btnFaltaEVisitante_Click, but with action 49, and ModificaPorPunicao receives
-    ''' True.
+    ''' False.
     ''' </summary>
     Private Sub btnFaltaDVisitante_Click(sender As System.Object, e As System.EventArgs) Handles btnFaltaDVisitante.Click
         Try
@@ -199,7 +199,7 @@ Partial Public Class frmInputVlb
             InserirAcao(49, 0)
 
             If PraPunirAtleta Then
-                ModificaPorPunicao(PraPunirAtleta, True)
+                ModificaPorPunicao(PraPunirAtleta, False)
                 PuneAtleta(PraPunirAtleta, 49)
             Else
 

@@ -45,9 +45,9 @@ Partial Public Class frmInputVlb
                     Dim iMaxEtapa As Integer = (From AJ In oAcao.GetDetail(String.Empty)
                                                 Where AJ.CODJOGO = oJogo.PKCODJOGO
                                                 Select AJ.NUMETAPA).Max()
-                    ' The highest set with recorded actions overrides the set number read from the
+                    ' A later set with recorded actions overrides the set number read from the
                     ' XML file, and the file is rewritten so both agree.
-                    If iMaxEtapa <> iNumEtapa Then
+                    If iMaxEtapa > iNumEtapa Then
                         iNumEtapa = iMaxEtapa
                         AlteraXML("num_etapa", CStr(iNumEtapa))
                     End If
