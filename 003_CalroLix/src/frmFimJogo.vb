@@ -173,11 +173,11 @@ Public Class frmFimJogo
                                     End If
 
                                 Case 3
-                                    .QTDACRESCIMO = IIf(txtAcrescimos3.Text <> String.Empty, CInt(txtAcrescimos3.Text) * 60, 0) 'o do terceiro tempo nunca será 0 pq se não existe o tempo, então não esta pegando uma escala
+                                    .QTDACRESCIMO = If(txtAcrescimos3.Text <> String.Empty, CInt(txtAcrescimos3.Text) * 60, 0) 'o do terceiro tempo nunca será 0 pq se não existe o tempo, então não esta pegando uma escala
                                     .DATINICIO = CDate(dtaFiltro & " " & txtHrInicio3.Text)
                                     .DATFIM = CDate(dtaFiltro & " " & txtHrTermino3.Text)
                                 Case 4
-                                    .QTDACRESCIMO = IIf(txtAcrescimos4.Text <> String.Empty, CInt(txtAcrescimos4.Text) * 60, 0)
+                                    .QTDACRESCIMO = If(txtAcrescimos4.Text <> String.Empty, CInt(txtAcrescimos4.Text) * 60, 0)
                                     .DATINICIO = CDate(dtaFiltro & " " & txtHrInicio4.Text)
                                     .DATFIM = CDate(dtaFiltro & " " & txtHrTermino4.Text)
                             End Select

@@ -291,12 +291,12 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvTitularVisitante.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
             ' Column 0 of each player and staff grid holds the person's code.
-            iCodAtletaSelecionado = dgvTitularVisitante.SelectedRows(0).Cells(0).Value
+            iCodAtletaSelecionado = dgvTitularVisitante.Rows(e.RowIndex).Cells(0).Value
 
             ' A substitution starts as soon as both a starter and a reserve code are nonzero,
             ' whichever grid was clicked first. The grids' side is not checked here.
@@ -315,11 +315,11 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvReservaVisitante.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
-            iCodReservaSelecionado = dgvReservaVisitante.SelectedRows(0).Cells(0).Value
+            iCodReservaSelecionado = dgvReservaVisitante.Rows(e.RowIndex).Cells(0).Value
 
             If iCodAtletaSelecionado <> 0 And iCodReservaSelecionado <> 0 Then
                 Substituicao()
@@ -336,11 +336,11 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvReservaCasa.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
-            iCodReservaSelecionado = dgvReservaCasa.SelectedRows(0).Cells(0).Value
+            iCodReservaSelecionado = dgvReservaCasa.Rows(e.RowIndex).Cells(0).Value
 
 
             If iCodAtletaSelecionado <> 0 And iCodReservaSelecionado <> 0 Then
@@ -358,11 +358,11 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvTitularCasa.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
-            iCodAtletaSelecionado = dgvTitularCasa.SelectedRows(0).Cells(0).Value
+            iCodAtletaSelecionado = dgvTitularCasa.Rows(e.RowIndex).Cells(0).Value
 
             If iCodAtletaSelecionado <> 0 And iCodReservaSelecionado <> 0 Then
                 Substituicao()
@@ -384,13 +384,13 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvComissaoVisitante.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
             ' A staff click only records the choice. The card is given later by the yellow-card
             ' button.
-            iCodTecnicoSelecionado = dgvComissaoVisitante.SelectedRows(0).Cells(0).Value
+            iCodTecnicoSelecionado = dgvComissaoVisitante.Rows(e.RowIndex).Cells(0).Value
 
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - " & "dgvComissaoVisitante_CellClick" & " - linha: " & Erl)), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -403,11 +403,11 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvComissaoCasa.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
-            iCodTecnicoSelecionado = dgvComissaoCasa.SelectedRows(0).Cells(0).Value
+            iCodTecnicoSelecionado = dgvComissaoCasa.Rows(e.RowIndex).Cells(0).Value
 
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - " & "dgvComissaoCasa_CellClick" & " - linha: " & Erl)), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)

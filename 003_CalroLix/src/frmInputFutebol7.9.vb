@@ -71,11 +71,11 @@ Partial Public Class frmInputFutebol7
 
             If bMontaTela = True Then Exit Sub
 
-            ' SelectedRows stays empty unless whole rows are selected, and then the previous
-            ' player code is kept.
-            If Me.dgvTitularVisitante.SelectedRows.Count = 0 Then Exit Sub
+            ' The clicked row gives the player (SelectedRows may still hold the previous row
+            ' when the click arrives); a header click keeps the previous player code.
+            If e.RowIndex < 0 Then Exit Sub
 
-            Me.iCodAtletaSelecionado = Me.dgvTitularVisitante.SelectedRows(0).Cells(0).Value
+            Me.iCodAtletaSelecionado = Me.dgvTitularVisitante.Rows(e.RowIndex).Cells(0).Value
 
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - dgvTitularVisitante_CellClick - linha: " & Erl())), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -87,10 +87,10 @@ Partial Public Class frmInputFutebol7
 
             If bMontaTela = True Then Exit Sub
 
-            ' As in the visiting grid, the previous code is kept when no row is selected.
-            If Me.dgvTitularCasa.SelectedRows.Count = 0 Then Exit Sub
+            ' As in the visiting grid, a header click keeps the previous code.
+            If e.RowIndex < 0 Then Exit Sub
 
-            Me.iCodAtletaSelecionado = Me.dgvTitularCasa.SelectedRows(0).Cells(0).Value
+            Me.iCodAtletaSelecionado = Me.dgvTitularCasa.Rows(e.RowIndex).Cells(0).Value
 
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - dgvTitularCasa_CellClick - linha: " & Erl())), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -101,9 +101,9 @@ Partial Public Class frmInputFutebol7
 
             If bMontaTela = True Then Exit Sub
 
-            If Me.dgvComissaoVisitante.SelectedRows.Count = 0 Then Exit Sub
+            If e.RowIndex < 0 Then Exit Sub
 
-            Me.iCodTecnicoSelecionado = Me.dgvComissaoVisitante.SelectedRows(0).Cells(0).Value
+            Me.iCodTecnicoSelecionado = Me.dgvComissaoVisitante.Rows(e.RowIndex).Cells(0).Value
 
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - dgvComissaoVisitante_CellClick - linha: " & Erl())), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -114,9 +114,9 @@ Partial Public Class frmInputFutebol7
 
             If bMontaTela = True Then Exit Sub
 
-            If Me.dgvComissaoCasa.SelectedRows.Count = 0 Then Exit Sub
+            If e.RowIndex < 0 Then Exit Sub
 
-            Me.iCodTecnicoSelecionado = Me.dgvComissaoCasa.SelectedRows(0).Cells(0).Value
+            Me.iCodTecnicoSelecionado = Me.dgvComissaoCasa.Rows(e.RowIndex).Cells(0).Value
 
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - dgvComissaoCasa_CellClick - linha: " & Erl())), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
