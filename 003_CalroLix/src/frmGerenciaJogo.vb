@@ -25,6 +25,7 @@ Public Class frmGerenciaJogo
 40:
 
             Dim diretorio As New DirectoryInfo(sPath)
+            diretorio.Create()
 50:
 
             Dim di = diretorio.GetFiles("*.db")
@@ -650,15 +651,16 @@ Public Class frmGerenciaJogo
             Dim sLocalBanco As String = String.Empty
             Dim UdtFileName() As String = Nothing
             For Each JogoEsumula As String In ofdImportar.FileNames
-                UdtFileName = JogoEsumula.Split("\")
+                UdtFileName = JogoEsumula.Split("\"c, "/"c)
                 UdtFileName = UdtFileName(UdtFileName.Length - 1).Split(".")
 
                 If InStr(AppDomain.CurrentDomain.BaseDirectory, "\bin\Debug\", CompareMethod.Binary) > 0 Then
-                    sLocalBanco = Replace(AppDomain.CurrentDomain.BaseDirectory, "\bin\Debug\", "\Bancos\" & UdtFileName(0) & ".db", 1, -1, CompareMethod.Binary)
+                    sLocalBanco = Replace(AppDomain.CurrentDomain.BaseDirectory, "\bin\Debug\", "\Bancos\Jogo_" & UdtFileName(0).Split("_")(1) & ".db", 1, -1, CompareMethod.Binary)
                 Else
-                    sLocalBanco = AppDomain.CurrentDomain.BaseDirectory & "Bancos\" & UdtFileName(0) & ".db"
+                    sLocalBanco = AppDomain.CurrentDomain.BaseDirectory & "Bancos\Jogo_" & UdtFileName(0).Split("_")(1) & ".db"
                 End If
 
+                Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "Bancos")
                 Call EncryptOrDecryptFile(JogoEsumula, sLocalBanco, CreateKey(), CreateIV(), CryptoAction.ActionDecrypt)
 
                 Call GerarXml(UdtFileName(0).Split("_")(1))
