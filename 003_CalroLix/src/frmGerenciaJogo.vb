@@ -35,11 +35,11 @@ Public Class frmGerenciaJogo
 
             For Each fi As FileInfo In di
 100:
-                asJogo = fi.ToString.Split("_")
+                asJogo = fi.Name.Split("_")
 110:
                 If asJogo.Length <> 2 Then Continue For
 120:
-                sJogosCompact = IIf(sJogosCompact = String.Empty, fi.ToString.Split("_")(1).Replace(".db", ""), sJogosCompact & "," & fi.ToString.Split("_")(1).Replace(".db", ""))
+                sJogosCompact = IIf(sJogosCompact = String.Empty, fi.Name.Split("_")(1).Replace(".db", ""), sJogosCompact & "," & fi.Name.Split("_")(1).Replace(".db", ""))
             Next
 
             If sJogosCompact = String.Empty Then
