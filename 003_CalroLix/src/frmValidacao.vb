@@ -61,6 +61,8 @@ Public Class frmValidacao
                     Select EO
         If query.Count = 0 Then
             MessageBox.Show("Você não tem permissão para finalizar a súmula.", "Sem permissão", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtLogin.Text = String.Empty
+            txtSenha.Text = String.Empty
             Exit Sub
         End If
 

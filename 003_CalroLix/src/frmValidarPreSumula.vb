@@ -175,7 +175,7 @@ Public Class frmValidarPreSumula
                         Dim Lo_EscProf = From EP In oEscProfissional.GetDetail(String.Empty) Where _
                                        EP.CODPROFISSIONALFILIADO = Lo_User(0).CODPROFISSIONALFILIADO _
                                        And EP.CODJOGO = __Parametros.CodJogo _
-                                       And EP.CODFUNCAOTECNICA = IIf(IsDBNull(Lo_FuncaoTecnica(0).PKCODFUNCAOTECNICA), "1", Lo_FuncaoTecnica(0).PKCODFUNCAOTECNICA) _
+                                       And Lo_FuncaoTecnica.Exists(Function(F) F.PKCODFUNCAOTECNICA = EP.CODFUNCAOTECNICA) _
                                     Select EP
                         If Lo_EscProf.Count > 0 Then Lb_Tecnico = True
                     End If

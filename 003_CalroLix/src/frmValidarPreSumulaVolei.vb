@@ -213,7 +213,7 @@ Public Class frmValidarPreSumulaVolei
                     If V.Count > 0 Then
                         Dim EscProf As New GALRANIA.Dados.csEscalacaoprofissional
                         Dim II = (From EP In EscProf.GetDetail
-                              Where EP.CODPROFISSIONALFILIADO = It(0).CODPROFISSIONALFILIADO And EP.CODJOGO = __Parametros.CodJogo And EP.CODFUNCAOTECNICA = IIf(IsDBNull(Ti(0).PKCODFUNCAOTECNICA), "1", Ti(0).PKCODFUNCAOTECNICA)
+                              Where EP.CODPROFISSIONALFILIADO = It(0).CODPROFISSIONALFILIADO And EP.CODJOGO = __Parametros.CodJogo And Ti.Exists(Function(F) F.PKCODFUNCAOTECNICA = EP.CODFUNCAOTECNICA)
                               Select EP).Count
 
                         If II > 0 Then
@@ -279,7 +279,7 @@ Public Class frmValidarPreSumulaVolei
                     If V.Count > 0 Then
                         Dim EscProf As New GALRANIA.Dados.csEscalacaoprofissional
                         Dim II = (From EP In EscProf.GetDetail
-                              Where EP.CODPROFISSIONALFILIADO = It(0).CODPROFISSIONALFILIADO And EP.CODJOGO = __Parametros.CodJogo And EP.CODFUNCAOTECNICA = IIf(IsDBNull(Ti(0).PKCODFUNCAOTECNICA), "1", Ti(0).PKCODFUNCAOTECNICA)
+                              Where EP.CODPROFISSIONALFILIADO = It(0).CODPROFISSIONALFILIADO And EP.CODJOGO = __Parametros.CodJogo And Ti.Exists(Function(F) F.PKCODFUNCAOTECNICA = EP.CODFUNCAOTECNICA)
                               Select EP).Count
 
                         If II > 0 Then
