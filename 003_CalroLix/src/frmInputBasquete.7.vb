@@ -24,12 +24,12 @@ Partial Public Class frmInputBasquete
             Dim cs_jogo As New GALRANIA.Dados.csJogo
             cs_jogo.GetDetail(__Parametros.CodJogo)
 
-            ' Personal fouls (type "C") are counted here; types "T", "U" and "D" are counted
+            ' Coach and bench technical fouls (siglas C* and B*) are counted here; types "T", "U" and "D" are counted
             ' separately below, and both counts go into one total.
             Dim vFalta = Aggregate AJ In cs_aco.GetDetail(String.Empty)
                          Join FU In cs_fu.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                          Join EP In cs_ep.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO
-                         Where EP.CODTIME = cod_time And Strings.Left(FU.SGLFUNDAMENTO, 1) = "C"
+                         Where EP.CODTIME = cod_time And (Strings.Left(FU.SGLFUNDAMENTO, 1) = "C" Or Strings.Left(FU.SGLFUNDAMENTO, 1) = "B")
                          Select AJ.PKCODACAOJOGO Into Count()
 
             Dim vFalta2 = Aggregate AJ In cs_aco.GetDetail(String.Empty)
