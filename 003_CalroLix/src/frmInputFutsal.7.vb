@@ -146,9 +146,9 @@ Partial Public Class frmInputFutsal
                 r("Num_Tipo_Acao") = "0"
                 r("num_etapa") = TextoPeriodo(AJ.NUMETAPA)
                 r("tempo") = Format(Date.MinValue.AddSeconds(AJ.QTDTEMPOJOGO), "mm:ss")
-                r("Nom_Fundamento") = IIf(F.Count > 0, IIf(iCod = 46, "GOL", IIf(iCod = 53, "GOL CONTRA", F(0).NOMFUNDAMENTO)), "")
-                r("Num_Camisa") = IIf(EJ.Count > 0, EJ(0).NUMCAMISA, IIf(AJ.CODPROFISSIONALFILIADO <> 0, "COMISSÃO", ""))
-                r("Nom_Time") = IIf(T.Count > 0, T(0).NOMTIME, "")
+                r("Nom_Fundamento") = If(F.Count > 0, If(iCod = 46, "GOL", If(iCod = 53, "GOL CONTRA", F(0).NOMFUNDAMENTO)), "")
+                r("Num_Camisa") = If(EJ.Count > 0, CStr(EJ(0).NUMCAMISA), If(AJ.CODPROFISSIONALFILIADO <> 0, "COMISSÃO", ""))
+                r("Nom_Time") = If(T.Count > 0, T(0).NOMTIME, "")
                 dt.Rows.Add(r)
             Next
             dgvAcoes.DataSource = dt
@@ -193,7 +193,7 @@ Partial Public Class frmInputFutsal
     ''' Called by FrmTimeSaida once the kick-off team is stored.
     ''' </summary>
     Public Sub IniciaJogo(ByVal frm As FrmTimeSaida)
-        frm.Dispose()
+        ' Closing (not disposing) lets ShowDialog return and enable this screen again.
         frm.Close()
         Dim csJg As New csJogo
         csJg.GetDetail(__Parametros.CodJogo)
@@ -209,7 +209,6 @@ Partial Public Class frmInputFutsal
     ''' </summary>
     Public Sub FechaDisputa(ByVal frmDS As frmSeteMetros)
         FinalizarPartida(False)
-        frmDS.Dispose()
         frmDS.Close()
     End Sub
 
