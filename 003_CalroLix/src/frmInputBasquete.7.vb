@@ -24,18 +24,18 @@ Partial Public Class frmInputBasquete
             Dim cs_jogo As New GALRANIA.Dados.csJogo
             cs_jogo.GetDetail(__Parametros.CodJogo)
 
-            ' Personal fouls (type "C") are counted here; types "T", "U" and "D" are counted
+            ' Coach and bench technical fouls (siglas C* and B*) are counted here; types "T", "U" and "D" are counted
             ' separately below, and both counts go into one total.
             Dim vFalta = Aggregate AJ In cs_aco.GetDetail(String.Empty)
                          Join FU In cs_fu.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                          Join EP In cs_ep.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO
-                         Where EP.CODTIME = cod_time And FU.TIPOFALTA = "C"
+                         Where EP.CODTIME = cod_time And (Strings.Left(FU.SGLFUNDAMENTO, 1) = "C" Or Strings.Left(FU.SGLFUNDAMENTO, 1) = "B")
                          Select AJ.PKCODACAOJOGO Into Count()
 
             Dim vFalta2 = Aggregate AJ In cs_aco.GetDetail(String.Empty)
                           Join FU In cs_fu.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                           Join EP In cs_ep.GetDetail(String.Empty) On AJ.CODPROFISSIONALFILIADO Equals EP.CODPROFISSIONALFILIADO
-                          Where EP.CODTIME = cod_time And (FU.TIPOFALTA = "T" Or FU.TIPOFALTA = "U" Or FU.TIPOFALTA = "D")
+                          Where EP.CODTIME = cod_time And (Strings.Left(FU.SGLFUNDAMENTO, 1) = "T" Or Strings.Left(FU.SGLFUNDAMENTO, 1) = "U" Or Strings.Left(FU.SGLFUNDAMENTO, 1) = "D")
                           Select AJ.PKCODACAOJOGO Into Count()
 
             If cod_time = CodTimeA Then
@@ -63,7 +63,7 @@ Partial Public Class frmInputBasquete
         Dim vPontos = From FU In fun.GetDetail(String.Empty)
                       Join AJ In aco.GetDetail(String.Empty) On FU.PKCODFUNDAMENTO Equals AJ.CODFUNDAMENTO
                       Join EJ In esj.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA
-                      Where AJ.ETAPA = etapa And EJ.CODTIME = codigoTime
+                      Where AJ.NUMETAPA = etapa And EJ.CODTIME = codigoTime
                       Select FU.QTDPONTO
 
         ' Sum of an empty sequence is 0, so a period with no scoring actions shows 0.
@@ -78,8 +78,9 @@ Partial Public Class frmInputBasquete
             Dim EscalacaoJogo As New GALRANIA.Dados.csEscalacaojogo
 
 
-            Dim resultadoA As Integer = ObterTotalPontosEtapaTime(etapa, CodTimeA)
-            Dim resultadoB As Integer = ObterTotalPontosEtapaTime(etapa, CodTimeB)
+            ' The scoreboard shows the game score: the points of every period up to this one.
+            Dim resultadoA As Integer = Enumerable.Range(1, etapa).Sum(Function(i) ObterTotalPontosEtapaTime(i, CodTimeA))
+            Dim resultadoB As Integer = Enumerable.Range(1, etapa).Sum(Function(i) ObterTotalPontosEtapaTime(i, CodTimeB))
 
             btnPontosEquipeA.Text = resultadoA
             btnPontosEquipeB.Text = resultadoB

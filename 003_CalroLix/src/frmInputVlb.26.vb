@@ -57,9 +57,9 @@ Partial Public Class frmInputVlb
             Dim J As New csJogo
             J.GetDetail(__Parametros.CodJogo)
 
-            ' The team code is the right-side team of the stage that has no parent stage. Both
+            ' The team code is the right-side team of the current set. Both
             ' swap paths pass it to Substituicao.
-            Dim IdEquipeMandante As IEnumerable(Of Integer) = From ET In CET.GetDetail Where ET.CODETAPAMAE Is Nothing Select ET.CODTIMEDIREITA
+            Dim IdEquipeMandante As IEnumerable(Of Integer) = From ET In CET.GetDetail Where ET.CODJOGO = __Parametros.CodJogo And ET.NUMETAPA = iNumEtapa Select ET.CODTIMEDIREITA
             If (iCodReservaSelecionado > 0 And iCodAtletaSelecionado > 0) Then
                 'Ja deu uma entrada de atleta e deseja saida
 
@@ -101,7 +101,8 @@ Partial Public Class frmInputVlb
                         ' straight away.
                         If ListSubs.Count = 0 Then
                             If MessageBox.Show("Deseja substituir o atleta nº " & Jogador_saida(0).NUMCAMISA & " pelo atleta nº " & Jogador_entrada(0).NUMCAMISA & "?" & IIf(bSaiuCapitao = True, " Caso sim, deverá escolher um novo capitão.", ""), "Substituição", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                                Substituicao(IdEquipeMandante(0), False)
+                                ' BeginInvoke: the bench grid is rebound after its mouse-down ends (rebinding inside it crashes Mono's DataGridView).
+                                BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
                             Else
                                 limparGrids()
                             End If
@@ -112,7 +113,7 @@ Partial Public Class frmInputVlb
                             'Verifica se já trocou o atleta titular por um reserva anteriormente
                             If sbReserva.Count > 0 Then
                                 If MessageBox.Show("Deseja substituir o atleta nº " & Jogador_saida(0).NUMCAMISA & " pelo atleta nº " & Jogador_entrada(0).NUMCAMISA & "?" & IIf(bSaiuCapitao = True, " Caso sim, deverá escolher um novo capitão.", ""), "Substituição", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                                    Substituicao(IdEquipeMandante(0), False)
+                                    BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
                                 Else
                                     limparGrids()
                                 End If
@@ -147,7 +148,7 @@ Partial Public Class frmInputVlb
                             ' The player who came in becomes the outgoing athlete, so Substituicao
                             ' swaps the pair back.
                             iCodAtletaSelecionado = LastSub(LastSub.Count - 1).CodEntrada
-                            Substituicao(IdEquipeMandante(0), False)
+                            BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
                         End If
                     End If
                 End If
@@ -168,11 +169,11 @@ Partial Public Class frmInputVlb
         Dim CET As New csEtapa
         Dim J As New csJogo
         J.GetDetail(__Parametros.CodJogo)
-        Dim EtapaDireita = From ET As csEtapaFields In CET.GetDetail Where ET.CODETAPAMAE Is Nothing Select ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA
+        Dim EtapaDireita = From ET As csEtapaFields In CET.GetDetail Where ET.CODJOGO = __Parametros.CodJogo And ET.NUMETAPA = iNumEtapa Select ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA
 
         'ele esta duplicando as linhas dos atletas
         For i = 0 To dgvTitularCasa.Rows.Count - 1
-            ' lAtletasA is used when the left-side team of the stage without a parent is team A.
+            ' lAtletasA is used when the left-side team of the current set is team A.
             ' Otherwise lAtletasB is used.
             For Each EJ As clsAtletasVolei In IIf(CInt(EtapaDireita(0).CODTIMEESQUERDA) = J.CODEQUIPEA, lAtletasA, lAtletasB)
                 If EJ.codAtleta = dgvTitularCasa.Rows(i).Cells(0).Value Then
