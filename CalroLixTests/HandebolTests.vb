@@ -215,6 +215,26 @@ Public Class HandebolTests
     End Sub
 
     <Fact>
+    Public Sub SumulaLanceALanceObservacaoProtestoEFaltasAbrem()
+        Dim frm = AbreJogo()
+        Dim lVistos As New List(Of String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot frm).ToList()
+                                   lVistos.Add(f.GetType().Name)
+                                   f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        For Each sBotao In {"btnVisualizarSumula", "btnLanceALance", "btnObservacao", "btnProtesto", "btnFaltas"}
+            CType(C(frm, sBotao), Button).PerformClick()
+        Next
+        t.Stop()
+        Assert.Equal({"frmRelSumulaHandebol", "frmRelLanceALance", "frmObservacao", "frmProtestos", "frmFaltasHandebol"}, lVistos.Distinct())
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub EmpateDecididoNosSeteMetrosEValidadoPeloArbitro()
         Dim frm = AbreJogo()
         Define(frm, "iNumEtapa", 4) : Define(frm, "iTempo", 60) : Define(frm, "iTempoTotal", 60)
