@@ -22,7 +22,7 @@ Partial Public Class frmInputHdb
 
 
             ' Only plays of the current match are kept, ordered by descending sequence so the
-            ' newest play comes first.
+            ' newest play comes first; the shoot-out's shots are listed (and deleted) in frmSeteMetros.
             Dim lstAcao = From AJ In oAcaoJogo.GetDetail(String.Empty)
                           Join J In oJogo.GetDetail(String.Empty) _
                           On AJ.CODJOGO Equals J.PKCODJOGO
@@ -34,7 +34,7 @@ Partial Public Class frmInputHdb
                           On AJ.CODATLETA Equals EJ.CODATLETA
                           Join T In oTime.GetDetail(String.Empty) _
                           On EJ.CODTIME Equals T.PKCODTIME
-                          Where J.PKCODJOGO = MGlobal.__Parametros.CodJogo _
+                          Where J.PKCODJOGO = MGlobal.__Parametros.CodJogo And AJ.NOMCTRPROCESSO <> "frmSeteMetros" _
                           Select Tempo = Format(AJ.QTDTEMPOJOGO \ 60, "00") & ":" & Format(AJ.QTDTEMPOJOGO Mod 60, "00"), AJ.PKCODACAOJOGO, AJ.CODATLETA, T.NOMTIME, EJ.NUMCAMISA, F.NOMFUNDAMENTO, AJ.NUMSEQUENCIA, A.NOMATLETA _
                           Order By NUMSEQUENCIA Descending
 
