@@ -291,12 +291,12 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvTitularVisitante.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
             ' Column 0 of each player and staff grid holds the person's code.
-            iCodAtletaSelecionado = dgvTitularVisitante.SelectedRows(0).Cells(0).Value
+            iCodAtletaSelecionado = dgvTitularVisitante.Rows(e.RowIndex).Cells(0).Value
 
             ' A substitution starts as soon as both a starter and a reserve code are nonzero,
             ' whichever grid was clicked first. The grids' side is not checked here.
@@ -315,11 +315,11 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvReservaVisitante.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
-            iCodReservaSelecionado = dgvReservaVisitante.SelectedRows(0).Cells(0).Value
+            iCodReservaSelecionado = dgvReservaVisitante.Rows(e.RowIndex).Cells(0).Value
 
             If iCodAtletaSelecionado <> 0 And iCodReservaSelecionado <> 0 Then
                 Substituicao()
@@ -336,11 +336,11 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvReservaCasa.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
-            iCodReservaSelecionado = dgvReservaCasa.SelectedRows(0).Cells(0).Value
+            iCodReservaSelecionado = dgvReservaCasa.Rows(e.RowIndex).Cells(0).Value
 
 
             If iCodAtletaSelecionado <> 0 And iCodReservaSelecionado <> 0 Then
@@ -358,11 +358,11 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvTitularCasa.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
-            iCodAtletaSelecionado = dgvTitularCasa.SelectedRows(0).Cells(0).Value
+            iCodAtletaSelecionado = dgvTitularCasa.Rows(e.RowIndex).Cells(0).Value
 
             If iCodAtletaSelecionado <> 0 And iCodReservaSelecionado <> 0 Then
                 Substituicao()
@@ -384,13 +384,13 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvComissaoVisitante.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
             ' A staff click only records the choice. The card is given later by the yellow-card
             ' button.
-            iCodTecnicoSelecionado = dgvComissaoVisitante.SelectedRows(0).Cells(0).Value
+            iCodTecnicoSelecionado = dgvComissaoVisitante.Rows(e.RowIndex).Cells(0).Value
 
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - " & "dgvComissaoVisitante_CellClick" & " - linha: " & Erl)), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -403,11 +403,11 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            If dgvComissaoCasa.SelectedRows.Count = 0 Then
+            If e.RowIndex < 0 Then
                 Exit Sub
             End If
 
-            iCodTecnicoSelecionado = dgvComissaoCasa.SelectedRows(0).Cells(0).Value
+            iCodTecnicoSelecionado = dgvComissaoCasa.Rows(e.RowIndex).Cells(0).Value
 
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - " & "dgvComissaoCasa_CellClick" & " - linha: " & Erl)), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -426,8 +426,8 @@ Partial Public Class frmInputFutebol
                 Exit Sub
             End If
 
-            ' Column 0 is the delete button, so clicks on other columns are ignored.
-            If e.ColumnIndex = 0 Then
+            ' Column 2 is the delete button, so clicks on other columns are ignored.
+            If e.ColumnIndex = 2 Then
                 Dim r1 As New DialogResult
                 r1 = MessageBox.Show("Deseja deletar esta ação?", "Deletando Ação", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
@@ -436,14 +436,14 @@ Partial Public Class frmInputFutebol
                     Exit Sub
                 End If
 
-                ' Column 6 tells the kind of logged action: 0 is deleted outright and 1 is undone
-                ' as a substitution, both keyed by the id in column 1. Any other value deletes
+                ' Column 1 tells the kind of logged action: 0 is deleted outright and 1 is undone
+                ' as a substitution, both keyed by the id in column 0. Any other value deletes
                 ' nothing, and the list is simply reloaded.
-                If dgvAcoes.CurrentRow.Cells(6).Value = 0 Then
-                    DeletarAcao(dgvAcoes.CurrentRow.Cells(1).Value)
-                ElseIf dgvAcoes.CurrentRow.Cells(6).Value = 1 Then
+                If dgvAcoes.CurrentRow.Cells(1).Value = 0 Then
+                    DeletarAcao(dgvAcoes.CurrentRow.Cells(0).Value)
+                ElseIf dgvAcoes.CurrentRow.Cells(1).Value = 1 Then
 
-                    DesfazSubstituicao(dgvAcoes.CurrentRow.Cells(1).Value)
+                    DesfazSubstituicao(dgvAcoes.CurrentRow.Cells(0).Value)
 
                 End If
                 ' The action list is reloaded after either branch so that it shows the change.

@@ -48,7 +48,7 @@ Partial Public Class frmInputHdb
             End If
 
             ' The saved clock file takes priority over starting a new period. Its text must have
-            ' at least three dash-separated parts: part 0 is ignored, part 1 is the clock and part
+            ' at least three dash-separated parts: part 0 is the period label (P1, E2), part 1 is the clock and part
             ' 2 is the period. Fewer parts, or non-numeric ones, throw and end up in the error box
             ' below.
             If System.IO.File.Exists(filename) Then
@@ -65,7 +65,7 @@ Partial Public Class frmInputHdb
                     iTempoTotal = __Parametros.iTempoPeriodo
                 End If
 
-                btnPeriodoAtual.Text = "P" & iNumEtapa
+                btnPeriodoAtual.Text = str.Split(splitchr)(0)
                 ' The decrement is paired with the direct Timer1_Tick call. Timer1_Tick is called
                 ' with Nothing for sender and e, so it must not use either. Keep the two lines
                 ' together.
@@ -77,7 +77,7 @@ Partial Public Class frmInputHdb
                 Dim comp As New GALRANIA.Dados.csCompeticao
                 Dim lstc = comp.GetDetail("")
                 Dim lst = From C In lstc _
-                          From J In CType(GALRANIA.Dados.RetornoDados.DuplicarLista(jvh), List(Of GALRANIA.Dados.csJogoFields)) _
+                          From J In jvh.GetDetail("") _
                           Where C.PKCODCOMPETICAO = J.CODCOMPETICAO _
                           And J.PKCODJOGO = __Parametros.CodJogo _
                           Select QTDTEMPOPERIODO = C.QTDTEMPOPERIODO, QTDPERIODOS = C.QTDPERIODOS
@@ -101,7 +101,7 @@ Partial Public Class frmInputHdb
 #End Region
 
 
-    Private Sub BtnGol_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnGol_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGol.Click
         Try
             If iCodAtletaSelecionado > 0 Then
                 If Not VerificaPunicao(iCodAtletaSelecionado, False) Then
@@ -127,7 +127,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub Btn7Certo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btn7Certo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn7Certo.Click
         Try
             If iCodAtletaSelecionado > 0 Then
                 If Not VerificaPunicao(iCodAtletaSelecionado, False) Then
@@ -147,7 +147,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub Btn7Errado_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btn7Errado_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn7Errado.Click
         Try
             If iCodAtletaSelecionado > 0 Then
                 If Not VerificaPunicao(iCodAtletaSelecionado, False) Then
@@ -167,7 +167,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub BtnAdvertencia_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnAdvertencia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdvertencia.Click
         Try
             If iCodAtletaSelecionado > 0 Then
                 If Not VerificaPunicao(iCodAtletaSelecionado, False) Then
@@ -206,7 +206,7 @@ Partial Public Class frmInputHdb
         txtClick.Focus()
     End Sub
 
-    Private Sub BtnExclusao_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnExclusao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnExclusao.Click
         Try
 
             ' Exclusions are refused while the clock runs, so the two-minute count starts from a
