@@ -44,6 +44,7 @@ Partial Public Class frmInputFutsal
             If csJg.CODTIMESAIDA <> 0 Then
                 bPrimeiro = False
                 btnIniciarJogo.Text = "Finalizar Jogo"
+                HabilitaCronometro()
             End If
             If csJg.DATTERMINO <> Nothing Then
                 finalizarJogo()
@@ -95,7 +96,8 @@ Partial Public Class frmInputFutsal
     End Sub
 
     ''' <summary>
-    ''' One timeout button per period and team, green when the team asked for it.
+    ''' One timeout button per period and team, green (and enabled, to delete it) when the team asked
+    ''' for it.
     ''' </summary>
     Private Sub carregaPedidoTempo(ByVal iCodTime As Integer, ByVal bEquipeCasa As Boolean)
         Try
@@ -108,6 +110,8 @@ Partial Public Class frmInputFutsal
                 If PT.NUMETAPA = 1 Then b1.BackColor = Color.Green
                 If PT.NUMETAPA = 2 Then b2.BackColor = Color.Green
             Next
+            b1.Enabled = b1.BackColor = Color.Green
+            b2.Enabled = b2.BackColor = Color.Green
         Catch ex As Exception
             Throw New Exception(Properties.TrataErro(New Exception(ex.Message & " - carregaPedidoTempo - linha: " & Erl())))
         End Try
@@ -200,8 +204,18 @@ Partial Public Class frmInputFutsal
         If csJg.CODTIMESAIDA <> 0 Then
             btnIniciarJogo.Text = "Finalizar Jogo"
             bPrimeiro = False
+            HabilitaCronometro()
             limparGrids()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The clock buttons start disabled and are enabled once the game has its kick-off team.
+    ''' </summary>
+    Private Sub HabilitaCronometro()
+        btnStart.Enabled = True
+        btnAddTempo.Enabled = True
+        btnRetTempo.Enabled = True
     End Sub
 
     ''' <summary>

@@ -10,6 +10,17 @@ Partial Public Class frmInputFutsal
 #Region "Ações"
 
     ''' <summary>
+    ''' Clears the selection of every player and staff grid (so the same row can be chosen again) and
+    ''' the selected codes.
+    ''' </summary>
+    Private Sub LimparSelecao()
+        For Each g As DataGridView In {dgvTitularCasa, dgvTitularVisitante, dgvReservaCasa, dgvReservaVisitante, dgvComissaoCasa, dgvComissaoVisitante}
+            g.ClearSelection()
+        Next
+        limparGrids()
+    End Sub
+
+    ''' <summary>
     ''' An athlete must be selected and not sent off.
     ''' </summary>
     Private Function AtletaApto() As Boolean
@@ -20,7 +31,7 @@ Partial Public Class frmInputFutsal
         Dim csEJ As New csEscalacaojogo
         If csEJ.GetDetail("cod_atleta = " & iCodAtletaSelecionado & " and cod_jogo = " & __Parametros.CodJogo).Any(Function(x) x.INDDESQUALIFICADO) Then
             MessageBox.Show("Este atleta foi expulso.", "Atleta expulso", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            limparGrids()
+            LimparSelecao()
             Return False
         End If
         Return True
@@ -75,7 +86,7 @@ Partial Public Class frmInputFutsal
                 AtualizaEscalacao(iCodAtletaSelecionado, 1, Nothing)
                 AtualizaPlacar()
                 carregaAcao(0)
-                limparGrids()
+                LimparSelecao()
             End If
         Catch ex As Exception
             MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - btnGol_Click - linha: " & Erl())), "Gol", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -92,7 +103,7 @@ Partial Public Class frmInputFutsal
                 InserirAcao(53, iCodAtletaSelecionado, 0, iCodTimeSelecionado)
                 AtualizaPlacar()
                 carregaAcao(0)
-                limparGrids()
+                LimparSelecao()
             End If
         Catch ex As Exception
             MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - btnGolContra_Click - linha: " & Erl())), "Gol Contra", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -120,7 +131,7 @@ Partial Public Class frmInputFutsal
                 End If
             End If
             carregaAcao(0)
-            limparGrids()
+            LimparSelecao()
         Catch ex As Exception
             MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - btnCartaoAmarelo_Click - linha: " & Erl())), "Cartão Amarelo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -138,7 +149,7 @@ Partial Public Class frmInputFutsal
                 RegistraVermelho(iCodAtletaSelecionado, iCodTimeSelecionado)
             End If
             carregaAcao(0)
-            limparGrids()
+            LimparSelecao()
         Catch ex As Exception
             MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - btnCartaoVermelho_Click - linha: " & Erl())), "Cartão Vermelho", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -155,7 +166,7 @@ Partial Public Class frmInputFutsal
                 Dim iCodTime As Integer = iCodTimeSelecionado
                 InserirAcao(iCodFundamento, iCodAtletaSelecionado, 0, iCodTime)
                 carregaAcao(0)
-                limparGrids()
+                LimparSelecao()
                 FaltasAcumulada(iCodTime, iCodTime = __Parametros.CodEquipeA)
             End If
         Catch ex As Exception
@@ -317,19 +328,19 @@ Partial Public Class frmInputFutsal
     End Sub
 
     Private Sub btnEquipeCasa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEquipeCasa.Click
-        limparGrids()
+        LimparSelecao()
         iCodTimeSelecionado = __Parametros.CodEquipeA
         txtClick.Focus()
     End Sub
 
     Private Sub btnEquipeVisitante_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEquipeVisitante.Click
-        limparGrids()
+        LimparSelecao()
         iCodTimeSelecionado = __Parametros.CodEquipeB
         txtClick.Focus()
     End Sub
 
     Private Sub btnLimparGrids_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLimparGrids.Click
-        limparGrids()
+        LimparSelecao()
         txtClick.Focus()
     End Sub
 
@@ -378,7 +389,7 @@ Partial Public Class frmInputFutsal
             If MessageBox.Show("Deseja deletar esta ação?", "Deletando Ação", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
             DeletarAcao(dgvAcoes.Rows(e.RowIndex).Cells(0).Value)
             carregaAcao(0)
-            limparGrids()
+            LimparSelecao()
         Catch ex As Exception
             MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - dgvAcoes_CellContentClick - linha: " & Erl())), "Invalid Grid", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
