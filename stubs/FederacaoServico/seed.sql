@@ -176,11 +176,11 @@ INSERT INTO USUARIO (COD_USUARIO, NOM_USUARIO, NOM_ACESSO, DSC_SENHA, END_EMAIL,
      datetime('now', 'localtime', '+180 days'), datetime('now', 'localtime', '+180 days'), 90, 0, 0, 0, 0, 0, datetime('now', 'localtime'), 'seed'),
  (8, 'JORGE ALMEIDA SANTOS', 'cyrero', 'cyrero123', 'jorge.almeida@cyrero.org.br', 10, 10, NULL, NULL, 0, 0, NULL, NULL,
      datetime('now', 'localtime', '+180 days'), datetime('now', 'localtime', '+180 days'), 90, 0, 0, 0, 0, 0, datetime('now', 'localtime'), 'seed');
-INSERT INTO USUARIO (COD_USUARIO, NOM_USUARIO, NOM_ACESSO, DSC_SENHA, END_EMAIL, COD_FEDERACAO, COD_PROFISSIONAL_FILIADO, IND_ADMINISTRADOR, IND_BLOQUEIO,
+INSERT INTO USUARIO (COD_USUARIO, NOM_USUARIO, NOM_ACESSO, DSC_SENHA, END_EMAIL, COD_FEDERACAO, COD_FILIADO, COD_PROFISSIONAL_FILIADO, IND_ADMINISTRADOR, IND_BLOQUEIO,
     DAT_EXPIRACAO_SENHA, DAT_ALTERA_SENHA, QTD_DIA_TROCA_SENHA, IND_MONITORA_ACESSO, IND_CONSULTA_GLOBAL, IND_LIBERA_BLOQUEIO, IND_FINANCEIRO, IND_PARTICIPA_ATA,
     DAT_CTR_INCLUSAO, NOM_CTR_ACESSO)
  SELECT 8 + t.cod_time, pf.NOM_PROFISSIONAL_FILIADO, 'tecnico.' || CASE t.cod_time WHEN 1 THEN 'aurora' ELSE 'boavista' END, 'tecnico123', NULL, 1,
-        pf.COD_PROFISSIONAL_FILIADO, 0, 0, datetime('now', 'localtime', '+180 days'), datetime('now', 'localtime', '+180 days'), 90, 0, 0, 0, 0, 0,
+        pf.COD_FILIADO, pf.COD_PROFISSIONAL_FILIADO, 0, 0, datetime('now', 'localtime', '+180 days'), datetime('now', 'localtime', '+180 days'), 90, 0, 0, 0, 0, 0,
         datetime('now', 'localtime'), 'seed'
  FROM (SELECT 1 AS cod_time UNION ALL SELECT 2) t JOIN PROFISSIONAL_FILIADO pf ON pf.COD_PROFISSIONAL_FILIADO = t.cod_time * 10 + 1;
 
