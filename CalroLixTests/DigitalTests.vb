@@ -18,6 +18,7 @@ Public Class DigitalTests
     Private oFechar As Timer
     Private ReadOnly lsFechadas As New List(Of String)
     Private ReadOnly cEnc As New Security
+    Private oSistemaAnterior As Object
 
     Public Sub New()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
@@ -27,6 +28,7 @@ Public Class DigitalTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If oFechar IsNot Nothing Then oFechar.Stop()
+        If oSistemaAnterior IsNot Nothing Then GetType(Configuration.ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, oSistemaAnterior)
         Environment.SetEnvironmentVariable("CALROLIX_DEDO", Nothing)
         File.Delete(sLeitor)
     End Sub
@@ -42,19 +44,25 @@ Public Class DigitalTests
         Return a
     End Function
 
-    ''' <summary>Runs the message loop until bPronto or iMs; answers bPronto. On its first call it starts, on the test's
-    ''' thread, the timer that answers OK to the modal windows (message boxes, the main menu) as they open.</summary>
+    ''' <summary>On the test's thread: no synchronization context (the web service replies must not wait for this
+    ''' thread), and a timer that answers OK to the modal windows (message boxes, the main menu) as they open.</summary>
+    Private Sub Preparar()
+        If oFechar IsNot Nothing Then Return
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+        oFechar = New Timer With {.Interval = 100}
+        AddHandler oFechar.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                         lsFechadas.Add(f.GetType().Name)
+                                         f.DialogResult = DialogResult.OK
+                                     Next
+                                 End Sub
+        oFechar.Start()
+    End Sub
+
+    ''' <summary>Runs the message loop until bPronto or iMs; answers bPronto.</summary>
     Private Function Ate(ByVal bPronto As Func(Of Boolean), Optional ByVal iMs As Integer = 20000) As Boolean
-        If oFechar Is Nothing Then
-            oFechar = New Timer With {.Interval = 100}
-            AddHandler oFechar.Tick, Sub()
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                             lsFechadas.Add(f.GetType().Name)
-                                             f.DialogResult = DialogResult.OK
-                                         Next
-                                     End Sub
-            oFechar.Start()
-        End If
+        Preparar()
         Dim tFim As Date = Now.AddMilliseconds(iMs)
         While Not bPronto() AndAlso Now < tFim
             Application.DoEvents()
@@ -66,6 +74,7 @@ Public Class DigitalTests
     ''' <summary>frmInsereDigital: login, then left and right index (four captures each), then Cadastrar.</summary>
     Private Sub Cadastrar(ByVal sLocal As String, ByVal sLogin As String, ByVal sSenha As String, ByVal aEsq As Byte(), ByVal aDir As Byte(),
                           Optional ByVal bParaNaTerceira As Boolean = False)
+        Preparar()
         Using frm As New frmInsereDigital(sLocal)
             frm.Show()
             frm.txtLogin.Text = sLogin
@@ -86,6 +95,16 @@ Public Class DigitalTests
             Dedo(Nothing)
             frm.btnSubmit.PerformClick()
         End Using
+    End Sub
+
+    ''' <summary>Mono's System.Web (the wsgrey client of other tests) puts its own configuration system in place, which has
+    ''' no WCF endpoints: the program's clients read this assembly's config through a client one until Dispose.</summary>
+    Private Sub ConfiguracaoDoTeste()
+        Dim fSistema As Reflection.FieldInfo = GetType(Configuration.ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim tCliente As Type = GetType(Configuration.ConfigurationManager).Assembly.GetType("System.Configuration.ClientConfigurationSystem")
+        If fSistema Is Nothing OrElse tCliente Is Nothing OrElse tCliente.IsInstanceOfType(fSistema.GetValue(Nothing)) Then Return
+        oSistemaAnterior = fSistema.GetValue(Nothing)
+        fSistema.SetValue(Nothing, Activator.CreateInstance(tCliente, True))
     End Sub
 
     Private Shared Function Controle(Of T As Control)(ByVal frm As Form, ByVal sNome As String) As T
@@ -126,6 +145,7 @@ Public Class DigitalTests
     Public Sub OficialCadastraDedosNaInternetEEntraPeloDedo()
         Dim aEsq As Byte() = NovoDedo(), aDir As Byte() = NovoDedo()
         __Parametros.IndInternet = True
+        ConfiguracaoDoTeste()
         Cadastrar("Internet", "arbitro", "arbitro123", aEsq, aDir)
         Using frm As New frmAcesso
             frm.Show()
