@@ -303,7 +303,7 @@ Public Class BasqueteTests
         frm.Close()
 
         ' Reopened: the saved clock gives the period, and a finished game takes no more entries.
-        IO.File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "\Tempo_Jogo_1.txt", "P4-0-4")
+        Assert.Equal("P4-600-4", IO.File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "\Tempo_Jogo_1.txt"))
         Dim frm2 As New frmInputBasquete
         frm2.Show()
         Application.DoEvents()

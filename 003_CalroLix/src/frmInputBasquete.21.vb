@@ -113,6 +113,8 @@ Partial Public Class frmInputBasquete
             End If
             If usarCronometro Then
                 DefinirCronometro(proximaEtapa, ultimaEtapa)
+                ' The clock file follows the new period, so a game reopened now starts there.
+                IO.File.WriteAllText(ObterArquivoLocal("Tempo_Jogo_" & __Parametros.CodJogo & ".txt"), btnPeriodoAtual1.Text & "-" & timeLeft & "-" & iNumEtapa)
             End If
         End If
         txtClick.Focus()
