@@ -1,0 +1,179 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports GALRANIA.Dados
+Imports CalroLix
+Imports Xunit
+
+''' <summary>The volleyball match screen (frmInputVlb) driven through its own handlers on a game database.</summary>
+<Collection("Volei")>
+Public Class VoleiTests
+
+    ' Game with teams 1 (left, serving) and 2 (right): shirts 1-6 start, 7-13 on the bench, 14 is the libero.
+    Private Function Abrir(Optional ByVal iLiberoEm5B As Boolean = False) As frmInputVlb
+        GameDb.Criar()
+        Dim oComp As New csCompeticao With {.NOMCOMPETICAO = "Liga", .QTDPERIODOS = 5, .QTDPONTOSET = 25, .QTDPONTOSETDESEMPATE = 15, .CODMODALIDADEESPORTIVA = 4, .Status = MConfig.enumDBStatus.Add}
+        oComp.Submit()
+        Dim aTimes(1) As Integer, aAtletas(1, 14) As Integer
+        For t As Integer = 0 To 1
+            Dim oTime As New csTime With {.NOMTIME = "TIME " & (t + 1), .CODFILIADO = t + 1, .Status = MConfig.enumDBStatus.Add}
+            oTime.Submit()
+            aTimes(t) = oTime.PKCODTIME
+        Next
+        Dim oJogo As New csJogo With {.CODCOMPETICAO = oComp.PKCODCOMPETICAO, .CODEQUIPEA = aTimes(0), .CODEQUIPEB = aTimes(1), .DATJOGO = Date.Now, .Status = MConfig.enumDBStatus.Add}
+        oJogo.Submit()
+        For t As Integer = 0 To 1
+            For n As Integer = 1 To 14
+                Dim oAtl As New csAtleta With {.NOMATLETA = "Atleta " & t & "-" & n, .CODFILIADO = t + 1, .Status = MConfig.enumDBStatus.Add}
+                oAtl.Submit()
+                aAtletas(t, n) = oAtl.PKCODATLETA
+                Dim oEsc As New csEscalacaojogo With {.CODJOGO = oJogo.PKCODJOGO, .CODATLETA = oAtl.PKCODATLETA, .CODTIME = aTimes(t), .NUMCAMISA = n,
+                    .INDTITULAR = n <= 6, .INDCAPITAO = n = 1, .INDLIBERO = n = 14, .INDRELATORIO = True, .Status = MConfig.enumDBStatus.Add}
+                oEsc.Submit()
+            Next
+        Next
+        Dim oEt As New csEtapa With {.NUMETAPA = 1, .CODJOGO = oJogo.PKCODJOGO, .CODTIMESAQUE = aTimes(0), .CODTIMEA = aTimes(0), .CODTIMEB = aTimes(1),
+            .CODTIMEESQUERDA = aTimes(0), .CODTIMEDIREITA = aTimes(1), .DATINICIO = Date.Now, .Status = MConfig.enumDBStatus.Add,
+            .CODATLETA1A = aAtletas(0, 1), .CODATLETA2A = aAtletas(0, 2), .CODATLETA3A = aAtletas(0, 3), .CODATLETA4A = aAtletas(0, 4), .CODATLETA5A = aAtletas(0, 5), .CODATLETA6A = aAtletas(0, 6),
+            .CODATLETA1B = aAtletas(1, 1), .CODATLETA2B = aAtletas(1, 2), .CODATLETA3B = aAtletas(1, 3), .CODATLETA4B = aAtletas(1, 4), .CODATLETA5B = aAtletas(1, If(iLiberoEm5B, 14, 5)), .CODATLETA6B = aAtletas(1, 6)}
+        oEt.Submit()
+        With MGlobal.__Parametros
+            .CodJogo = oJogo.PKCODJOGO : .CodEquipeA = aTimes(0) : .CodEquipeB = aTimes(1) : .NomAcesso = "teste" : .CodModalidade = 4
+        End With
+        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tempo_Jogo_" & oJogo.PKCODJOGO & ".xml"))
+        Dim f As New frmInputVlb("Azul", "Branco", "Amarelo", "Vermelho")
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Chamar(ByVal f As frmInputVlb, ByVal sNome As String, ParamArray aArgs As Object()) As Object
+        Dim m = GetType(frmInputVlb).GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).
+            First(Function(x) x.Name = sNome AndAlso x.GetParameters().Length = aArgs.Length)
+        Dim r = m.Invoke(f, aArgs)
+        Application.DoEvents()
+        Return r
+    End Function
+
+    Private Shared Sub Clicar(ByVal f As frmInputVlb, ByVal sHandler As String)
+        Chamar(f, sHandler, Nothing, EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Campo(ByVal f As frmInputVlb, ByVal sNome As String, ByVal oValor As Object)
+        GetType(frmInputVlb).GetField(sNome, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, oValor)
+    End Sub
+
+    Private Shared Function Texto(ByVal f As frmInputVlb, ByVal sControle As String) As String
+        Return f.Controls.Find(sControle, True)(0).Text
+    End Function
+
+    Private Shared Function Atleta(ByVal iTime As Integer, ByVal iCamisa As Integer) As Integer
+        Return New csEscalacaojogo().GetDetail("").First(Function(EJ) EJ.CODTIME = iTime AndAlso EJ.NUMCAMISA = iCamisa).CODATLETA
+    End Function
+
+    Private Shared Function Acoes(ByVal iFundamento As Integer) As List(Of csAcaojogoFields)
+        Return New csAcaojogo().GetDetail("").Where(Function(AJ) AJ.CODFUNDAMENTO = iFundamento).ToList()
+    End Function
+
+    ''' <summary>Closes every message box the screen opens while <paramref name="a"/> runs and returns their texts.</summary>
+    Private Shared Function ComMensagens(ByVal a As Action) As List(Of String)
+        Dim lTextos As New List(Of String)
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each oForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If oForm.Modal Then
+                                           lTextos.Add(String.Join(" ", oForm.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & oForm.Text)
+                                           oForm.Close()
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            a()
+        End Using
+        Return lTextos
+    End Function
+
+    <Fact>
+    Public Sub SetTerminaNosPontosDaCompeticaoComDoisDeVantagem()
+        Dim f = Abrir()
+        Dim iEsquerda = MGlobal.__Parametros.CodEquipeA
+        Assert.Equal(0, Chamar(f, "VerificaVencedorSet", 24, 22))
+        Assert.Equal(0, Chamar(f, "VerificaVencedorSet", 25, 24))
+        Assert.Equal(iEsquerda, Chamar(f, "VerificaVencedorSet", 25, 23))
+        Assert.Equal(iEsquerda, Chamar(f, "VerificaVencedorSet", 27, 25))
+        Assert.Equal(MGlobal.__Parametros.CodEquipeB, Chamar(f, "VerificaVencedorSet", 24, 26))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PontoDoRecebedorRodaEDesfazerRestauraRodizio()
+        Dim f = Abrir()
+        Dim aAntes = Enumerable.Range(1, 6).Select(Function(i) Texto(f, "LblV" & i)).ToList()
+        Clicar(f, "btnPontoVisitante_Click")
+        Assert.Equal("1", Texto(f, "btnPontosEquipeB"))
+        Assert.Equal(aAntes.Skip(1).Concat(aAntes.Take(1)), Enumerable.Range(1, 6).Select(Function(i) Texto(f, "LblV" & i)))
+        Assert.Equal(MGlobal.__Parametros.CodEquipeB, Acoes(48).Single().CODTIME)
+
+        Chamar(f, "MontaDesfazerAcao")
+        Assert.Equal("0", Texto(f, "btnPontosEquipeB"))
+        Assert.Equal(aAntes, Enumerable.Range(1, 6).Select(Function(i) Texto(f, "LblV" & i)))
+        Assert.Empty(Acoes(48))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SeisSubstituicoesPorSet()
+        Dim f = Abrir()
+        Dim iTime = MGlobal.__Parametros.CodEquipeA
+        Dim lMsg = ComMensagens(Sub()
+                                    For n As Integer = 1 To 7
+                                        Campo(f, "iCodAtletaSelecionado", Atleta(iTime, If(n = 7, 7, n)))
+                                        Campo(f, "iCodReservaSelecionado", Atleta(iTime, 6 + n))
+                                        Chamar(f, "Substituicao", iTime, False)
+                                    Next
+                                End Sub)
+        Assert.Equal(6, New csSubstituicao().GetDetail("").Count)
+        Assert.Contains(lMsg, Function(s) s.Contains("limite de substitui"))
+        Assert.EndsWith(": 6", Texto(f, "btnSubstituicoesCasa"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LiberoNaoVaiParaARede()
+        Dim f = Abrir(iLiberoEm5B:=True)
+        Dim lMsg = ComMensagens(Sub() Clicar(f, "btnPontoVisitante_Click"))
+        Assert.Contains(lMsg, Function(s) s.Contains("libero não pode ficar nas posições 2,3 ou 4"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SegundoRetardoDaPontoAoAdversario()
+        Dim f = Abrir()
+        Clicar(f, "btnRetardoCasa_Click")
+        Assert.Single(Acoes(54))
+        Assert.Empty(Acoes(51))
+        Clicar(f, "btnRetardoCasa_Click")
+        Assert.Equal(2, Acoes(54).Count)
+        Assert.Equal(MGlobal.__Parametros.CodEquipeB, Acoes(51).Single().CODTIME)
+        Assert.Equal("1", Texto(f, "btnPontosEquipeB"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AdvertenciaDepoisPenalidadeEPedidoDeTempo()
+        Dim f = Abrir()
+        Dim iTimeB = MGlobal.__Parametros.CodEquipeB
+        Campo(f, "iCodAtletaSelecionado", Atleta(iTimeB, 2))
+        Clicar(f, "btnFaltaAVisitante_Click")
+        Assert.Equal(Atleta(iTimeB, 2), Acoes(52).Single().CODATLETA)
+        Campo(f, "iCodAtletaSelecionado", Atleta(iTimeB, 3))
+        Clicar(f, "btnFaltaAVisitante_Click")
+        Assert.Equal(MGlobal.__Parametros.CodEquipeA, Acoes(51).Single().CODTIME)
+        Assert.Equal("1", Texto(f, "btnPontosEquipeA"))
+
+        ComMensagens(Sub() Clicar(f, "btnTotalPedidoTempoEquipeB_Click"))
+        Assert.Equal(iTimeB, New csPedidotempo().GetDetail("").Single().CODTIME)
+        f.Close()
+    End Sub
+
+End Class
