@@ -356,7 +356,7 @@ Partial Public Class frmInputVlb
     End Sub
 
     ''' <summary>
-    ''' Deletes the first timeout found for either team of the current set, taken in query order.
+    ''' Deletes the first timeout found for the team on the chosen side (bEsquerdo: left) of the current set, taken in query order.
     ''' </summary>
     Private Sub DeletePedidoTempo(ByVal bEsquerdo As Boolean)
         Try
@@ -374,7 +374,7 @@ Partial Public Class frmInputVlb
                 Select(Function(ET) New With {.CODTIMEESQUERDA = ET.CODTIMEESQUERDA, .CODTIMEDIREITA = ET.CODTIMEDIREITA})
 
             Dim listaPedidosTempo = csPedidoTempo.GetDetail(String.Empty).
-                Where(Function(PT) listaEtapas.Any(Function([lET]) ([lET].CODTIMEESQUERDA = PT.CODTIME Or [lET].CODTIMEDIREITA = PT.CODTIME) _
+                Where(Function(PT) listaEtapas.Any(Function([lET]) PT.CODTIME = If(bEsquerdo, [lET].CODTIMEESQUERDA, [lET].CODTIMEDIREITA) _
                 And PT.CODJOGO = __Parametros.CodJogo And PT.NUMETAPA = Me.iNumEtapa)).
                 Select(Function(PT) PT.PKCODPEDIDOTEMPO)
 

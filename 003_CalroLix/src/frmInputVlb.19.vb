@@ -77,11 +77,12 @@ Partial Public Class frmInputVlb
                 .CODTIME = IIf(clsTime.PKCODTIME = __Parametros.CodEquipeA, _
                                     __Parametros.CodEquipeB, _
                                     __Parametros.CodEquipeA)
-                ' The forfeiting team gets 0 and the other gets iNumMaxEtapa. A team code matching
-                ' neither CODEQUIPEA nor CODEQUIPEB gives both sides iNumMaxEtapa.
-                .QTDPLACAREQUIPEA = IIf(clsTime.PKCODTIME = sj.CODEQUIPEA, 0, iNumMaxEtapa)
-                .QTDPLACAREQUIPEB = IIf(clsTime.PKCODTIME = sj.CODEQUIPEB, 0, iNumMaxEtapa)
+                ' The forfeiting team gets 0 and the other gets iNumMaxPontos. A team code matching
+                ' neither CODEQUIPEA nor CODEQUIPEB gives both sides iNumMaxPontos.
+                .QTDPLACAREQUIPEA = IIf(clsTime.PKCODTIME = sj.CODEQUIPEA, 0, iNumMaxPontos)
+                .QTDPLACAREQUIPEB = IIf(clsTime.PKCODTIME = sj.CODEQUIPEB, 0, iNumMaxPontos)
             End With
+            sa.Submit()
 
             'Volta placar limpo
             btnPeriodoAtual_Click(Nothing, Nothing)
