@@ -126,9 +126,11 @@ Public Class VoleiTests
         Dim f = Abrir()
         Dim iTime = MGlobal.__Parametros.CodEquipeA
         Dim lMsg = ComMensagens(Sub()
-                                    For n As Integer = 1 To 7
-                                        Campo(f, "iCodAtletaSelecionado", Atleta(iTime, If(n = 7, 7, n)))
-                                        Campo(f, "iCodReservaSelecionado", Atleta(iTime, 6 + n))
+                                    ' Shirts 2-6 go off for 7-11, 7 gives the place back to 2, then 8 for 13 is one too many.
+                                    Dim aSai = {2, 3, 4, 5, 6, 7, 8}, aEntra = {7, 8, 9, 10, 11, 2, 13}
+                                    For i As Integer = 0 To 6
+                                        Campo(f, "iCodAtletaSelecionado", Atleta(iTime, aSai(i)))
+                                        Campo(f, "iCodReservaSelecionado", Atleta(iTime, aEntra(i)))
                                         Chamar(f, "Substituicao", iTime, False)
                                     Next
                                 End Sub)
