@@ -40,15 +40,17 @@ Partial Public Module Servico
         Select Case sOp
             Case "ConsultaVersao"
                 Return R(sOp, Versoes())
-            Case "LogIN"
+            Case "LogIN", "LogINBiometria"
                 Dim dt As DataTable = Tabela("usuario", "SELECT U.COD_USUARIO, U.NOM_ACESSO, U.NOM_USUARIO, U.IND_BLOQUEIO, U.DSC_MOTIVO_BLOQUEIO," &
                     " U.DAT_EXPIRACAO_SENHA, U.DAT_ALTERA_SENHA, U.COD_OFICIAL, U.COD_FILIADO, U.IND_ADMINISTRADOR, F.NOM_RAZAO_SOCIAL," &
                     " U.COD_FEDERACAO AS FEDERACAO, F.COD_CONFEDERACAO AS CONFEDERACAO, U.COD_FEDERACAO, U.END_EMAIL" &
                     " FROM USUARIO U LEFT JOIN FEDERACAO F ON F.COD_FEDERACAO = U.COD_FEDERACAO" &
                     " WHERE (@p0 = 0 OR U.COD_FEDERACAO = @p0) AND (@p1 = 0 OR U.COD_FEDERACAO = @p1) AND lower(trim(U.NOM_ACESSO)) = lower(trim(@p2))" &
-                    " AND (U.DSC_SENHA = @p3 OR (@p3 = '' AND ifnull(U.DSC_DIGITAL_DEDO1, '') || ifnull(U.DSC_DIGITAL_DEDO2, '') <> ''))" &
+                    If(sOp = "LogIN", " AND U.DSC_SENHA = @p3", " AND ifnull(U.DSC_DIGITAL_DEDO1, '') || ifnull(U.DSC_DIGITAL_DEDO2, '') <> ''") &
                     " ORDER BY U.COD_FEDERACAO", iFed, N(p, "iCodFederacao"), S(p, "sUser"), If(S(p, "sSenha"), ""))
                 SemNulos(dt, "IND_BLOQUEIO", "IND_ADMINISTRADOR", "COD_OFICIAL", "COD_FILIADO", "CONFEDERACAO", "NOM_RAZAO_SOCIAL", "DSC_MOTIVO_BLOQUEIO")
+                ' LogINBiometria: a finger identified on the client, for a user with a stored fingerprint; no password.
+                If sOp = "LogINBiometria" Then Return R(sOp, dt)
                 Dim ds As New DataSet("usuarios")
                 ds.Tables.Add(dt)
                 Return R(sOp, ds)
@@ -99,7 +101,7 @@ Partial Public Module Servico
                 Executar("UPDATE USUARIO SET DAT_ULTIMO_ACESSO = @p0 WHERE COD_USUARIO = @p1", Now, N(p, "iCodUsuario"))
                 Return {}
             Case "AlteraSenha"
-                Return R(sOp, AlterarSenha(S(p, "sUser"), If(S(p, "sSenhaAntiga"), ""), If(S(p, "sSenhaNova"), "")))
+                Return R(sOp, AlterarSenha(S(p, "sUser"), If(S(p, "sSenhaAntiga"), ""), If(S(p, "sSenhaNova"), ""), iFed))
             Case "AtualizaJogo"
                 JogoDoServico(N(p, "iCodJogo"), iFed)
                 Executar("UPDATE JOGO SET DAT_DOWNLOAD = @p0, COD_USUARIO_DOWNLOAD = @p1, COD_VERSAO = @p2 WHERE COD_JOGO = @p3",
@@ -276,13 +278,13 @@ Partial Public Module Servico
     End Function
 
     ' "OK" when the password was changed; otherwise the reason. Both passwords come as EncryptString, like LogIN's.
-    Private Function AlterarSenha(ByVal sUsuario As String, ByVal sAntiga As String, ByVal sNova As String) As String
+    Private Function AlterarSenha(ByVal sUsuario As String, ByVal sAntiga As String, ByVal sNova As String, ByVal iFed As Integer) As String
         If sNova = "" Then Return "A nova senha não pode ser vazia."
         If sNova = sAntiga Then Return "A nova senha deve ser diferente da atual."
         Dim n As Integer = Executar("UPDATE USUARIO SET DSC_SENHA = @p0," &
             " DAT_EXPIRACAO_SENHA = datetime('now', 'localtime', '+' || ifnull(nullif(QTD_DIA_TROCA_SENHA, 0), 90) || ' days')," &
             " DAT_ALTERA_SENHA = datetime('now', 'localtime', '+' || ifnull(nullif(QTD_DIA_TROCA_SENHA, 0), 90) || ' days')" &
-            " WHERE lower(trim(NOM_ACESSO)) = lower(trim(@p1)) AND DSC_SENHA = @p2", sNova, If(sUsuario, ""), sAntiga)
+            " WHERE lower(trim(NOM_ACESSO)) = lower(trim(@p1)) AND DSC_SENHA = @p2 AND (@p3 = 0 OR COD_FEDERACAO = @p3)", sNova, If(sUsuario, ""), sAntiga, iFed)
         Return If(n > 0, "OK", "Usuário e/ou senha atual incorretos.")
     End Function
 
