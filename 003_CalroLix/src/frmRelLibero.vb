@@ -25,10 +25,7 @@ Public Class frmRelLibero
       Dim paper As New System.Drawing.Printing.PageSettings
       With paper
         .PaperSize = New System.Drawing.Printing.PaperSize("Custom", 16, 12)
-        .Margins.Left = 0
-        .Margins.Top = 0
-        .Margins.Right = 0
-        .Margins.Bottom = 0
+        .Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
         .Landscape = True
 
       End With
