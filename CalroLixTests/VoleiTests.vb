@@ -16,7 +16,9 @@ Public Class VoleiTests
         oComp.Submit()
         Dim aTimes(1) As Integer, aAtletas(1, 14) As Integer
         For t As Integer = 0 To 1
-            Dim oTime As New csTime With {.NOMTIME = "TIME " & (t + 1), .CODFILIADO = t + 1, .Status = MConfig.enumDBStatus.Add}
+            Dim oClube As New csFiliado With {.NOMRAZAOSOCIAL = "CLUBE " & (t + 1), .Status = MConfig.enumDBStatus.Add}
+            oClube.Submit()
+            Dim oTime As New csTime With {.NOMTIME = "TIME " & (t + 1), .CODFILIADO = oClube.PKCODFILIADO, .Status = MConfig.enumDBStatus.Add}
             oTime.Submit()
             aTimes(t) = oTime.PKCODTIME
         Next
@@ -24,7 +26,7 @@ Public Class VoleiTests
         oJogo.Submit()
         For t As Integer = 0 To 1
             For n As Integer = 1 To 14
-                Dim oAtl As New csAtleta With {.NOMATLETA = "Atleta " & t & "-" & n, .CODFILIADO = t + 1, .Status = MConfig.enumDBStatus.Add}
+                Dim oAtl As New csAtleta With {.NOMATLETA = "Atleta " & t & "-" & n, .CODFILIADO = New csTime().GetDetail("").First(Function(TI) TI.PKCODTIME = aTimes(t)).CODFILIADO, .Status = MConfig.enumDBStatus.Add}
                 oAtl.Submit()
                 aAtletas(t, n) = oAtl.PKCODATLETA
                 Dim oEsc As New csEscalacaojogo With {.CODJOGO = oJogo.PKCODJOGO, .CODATLETA = oAtl.PKCODATLETA, .CODTIME = aTimes(t), .NUMCAMISA = n,
@@ -82,7 +84,9 @@ Public Class VoleiTests
             AddHandler t.Tick, Sub()
                                    For Each oForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                        If oForm.Modal Then
-                                           lTextos.Add(String.Join(" ", oForm.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & oForm.Text)
+                                           ' Mono's message box keeps its text in msgbox_text; other dialogs show their title.
+                                           Dim oTexto = oForm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                           lTextos.Add(oForm.Text & " " & If(oTexto Is Nothing, "", CStr(oTexto.GetValue(oForm))))
                                            oForm.Close()
                                        End If
                                    Next
@@ -145,6 +149,7 @@ Public Class VoleiTests
         Dim f = Abrir(iLiberoEm5B:=True)
         Dim lMsg = ComMensagens(Sub() Clicar(f, "btnPontoVisitante_Click"))
         Assert.Contains(lMsg, Function(s) s.Contains("libero não pode ficar nas posições 2,3 ou 4"))
+        Assert.Contains(lMsg, Function(s) s.StartsWith("Substituição"))
         f.Close()
     End Sub
 

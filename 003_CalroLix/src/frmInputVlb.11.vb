@@ -237,10 +237,11 @@ Partial Public Class frmInputVlb
                     b1ParadaTec = True
                     b2ParadaTec = True
             End Select
-            ' Takes the first non-libero lineup entry of the serving team, whatever the
-            ' current set. iCodSaque is unchanged when there is none.
+            ' Takes the first non-libero lineup entry of the serving team (last point's team, else the set's server),
+            ' whatever the current set. iCodSaque is unchanged when there is none.
+            Dim iTimeSaque As Integer = objAcao.GetDetail(String.Empty).Where(Function(AJ) ScoutExceptionSaque(AJ)).OrderBy(Function(AJ) AJ.NUMSEQUENCIA).Select(Function(AJ) AJ.CODTIME).DefaultIfEmpty(lAuxEtapa(0).CODTIMESAQUE).Last()
             Dim lEsc = From EJ In objEsc.GetDetail(String.Empty) Where EJ.CODJOGO = __Parametros.codjogo And _
-                EJ.CODTIME = IIf(pbSaqueEsquerda.Visible, lAuxEtapa(0).CODTIMEESQUERDA, lAuxEtapa(0).CODTIMEDIREITA) And EJ.INDLIBERO = False _
+                EJ.CODTIME = iTimeSaque And EJ.INDLIBERO = False _
                 Select EJ.CODATLETA, EJ.INDLIBERO
             If lEsc.Count > 0 Then iCodSaque = lEsc(0).CODATLETA
             VerificaCapQuadra(__Parametros.CodEquipeA)

@@ -20,9 +20,9 @@ Partial Public Class frmInputVlb
 
       Dim posicao As Integer = 0
       jogo.GetDetail(MGlobal.__Parametros.CodJogo)
-      ' Only the first stage row of the match is read, for the left team, the right team and the
+      ' The current set's row gives the left team, the right team and the
       ' serving team. If the match has no stage row, reading lEscalacao(0) fails.
-      Dim lEscalacao = (From ET In Etapa.GetDetail(String.Empty) Where ET.CODJOGO = jogo.PKCODJOGO _
+      Dim lEscalacao = (From ET In Etapa.GetDetail(String.Empty) Where ET.CODJOGO = jogo.PKCODJOGO And ET.NUMETAPA = iNumEtapa _
        Select ET.CODTIMEDIREITA, ET.CODTIMEESQUERDA, ET.CODTIMESAQUE)
 
       Time.GetDetail(iCodTime)
