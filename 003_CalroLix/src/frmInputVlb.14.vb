@@ -103,7 +103,7 @@ Partial Public Class frmInputVlb
             ' re-sorted before display.
             For Each _Item In ListMostrar
                 Dim row As System.Data.DataRow = dt.NewRow
-                row("tempo") = Format(_Item.Tempo, "mm:ss")
+                row("tempo") = Format(_Item.Tempo, "yyyy-MM-dd HH:mm:ss")
                 row("Cod_Acao") = _Item.PKCODREDESIGNACAOLIBERO
                 row("Nom_Time") = _Item.NOMTIME
                 ' The new libero's jersey is shown first, followed by the old one, joined by "/".
@@ -133,7 +133,7 @@ Partial Public Class frmInputVlb
 
             For Each _Item In tabsestsJaj
                 Dim row As System.Data.DataRow = dt.NewRow
-                row("tempo") = Format(_Item.DATCTRINCLUSAO, "mm:ss")
+                row("tempo") = Format(_Item.DATCTRINCLUSAO, "yyyy-MM-dd HH:mm:ss")
                 row("Cod_Acao") = _Item.PKCODACAOJOGO
                 row("Nom_Time") = ""
                 row("Num_Camisa") = ""
@@ -148,7 +148,7 @@ Partial Public Class frmInputVlb
             For Each _Item In listInlcusao2020  'LISTA DE AÇÕES JOGADAS
 
                 Dim row As System.Data.DataRow = dt.NewRow
-                row("tempo") = Format(_Item.Tempo, "mm:ss")
+                row("tempo") = Format(_Item.Tempo, "yyyy-MM-dd HH:mm:ss")
                 row("Cod_Acao") = _Item.PKCODACAOJOGO
                 row("Nom_Fundamento") = _Item.NOMFUNDAMENTO
                 row("Num_Tipo_Acao") = 0
@@ -194,7 +194,7 @@ Partial Public Class frmInputVlb
 
             For Each _Item In lista
                 Dim row As System.Data.DataRow = dt.NewRow
-                row("tempo") = Format(_Item.Tempo, "mm:ss")
+                row("tempo") = Format(_Item.Tempo, "yyyy-MM-dd HH:mm:ss")
                 row("Cod_Acao") = _Item.PKCODSUBSTITUICAO
                 row("Nom_Time") = _Item.NOMTIME
                 ' The entering jersey is shown first, then the leaving one, separated by " / ".
@@ -212,7 +212,7 @@ Partial Public Class frmInputVlb
 
             For Each _Item In pedidoTempoTime
                 Dim row As System.Data.DataRow = dt.NewRow
-                row("tempo") = Format(_Item.Tempo, "mm:ss")
+                row("tempo") = Format(_Item.Tempo, "yyyy-MM-dd HH:mm:ss")
                 row("Cod_Acao") = _Item.PKCODPEDIDOTEMPO
                 row("Nom_Time") = _Item.NOMTIME
                 row("Num_Camisa") = ""
@@ -230,8 +230,8 @@ Partial Public Class frmInputVlb
                 End If
             Next
 
-            ' Tempo is text in "mm:ss" form, so this sort compares minute and second as strings,
-            ' and the hour of the timestamp plays no part. Rows with the same set and time fall
+            ' Tempo is text in "yyyy-MM-dd HH:mm:ss" form (a hidden column), so this text sort follows the clock,
+            ' also across an hour. Rows with the same set and time fall
             ' back to the fundamental name in ascending order.
             dt.DefaultView.Sort = "Num_Etapa desc, tempo desc, Nom_Fundamento"
 
