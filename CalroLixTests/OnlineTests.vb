@@ -66,7 +66,7 @@ Public Class OnlineTests
     Private Function Entrar(ByVal sUsuario As String, ByVal sSenha As String, Optional ByVal iJogo As Integer = 0, Optional ByVal iFederacao As Integer = 1) As List(Of String)
         __Parametros = New csParametros
         Using frm As New frmAcesso
-            frm.Show()
+            Dialogos(Sub() frm.Show())
             frm.cmbBanco.SelectedItem = If(iJogo = 0, "INTERNET", "JOGO")
             If iJogo <> 0 Then
                 Dim dgv As DataGridView = Ctl(frm, "dgvJogo")
@@ -82,7 +82,7 @@ Public Class OnlineTests
     ''' <summary>JOGOS PARA DOWNLOAD of the user logged in: downloads game iJogo into Bancos\.</summary>
     Private Function Baixar(ByVal iJogo As Integer) As List(Of String)
         Using frm As New frmListarJogos
-            frm.Show()
+            Dialogos(Sub() frm.Show())
             Dim dgv As DataGridView = Ctl(frm, "dgvJogos")
             dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)(6)) = iJogo).Selected = True
             Return Dialogos(Sub() CType(Ctl(frm, "btnCarregarJogo"), Button).PerformClick())
@@ -170,7 +170,7 @@ Public Class OnlineTests
         Entrar("arbitro", "arbitro123")
         Baixar(3)
         Using frm As New frmGerenciaJogo(Nothing, "OFICIAL")
-            frm.Show()
+            Dialogos(Sub() frm.Show())
             Dim dgv As DataGridView = Ctl(frm, "dgvJogo")
             dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)(0)) = 3).Selected = True
             frm.txtMotivo.Text = "teste"
