@@ -133,6 +133,7 @@ Public Class OnlineTests
         Assert.Equal(1, ds.Tables(0).Select("cod_jogo = 6").Length)
 
         Assert.Contains(Entrar("arbitro", "errada", 6), Function(s) s.StartsWith("Usuário e/ou Senha incorreto"))
+        Assert.Contains("Usuário bloqueado! Motivo: Cadastro de árbitra em revisão pela federação.", Entrar("bloqueado", "bloqueado123", 6))
         Assert.Contains("frmPrincipalSistema 1/6", Entrar("arbitro", "arbitro123", 6))
         Assert.False(__Parametros.IndInternet)
         Assert.Equal("OK", New frmAlteraSenha().AlteraSenha("arbitro123", "outra123"))

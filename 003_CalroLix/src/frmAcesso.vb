@@ -635,7 +635,7 @@ Public Class frmAcesso
             Else
 250:            __Parametros.CodFederacao = lsUsuRet(0).CODFEDERACAO
 260:            If lsUsuRet(0).INDBLOQUEIO Then
-270:                MessageBox.Show("Usuário bloqueado! Motivo: " + cUsuario.DSCMOTIVOBLOQUEIO, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+270:                MessageBox.Show("Usuário bloqueado! Motivo: " + lsUsuRet(0).DSCMOTIVOBLOQUEIO, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 280:                Exit Sub
                 End If
                 Dim frmAlterar As New frmAlteraSenha
