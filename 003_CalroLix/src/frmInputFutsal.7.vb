@@ -44,6 +44,7 @@ Partial Public Class frmInputFutsal
             If csJg.CODTIMESAIDA <> 0 Then
                 bPrimeiro = False
                 btnIniciarJogo.Text = "Finalizar Jogo"
+                HabilitaCronometro()
             End If
             If csJg.DATTERMINO <> Nothing Then
                 finalizarJogo()
@@ -95,7 +96,8 @@ Partial Public Class frmInputFutsal
     End Sub
 
     ''' <summary>
-    ''' One timeout button per period and team, green when the team asked for it.
+    ''' One timeout button per period and team, green (and enabled, to delete it) when the team asked
+    ''' for it.
     ''' </summary>
     Private Sub carregaPedidoTempo(ByVal iCodTime As Integer, ByVal bEquipeCasa As Boolean)
         Try
@@ -108,6 +110,8 @@ Partial Public Class frmInputFutsal
                 If PT.NUMETAPA = 1 Then b1.BackColor = Color.Green
                 If PT.NUMETAPA = 2 Then b2.BackColor = Color.Green
             Next
+            b1.Enabled = b1.BackColor = Color.Green
+            b2.Enabled = b2.BackColor = Color.Green
         Catch ex As Exception
             Throw New Exception(Properties.TrataErro(New Exception(ex.Message & " - carregaPedidoTempo - linha: " & Erl())))
         End Try
@@ -146,9 +150,9 @@ Partial Public Class frmInputFutsal
                 r("Num_Tipo_Acao") = "0"
                 r("num_etapa") = TextoPeriodo(AJ.NUMETAPA)
                 r("tempo") = Format(Date.MinValue.AddSeconds(AJ.QTDTEMPOJOGO), "mm:ss")
-                r("Nom_Fundamento") = IIf(F.Count > 0, IIf(iCod = 46, "GOL", IIf(iCod = 53, "GOL CONTRA", F(0).NOMFUNDAMENTO)), "")
-                r("Num_Camisa") = IIf(EJ.Count > 0, EJ(0).NUMCAMISA, IIf(AJ.CODPROFISSIONALFILIADO <> 0, "COMISSÃO", ""))
-                r("Nom_Time") = IIf(T.Count > 0, T(0).NOMTIME, "")
+                r("Nom_Fundamento") = If(F.Count > 0, If(iCod = 46, "GOL", If(iCod = 53, "GOL CONTRA", F(0).NOMFUNDAMENTO)), "")
+                r("Num_Camisa") = If(EJ.Count > 0, CStr(EJ(0).NUMCAMISA), If(AJ.CODPROFISSIONALFILIADO <> 0, "COMISSÃO", ""))
+                r("Nom_Time") = If(T.Count > 0, T(0).NOMTIME, "")
                 dt.Rows.Add(r)
             Next
             dgvAcoes.DataSource = dt
@@ -193,15 +197,25 @@ Partial Public Class frmInputFutsal
     ''' Called by FrmTimeSaida once the kick-off team is stored.
     ''' </summary>
     Public Sub IniciaJogo(ByVal frm As FrmTimeSaida)
-        frm.Dispose()
+        ' Closing (not disposing) lets ShowDialog return and enable this screen again.
         frm.Close()
         Dim csJg As New csJogo
         csJg.GetDetail(__Parametros.CodJogo)
         If csJg.CODTIMESAIDA <> 0 Then
             btnIniciarJogo.Text = "Finalizar Jogo"
             bPrimeiro = False
+            HabilitaCronometro()
             limparGrids()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The clock buttons start disabled and are enabled once the game has its kick-off team.
+    ''' </summary>
+    Private Sub HabilitaCronometro()
+        btnStart.Enabled = True
+        btnAddTempo.Enabled = True
+        btnRetTempo.Enabled = True
     End Sub
 
     ''' <summary>
@@ -209,7 +223,6 @@ Partial Public Class frmInputFutsal
     ''' </summary>
     Public Sub FechaDisputa(ByVal frmDS As frmSeteMetros)
         FinalizarPartida(False)
-        frmDS.Dispose()
         frmDS.Close()
     End Sub
 
