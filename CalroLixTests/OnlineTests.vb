@@ -21,6 +21,13 @@ Public Class OnlineTests
         ' The program's folder ends in a separator (it builds BaseDirectory & "Bancos\..."); Mono's test host's does not.
         Dim oSetup As AppDomainSetup = GetType(AppDomain).GetProperty("SetupInformationNoCopy", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(AppDomain.CurrentDomain)
         If oSetup IsNot Nothing AndAlso Not oSetup.ApplicationBase.EndsWith("/") Then oSetup.ApplicationBase &= "/"
+        ' Mono's System.Web (used by the wsgrey client, 004) swaps in its web config system, where the client
+        ' endpoints are not found: the program's own (the host's config file) is put back.
+        Dim tCfg As Type = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")
+        Dim oSistema = tCfg.GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static)?.GetValue(Nothing)
+        If oSistema IsNot Nothing AndAlso oSistema.GetType.Name <> "ClientConfigurationSystem" Then
+            tCfg.GetMethod("ChangeConfigurationSystem", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Activator.CreateInstance(tCfg.Assembly.GetType("System.Configuration.ClientConfigurationSystem"), True)})
+        End If
     End Sub
 
     ''' <summary>A control or member the form keeps private.</summary>

@@ -268,6 +268,8 @@ Public Class frmPrincipalSistema
             Dim frm As New frmListarJogos
             frm.MdiParent = Me
             frm.Show()
+            ' Placed as carregarJogos does: Mono does not center an MDI child (CenterScreen) in the MDI area.
+            frm.Location = New Point(((Me.Width - 1000) / 2), (Me.Height - 490) / 2)
             Me.AlterarCor()
         Catch ex As Exception
             MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - btnBaixarJogo_Click - linha: " & Erl)))
@@ -364,6 +366,7 @@ Public Class frmPrincipalSistema
             Dim frm As New frmGerenciaJogo(Me, Papel)
             frm.MdiParent = Me
             frm.Show()
+            frm.Location = New Point(((Me.Width - 1000) / 2), (Me.Height - 490) / 2)
         Catch ex As Exception
             MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - btnGerenciamentoJogos_Click - linha: " & Erl)))
         End Try
