@@ -136,6 +136,8 @@ Partial Public Class frmInputFutebol
             carregaAtleta(iCodTime)
 
             carregaAcao()
+
+            carregaSubs()
         Catch ex As Exception
             Throw New Exception(ex.InnerException.Message.ToString)
         End Try
