@@ -21,6 +21,13 @@ Public Class OnlineTests
         ' The program's folder ends in a separator (it builds BaseDirectory & "Bancos\..."); Mono's test host's does not.
         Dim oSetup As AppDomainSetup = GetType(AppDomain).GetProperty("SetupInformationNoCopy", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(AppDomain.CurrentDomain)
         If oSetup IsNot Nothing AndAlso Not oSetup.ApplicationBase.EndsWith("/") Then oSetup.ApplicationBase &= "/"
+        ' Mono's System.Web (used by the wsgrey client, 004) swaps in its web config system, where the client
+        ' endpoints are not found: the program's own (the host's config file) is put back.
+        Dim tCfg As Type = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")
+        Dim oSistema = tCfg.GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static)?.GetValue(Nothing)
+        If oSistema IsNot Nothing AndAlso oSistema.GetType.Name <> "ClientConfigurationSystem" Then
+            tCfg.GetMethod("ChangeConfigurationSystem", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Activator.CreateInstance(tCfg.Assembly.GetType("System.Configuration.ClientConfigurationSystem"), True)})
+        End If
     End Sub
 
     ''' <summary>A control or member the form keeps private.</summary>
@@ -66,7 +73,7 @@ Public Class OnlineTests
     Private Function Entrar(ByVal sUsuario As String, ByVal sSenha As String, Optional ByVal iJogo As Integer = 0, Optional ByVal iFederacao As Integer = 1) As List(Of String)
         __Parametros = New csParametros
         Using frm As New frmAcesso
-            frm.Show()
+            Dialogos(Sub() frm.Show())
             frm.cmbBanco.SelectedItem = If(iJogo = 0, "INTERNET", "JOGO")
             If iJogo <> 0 Then
                 Dim dgv As DataGridView = Ctl(frm, "dgvJogo")
@@ -82,7 +89,7 @@ Public Class OnlineTests
     ''' <summary>JOGOS PARA DOWNLOAD of the user logged in: downloads game iJogo into Bancos\.</summary>
     Private Function Baixar(ByVal iJogo As Integer) As List(Of String)
         Using frm As New frmListarJogos
-            frm.Show()
+            Dialogos(Sub() frm.Show())
             Dim dgv As DataGridView = Ctl(frm, "dgvJogos")
             dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)(6)) = iJogo).Selected = True
             Return Dialogos(Sub() CType(Ctl(frm, "btnCarregarJogo"), Button).PerformClick())
@@ -133,6 +140,7 @@ Public Class OnlineTests
         Assert.Equal(1, ds.Tables(0).Select("cod_jogo = 6").Length)
 
         Assert.Contains(Entrar("arbitro", "errada", 6), Function(s) s.StartsWith("Usuário e/ou Senha incorreto"))
+        Assert.Contains("Usuário bloqueado! Motivo: Cadastro de árbitra em revisão pela federação.", Entrar("bloqueado", "bloqueado123", 6))
         Assert.Contains("frmPrincipalSistema 1/6", Entrar("arbitro", "arbitro123", 6))
         Assert.False(__Parametros.IndInternet)
         Assert.Equal("OK", New frmAlteraSenha().AlteraSenha("arbitro123", "outra123"))
@@ -170,7 +178,7 @@ Public Class OnlineTests
         Entrar("arbitro", "arbitro123")
         Baixar(3)
         Using frm As New frmGerenciaJogo(Nothing, "OFICIAL")
-            frm.Show()
+            Dialogos(Sub() frm.Show())
             Dim dgv As DataGridView = Ctl(frm, "dgvJogo")
             dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)(0)) = 3).Selected = True
             frm.txtMotivo.Text = "teste"
