@@ -6,6 +6,8 @@ Imports GALRANIA.Tools
 Public Module GameDb
 
     Public Function Criar() As String
+        ' As MGlobal.Main: web service replies must not wait for the (UI) thread of the test.
+        Windows.Forms.WindowsFormsSynchronizationContext.AutoInstall = False
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         Dim sPath As String = Path.Combine(Path.GetTempPath(), "CalroLixTests_" & Guid.NewGuid().ToString("N") & ".db")
         Properties.ConnectionProperties.ServerName = sPath
