@@ -37,7 +37,7 @@ Public Class frmExportarDados
                 dtBordero.Rows.Add(drBordero)
             Next
             If dtBordero.Rows.Count > 0 Then
-                If IsDBNull(dtBordero.Rows(0).Item("cod_oficial")) Or IsDBNull(dtBordero.Rows(0).Item("cod_profissional_filiado")) Then
+                If dtBordero.Rows(0).Item("cod_oficial") = 0 Or dtBordero.Rows(0).Item("cod_profissional_filiado") = 0 Then
                     If MessageBox.Show("Os responsaveis pelo clube e pelo jogo devem assinar o bordero. Se continuar sem os dois assinarem, o bordero será descartado. Deseja continuar?", "", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
                 End If
             Else
