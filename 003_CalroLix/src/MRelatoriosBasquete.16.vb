@@ -132,7 +132,7 @@ Partial Public Module MRelatoriosBasquete
                               Select FU.INDFALTA
 
             ' A point is treated as a fault when any action of this team in this game with that
-            ' NROSET has a fault fundamental. It then gets the ball marker, and otherwise the
+            ' NUMETAPA has a fault fundamental. It then gets the ball marker, and otherwise the
             ' vertical stroke.
             If Ponto1time1.Count > 0 Then
                 ' iXnum 1 gets a wider column-1 image, 50.43 by 15.12 (14.12 for the stroke).

@@ -60,7 +60,7 @@ Partial Public Module MRelatoriosBasquete
         Dim quantidadeSetsB As Integer = 0
 
 
-        ' Each distinct stage number of the competition counts as one set, taken in ascending
+        ' Each distinct stage number of the game counts as one set, taken in ascending
         ' order.
         Dim Numsetas = (From ET In Etapas.GetDetail("")
                         Where ET.CODJOGO = Jogo.PKCODJOGO

@@ -120,7 +120,7 @@ Partial Public Module MRelatoriosBasquete
 
         Next
 
-        ' Only the first record whose SET equals the period count is used to pick sides.
+        ' Only the first record whose NUMETAPA equals the period count is used to pick sides.
         Dim ETS = (From item In ET.GetDetail() Where (item.CODJOGO = T.PKCODJOGO And item.NUMETAPA = C.QTDPERIODOS) Select item.CODTIMEDIREITA, item.CODTIMEESQUERDA)
         If ETS.Count > 0 Then
 

@@ -27,7 +27,7 @@ Partial Public Module MRelatoriosBasquete
         Dim GolsEquipeA As Integer = 0
         Dim GolsEquipeB As Integer = 0
 
-        ' Each period filters by IDTEMPO (1 to 4). The join with the fundamentos drops any action
+        ' Each period filters by NUMETAPA (1 to 4). The join with the fundamentos drops any action
         ' whose CODFUNDAMENTO has no matching PKCODFUNDAMENTO.
         Dim AcoesTempoNormal = From AJ In DadosAcaoJogo.GetDetail(String.Empty)
                                Join FU In DadosFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO

@@ -18,7 +18,7 @@ Partial Public Module MRelatoriosBasquete
         Dim cls2 = New csJogo
         Dim dr As DataRow
         Dim i As Integer = 1
-        ' Loads the current game so CODTIMEA and CODTIMEB are set before the queries below run in
+        ' Loads the current game so CODEQUIPEA and CODEQUIPEB are set before the queries below run in
         ' the For Each.
         cls2.GetDetail(__Parametros.CodJogo)
 

@@ -173,7 +173,7 @@ Partial Public Class frmInputBasquete
                        Where PT.CODTIME = CodTimeA _
                    And PT.CODJOGO = oJogo.PKCODJOGO _
                        Order By PT.DATCTRINCLUSAO Descending Select PT.PKCODPEDIDOTEMPO)
-            ' With no open request, nothing is deleted and the counter is left unchanged.
+            ' With no request, nothing is deleted and the counter is left unchanged.
             If pedidosTempo.Count > 0 Then
                 Dim titulares = (From TPT In oPT.GetDetail(String.Empty) Where TPT.CODPEDIDOTEMPO = pedidosTempo(0) Select TPT.PKCODTITULARPEDIDOTEMPO)
                 ' The holder rows pointing at the request are deleted before the request itself.

@@ -68,7 +68,7 @@ Partial Public Class frmInputHdb
                     Dim iCodAtleta As Integer = acao.CODATLETA
 
                     atleta.GetDetail(iCodAtleta)
-                    ' Takes the key of the team whose key equals the athlete's CODTIME. u(0)
+                    ' Takes the key of the team whose key equals the lineup row's CODTIME. u(0)
                     ' throws if no team row matches.
                     Dim u = (From TI In equipeAtleta.GetDetail(String.Empty) Where TI.PKCODTIME = query(0).CODTIME Take 1).Select(Function(TI) TI.PKCODTIME)
                     Dim iCodEquipe As Integer = u(0)

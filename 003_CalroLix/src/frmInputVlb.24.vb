@@ -118,7 +118,7 @@ Partial Public Class frmInputVlb
     Private Sub btnDesfazerAcao_Click(sender As System.Object, e As System.EventArgs) Handles btnDesfazerAcao.Click
         Try
             Dim objJogo As New csJogo
-            ' Loads the current game so NUMSETATUAL gives the set that the checks below count.
+            ' Loads the current game; the checks below count the current set (iNumEtapa).
             objJogo.GetDetail(__Parametros.CodJogo)
             'Verificação para tratar de situações que o botão desfazer não poderia ter sido utilizado
             If IsNothing(dgvAcoes) Then

@@ -48,7 +48,7 @@ Partial Public Class frmPreSumula
       Dim clas As New GALRANIA.Dados.csTime
       ' An empty list would produce "not in()", so 0 stands in.
       If cod = String.Empty Then cod = 0
-      ' The IND_AGREGADO filter needs at least four characters in the name box, counted before
+      ' The chkSCJ filter needs at least four characters in the name box, counted before
       ' trimming. Otherwise it is switched off.
       If Me.chkSCJ.Checked And Me.txtNomAtleta.Text.Length < 4 Then Me.chkSCJ.Checked = False
 
