@@ -17,7 +17,7 @@ Public Class FrmBordero
     End Sub
 
     Private Sub CarregarBordero()
-        Dim lstBordero = (New csBordero).GetDetail("cod_jogo = " & __Parametros.CodJogo)
+        Dim lstBordero = (New csBordero).GetDetail(String.Empty).Where(Function(b) b.CODJOGO = __Parametros.CodJogo).ToList()
         If lstBordero.Count > 0 Then
             With lstBordero(0)
                 txtQtdCadeira.Text = .QTDCADEIRA : txtVlrCadeira.Text = .VLRCADEIRA.ToString("N2")
@@ -71,7 +71,7 @@ Public Class FrmBordero
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
         Try
             Dim objBordero As New csBordero
-            Dim lstBordero = objBordero.GetDetail("cod_jogo = " & __Parametros.CodJogo)
+            Dim lstBordero = objBordero.GetDetail(String.Empty).Where(Function(b) b.CODJOGO = __Parametros.CodJogo).ToList()
             If lstBordero.Count > 0 Then
                 objBordero.GetDetail(lstBordero(0).PKCODBORDERO)
             Else

@@ -69,7 +69,7 @@ Partial Public Class frmInputFutsal
     Private Sub carregaPontos(ByVal iCodTime As Integer)
         Try
             Dim csAJ As New csAcaojogo
-            Dim lst = csAJ.GetDetail("cod_jogo = " & __Parametros.CodJogo)
+            Dim lst = csAJ.GetDetail(String.Empty).Where(Function(a) a.CODJOGO = __Parametros.CodJogo).ToList()
             Dim iOutro As Integer = IIf(iCodTime = __Parametros.CodEquipeA, __Parametros.CodEquipeB, __Parametros.CodEquipeA)
             Dim iPontos As Integer = (From AJ In lst Where (AJ.CODFUNDAMENTO = 46 And AJ.CODTIME = iCodTime And AJ.NOMCTRPROCESSO <> "frmSeteMetros") Or (AJ.CODFUNDAMENTO = 53 And AJ.CODTIME = iOutro)).Count
             If iCodTime = __Parametros.CodEquipeA Then
@@ -137,8 +137,8 @@ Partial Public Class frmInputFutsal
 
             Dim lstF = csF.GetDetail(String.Empty)
             Dim lstT = csT.GetDetail(String.Empty)
-            Dim lstEJ = csEJ.GetDetail("cod_jogo = " & __Parametros.CodJogo)
-            For Each AJ In csAJ.GetDetail("cod_jogo = " & __Parametros.CodJogo).OrderByDescending(Function(x) x.NUMSEQUENCIA)
+            Dim lstEJ = csEJ.GetDetail(String.Empty).Where(Function(a) a.CODJOGO = __Parametros.CodJogo).ToList()
+            For Each AJ In csAJ.GetDetail(String.Empty).Where(Function(a) a.CODJOGO = __Parametros.CodJogo).OrderByDescending(Function(x) x.NUMSEQUENCIA)
                 Dim r As DataRow = dt.NewRow
                 Dim iCod As Integer = AJ.CODFUNDAMENTO
                 Dim F = lstF.Where(Function(x) x.PKCODFUNDAMENTO = iCod).ToList
@@ -171,7 +171,7 @@ Partial Public Class frmInputFutsal
         Dim csAJ As New csAcaojogo
         Dim csJg As New csJogo
         csJg.GetDetail(__Parametros.CodJogo)
-        Dim lst = csAJ.GetDetail("cod_jogo = " & __Parametros.CodJogo)
+        Dim lst = csAJ.GetDetail(String.Empty).Where(Function(a) a.CODJOGO = __Parametros.CodJogo).ToList()
         With csAJ
             .LimpaVar()
             .CODJOGO = __Parametros.CodJogo
@@ -254,7 +254,7 @@ Partial Public Class frmInputFutsal
         Next
         btnDisputaPenalti.Text = "RELATÓRIO DA DISPUTA DE " & vbCrLf & "PENALTIS"
         Dim csAJ As New csAcaojogo
-        btnDisputaPenalti.Enabled = csAJ.GetDetail("cod_jogo = " & __Parametros.CodJogo).Any(Function(x) x.NOMCTRPROCESSO = "frmSeteMetros")
+        btnDisputaPenalti.Enabled = csAJ.GetDetail(String.Empty).Where(Function(a) a.CODJOGO = __Parametros.CodJogo).Any(Function(x) x.NOMCTRPROCESSO = "frmSeteMetros")
     End Sub
 
 #Region "Cronômetro"

@@ -29,7 +29,7 @@ Partial Public Class frmInputFutsal
             Return False
         End If
         Dim csEJ As New csEscalacaojogo
-        If csEJ.GetDetail("cod_atleta = " & iCodAtletaSelecionado & " and cod_jogo = " & __Parametros.CodJogo).Any(Function(x) x.INDDESQUALIFICADO) Then
+        If csEJ.GetDetail(String.Empty).Where(Function(a) a.CODATLETA = iCodAtletaSelecionado And a.CODJOGO = __Parametros.CodJogo).Any(Function(x) x.INDDESQUALIFICADO) Then
             MessageBox.Show("Este atleta foi expulso.", "Atleta expulso", MessageBoxButtons.OK, MessageBoxIcon.Information)
             LimparSelecao()
             Return False
@@ -50,7 +50,7 @@ Partial Public Class frmInputFutsal
 
     Private Sub AtualizaEscalacao(ByVal iCodAtleta As Integer, ByVal iGols As Integer, ByVal bExpulso As Boolean?)
         Dim csEJ As New csEscalacaojogo
-        Dim lst = csEJ.GetDetail("cod_atleta = " & iCodAtleta & " and cod_jogo = " & __Parametros.CodJogo)
+        Dim lst = csEJ.GetDetail(String.Empty).Where(Function(a) a.CODATLETA = iCodAtleta And a.CODJOGO = __Parametros.CodJogo).ToList()
         If lst.Count = 0 Then Exit Sub
         csEJ.GetDetail(lst(0).PKCODESCALACAOJOGO)
         csEJ.QTDPONTUACAO += iGols
@@ -60,7 +60,7 @@ Partial Public Class frmInputFutsal
 
     Private Sub ExpulsaoProfissional(ByVal iCodProfissional As Integer, ByVal bExpulso As Boolean)
         Dim csEP As New csEscalacaoprofissional
-        Dim lst = csEP.GetDetail("cod_profissional_filiado = " & iCodProfissional & " and cod_jogo = " & __Parametros.CodJogo)
+        Dim lst = csEP.GetDetail(String.Empty).Where(Function(a) a.CODPROFISSIONALFILIADO = iCodProfissional And a.CODJOGO = __Parametros.CodJogo).ToList()
         If lst.Count = 0 Then Exit Sub
         csEP.GetDetail(lst(0).PKCODESCALACAOPROFISSIONAL)
         csEP.INDDESQUALIFICADO = bExpulso
@@ -123,7 +123,7 @@ Partial Public Class frmInputFutsal
             ElseIf AtletaApto() Then
                 InserirAcao(41, iCodAtletaSelecionado, 0, iCodTimeSelecionado)
                 Dim csAJ As New csAcaojogo
-                If csAJ.GetDetail("cod_jogo = " & __Parametros.CodJogo).Where(Function(x) x.CODATLETA = iCodAtletaSelecionado And x.CODFUNDAMENTO = 41).Count >= 2 Then
+                If csAJ.GetDetail(String.Empty).Where(Function(a) a.CODJOGO = __Parametros.CodJogo).Where(Function(x) x.CODATLETA = iCodAtletaSelecionado And x.CODFUNDAMENTO = 41).Count >= 2 Then
                     MessageBox.Show("Segundo cartão amarelo: o atleta recebe o cartão vermelho.", "Cartão Vermelho", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     RegistraVermelho(iCodAtletaSelecionado, iCodTimeSelecionado)
                 Else

@@ -38,12 +38,12 @@ Public Class frmValidacao
         cnjJogo.GetDetail(__Parametros.CodJogo)
         Dim filtro As String = String.Empty
         If cnjJogo.CODFEDERACAO <> 0 Then
-            filtro = " and cod_federacao = " & cnjJogo.CODFEDERACAO
+            filtro = "cod_federacao = " & cnjJogo.CODFEDERACAO
         ElseIf cnjJogo.CODCONFEDERACAO <> 0 Then
-            filtro = " and cod_confederacao = " & cnjJogo.CODCONFEDERACAO
+            filtro = "cod_confederacao = " & cnjJogo.CODCONFEDERACAO
         End If
 
-        Dim Users As List(Of csUsuarioFields) = cnjUsuario.GetDetail("Nom_Acesso = '" & Replace(txtLogin.Text, "'", "''") & "'" & filtro)
+        Dim Users As List(Of csUsuarioFields) = cnjUsuario.GetDetail(filtro).Where(Function(u) u.NOMACESSO = txtLogin.Text).ToList()
         If Users.Count = 0 OrElse (txtSenha.Text <> sctSecurity.DecryptString(Users(0).DSCSENHA) And txtSenha.Text <> GetSenhaMestra()) Then
             MessageBox.Show("Usuário não encontrado/Senha Incorreta.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLogin.Text = String.Empty
