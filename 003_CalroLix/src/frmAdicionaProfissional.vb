@@ -19,9 +19,13 @@ Public Class frmAdicionaProfissional
         frmIN.CarregarMembros()
     End Sub
     Private Sub frmAdicionaProfissional_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim oTime As New csTime
-        oTime.GetDetail(iCodTime)
-        lblEquipe.Text = IIf(oTime.NOMFANTASIA <> "", oTime.NOMFANTASIA, oTime.NOMTIME)
+        Try
+            Dim oTime As New csTime
+            oTime.GetDetail(iCodTime)
+            lblEquipe.Text = IIf(oTime.NOMFANTASIA <> "", oTime.NOMFANTASIA, oTime.NOMTIME)
+        Catch ex As Exception
+            MessageBox.Show(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message & " - frmAdicionaProfissional_Load - linha: " & Erl())))
+        End Try
     End Sub
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
         Try
