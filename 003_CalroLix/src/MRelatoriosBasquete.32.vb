@@ -201,7 +201,7 @@ Partial Public Module MRelatoriosBasquete
     ''' <summary>The libero control sheet, filled by frmRelLibero's own code (CarregaDataSources).</summary>
     Public Function ExportaControleLibero(ByVal dHeight As Double, ByVal dWidth As Double) As String
         Using frm As New frmRelLibero
-            GetType(frmRelLibero).GetMethod("CarregaDataSources", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, Nothing)
+            frm.CarregaDataSources()
             CopiaFontes(frm)
         End Using
         Return GravaPdf("Voleibol\RelLibero.rdlc", "ControleLibero_", "dsCabecalho", dsCabecalho, "dsSiglasSet", dsSiglasSet,

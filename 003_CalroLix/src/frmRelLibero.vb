@@ -53,7 +53,7 @@ Public Class frmRelLibero
   ''' Fills every report data source; each set slot is filled either from the match stages or by the
   ''' placeholder calls below.
   ''' </summary>
-  Private Sub CarregaDataSources()
+  Friend Sub CarregaDataSources()
     Dim objCompeticao As GALRANIA.Dados.csCompeticao
     Dim objEtapa As GALRANIA.Dados.csEtapa
     Dim objJogo As GALRANIA.Dados.csJogo
