@@ -25,10 +25,7 @@ Public Class frmRelLibero
       Dim paper As New System.Drawing.Printing.PageSettings
       With paper
         .PaperSize = New System.Drawing.Printing.PaperSize("Custom", 16, 12)
-        .Margins.Left = 0
-        .Margins.Top = 0
-        .Margins.Right = 0
-        .Margins.Bottom = 0
+        .Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
         .Landscape = True
 
       End With
@@ -56,7 +53,7 @@ Public Class frmRelLibero
   ''' Fills every report data source; each set slot is filled either from the match stages or by the
   ''' placeholder calls below.
   ''' </summary>
-  Private Sub CarregaDataSources()
+  Friend Sub CarregaDataSources()
     Dim objCompeticao As GALRANIA.Dados.csCompeticao
     Dim objEtapa As GALRANIA.Dados.csEtapa
     Dim objJogo As GALRANIA.Dados.csJogo
