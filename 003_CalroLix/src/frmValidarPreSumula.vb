@@ -315,7 +315,7 @@ Public Class frmValidarPreSumula
 
     Private Sub frmValidarPreSumula_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
-            Dim fListarJogos As frmListarJogos = Me.Owner
+            Dim fListarJogos As frmListarJogos = If(TypeOf Me.Owner Is frmListarJogos, Me.Owner, Me.Owner.ActiveMdiChild) 'Mono's ShowDialog makes the main window the owner
             fListarJogos.CarregarJogo()
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - frmValidarPreSumula_FormClosed - linha: " & Erl)))
