@@ -217,6 +217,9 @@ Public Class frmFimJogo
             If cpt.QTDPRORROGACAO Then
                 pnlProrrogacao.Visible = True
             End If
+            For Each g As GroupBox In {GroupBox1, GroupBox2, GroupBox3, GroupBox4} 'under Mono the time boxes take the groups' white ForeColor (white on white)
+                For Each t In g.Controls.OfType(Of MaskedTextBox)() : t.ForeColor = SystemColors.WindowText : Next
+            Next
             MostraReg()
         Catch ex As Exception
             MessageBox.Show(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message & " - frmFimJogo_Load - linha: " & Erl())))
