@@ -385,4 +385,13 @@ Public Class PreJogoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FimJogo_HorariosDigitadosFicamVisiveis()
+        CriarJogo(5)
+        Using tela As New Tela, frm As New frmFimJogo(Nothing, Nothing)
+            Abrir(frm)
+            Assert.Equal(System.Drawing.SystemColors.WindowText, Ctl(Of MaskedTextBox)(frm, "txtHrInicio1").ForeColor)
+        End Using
+    End Sub
+
 End Class
