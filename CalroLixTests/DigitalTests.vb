@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.IO
 Imports System.Windows.Forms
 Imports CalroLix
@@ -110,18 +109,6 @@ Public Class DigitalTests
     Private Shared Function Controle(Of T As Control)(ByVal frm As Form, ByVal sNome As String) As T
         Return DirectCast(frm.Controls.Find(sNome, True)(0), T)
     End Function
-
-    Private Shared Sub Executar(ByVal sSql As String, ByVal ParamArray valores() As Object)
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            Using cmd As New SQLiteCommand(sSql, conn)
-                For i As Integer = 0 To valores.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     ''' <summary>A game database: game 1 (federation 1, basketball) of teams 5 (club 1) and 6, the official arbitro on it and
     ''' the coaches tecnico1 / tecnico2 (club 1, TÉCNICO on game 1); password "senha123" for all.</summary>

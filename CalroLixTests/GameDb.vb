@@ -25,4 +25,25 @@ Public Module GameDb
         Return sPath
     End Function
 
+    ''' <summary>Runs one statement with @p0, @p1... on the current test database; answers its first value.</summary>
+    Public Function Executar(ByVal sSql As String, ByVal ParamArray valores() As Object) As Object
+        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
+            conn.Open()
+            Using cmd As New SQLiteCommand(sSql, conn)
+                For i As Integer = 0 To valores.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Public Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+
+    ''' <summary>A control or field of a form, by name (WithEvents fields are properties).</summary>
+    Public Function C(ByVal o As Object, ByVal sNome As String) As Object
+        Dim p As Reflection.PropertyInfo = o.GetType().GetProperty(sNome, Flags)
+        Return If(p IsNot Nothing, p.GetValue(o, Nothing), o.GetType().GetField(sNome, Flags).GetValue(o))
+    End Function
+
 End Module

@@ -1,5 +1,3 @@
-Imports System.Data.SQLite
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports CalroLix
 Imports GALRANIA.Tools
@@ -7,8 +5,6 @@ Imports Xunit
 
 ''' <summary>The handball screen (frmInputHdb) and the shoot-out (frmSeteMetros), driven through their own controls.</summary>
 Public Class HandebolTests
-
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
     ''' <summary>
     ''' Game 1, 2 periods of 60 s and 2 overtimes: Alfa (10: athletes 1-5, shirts 1-5) x Beta (20: 6-10,
@@ -34,37 +30,11 @@ Public Class HandebolTests
             sSql.Add(String.Format("INSERT INTO ATLETA (COD_ATLETA, NOM_ATLETA, COD_FILIADO, IND_ATIVO, IND_APROVADO, IND_REVALIDACAO) VALUES ({0}, 'Atleta {0}', {1}, 1, 1, 1)", i, If(i <= 5 Or i = 11, 1, 2)))
             If i <= 10 Then sSql.Add(String.Format("INSERT INTO ESCALACAO_JOGO (COD_JOGO, COD_ATLETA, NUM_CAMISA, COD_TIME, QTD_PONTUACAO, QTD_FALTA) VALUES (1, {0}, {0}, {1}, 0, 0)", i, If(i <= 5, 10, 20)))
         Next
-        Executa(sSql.ToArray())
+        sSql.ForEach(Sub(s) Executar(s))
         Dim frm As New frmInputHdb
         frm.Show()
         Application.DoEvents()
         Return frm
-    End Function
-
-    Private Sub Executa(ByVal ParamArray sComandos() As String)
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            For Each s As String In sComandos
-                Using cmd As New SQLiteCommand(s, conn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
-
-    Private Function Valor(ByVal sSql As String) As Object
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            Using cmd As New SQLiteCommand(sSql, conn)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    ''' <summary>A control or field of a form, by name (WithEvents fields are properties).</summary>
-    Private Function C(ByVal o As Object, ByVal sNome As String) As Object
-        Dim p As PropertyInfo = o.GetType().GetProperty(sNome, Flags)
-        Return If(p IsNot Nothing, p.GetValue(o, Nothing), o.GetType().GetField(sNome, Flags).GetValue(o))
     End Function
 
     Private Sub Define(ByVal o As Object, ByVal sNome As String, ByVal oValor As Object)
@@ -106,15 +76,15 @@ Public Class HandebolTests
         Seleciona(frm, "DtgTimeB", 1) : Clica(frm, "Btn7Errado")
         Assert.Equal("1", CType(C(frm, "btnPontosEquipeA"), Button).Text)
         Assert.Equal("1", CType(C(frm, "btnPontosEquipeB"), Button).Text)
-        Assert.Equal(3L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO IN (34, 35, 36)"))
+        Assert.Equal(3L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO IN (34, 35, 36)"))
 
         ' The goal is the last row: its delete column takes it back.
         Dim dgv As DataGridView = C(frm, "dgvAcoes")
         dgv.CurrentCell = dgv.Rows(2).Cells(1)
         Responde("Yes", Sub() frm.GetType().GetMethod("DataGridView1_CellContentClick", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(3, 2)}))
         Assert.Equal("0", CType(C(frm, "btnPontosEquipeA"), Button).Text)
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 34"))
-        Assert.Equal(0L, Valor("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 1"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 34"))
+        Assert.Equal(0L, Executar("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 1"))
         frm.Close()
     End Sub
 
@@ -133,7 +103,7 @@ Public Class HandebolTests
 
         Assert.Equal("0", CType(C(frm, "btnPontosEquipeA"), Button).Text)
         Assert.Equal("0", CType(C(frm, "btnPontosEquipeB"), Button).Text)
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 34"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 34"))
 
         ' The foul list counts them per athlete.
         Dim frmFaltas As New frmFaltasHandebol
@@ -179,7 +149,7 @@ Public Class HandebolTests
         Assert.Equal("3", CType(C(frm, "btnQtdPedidoTempoCasa"), Button).Text)
         Define(frm, "iNumEtapa", 3)
         Clica(frm, "btnTotalPedidoTempoEquipeB")
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 20"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 20"))
         Clica(frm, "BtnExcluirTempo1")
         Assert.Equal("2", CType(C(frm, "btnQtdPedidoTempoCasa"), Button).Text)
         frm.Close()
@@ -209,7 +179,7 @@ Public Class HandebolTests
         dgv.Rows(0).Cells(2).Value = 11
         dgv.Rows(0).Selected = True
         Clica(frmNovo, "btnConvocar")
-        Assert.Equal(11L, Valor("SELECT NUM_CAMISA FROM ESCALACAO_JOGO WHERE COD_ATLETA = 11 AND COD_TIME = 10"))
+        Assert.Equal(11L, Executar("SELECT NUM_CAMISA FROM ESCALACAO_JOGO WHERE COD_ATLETA = 11 AND COD_TIME = 10"))
         Assert.Equal(6, CType(C(frm, "DtgTimeA"), DataGridView).Rows.Count)
         frm.Close()
     End Sub
@@ -254,7 +224,7 @@ Public Class HandebolTests
         Next
         Assert.Equal("3", CType(C(frmDisputa, "lblPlacarA"), Label).Text)
         Assert.True(CType(C(frmDisputa, "btnValidacao"), Button).Visible)
-        Assert.Equal(3L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE NOM_CTR_PROCESSO = 'frmSeteMetros' AND COD_FUNDAMENTO = 35"))
+        Assert.Equal(3L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE NOM_CTR_PROCESSO = 'frmSeteMetros' AND COD_FUNDAMENTO = 35"))
 
         ' The report lists every shot.
         Dim ds As DataSet = MRelatoriosBasquete.montarSeteMetros()
@@ -266,10 +236,10 @@ Public Class HandebolTests
         CType(C(frmDisputa, "txtLogin"), TextBox).Text = "juiz"
         CType(C(frmDisputa, "txtSenha"), TextBox).Text = "errada"
         Clica(frmDisputa, "btnValidar")
-        Assert.True(IsDBNull(Valor("SELECT DAT_TERMINO FROM JOGO WHERE COD_JOGO = 1")))
+        Assert.True(IsDBNull(Executar("SELECT DAT_TERMINO FROM JOGO WHERE COD_JOGO = 1")))
         CType(C(frmDisputa, "txtSenha"), TextBox).Text = "123"
         Clica(frmDisputa, "btnValidar")
-        Assert.False(IsDBNull(Valor("SELECT DAT_TERMINO FROM JOGO WHERE COD_JOGO = 1")))
+        Assert.False(IsDBNull(Executar("SELECT DAT_TERMINO FROM JOGO WHERE COD_JOGO = 1")))
         Assert.True(frmDisputa.IsDisposed)
         frm.Close()
     End Sub

@@ -30,11 +30,6 @@ Public Class OnlineTests
         End If
     End Sub
 
-    ''' <summary>A control or member the form keeps private.</summary>
-    Private Shared Function Ctl(ByVal o As Object, ByVal sNome As String) As Object
-        Return o.GetType.GetProperty(sNome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
-    End Function
-
     ''' <summary>
     ''' Runs acao while a UI timer answers the dialogs it opens: a message box gets Yes (or No) and its
     ''' text is kept; the federation choice picks index iFederacao; other dialogs are closed, their
@@ -76,13 +71,13 @@ Public Class OnlineTests
             Dialogos(Sub() frm.Show())
             frm.cmbBanco.SelectedItem = If(iJogo = 0, "INTERNET", "JOGO")
             If iJogo <> 0 Then
-                Dim dgv As DataGridView = Ctl(frm, "dgvJogo")
+                Dim dgv As DataGridView = C(frm, "dgvJogo")
                 dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)(0)) = iJogo).Selected = True
-                CType(Ctl(frm, "BtProximo"), Button).PerformClick()
+                CType(C(frm, "BtProximo"), Button).PerformClick()
             End If
-            CType(Ctl(frm, "txtLogin"), TextBox).Text = sUsuario
-            CType(Ctl(frm, "txtSenha"), TextBox).Text = sSenha
-            Return Dialogos(Sub() CType(Ctl(frm, "btnAcesso"), Button).PerformClick(), iFederacao:=iFederacao)
+            CType(C(frm, "txtLogin"), TextBox).Text = sUsuario
+            CType(C(frm, "txtSenha"), TextBox).Text = sSenha
+            Return Dialogos(Sub() CType(C(frm, "btnAcesso"), Button).PerformClick(), iFederacao:=iFederacao)
         End Using
     End Function
 
@@ -90,9 +85,9 @@ Public Class OnlineTests
     Private Function Baixar(ByVal iJogo As Integer) As List(Of String)
         Using frm As New frmListarJogos
             Dialogos(Sub() frm.Show())
-            Dim dgv As DataGridView = Ctl(frm, "dgvJogos")
+            Dim dgv As DataGridView = C(frm, "dgvJogos")
             dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)(6)) = iJogo).Selected = True
-            Return Dialogos(Sub() CType(Ctl(frm, "btnCarregarJogo"), Button).PerformClick())
+            Return Dialogos(Sub() CType(C(frm, "btnCarregarJogo"), Button).PerformClick())
         End Using
     End Function
 
@@ -179,12 +174,12 @@ Public Class OnlineTests
         Baixar(3)
         Using frm As New frmGerenciaJogo(Nothing, "OFICIAL")
             Dialogos(Sub() frm.Show())
-            Dim dgv As DataGridView = Ctl(frm, "dgvJogo")
+            Dim dgv As DataGridView = C(frm, "dgvJogo")
             dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)(0)) = 3).Selected = True
             frm.txtMotivo.Text = "teste"
-            Assert.Contains("O backup foi feito com sucesso.", Dialogos(Sub() CType(Ctl(frm, "btnUploadJogo"), Button).PerformClick()))
+            Assert.Contains("O backup foi feito com sucesso.", Dialogos(Sub() CType(C(frm, "btnUploadJogo"), Button).PerformClick()))
             frm.txtMotivo.Text = "de novo"
-            Assert.Equal({"Já foi feito um backup deste jogo. Tem certeza que deseja fazer outro?"}, Dialogos(Sub() CType(Ctl(frm, "btnUploadJogo"), Button).PerformClick(), False))
+            Assert.Equal({"Já foi feito um backup deste jogo. Tem certeza que deseja fazer outro?"}, Dialogos(Sub() CType(C(frm, "btnUploadJogo"), Button).PerformClick(), False))
         End Using
         Assert.True(New ConexaoSqlServer.wsConexaoMMSoapClient().ExisteBackup(sId, 3))
     End Sub
@@ -220,13 +215,8 @@ Public Class OnlineTests
     <Fact>
     Public Sub Form1ListaIncluiEExcluiFiliadosNoBancoDoJogo()
         GameDb.Criar()
-        Using conn As New Data.SQLite.SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            Using cmd As New Data.SQLite.SQLiteCommand("INSERT INTO FEDERACAO (COD_FEDERACAO, NOM_RAZAO_SOCIAL, NOM_FANTASIA) VALUES (1, 'FEDERAÇÃO TESTE', 'FT'); " &
-                                                       "INSERT INTO FILIADO (COD_FILIADO, NOM_RAZAO_SOCIAL, COD_FEDERACAO) VALUES (1, 'PREFEITURA DE AURORA', 1), (2, 'CLUBE BOA VISTA', 1)", conn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Executar("INSERT INTO FEDERACAO (COD_FEDERACAO, NOM_RAZAO_SOCIAL, NOM_FANTASIA) VALUES (1, 'FEDERAÇÃO TESTE', 'FT'); " &
+                 "INSERT INTO FILIADO (COD_FILIADO, NOM_RAZAO_SOCIAL, COD_FEDERACAO) VALUES (1, 'PREFEITURA DE AURORA', 1), (2, 'CLUBE BOA VISTA', 1)")
         Using frm As New Form1
             frm.Show()
             Assert.Equal({"PREFEITURA DE AURORA"}, frm.lvRegistros.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))

@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports CalroLix
@@ -68,18 +67,6 @@ Public Class PreJogoTests
             dgv.Rows(i).Selected = True
         Next
     End Sub
-
-    Private Shared Function Executar(ByVal sSql As String, ByVal ParamArray valores() As Object) As Object
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            Using cmd As New SQLiteCommand(sSql, conn)
-                For i As Integer = 0 To valores.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
 
     Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray valores() As Object) As Integer
         Dim o = Executar(sSql, valores)

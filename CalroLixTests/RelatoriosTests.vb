@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.IO
 Imports CalroLix
 Imports GALRANIA.Tools
@@ -28,14 +27,9 @@ Public Class RelatoriosTests
             "INSERT OR IGNORE INTO FUNCAO_TECNICA (COD_FUNCAO_TECNICA, NOM_FUNCAO_TECNICA, IND_TECNICO) VALUES (1, 'TÉCNICO', 1)",
             "INSERT INTO PROFISSIONAL_FILIADO (COD_PROFISSIONAL_FILIADO, NOM_PROFISSIONAL_FILIADO) VALUES (1, 'Tito'), (2, 'Lia')",
             "INSERT INTO ESCALACAO_PROFISSIONAL (COD_JOGO, COD_PROFISSIONAL_FILIADO, COD_FUNCAO_TECNICA, COD_TIME) VALUES (1, 1, 1, 10), (1, 2, 1, 20)"}
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            For Each sSql As String In sBase.Concat(sComandos)
-                Using cmd As New SQLiteCommand(sSql, conn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
+        For Each sSql As String In sBase.Concat(sComandos)
+            Executar(sSql)
+        Next
     End Sub
 
     ''' <summary>An action: fundamento, period, athlete (0 = none), team, clock second, order.</summary>

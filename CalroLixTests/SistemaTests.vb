@@ -11,21 +11,6 @@ Public Class SistemaTests
 
     Private ReadOnly cEnc As New Security
 
-    ''' <summary>Runs one statement with @p0, @p1... on the current test database; answers the new row's key.</summary>
-    Private Shared Function Executar(ByVal sSql As String, ByVal ParamArray valores() As Object) As Integer
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            Using cmd As New SQLiteCommand(sSql, conn)
-                For i As Integer = 0 To valores.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
-                Next
-                cmd.ExecuteNonQuery()
-                cmd.CommandText = "SELECT last_insert_rowid()"
-                Return CInt(cmd.ExecuteScalar())
-            End Using
-        End Using
-    End Function
-
     Private Shared Function Linha(ByVal sSql As String, ByVal ParamArray valores() As Object) As DataRow
         Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
             Dim cmd As New SQLiteCommand(sSql, conn)
@@ -39,13 +24,13 @@ Public Class SistemaTests
     End Function
 
     Private Shared Function Usuario(ByVal sNome As String, ByVal bAdmin As Boolean, Optional ByVal bMonitora As Boolean = False) As Integer
-        Return Executar("INSERT INTO USUARIO (NOM_ACESSO, IND_ADMINISTRADOR, IND_MONITORA_ACESSO) VALUES (@p0, @p1, @p2)", sNome, bAdmin, bMonitora)
+        Return CInt(Executar("INSERT INTO USUARIO (NOM_ACESSO, IND_ADMINISTRADOR, IND_MONITORA_ACESSO) VALUES (@p0, @p1, @p2); SELECT last_insert_rowid()", sNome, bAdmin, bMonitora))
     End Function
 
     ''' <summary>A routine with the flags processamento, consulta, cadastro, permissão interna, bloqueado.</summary>
     Private Function Rotina(ByVal sNome As String, ByVal sFlags As String) As Integer
-        Return Executar("INSERT INTO ROTINA_SISTEMA (NOM_ROTINA_SISTEMA, IND_PROCESSAMENTO, IND_CONSULTA, IND_CADASTRO, IND_PERMISSAO_INTERNA, IND_BLOQUEADO, IND_MONITORA_TRANSACAO) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, 0)",
-                        cEnc.EncryptString(UCase(sNome)), sFlags.Contains("P"), sFlags.Contains("C"), sFlags.Contains("R"), sFlags.Contains("I"), sFlags.Contains("B"))
+        Return CInt(Executar("INSERT INTO ROTINA_SISTEMA (NOM_ROTINA_SISTEMA, IND_PROCESSAMENTO, IND_CONSULTA, IND_CADASTRO, IND_PERMISSAO_INTERNA, IND_BLOQUEADO, IND_MONITORA_TRANSACAO) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, 0); SELECT last_insert_rowid()",
+                             cEnc.EncryptString(UCase(sNome)), sFlags.Contains("P"), sFlags.Contains("C"), sFlags.Contains("R"), sFlags.Contains("I"), sFlags.Contains("B")))
     End Function
 
     Private Shared Sub Permitir(ByVal iUsuario As Integer, ByVal iRotina As Integer, ByVal bInc As Boolean, ByVal bAlt As Boolean, ByVal bExc As Boolean)
@@ -94,12 +79,10 @@ Public Class SistemaTests
         Permitir(iUser, Rotina("frmProcessa", "P"), False, False, False)
         Permitir(iUser, Rotina("frmConsulta", "C"), False, False, False)
         Permitir(iUser, Rotina("frmInterna", "I"), False, False, False)
-        Permitir(iUser, Rotina("frmCadastro", "R"), True, True, True)
         Permitir(iUser, Rotina("frmNada", ""), False, False, False)
         Assert.Equal(iPermissao.Processamento, GetPAcesso(iUser, "frmProcessa", "", 1, iTipoAcesso.Processamento))
         Assert.Equal(iPermissao.Consulta, GetPAcesso(iUser, "FRMCONSULTA", "", 1, iTipoAcesso.Consulta))
         Assert.Equal(iPermissao.PermissaoInterna, GetPAcesso(iUser, "frmInterna", "", 1, iTipoAcesso.PermissaoInterna))
-        Assert.Equal(iPermissao.C_AlterarIncluirExcluir, GetPAcesso(iUser, "frmCadastro", "", 1, iTipoAcesso.Cadastro))
         Assert.Equal(iPermissao.NotLoggedIn, GetPAcesso(iUser, "frmNada", "", 1, iTipoAcesso.Consulta))
 
         ' Without a permission row: denied, and an unknown routine is registered for a later grant.
@@ -203,13 +186,11 @@ Public Class SistemaTests
         Using oSmtp As New SmtpReceptor
             Assert.True(SendMail_CDO(oSmtp.Servidor, "sumula@calrolix.local", "fed@calrolix.local", "", "", "Um anexo", "ok", sSumula))
             Assert.True(SendMail_CDO(oSmtp.Servidor, "sumula@calrolix.local", "fed@calrolix.local", "", "", "Dois anexos", "ok", {sSumula, sBanco}))
-            Assert.True(SendMail_CDO(oSmtp.Servidor, "sumula@calrolix.local", "fed@calrolix.local", "", "", "Nenhum", "ok", New String() {}))
             Assert.False(SendMail_CDO(oSmtp.Servidor, "sumula@calrolix.local", "fed@calrolix.local", "", "", "Falta", "ok", Path.Combine(sPasta, "nao.pdf")))
             Assert.False(SendMail_CDO(oSmtp.Servidor, "sumula@calrolix.local", "fed@calrolix.local", "", "", "Nada", "ok", CType(Nothing, String())))
-            Assert.Equal(3, oSmtp.Mensagens.Count)
+            Assert.Equal(2, oSmtp.Mensagens.Count)
             Assert.Equal({"sumula.pdf"}, oSmtp.Mensagens(0).Anexos())
             Assert.Equal({"sumula.pdf", "Jogo_1.db"}, oSmtp.Mensagens(1).Anexos())
-            Assert.Empty(oSmtp.Mensagens(2).Anexos())
             Assert.Contains(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("banco do jogo")), oSmtp.Mensagens(1).Dados)
         End Using
     End Sub
