@@ -175,12 +175,6 @@ Namespace DPUruNet
                 Return If(index >= 0 AndAlso index < readers.Count, readers(index), Nothing)
             End Get
         End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return readers.Count
-            End Get
-        End Property
     End Class
 
     Public Class Reader

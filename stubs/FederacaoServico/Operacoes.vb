@@ -1,5 +1,6 @@
 ' Stand-in for the federation web service (see Servico.vb): the operations of wsConexaoMM (national and
-' CYRERO) and wsgrey that CalroLix calls, with the arguments, tables and columns its callers use. The CYRERO
+' CYRERO) that CalroLix calls, with the arguments, tables and columns its callers use, and the wsgrey ones
+' that WsgreyTests and the example call (nothing in CalroLix calls wsgrey). The CYRERO
 ' URL sees only the data of federation FederacaoCYRERO (10); the national URL sees every federation.
 Imports System.Data.SQLite
 Imports System.Text
@@ -161,15 +162,6 @@ Partial Public Module Servico
         Select Case sOp
             Case "retornaVersao"
                 Return R(sOp, CStr(Versoes().Rows(0)(0)))
-            Case "BackupBanco"
-                Dim sArq As String = CaminhoArquivo("Backup\Federacao_" & Now.ToString("yyyyMMddHHmmss") & ".db")
-                Directory.CreateDirectory(Path.GetDirectoryName(sArq))
-                File.Copy(sBanco, sArq, True)
-                Return {}
-            Case "insereBID"
-                Dim iFed As Long = CLng(If(S(p, "iCodFederacao"), "0"))
-                If Executar("UPDATE FEDERACAO SET NUM_ULTIMO_BID = ifnull(NUM_ULTIMO_BID, 0) + 1 WHERE COD_FEDERACAO = @p0", iFed) = 0 Then Throw New Exception("Federação inexistente.")
-                Return R(sOp, CStr(Tabela("f", "SELECT NUM_ULTIMO_BID FROM FEDERACAO WHERE COD_FEDERACAO = @p0", iFed).Rows(0)(0)))
             Case "DownloadFile"
                 Dim sErro As String = ""
                 Dim aDados As Byte() = {}
@@ -181,18 +173,13 @@ Partial Public Module Servico
                     sErro = ex.Message
                 End Try
                 Return {"DownloadFileResult", aDados, "Exception", sErro}
-            Case "SetDefaultPrinter"
-                Console.WriteLine("  impressora padrão: " & S(p, "sName"))
-                Return R(sOp, True)
             Case "gerarLance"
                 Return R(sOp, File.Exists(CaminhoArquivo(S(p, "sFilePath"))))
-            Case "fileSize"
-                Return R(sOp, CStr(New FileInfo(sBanco).Length))
             Case "RetornaTamanhoArquivo"
                 Dim sArq As String = CaminhoArquivo(S(p, "sCaminho"))
                 Return R(sOp, If(File.Exists(sArq), CInt(New FileInfo(sArq).Length), 0))
             Case "ReadLog"
-                Dim sArq As String = If(String.IsNullOrEmpty(S(p, "sCaminho")), sLogEmail, CaminhoArquivo(S(p, "sCaminho")))
+                Dim sArq As String = CaminhoArquivo(S(p, "sCaminho"))
                 Return R(sOp, If(File.Exists(sArq), File.ReadAllLines(sArq), New String() {}))
             Case "listFiles"
                 Dim dt As New DataTable("arquivos")
@@ -206,29 +193,8 @@ Partial Public Module Servico
                     Next
                 End If
                 Return R(sOp, dt)
-            Case "AtualizaBanco"
-                Return R(sOp, ImportarJogo(CaminhoArquivo(S(p, "sCaminho")), N(p, "codJogo")))
             Case "WriteFile"
                 GravarArquivo(S(p, "FilePath"), Bytes(p, "Data"), B(p, "Append"))
-                Return {}
-            Case "VerificaPontuacao"
-                Return R(sOp, Pontuacao(N(p, "CodCompeticao")))
-            Case "enviarEmailTeste"
-                Dim dtF As DataTable = Tabela("f", "SELECT DSC_EMAIL_TECNICO FROM FEDERACAO WHERE COD_FEDERACAO = @p0", N(p, "codF"))
-                Email(If(dtF.Rows.Count > 0, Convert.ToString(dtF.Rows(0)(0)), ""), "Teste", "E-mail de teste (código " & N(p, "codigo") & ").")
-                Return {}
-            Case "gerarBanco"
-                GerarBancoJogo(CLng(S(p, "sCodJogo")), 0)
-                Return {}
-            Case "DownloadBackup"
-                Dim sArq As String = If(S(p, "sFile"), "")
-                Return R(sOp, Fatia(CaminhoArquivo(If(sArq.Contains("\") OrElse sArq.Contains("/"), sArq, "Backup\" & sArq)), N(p, "iOffset"), iFatia))
-            Case "EnviarArquivos"
-                Return R(sOp, Fatia(ArquivoJogo(N(p, "iCodJogo"), 0), N(p, "iOffset"), iFatia))
-            Case "RetornaTamanho"
-                Return R(sOp, CInt(New FileInfo(ArquivoJogo(N(p, "iCodJogo"), 0)).Length))
-            Case "DeletaArquivo"
-                File.Delete(Path.Combine(sJogos, "Jogo_" & N(p, "iCodJogo") & ".db"))
                 Return {}
         End Select
         Throw New NotSupportedException("Operação não disponível: " & sOp)
@@ -376,37 +342,5 @@ Partial Public Module Servico
             fs.Write(aDados, 0, aDados.Length)
         End Using
     End Sub
-
-    ' wsgrey AtualizaBanco: takes the result of an uploaded game database (score, end, W.O.) into JOGO.
-    Private Function ImportarJogo(ByVal sArq As String, ByVal iJogo As Long) As String
-        If Not File.Exists(sArq) Then Return "Arquivo não encontrado."
-        Dim dt As New DataTable()
-        Try
-            Using cn As SQLiteConnection = Conectar(sArq), cmd As New SQLiteCommand("SELECT QTD_PLACAR_EQUIPE_A, QTD_PLACAR_EQUIPE_B, DAT_TERMINO, IND_WO FROM JOGO WHERE COD_JOGO = @p0", cn)
-                cmd.Parameters.AddWithValue("@p0", iJogo)
-                Using da As New SQLiteDataAdapter(cmd)
-                    da.Fill(dt)
-                End Using
-            End Using
-        Catch ex As SQLiteException
-            Return "Arquivo inválido: " & ex.Message
-        End Try
-        If dt.Rows.Count = 0 Then Return "Jogo " & iJogo & " não está no arquivo."
-        Dim dr As DataRow = dt.Rows(0)
-        Executar("UPDATE JOGO SET QTD_PLACAR_EQUIPE_A = @p0, QTD_PLACAR_EQUIPE_B = @p1, DAT_TERMINO = @p2, IND_WO = @p3, DAT_UPLOAD = @p4 WHERE COD_JOGO = @p5",
-                 dr(0), dr(1), dr(2), dr(3), Now, iJogo)
-        Return "OK"
-    End Function
-
-    ' wsgrey VerificaPontuacao: per team of the competition, finished games, wins and points for/against.
-    Private Function Pontuacao(ByVal iCompeticao As Long) As String
-        Dim dt As DataTable = Tabela("p", "SELECT T.NOM_TIME, COUNT(*)," &
-            " SUM(CASE WHEN (J.COD_EQUIPE_A = T.COD_TIME AND J.QTD_PLACAR_EQUIPE_A > J.QTD_PLACAR_EQUIPE_B) OR (J.COD_EQUIPE_B = T.COD_TIME AND J.QTD_PLACAR_EQUIPE_B > J.QTD_PLACAR_EQUIPE_A) THEN 1 ELSE 0 END)," &
-            " SUM(CASE WHEN J.COD_EQUIPE_A = T.COD_TIME THEN ifnull(J.QTD_PLACAR_EQUIPE_A, 0) ELSE ifnull(J.QTD_PLACAR_EQUIPE_B, 0) END)," &
-            " SUM(CASE WHEN J.COD_EQUIPE_A = T.COD_TIME THEN ifnull(J.QTD_PLACAR_EQUIPE_B, 0) ELSE ifnull(J.QTD_PLACAR_EQUIPE_A, 0) END)" &
-            " FROM JOGO J JOIN TIME T ON T.COD_TIME IN (J.COD_EQUIPE_A, J.COD_EQUIPE_B)" &
-            " WHERE J.COD_COMPETICAO = @p0 AND J.DAT_TERMINO IS NOT NULL GROUP BY T.COD_TIME, T.NOM_TIME ORDER BY 3 DESC, 4 - 5 DESC", iCompeticao)
-        Return String.Join(vbLf, dt.Rows.Cast(Of DataRow).Select(Function(d) String.Format("{0}: {1} jogos, {2} vitórias, {3} pontos pró, {4} contra", d.ItemArray)))
-    End Function
 
 End Module

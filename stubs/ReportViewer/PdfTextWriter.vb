@@ -96,11 +96,11 @@ Namespace Microsoft.Reporting.WinForms
             End Select
         End Function
 
-        ''' <summary>Escapes a PDF string and maps it to WinAnsi bytes (held in chars 0-255).</summary>
+        ''' <summary>Escapes a PDF string; characters past Latin-1 become '?' (held in chars 0-255).</summary>
         Private Shared Function Escape(text As String) As String
             Dim sb As New StringBuilder()
             For Each ch As Char In text
-                Dim code As Integer = WinAnsi(ch)
+                Dim code As Integer = If(AscW(ch) <= 255, AscW(ch), AscW("?"c))
                 Select Case code
                     Case AscW("("c), AscW(")"c), AscW("\"c)
                         sb.Append("\"c).Append(ChrW(code))
@@ -109,23 +109,6 @@ Namespace Microsoft.Reporting.WinForms
                 End Select
             Next
             Return sb.ToString()
-        End Function
-
-        Private Shared Function WinAnsi(ch As Char) As Integer
-            Dim c As Integer = AscW(ch)
-            If (c >= 32 AndAlso c <= 126) OrElse (c >= 160 AndAlso c <= 255) Then Return c
-            Select Case ch
-                Case ChrW(&H20AC) : Return &H80 ' euro
-                Case ChrW(&H2018) : Return &H91
-                Case ChrW(&H2019) : Return &H92
-                Case ChrW(&H201C) : Return &H93
-                Case ChrW(&H201D) : Return &H94
-                Case ChrW(&H2022) : Return &H95
-                Case ChrW(&H2013) : Return &H96
-                Case ChrW(&H2014) : Return &H97
-                Case ChrW(&H2026) : Return &H85
-                Case Else : Return AscW("?"c)
-            End Select
         End Function
 
         ''' <summary>The whole document: catalog, page tree, two fonts, then a page and a content stream per page.</summary>
@@ -142,9 +125,7 @@ Namespace Microsoft.Reporting.WinForms
             objects.Add("<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>")
             objects.Add("<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica-Bold /Encoding /WinAnsiEncoding >>")
             For p As Integer = 0 To n - 1
-                Dim content As String = _pages(p).ToString() & String.Format(Globalization.CultureInfo.InvariantCulture,
-                    "BT /F1 {0} Tf {1} {2} Td ({3}) Tj ET" & vbLf, BodySize, PageWidth - Margin - 60, Margin / 2,
-                    Escape("Página " & (p + 1) & " de " & n))
+                Dim content As String = _pages(p).ToString()
                 objects.Add("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 " & PageWidth & " " & PageHeight &
                             "] /Resources << /Font << /F1 3 0 R /F2 4 0 R >> >> /Contents " & (6 + 2 * p) & " 0 R >>")
                 objects.Add("<< /Length " & latin1.GetByteCount(content) & " >>" & vbLf & "stream" & vbLf & content & "endstream")

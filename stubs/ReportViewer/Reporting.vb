@@ -11,8 +11,6 @@ Namespace Microsoft.Reporting.WinForms
     End Enum
 
     Public Enum ZoomMode
-        FullPage
-        PageWidth
         Percent
     End Enum
 
@@ -52,22 +50,12 @@ Namespace Microsoft.Reporting.WinForms
         End Function
     End Class
 
-    Public NotInheritable Class ReportDataSourceCollection
-        Inherits System.Collections.ObjectModel.Collection(Of ReportDataSource)
-    End Class
-
     ''' <summary>The report processed locally: its path, its data sources and its rendering.</summary>
     Public NotInheritable Class LocalReport
-        Private ReadOnly _dataSources As New ReportDataSourceCollection()
-
         ''' <summary>Path of the .rdlc file. Only its name is used (as the title); the file need not exist.</summary>
         Public Property ReportPath As String
 
-        Public ReadOnly Property DataSources As ReportDataSourceCollection
-            Get
-                Return _dataSources
-            End Get
-        End Property
+        Public ReadOnly Property DataSources As New List(Of ReportDataSource)
 
         Friend ReadOnly Property Title As String
             Get
@@ -85,12 +73,9 @@ Namespace Microsoft.Reporting.WinForms
         Public Function Render(format As String, deviceInfo As String, ByRef mimeType As String,
                                ByRef encoding As String, ByRef fileNameExtension As String,
                                ByRef streams As String(), ByRef warnings As Warning()) As Byte()
-            If Not String.Equals(format, "PDF", StringComparison.OrdinalIgnoreCase) Then
-                Throw New NotSupportedException("Formato de relatório não suportado: " & format)
-            End If
             Dim pdf As New PdfTextWriter()
             pdf.Heading(Title, 14)
-            For Each ds As ReportDataSource In _dataSources
+            For Each ds As ReportDataSource In DataSources
                 Dim columns As List(Of String) = Nothing
                 Dim rows As List(Of String()) = Nothing
                 ds.ReadRows(columns, rows)
@@ -118,32 +103,22 @@ Namespace Microsoft.Reporting.WinForms
     Public Class ReportViewer
         Inherits Control
 
-        Private ReadOnly _localReport As New LocalReport()
         Private ReadOnly _tabs As New TabControl()
-        Private _pageSettings As System.Drawing.Printing.PageSettings
 
         Public Sub New()
             _tabs.Dock = DockStyle.Fill
             Controls.Add(_tabs)
         End Sub
 
-        Public ReadOnly Property LocalReport As LocalReport
-            Get
-                Return _localReport
-            End Get
-        End Property
-
-        Private _displayMode As DisplayMode = DisplayMode.Normal
+        Public ReadOnly Property LocalReport As New LocalReport()
         Public Property ZoomMode As ZoomMode = ZoomMode.Percent
         Public Property ZoomPercent As Integer = 100
 
+        ''' <summary>Display mode and page settings shape a printed layout, which these grids and the PDF do not have.</summary>
         Public Sub SetDisplayMode(mode As DisplayMode)
-            _displayMode = mode
         End Sub
 
-        ''' <summary>Kept for printing from the viewer (which this stand-in does not do); rendering does not use it.</summary>
         Public Sub SetPageSettings(pageSettings As System.Drawing.Printing.PageSettings)
-            _pageSettings = pageSettings
         End Sub
 
         ''' <summary>Rebuilds the tabs from the data sources as they are now.</summary>
@@ -153,7 +128,7 @@ Namespace Microsoft.Reporting.WinForms
                 page.Dispose()
             Next
             _tabs.TabPages.Clear()
-            For Each ds As ReportDataSource In _localReport.DataSources
+            For Each ds As ReportDataSource In LocalReport.DataSources
                 Dim grid As New DataGridView() With {
                     .Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
                     .AllowUserToDeleteRows = False, .RowHeadersVisible = False,
