@@ -38,6 +38,14 @@ Public Module GameDb
         End Using
     End Function
 
+    ''' <summary>Selects the rows of a grid, as clicks do.</summary>
+    Public Sub Selecionar(ByVal dgv As Windows.Forms.DataGridView, ByVal ParamArray linhas() As Integer)
+        dgv.ClearSelection()
+        For Each i In linhas
+            dgv.Rows(i).Selected = True
+        Next
+    End Sub
+
     Public Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
 
     ''' <summary>A control or field of a form, by name (WithEvents fields are properties).</summary>

@@ -61,19 +61,12 @@ Public Class HandebolTests
         t.Stop()
     End Sub
 
-    ''' <summary>Selects the athlete in row iLinha of the team grid, as a click does.</summary>
-    Private Sub Seleciona(ByVal frm As frmInputHdb, ByVal sGrid As String, ByVal iLinha As Integer)
-        Dim dgv As DataGridView = C(frm, sGrid)
-        dgv.ClearSelection()
-        dgv.Rows(iLinha).Selected = True
-    End Sub
-
     <Fact>
     Public Sub GolSeteMetrosEDelecaoDevolveOGol()
         Dim frm = AbreJogo()
-        Seleciona(frm, "DtgTimeA", 0) : Clica(frm, "BtnGol")
-        Seleciona(frm, "DtgTimeB", 0) : Clica(frm, "Btn7Certo")
-        Seleciona(frm, "DtgTimeB", 1) : Clica(frm, "Btn7Errado")
+        Selecionar(C(frm, "DtgTimeA"), 0) : Clica(frm, "BtnGol")
+        Selecionar(C(frm, "DtgTimeB"), 0) : Clica(frm, "Btn7Certo")
+        Selecionar(C(frm, "DtgTimeB"), 1) : Clica(frm, "Btn7Errado")
         Assert.Equal("1", CType(C(frm, "btnPontosEquipeA"), Button).Text)
         Assert.Equal("1", CType(C(frm, "btnPontosEquipeB"), Button).Text)
         Assert.Equal(3L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO IN (34, 35, 36)"))
@@ -91,15 +84,15 @@ Public Class HandebolTests
     <Fact>
     Public Sub SuspensoOuDesqualificadoNaoMarca()
         Dim frm = AbreJogo()
-        Seleciona(frm, "DtgTimeA", 0) : Clica(frm, "BtnAdvertencia")
+        Selecionar(C(frm, "DtgTimeA"), 0) : Clica(frm, "BtnAdvertencia")
         Assert.Equal("1", CType(C(frm, "BtnCartoesA"), Button).Text)
 
-        Seleciona(frm, "DtgTimeA", 1) : Clica(frm, "BtnExclusao", "No")
+        Selecionar(C(frm, "DtgTimeA"), 1) : Clica(frm, "BtnExclusao", "No")
         Assert.Equal("01:59", CType(C(frm, "lAtletasA"), List(Of clsAtletasHDB))(1).Tempo)
-        Seleciona(frm, "DtgTimeA", 1) : Clica(frm, "BtnGol")
+        Selecionar(C(frm, "DtgTimeA"), 1) : Clica(frm, "BtnGol")
 
-        Seleciona(frm, "DtgTimeB", 0) : Clica(frm, "BtnDesqualificacao", "No")
-        Seleciona(frm, "DtgTimeB", 0) : Clica(frm, "BtnGol")
+        Selecionar(C(frm, "DtgTimeB"), 0) : Clica(frm, "BtnDesqualificacao", "No")
+        Selecionar(C(frm, "DtgTimeB"), 0) : Clica(frm, "BtnGol")
 
         Assert.Equal("0", CType(C(frm, "btnPontosEquipeA"), Button).Text)
         Assert.Equal("0", CType(C(frm, "btnPontosEquipeB"), Button).Text)
@@ -159,10 +152,10 @@ Public Class HandebolTests
     Public Sub ProrrogacaoSoComEmpate()
         Dim frm = AbreJogo()
         Define(frm, "iNumEtapa", 2) : Define(frm, "iTempo", 60) : Define(frm, "iTempoTotal", 60)
-        Seleciona(frm, "DtgTimeA", 0) : Clica(frm, "BtnGol")
+        Selecionar(C(frm, "DtgTimeA"), 0) : Clica(frm, "BtnGol")
         Clica(frm, "btnPeriodoAtual")
         Assert.Equal(2, C(frm, "iNumEtapa"))
-        Seleciona(frm, "DtgTimeB", 0) : Clica(frm, "BtnGol")
+        Selecionar(C(frm, "DtgTimeB"), 0) : Clica(frm, "BtnGol")
         Clica(frm, "btnPeriodoAtual")
         Assert.Equal(3, C(frm, "iNumEtapa"))
         Assert.Equal("E1", CType(C(frm, "btnPeriodoAtual"), Button).Text)
@@ -172,7 +165,7 @@ Public Class HandebolTests
     <Fact>
     Public Sub NovoAtletaEntraNaEscalacao()
         Dim frm = AbreJogo()
-        Seleciona(frm, "DtgTimeA", 0)
+        Selecionar(C(frm, "DtgTimeA"), 0)
         Dim frmNovo As New frmInsereAtleta(frm, 10)
         frmNovo.Show()
         Dim dgv As DataGridView = C(frmNovo, "dgvJogadoresNaoJogam")

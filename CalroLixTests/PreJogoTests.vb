@@ -61,13 +61,6 @@ Public Class PreJogoTests
         Application.DoEvents()
     End Sub
 
-    Private Shared Sub Selecionar(ByVal dgv As DataGridView, ByVal ParamArray linhas() As Integer)
-        dgv.ClearSelection()
-        For Each i In linhas
-            dgv.Rows(i).Selected = True
-        Next
-    End Sub
-
     Private Shared Function Valor(ByVal sSql As String, ByVal ParamArray valores() As Object) As Integer
         Dim o = Executar(sSql, valores)
         Return If(IsDBNull(o) OrElse o Is Nothing, 0, CInt(o))
