@@ -54,4 +54,9 @@ Public Module GameDb
         Return If(p IsNot Nothing, p.GetValue(o, Nothing), o.GetType().GetField(sNome, Flags).GetValue(o))
     End Function
 
+    ''' <summary>Sets a field of a form, by name.</summary>
+    Public Sub Define(ByVal o As Object, ByVal sNome As String, ByVal oValor As Object)
+        o.GetType().GetField(sNome, Flags).SetValue(o, oValor)
+    End Sub
+
 End Module

@@ -37,10 +37,6 @@ Public Class HandebolTests
         Return frm
     End Function
 
-    Private Sub Define(ByVal o As Object, ByVal sNome As String, ByVal oValor As Object)
-        o.GetType().GetField(sNome, Flags).SetValue(o, oValor)
-    End Sub
-
     ''' <summary>Clicks a button; the message boxes it opens are answered with sResposta (else their first button).</summary>
     Private Sub Clica(ByVal o As Object, ByVal sBotao As String, Optional ByVal sResposta As String = "OK")
         Responde(sResposta, Sub() CType(C(o, sBotao), Button).PerformClick())
