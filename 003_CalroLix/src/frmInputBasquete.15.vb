@@ -92,21 +92,21 @@ Partial Public Class frmInputBasquete
 
                 Dim QtdFaltaTecnica = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where FU.SGLFUNDAMENTO Like "T*" _
+                                      Where FU.SGLFUNDAMENTO Like "B*" _
                                       And AJ.CODPROFISSIONALFILIADO = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim QtdFaltaDesportiva = ((From AJ In csAcaoJogo.GetDetail() _
                                       Join FU In csFundamento.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where FU.SGLFUNDAMENTO Like "U*" _
+                                      Where FU.SGLFUNDAMENTO Like "C*" _
                                       And AJ.CODPROFISSIONALFILIADO = LocalCodAtleta _
                                       Select AJ.PKCODACAOJOGO).Count)
 
                 Dim result = csEscalacaoprofissional.GetDetail("cod_profissional_filiado = " & LocalCodAtleta)
 
                 ' An official is disqualified by one disqualifying foul, one personal foul, three
-                ' technicals, two unsportsmanlike fouls, or technicals and unsportsmanlike fouls
-                ' adding up to three (for example 2 + 1).
+                ' bench fouls (B*, counted as technicals), two coach fouls (C*, counted as
+                ' unsportsmanlike), or bench and coach fouls adding up to three (for example 2 + 1).
                 If QtdFaltaDecisoria = 1 Or QtdFaltaPessoal = 1 Or QtdFaltaTecnica = 3 Or QtdFaltaDesportiva = 2 Or _
                     QtdFaltaTecnica + QtdFaltaDesportiva = 3 Then
                     ' As with players, no matching row means no write, and only the first match is

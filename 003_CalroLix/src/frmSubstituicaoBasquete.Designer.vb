@@ -321,7 +321,7 @@ Partial Class frmSubstituicaoBasquete
         '
         Me.txtTempo.Font = New System.Drawing.Font("Verdana", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTempo.Location = New System.Drawing.Point(256, 14)
-        Me.txtTempo.Mask = "9:00"
+        Me.txtTempo.Mask = "00:00"
         Me.txtTempo.Name = "txtTempo"
         Me.txtTempo.Size = New System.Drawing.Size(100, 24)
         Me.txtTempo.TabIndex = 18

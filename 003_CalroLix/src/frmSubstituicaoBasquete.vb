@@ -172,15 +172,15 @@ Public Class frmSubstituicaoBasquete
             MsgBox("é preciso inserir o tempo da substituição!")
             Return False
         End If
-        ' A bare minute digit is completed with zero seconds so the CInt below never reads an
+        ' Bare minutes are completed with zero seconds so the CInt below never reads an
         ' empty string.
-        If Mid(txtTempo.Text, 2, 2) = String.Empty Then
-            txtTempo.Text = Mid(txtTempo.Text, 1, 1) & ":00"
+        If Mid(txtTempo.Text, 3, 2) = String.Empty Then
+            txtTempo.Text = Mid(txtTempo.Text, 1, 2) & ":00"
         End If
 
-        ' With TextMaskFormat excluding literals, Text holds digits only: the first is minutes,
+        ' With TextMaskFormat excluding literals, Text holds digits only: the first two are minutes,
         ' the next two are seconds.
-        If CInt(Mid(txtTempo.Text, 2, 2)) > 59 Then
+        If CInt(Mid(txtTempo.Text, 3, 2)) > 59 Then
             MsgBox("O tempo não é válido!")
             Return False
         End If
@@ -274,8 +274,8 @@ Public Class frmSubstituicaoBasquete
             .CODATLETASAIDA = codigoAtletaSaida
             .CODATLETAENTRADA = codigoAtletaEntrada
             .QTDTEMPOJOGADO = tempoJogadoSaida
-            ' Stores the game clock on today's date; text "845" becomes "00:8:45".
-            .DATTEMPOJOGO = Format(Date.Today, "yyyy-MM-dd") & " " & "00:" & Mid(Me.txtTempo.Text, 1, 1) & ":" & Mid(Me.txtTempo.Text, 2, 2)
+            ' Stores the game clock on today's date; text "1000" becomes "00:10:00".
+            .DATTEMPOJOGO = Format(Date.Today, "yyyy-MM-dd") & " " & "00:" & Mid(Me.txtTempo.Text, 1, 2) & ":" & Mid(Me.txtTempo.Text, 3, 2)
             ' Each part of the elapsed time is zero-padded to two digits, e.g. 1:02:05 becomes
             ' "01:02:05".
             .DATTEMPOCORRIDO = Format(Date.Today, "yyyy-MM-dd") & " " & (IIf(horas.ToString.Length = 1, "0" & horas.ToString, horas)) & ":" & (IIf(minutos.ToString.Length = 1, "0" & minutos.ToString, minutos)) & ":" & (IIf(segundos.ToString.Length = 1, "0" & segundos.ToString, segundos))
@@ -309,8 +309,8 @@ Public Class frmSubstituicaoBasquete
                                         .Where(Function(SU) SU.CODJOGO = __Parametros.CodJogo And SU.NUMETAPA = iNumEtapa And SU.CODATLETAENTRADA = codigoAtleta).Take(1).OrderBy(Function(SU) SU.PKCODSUBSTITUICAO) _
                                         .Select(Function(SU) SU.DATTEMPOJOGO)
 
-        ' Current clock in seconds; text "310" gives 3 * 60 + 10 = 190.
-        Dim tempoUltimaSubstituicao As Integer = CInt((Mid(txtTempo.Text, 1, 1) * 60) + Mid(txtTempo.Text, 2, 2))
+        ' Current clock in seconds; text "0310" gives 3 * 60 + 10 = 190.
+        Dim tempoUltimaSubstituicao As Integer = CInt((Mid(txtTempo.Text, 1, 2) * 60) + Mid(txtTempo.Text, 3, 2))
         If subs.Count > 0 Then
             Dim ultimaSubstituicao As Date = subs(0)
             ' The clock counts down, so time on court is entry clock minus current clock; entry at
@@ -349,14 +349,14 @@ Public Class frmSubstituicaoBasquete
 
     Private Sub DefinirTempo()
         ' A zero tempo lets the scorer type the clock; otherwise it is prefilled and locked, with
-        ' 525 shown as "8:45".
+        ' 525 shown as "08:45".
         If tempo = 0 Then
             txtTempo.Enabled = True
         Else
             Dim minutos As String = Math.Truncate(tempo / 60)
             Dim segundos As String = tempo Mod 60
 
-            txtTempo.Text = minutos & ":" & IIf(segundos.Length = 1, "0" & segundos, segundos)
+            txtTempo.Text = IIf(minutos.Length = 1, "0" & minutos, minutos) & ":" & IIf(segundos.Length = 1, "0" & segundos, segundos)
             txtTempo.Enabled = False
         End If
     End Sub
