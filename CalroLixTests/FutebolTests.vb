@@ -246,6 +246,25 @@ Public Class FutebolTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub FutebolRelatorioDoAssistente()
+        CriaJogo(5)
+        Executa("INSERT INTO OFICIAL (COD_OFICIAL, NOM_OFICIAL) VALUES (2, 'Ana')",
+                "INSERT INTO ESCALA_OFICIAL (COD_OFICIAL, COD_ESCALA_ARBITRAGEM, COD_FUNCAO_OFICIAL) VALUES (2, 1, 28)",
+                "INSERT INTO USUARIO (COD_USUARIO, NOM_ACESSO, DSC_SENHA, COD_OFICIAL, COD_FEDERACAO) VALUES (2, 'bandeira', '" & New GALRANIA.Security().EncryptString("456") & "', 2, 1)")
+        Dim f As New frmRelatorioAssistente
+        f.Show()
+        CType(C(f, "txtRelatorio"), Control).Text = "Impedimento aos 30"
+        ' The referee (priority 1) may not write it; the assistant (priority 2) may.
+        For Each sLogin In {"juiz/123", "bandeira/456"}
+            CType(C(f, "txtLogin"), Control).Text = sLogin.Split("/"c)(0)
+            CType(C(f, "txtSenha"), Control).Text = sLogin.Split("/"c)(1)
+            Assert.Single(Clica(f, "btnInserir"), If(sLogin.StartsWith("juiz"), "Você não tem permissão para fazer este relatório.", "Relatório salvo com sucesso."))
+        Next
+        Assert.Equal("Impedimento aos 30", Valor("SELECT DSC_RELATORIO_ASSISTENTE FROM JOGO"))
+        Assert.Equal("Impedimento aos 30", CType(MRelatoriosBasquete.montaObservacoesFutebol(), DataTable).Rows(0)("relassistente"))
+    End Sub
+
     ' ---- football 7 ----
 
     <Fact>
