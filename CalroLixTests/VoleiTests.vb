@@ -9,6 +9,8 @@ Imports Xunit
 <Collection("Volei")>
 Public Class VoleiTests
 
+    Private Shared fAnterior As frmInputVlb
+
     ' Game with teams 1 (left, serving) and 2 (right): shirts 1-6 start, 7-13 on the bench, 14 is the libero.
     Private Function Abrir(Optional ByVal iLiberoEm5B As Boolean = False) As frmInputVlb
         GameDb.Criar()
@@ -42,8 +44,12 @@ Public Class VoleiTests
         With MGlobal.__Parametros
             .CodJogo = oJogo.PKCODJOGO : .CodEquipeA = aTimes(0) : .CodEquipeB = aTimes(1) : .NomAcesso = "teste" : .CodModalidade = 4
         End With
-        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tempo_Jogo_" & oJogo.PKCODJOGO & ".xml"))
+        ' The screen keeps the set in BaseDirectory & "Tempo_Jogo_<cod>.xml" (the test host's BaseDirectory has no final "/").
+        File.Delete(AppDomain.CurrentDomain.BaseDirectory & "Tempo_Jogo_" & oJogo.PKCODJOGO & ".xml")
+        ' A closed screen's countdown (System.Timers.Timer) keeps running: the previous test's one is stopped.
+        If fAnterior IsNot Nothing Then CType(GetType(frmInputVlb).GetField("TimerJogo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fAnterior), Timers.Timer).Stop()
         Dim f As New frmInputVlb("Azul", "Branco", "Amarelo", "Vermelho")
+        fAnterior = f
         f.Show()
         Application.DoEvents()
         Return f
@@ -77,17 +83,19 @@ Public Class VoleiTests
         Return New csAcaojogo().GetDetail("").Where(Function(AJ) AJ.CODFUNDAMENTO = iFundamento).ToList()
     End Function
 
-    ''' <summary>Closes every message box the screen opens while <paramref name="a"/> runs and returns their texts.</summary>
-    Private Shared Function ComMensagens(ByVal a As Action) As List(Of String)
-        Dim lTextos As New List(Of String)
+    ''' <summary>Closes every message box the screen opens while <paramref name="a"/> runs and returns their texts;
+    ''' <paramref name="aDialogo"/>, if given, first fills and saves each other dialog (closed if it stays open).</summary>
+    Private Shared Function ComMensagens(ByVal a As Action, Optional ByVal aDialogo As Action(Of Form) = Nothing) As List(Of String)
+        Dim lTextos As New List(Of String), lFeitos As New HashSet(Of Form)
         Using t As New Timer With {.Interval = 200}
             AddHandler t.Tick, Sub()
                                    For Each oForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If oForm.Modal Then
+                                       If oForm.Modal AndAlso lFeitos.Add(oForm) Then
                                            ' Mono's message box keeps its text in msgbox_text; other dialogs show their title.
                                            Dim oTexto = oForm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                            lTextos.Add(oForm.Text & " " & If(oTexto Is Nothing, "", CStr(oTexto.GetValue(oForm))))
-                                           oForm.Close()
+                                           If oTexto Is Nothing AndAlso aDialogo IsNot Nothing Then aDialogo(oForm)
+                                           If Not oForm.IsDisposed AndAlso oForm.Visible Then oForm.Close()
                                        End If
                                    Next
                                End Sub
@@ -180,6 +188,155 @@ Public Class VoleiTests
 
         ComMensagens(Sub() Clicar(f, "btnTotalPedidoTempoEquipeB_Click"))
         Assert.Equal(iTimeB, New csPedidotempo().GetDetail("").Single().CODTIME)
+        f.Close()
+    End Sub
+
+    Private Shared Function Lista(ByVal f As frmInputVlb, ByVal sCampo As String) As List(Of clsAtletasVolei)
+        Return CType(GetType(frmInputVlb).GetField(sCampo, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), List(Of clsAtletasVolei))
+    End Function
+
+    Private Shared Sub Privado(ByVal o As Object, ByVal sNome As String, ParamArray aArgs As Object())
+        o.GetType().GetMethod(sNome, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, aArgs)
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Preencher(ByVal d As Form, ByVal sControle As String, ByVal sTexto As String)
+        d.Controls.Find(sControle, True)(0).Text = sTexto
+    End Sub
+
+    ''' <summary>Selects the row of athlete <paramref name="iCodAtleta"/> in a dialog's athlete list box.</summary>
+    Private Shared Sub Escolher(ByVal d As Form, ByVal sLista As String, ByVal iCodAtleta As Integer)
+        Dim lb = CType(d.Controls.Find(sLista, True)(0), ListBox)
+        lb.SelectedIndex = Enumerable.Range(0, lb.Items.Count).First(Function(i) CInt(CType(lb.Items(i), Data.DataRowView)("Cod_Atleta")) = iCodAtleta)
+    End Sub
+
+    ''' <summary>User "juiz" (password 123) for official 1, scheduled in function <paramref name="iFuncao"/> (19: 1st referee, priority 1).</summary>
+    Private Shared Sub Oficial(Optional ByVal iFuncao As Integer = 19)
+        Call New csEscalaoficial With {.CODOFICIAL = 1, .CODFUNCAOOFICIAL = iFuncao, .Status = MConfig.enumDBStatus.Add}.Submit()
+        Call New csUsuario With {.NOMACESSO = "juiz", .DSCSENHA = New GALRANIA.Security().EncryptString("123"), .CODOFICIAL = 1, .Status = MConfig.enumDBStatus.Add}.Submit()
+    End Sub
+
+    Private Shared Function Posicoes(ByVal f As frmInputVlb, ByVal sLado As String) As List(Of String)
+        Return Enumerable.Range(1, 6).Select(Function(i) Texto(f, "Lbl" & sLado & i)).ToList()
+    End Function
+
+    <Fact>
+    Public Sub SubstituicaoExcepcionalComLoginDoArbitro()
+        Dim f = Abrir()
+        Oficial()
+        Dim iTime = MGlobal.__Parametros.CodEquipeA
+        Dim aAntes = Posicoes(f, "C")
+        ComMensagens(Sub() Clicar(f, "btnSubExcepCasa_Click"), Sub(d)
+                                                                   Escolher(d, "clReservas", Atleta(iTime, 12))
+                                                                   Escolher(d, "clTitulares", Atleta(iTime, 3))
+                                                                   Preencher(d, "txtUserArbitro", "juiz") : Preencher(d, "txtSenhaArbitro", "123")
+                                                                   Privado(d, "btnSalvar_Click", Nothing, EventArgs.Empty)
+                                                               End Sub)
+        Assert.Equal(aAntes.Select(Function(s) If(s = "3", "12", s)), Posicoes(f, "C"))
+        Assert.Equal(Atleta(iTime, 12), New csSubstituicao().GetDetail("").Single().CODATLETAENTRADA)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RedesignacaoDoLibero()
+        Dim f = Abrir()
+        Dim iTime = MGlobal.__Parametros.CodEquipeB
+        ComMensagens(Sub() Clicar(f, "btnRedLiberoVisitante_Click"), Sub(d)
+                                                                         Escolher(d, "clReservas", Atleta(iTime, 10))
+                                                                         Privado(d, "btnSalvar_Click", Nothing, EventArgs.Empty)
+                                                                     End Sub)
+        Dim oRed = New csRedesignacaolibero().GetDetail("").Single()
+        Assert.Equal({Atleta(iTime, 14), Atleta(iTime, 10), iTime}, {oRed.CODANTIGOLIBERO, oRed.CODNOVOLIBERO, oRed.CODTIME})
+        Assert.True(Lista(f, "lAtletasB").Single(Function(a) a.numAtleta = 10).bLibero)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CapitaoSubstituidoPedeNovoCapitao()
+        Dim f = Abrir()
+        Dim iTime = MGlobal.__Parametros.CodEquipeA
+        Campo(f, "iCodAtletaSelecionado", Atleta(iTime, 1))
+        Campo(f, "iCodReservaSelecionado", Atleta(iTime, 7))
+        ComMensagens(Sub() Chamar(f, "Substituicao", iTime, False), Sub(d)
+                                                                        CType(d.Controls.Find("lbCap", True)(0), ListBox).SelectedValue = Atleta(iTime, 4)
+                                                                        Privado(d, "btnSalvar_Click", Nothing, EventArgs.Empty)
+                                                                    End Sub)
+        Assert.Equal(4, Lista(f, "lAtletasA").Single(Function(a) a.bCapitao).numAtleta)
+        Assert.Single(New csHistoricocapitao().GetDetail(""))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AcertoDeRodizioSalvaAsPosicoesDaGrade()
+        Dim f = Abrir()
+        Oficial()
+        Dim aAntes = Posicoes(f, "C")
+        ComMensagens(Sub() Clicar(f, "btnARcasa_Click"), Sub(d)
+                                                             ' Each starter moves one place back: the one at 2 goes to 1, and so on.
+                                                             For Each oRow As DataGridViewRow In CType(d.Controls.Find("dgvTitulares", True)(0), DataGridView).Rows
+                                                                 oRow.Cells(3).Value = (CInt(oRow.Cells(3).Value) + 4) Mod 6 + 1
+                                                             Next
+                                                             Preencher(d, "txtUserArbitro", "juiz") : Preencher(d, "txtSenhaArbitro", "123")
+                                                             Privado(d, "btnSalvar_Click", Nothing, EventArgs.Empty)
+                                                         End Sub)
+        Assert.Equal(aAntes.Skip(1).Concat(aAntes.Take(1)), Posicoes(f, "C"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SegundaSolicitacaoIndevidaDoTimeDaPonto()
+        Dim f = Abrir()
+        ComMensagens(Sub()
+                         Clicar(f, "btnSIcasa_Click")
+                         Clicar(f, "btnSIvisitante_Click")
+                     End Sub)
+        Assert.Equal({"0", "0"}, {Texto(f, "btnPontosEquipeA"), Texto(f, "btnPontosEquipeB")})
+        ComMensagens(Sub() Clicar(f, "btnSIcasa_Click"))
+        Assert.Equal(3, Acoes(75).Count)
+        Assert.Equal({"0", "1"}, {Texto(f, "btnPontosEquipeA"), Texto(f, "btnPontosEquipeB")})
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExcluirTempoDoLadoEParaContagem()
+        Dim f = Abrir()
+        ComMensagens(Sub()
+                         Clicar(f, "btnTotalPedidoTempoEquipeA_Click")
+                         Clicar(f, "btnTotalPedidoTempoEquipeB_Click")
+                         Clicar(f, "BtnExcluirTempo2_Click")
+                     End Sub)
+        Assert.Equal(MGlobal.__Parametros.CodEquipeA, New csPedidotempo().GetDetail("").Single().CODTIME)
+        Assert.Equal({"1", "0"}, {Texto(f, "btnQtdPedidoTempoCasa"), Texto(f, "btnQtdPedidoTempoVisitante")})
+        Assert.False(f.Controls.Find("pnlCronometro", True)(0).Visible)
+        Assert.True(f.Controls.Find("btnPontoCasa", True)(0).Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SetPerdidoPorWO()
+        Dim f = Abrir()
+        Dim oTime As New csTime
+        oTime.GetDetail(MGlobal.__Parametros.CodEquipeA)
+        ComMensagens(Sub() Chamar(f, "WoSET", oTime))
+        Dim oPonto = Acoes(48).Single()
+        Assert.Equal({MGlobal.__Parametros.CodEquipeB, 0, 25}, {oPonto.CODTIME, oPonto.QTDPLACAREQUIPEA, oPonto.QTDPLACAREQUIPEB})
+        Assert.Equal("1", Texto(f, "btnPlacarSetB"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FinalizarSemVencedorPorOficial()
+        Dim f = Abrir()
+        Oficial(21)
+        Dim d As New frmFinalizar(MGlobal.__Parametros.CodJogo, f)
+        d.Show()
+        Preencher(d, "txtMotivo", "Chuva") : Preencher(d, "txtLogin", "juiz") : Preencher(d, "txtSenha", "123")
+        ComMensagens(Sub() Privado(d, "btnSalvar_Click", Nothing, EventArgs.Empty))
+        Dim oJogo As New csJogo
+        oJogo.GetDetail(MGlobal.__Parametros.CodJogo)
+        Assert.Equal({"Chuva", "1"}, {oJogo.DSCOBSERVACAO, CStr(oJogo.CODUSUARIOVALIDACAOOFICIAL)})
+        Assert.NotEqual(Date.MinValue, oJogo.DATTERMINO)
+        Assert.False(f.Controls.Find("btnPontoCasa", True)(0).Enabled)
         f.Close()
     End Sub
 

@@ -158,6 +158,7 @@ Public Class frmAcertaRodizio
                 If Not VerificaRodizio() Then
                     Return False
                 End If
+                btnRedefinir_Click(Nothing, Nothing)
                 frmInput.AtualizaRodizio(iCodTime, lAtletas)
                 Return True
             End If

@@ -157,10 +157,10 @@ Partial Public Class frmInputVlb
                 If iCodTime <> Nothing And csFundamento.INDPONTO = True Then ' CASO O PLACAR NAO SEJA SOMADO NA HORA, ROTINA SALVA AQUI
                     'bloco inserido para remarcar placar caso ação "fora" ou "mq" não possua Inicio de Etapa
 
-                    Dim iQtdInicioEtapa = csAcaojogo.GetDetail(String.Empty).Where(Function(AJ) AJ.CODFUNDAMENTO = 75 And AJ.NUMETAPA = iNumEtapa And AJ.CODJOGO = __Parametros.CodJogo).Count
+                    Dim iQtdInicioEtapa = csAcaojogo.GetDetail(String.Empty).Where(Function(AJ) AJ.CODFUNDAMENTO = 75 And AJ.NUMETAPA = iNumEtapa And AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = iCodTime).Count
 
                     ' For code 75 the points go to the team other than iCodTime. They are added
-                    ' only when this set already holds a code 75 action, counted before this one
+                    ' only when this set already holds a code 75 action of iCodTime, counted before this one
                     ' is submitted, so the first one adds nothing.
                     If iCodTime = csJogo.CODEQUIPEA Then
 
@@ -396,6 +396,8 @@ Partial Public Class frmInputVlb
 
                     carregaAcao()
                     limparGrids()
+                    ' The countdown of the deleted timeout stops and play resumes.
+                    If pnlCronometro.Visible Then TimerJogo.Enabled = False : btnFinalizarJogo_Click(Nothing, Nothing)
 
                 End With
 

@@ -132,18 +132,18 @@ Partial Public Class frmInputVlb
 
 		Dim iAtletasub As Int32 = iCodAtleta
 
-		' Substitutions where this athlete came in, taken in insertion order.
+		' Substitutions of this game and set, taken in insertion order.
 		Dim queryAtl = From SU In _substituicao.GetDetail(String.Empty) _
-					 Where (SU.CODATLETAENTRADA = iCodAtleta) _
+					 Where SU.CODJOGO = __Parametros.CodJogo And SU.NUMETAPA = iNumEtapa _
 					 Order By SU.DATCTRINCLUSAO Select New With {SU.CODATLETAENTRADA, SU.CODATLETASAIDA}
 
-		' Each pass overwrites the result, so the athlete who left in the latest substitution
-		' wins. With no substitution, the input number is returned unchanged.
+		' Follows the starter's place: each substitution taking off the athlete now there puts
+		' in the one who entered. With no substitution, the input athlete is returned unchanged.
 		For Each item In queryAtl
 			Dim queryE = From EJ In _escalacao.GetDetail(String.Empty) _
-			 Where (EJ.CODATLETA = item.CODATLETASAIDA) Select EJ.CODATLETA
+			 Where (EJ.CODATLETA = item.CODATLETAENTRADA) Select EJ.CODATLETA
 
-			iAtletasub = queryE(0)
+			If item.CODATLETASAIDA = iAtletasub Then iAtletasub = queryE(0)
 		Next
 
 		Return iAtletasub

@@ -249,7 +249,7 @@ Partial Public Class frmInputVlb
                 lEJ = From EJ In csEJ.GetDetail(String.Empty) Where EJ.CODJOGO = ltf.PKCODJOGO And EJ.CODTIME = ltg.PKCODTIME
                 ' With one entry in lLib the dialog opens directly. With two entries, only Yes
                 ' continues, and No or Cancel leaves. Any other count is rejected with an error.
-                Dim lLib = From EJ In lEJ Select EJ.INDLIBERO, EJ.CODATLETA
+                Dim lLib = From EJ In lEJ Where EJ.INDLIBERO Select EJ.INDLIBERO, EJ.CODATLETA
                 'Pegar todos os  liberos  que estão escalados como titulares
                 If lLib.Count = 1 Then
                     'Tudo Ok
