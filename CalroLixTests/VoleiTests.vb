@@ -225,6 +225,9 @@ Public Class VoleiTests
         Dim f = Abrir()
         Oficial()
         Dim iTime = MGlobal.__Parametros.CodEquipeA
+        ' Side-outs both ways: the home team has rotated once when the substitution comes.
+        Clicar(f, "btnPontoVisitante_Click")
+        Clicar(f, "btnPontoCasa_Click")
         Dim aAntes = Posicoes(f, "C")
         ComMensagens(Sub() Clicar(f, "btnSubExcepCasa_Click"), Sub(d)
                                                                    Escolher(d, "clReservas", Atleta(iTime, 12))

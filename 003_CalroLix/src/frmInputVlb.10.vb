@@ -246,6 +246,9 @@ Partial Public Class frmInputVlb
                             limparGrids()
 
                             carregaAtleta(iCodTime)
+                            ' Both teams back at the set's start, then the set's rotations again.
+                            carregaAtleta(If(iCodTime = ltm.CODEQUIPEA, ltm.CODEQUIPEB, ltm.CODEQUIPEA))
+                            RefazTrocaPosicao()
                             limparGrids()
                             carregaAcao()
                             limparGrids()
