@@ -495,9 +495,10 @@ Partial Public Class frmInputVlb
                 Where(Function(ET) ET.CODJOGO = __Parametros.CodJogo And ET.NUMETAPA = iNumEtapa).
                 Select(Function(ET) New With {.CODTIMEDIREITA = ET.CODTIMEDIREITA, .CODTIMEESQUERDA = ET.CODTIMEESQUERDA})
 
-            ' Counts improper requests already saved in this set; 0 equals Nothing, which gives
+            ' Counts the requesting team's improper requests already saved in this set (saved with
+            ' that team, the one other than iCodTime); 0 equals Nothing, which gives
             ' the warning branch.
-            Dim acoes = csAcaojogo.GetDetail(String.Empty).Where(Function(A) A.CODFUNDAMENTO = iCodFundamento And A.CODJOGO = __Parametros.CodJogo And A.NUMETAPA = iNumEtapa).Count
+            Dim acoes = csAcaojogo.GetDetail(String.Empty).Where(Function(A) A.CODFUNDAMENTO = iCodFundamento And A.CODJOGO = __Parametros.CodJogo And A.NUMETAPA = iNumEtapa And A.CODTIME <> iCodTime).Count
 
             ' The opponent is the other side of the current set. A code matching neither side
             ' resolves to the left team.
