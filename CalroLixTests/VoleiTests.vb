@@ -216,6 +216,17 @@ Public Class VoleiTests
         Call New csUsuario With {.NOMACESSO = "juiz", .DSCSENHA = New GALRANIA.Security().EncryptString("123"), .CODOFICIAL = 1, .Status = MConfig.enumDBStatus.Add}.Submit()
     End Sub
 
+    ''' <summary>Opens the screen again on the same game (resume), returning the messages it showed.</summary>
+    Private Shared Function Reabrir(ByVal f As frmInputVlb, ByRef lMsg As List(Of String)) As frmInputVlb
+        f.Close()
+        Dim g As frmInputVlb = Nothing
+        lMsg = ComMensagens(Sub()
+                                g = New frmInputVlb("Azul", "Branco", "Amarelo", "Vermelho")
+                                g.Show()
+                            End Sub)
+        Return g
+    End Function
+
     Private Shared Function Posicoes(ByVal f As frmInputVlb, ByVal sLado As String) As List(Of String)
         Return Enumerable.Range(1, 6).Select(Function(i) Texto(f, "Lbl" & sLado & i)).ToList()
     End Function
@@ -237,6 +248,9 @@ Public Class VoleiTests
                                                                End Sub)
         Assert.Equal(aAntes.Select(Function(s) If(s = "3", "12", s)), Posicoes(f, "C"))
         Assert.Equal(Atleta(iTime, 12), New csSubstituicao().GetDetail("").Single().CODATLETAENTRADA)
+        Dim aDepois = Posicoes(f, "C")
+        f = Reabrir(f, Nothing)
+        Assert.Equal(aDepois, Posicoes(f, "C"))
         f.Close()
     End Sub
 
@@ -266,6 +280,10 @@ Public Class VoleiTests
                                                                     End Sub)
         Assert.Equal(4, Lista(f, "lAtletasA").Single(Function(a) a.bCapitao).numAtleta)
         Assert.Single(New csHistoricocapitao().GetDetail(""))
+        Dim lMsg As List(Of String) = Nothing
+        f = Reabrir(f, lMsg)
+        Assert.DoesNotContain(lMsg, Function(s) s.Contains("capitão em quadra"))
+        Assert.Equal(4, Lista(f, "lAtletasA").Single(Function(a) a.bCapitao).numAtleta)
         f.Close()
     End Sub
 
