@@ -335,14 +335,14 @@ Public Class VoleiTests
     End Sub
 
     <Fact>
-    Public Sub SetPerdidoPorWO()
+    Public Sub DesqualificadoSemSubstitutoPerdeOSet()
         Dim f = Abrir()
-        Dim oTime As New csTime
-        oTime.GetDetail(MGlobal.__Parametros.CodEquipeA)
-        ComMensagens(Sub() Chamar(f, "WoSET", oTime))
+        ' The visitor's shirt 2 is disqualified and not replaced (the question is closed, not answered Yes).
+        Campo(f, "iCodAtletaSelecionado", Atleta(MGlobal.__Parametros.CodEquipeB, 2))
+        Assert.Contains(ComMensagens(Sub() Clicar(f, "btnFaltaDVisitante_Click")), Function(s) s.Contains("desqualificado"))
         Dim oPonto = Acoes(48).Single()
-        Assert.Equal({MGlobal.__Parametros.CodEquipeB, 0, 25}, {oPonto.CODTIME, oPonto.QTDPLACAREQUIPEA, oPonto.QTDPLACAREQUIPEB})
-        Assert.Equal("1", Texto(f, "btnPlacarSetB"))
+        Assert.Equal({MGlobal.__Parametros.CodEquipeA, 25, 0}, {oPonto.CODTIME, oPonto.QTDPLACAREQUIPEA, oPonto.QTDPLACAREQUIPEB})
+        Assert.Equal("1", Texto(f, "btnPlacarSetA"))
         f.Close()
     End Sub
 

@@ -123,11 +123,11 @@ Partial Public Class frmInputVlb
             If sbst.Count > 0 Then iCodSubst = sbst(sbst.Count - 1).PKCODSUBSTITUICAO
 
             Dim lTimes = (From TI As GALRANIA.Dados.csTimeFields In sTim.GetDetail(String.Empty)
-                         Where TI.PKCODTIME = cod(0).CODTIMEESQUERDA _
-                            Or TI.PKCODTIME = cod(0).CODTIMEDIREITA
+                         Where (TI.PKCODTIME = cod(0).CODTIMEESQUERDA _
+                            Or TI.PKCODTIME = cod(0).CODTIMEDIREITA) And TI.CODFILIADO = sAtl.CODFILIADO
                          Select TI.PKCODTIME)
 
-            ' sTim is the first of the set's two teams that the query returns; the line-up list,
+            ' sTim is the athlete's team among the set's two (same affiliate); the line-up list,
             ' court side and forfeiting team are all chosen from it.
             sTim.GetDetail(lTimes(0))
             Dim lListaAtleta As List(Of clsAtletasVolei)
