@@ -202,8 +202,8 @@ Partial Public Class frmInputVlb
             Else
                 lAtletasB = lAtletasTemp
             End If
-            ' A captain chosen during play (captain history) stands over the line-up's captain.
-            AtualizaCapitao(iCodTime, 0)
+            ' While the line-up's captain is off court, the captain chosen during play (captain history) stands.
+            If Not lAtletasTemp.Any(Function(a) a.bCapitao And a.bTitular) Then AtualizaCapitao(iCodTime, 0)
             '------------------------
             'Pintar os liberos iniciais
             If iCodTime = CODTIMELOCAL Then
