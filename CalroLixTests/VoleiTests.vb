@@ -350,10 +350,14 @@ Public Class VoleiTests
     Public Sub FinalizarSemVencedorPorOficial()
         Dim f = Abrir()
         Oficial(21)
+        ' Stopped at the start of set 2, before its first action.
+        Call New csEtapa With {.NUMETAPA = 2, .CODJOGO = MGlobal.__Parametros.CodJogo, .CODTIMEESQUERDA = MGlobal.__Parametros.CodEquipeB, .CODTIMEDIREITA = MGlobal.__Parametros.CodEquipeA, .Status = MConfig.enumDBStatus.Add}.Submit()
+        Campo(f, "iNumEtapa", 2)
         Dim d As New frmFinalizar(MGlobal.__Parametros.CodJogo, f)
         d.Show()
         Preencher(d, "txtMotivo", "Chuva") : Preencher(d, "txtLogin", "juiz") : Preencher(d, "txtSenha", "123")
-        ComMensagens(Sub() Privado(d, "btnSalvar_Click", Nothing, EventArgs.Empty))
+        Assert.Empty(ComMensagens(Sub() Privado(d, "btnSalvar_Click", Nothing, EventArgs.Empty)))
+        Assert.True(d.IsDisposed)
         Dim oJogo As New csJogo
         oJogo.GetDetail(MGlobal.__Parametros.CodJogo)
         Assert.Equal({"Chuva", "1"}, {oJogo.DSCOBSERVACAO, CStr(oJogo.CODUSUARIOVALIDACAOOFICIAL)})

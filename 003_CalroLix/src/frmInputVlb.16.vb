@@ -56,7 +56,7 @@ Partial Public Class frmInputVlb
                              Select CODTIMEESQUERDA = ET.CODTIMEESQUERDA, CODTIMEDIREITA = ET.CODTIMEDIREITA
 
                 ' Sorting by NUMSEQUENCIA descending makes scores(0) the last recorded action of
-                ' set i, which holds the set's final score.
+                ' set i, which holds the set's final score (0 to 0 while the set has no action).
                 Dim query As IOrderedEnumerable(Of csAcaojogoFields) = _
                       From AJ In oAcao.GetDetail(String.Empty) _
                       Where ((etapas(0).CODTIMEDIREITA = Jogo.CODEQUIPEA And etapas(0).CODTIMEESQUERDA = Jogo.CODEQUIPEB) Or _
@@ -67,8 +67,8 @@ Partial Public Class frmInputVlb
                              Select QTDPLACAREQUIPEA = AJ.QTDPLACAREQUIPEA, _
                                     QTDPLACAREQUIPEB = AJ.QTDPLACAREQUIPEB
 
-                dt.Rows(0)("Set " & i) = scores(0).QTDPLACAREQUIPEA
-                dt.Rows(1)("Set " & i) = scores(0).QTDPLACAREQUIPEB
+                dt.Rows(0)("Set " & i) = If(scores(0)?.QTDPLACAREQUIPEA, 0)
+                dt.Rows(1)("Set " & i) = If(scores(0)?.QTDPLACAREQUIPEB, 0)
 
                 ' This takes the first set row numbered i, without filtering by team.
                 Dim queryTempo = From ET In oEtapa.GetDetail(String.Empty) _
