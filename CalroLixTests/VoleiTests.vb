@@ -316,6 +316,12 @@ Public Class VoleiTests
         Assert.Contains("Ponto para o adversário", ComMensagens(Sub() Clicar(f, "btnSIcasa_Click")).Single())
         Assert.Equal(3, Acoes(75).Count)
         Assert.Equal({"0", "1"}, {Texto(f, "btnPontosEquipeA"), Texto(f, "btnPontosEquipeB")})
+        ' Counted again in set 2, set 1 is the visitor's (the requests are no points of their own).
+        Call New csEtapa With {.NUMETAPA = 2, .CODJOGO = MGlobal.__Parametros.CodJogo, .CODTIMEESQUERDA = MGlobal.__Parametros.CodEquipeA, .CODTIMEDIREITA = MGlobal.__Parametros.CodEquipeB, .Status = MConfig.enumDBStatus.Add}.Submit()
+        Campo(f, "iNumEtapa", 2)
+        Chamar(f, "carregaPontos", MGlobal.__Parametros.CodEquipeA)
+        Chamar(f, "carregaPontos", MGlobal.__Parametros.CodEquipeB)
+        Assert.Equal({"0", "1"}, {Texto(f, "btnPlacarSetA"), Texto(f, "btnPlacarSetB")})
         f.Close()
     End Sub
 

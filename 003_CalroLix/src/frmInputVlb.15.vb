@@ -46,21 +46,11 @@ Partial Public Class frmInputVlb
 
                 For c As Integer = 1 To Qtd
 
-                    TotEtapa = (From b In (From AJ In csAj.GetDetail() Join TI In csTi.GetDetail() On AJ.CODTIME Equals TI.PKCODTIME _
-                                                 Select AJ, TI) _
-                                      Join FU In csFu.GetDetail() _
-                                      On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                      Where b.TI.PKCODTIME = iCodTime And b.AJ.NUMETAPA = c _
-                                      Select FU.QTDPONTO).Sum
+                    ' Points of set c as RetornaPontosEtapa counts them (improper requests score for the opponent).
+                    TotEtapa = RetornaPontosEtapa(iCodTime, c)
 
-                    ' The other side is every team other than iCodTime that has actions recorded
-                    ' in set c.
-                    SaidaTotSet = (From b In (From AJ In csAj.GetDetail() Join TI In csTi.GetDetail() On AJ.CODTIME Equals TI.PKCODTIME _
-                                             Select AJ, TI) _
-                                  Join FU In csFu.GetDetail() _
-                                  On b.AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                  Where b.TI.PKCODTIME <> iCodTime And b.AJ.NUMETAPA = c _
-                                  Select FU.QTDPONTO).Sum
+                    ' The other side is the game's other team.
+                    SaidaTotSet = RetornaPontosEtapa(If(iCodTime = __Parametros.CodEquipeA, __Parametros.CodEquipeB, __Parametros.CodEquipeA), c)
 
                     ' A set counts as won only with strictly more points than the other side, so a
                     ' tied set adds nothing.

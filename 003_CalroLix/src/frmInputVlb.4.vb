@@ -44,10 +44,10 @@ Partial Public Class frmInputVlb
                 End Try
 
                 ' Every set up to and including the current one is recounted from the recorded
-                ' actions, each weighted by its fundamental's point value.
+                ' actions, as RetornaPontosEtapa counts them (improper requests score for the opponent).
                 For li = 1 To iNumEtapa
-                    Dim PontosTimeA = (From AJ In oAcaoJogo.GetDetail(String.Empty) Join TI In oTime.GetDetail(String.Empty) On AJ.CODTIME Equals TI.PKCODTIME Join FU In oFund.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where AJ.NUMETAPA = li And AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = __Parametros.CodEquipeA Select FU.QTDPONTO).Sum
-                    Dim PontosTimeB = (From AJ In oAcaoJogo.GetDetail(String.Empty) Join TI In oTime.GetDetail(String.Empty) On AJ.CODTIME Equals TI.PKCODTIME Join FU In oFund.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where AJ.NUMETAPA = li And AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = __Parametros.CodEquipeB Select FU.QTDPONTO).Sum
+                    Dim PontosTimeA = RetornaPontosEtapa(__Parametros.CodEquipeA, li)
+                    Dim PontosTimeB = RetornaPontosEtapa(__Parametros.CodEquipeB, li)
 
                     If PontosTimeA > PontosTimeB Then
                         iQtdEtEquipeA = iQtdEtEquipeA + 1
