@@ -157,10 +157,10 @@ Partial Public Class frmInputVlb
                 If iCodTime <> Nothing And csFundamento.INDPONTO = True Then ' CASO O PLACAR NAO SEJA SOMADO NA HORA, ROTINA SALVA AQUI
                     'bloco inserido para remarcar placar caso ação "fora" ou "mq" não possua Inicio de Etapa
 
-                    Dim iQtdInicioEtapa = csAcaojogo.GetDetail(String.Empty).Where(Function(AJ) AJ.CODFUNDAMENTO = 75 And AJ.NUMETAPA = iNumEtapa And AJ.CODJOGO = __Parametros.CodJogo).Count
+                    Dim iQtdInicioEtapa = csAcaojogo.GetDetail(String.Empty).Where(Function(AJ) AJ.CODFUNDAMENTO = 75 And AJ.NUMETAPA = iNumEtapa And AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = iCodTime).Count
 
                     ' For code 75 the points go to the team other than iCodTime. They are added
-                    ' only when this set already holds a code 75 action, counted before this one
+                    ' only when this set already holds a code 75 action of iCodTime, counted before this one
                     ' is submitted, so the first one adds nothing.
                     If iCodTime = csJogo.CODEQUIPEA Then
 
@@ -396,6 +396,8 @@ Partial Public Class frmInputVlb
 
                     carregaAcao()
                     limparGrids()
+                    ' The countdown of the deleted timeout stops and play resumes.
+                    If pnlCronometro.Visible Then TimerJogo.Enabled = False : btnFinalizarJogo_Click(Nothing, Nothing)
 
                 End With
 
@@ -493,9 +495,10 @@ Partial Public Class frmInputVlb
                 Where(Function(ET) ET.CODJOGO = __Parametros.CodJogo And ET.NUMETAPA = iNumEtapa).
                 Select(Function(ET) New With {.CODTIMEDIREITA = ET.CODTIMEDIREITA, .CODTIMEESQUERDA = ET.CODTIMEESQUERDA})
 
-            ' Counts improper requests already saved in this set; 0 equals Nothing, which gives
+            ' Counts the requesting team's improper requests already saved in this set (saved with
+            ' that team, the one other than iCodTime); 0 equals Nothing, which gives
             ' the warning branch.
-            Dim acoes = csAcaojogo.GetDetail(String.Empty).Where(Function(A) A.CODFUNDAMENTO = iCodFundamento And A.CODJOGO = __Parametros.CodJogo And A.NUMETAPA = iNumEtapa).Count
+            Dim acoes = csAcaojogo.GetDetail(String.Empty).Where(Function(A) A.CODFUNDAMENTO = iCodFundamento And A.CODJOGO = __Parametros.CodJogo And A.NUMETAPA = iNumEtapa And A.CODTIME <> iCodTime).Count
 
             ' The opponent is the other side of the current set. A code matching neither side
             ' resolves to the left team.
