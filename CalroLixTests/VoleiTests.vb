@@ -372,4 +372,56 @@ Public Class VoleiTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub FimDoSetIniciaOProximoEJogoTerminaEmTresAUm()
+        Dim f = Abrir()
+        Dim iA = MGlobal.__Parametros.CodEquipeA, iB = MGlobal.__Parametros.CodEquipeB
+        ' Point actions (48) seeded for a set, as the screen reads them back.
+        Dim Pontos = Sub(iSet As Integer, iTime As Integer, n As Integer)
+                         For i As Integer = 1 To n
+                             Call New csAcaojogo With {.CODJOGO = MGlobal.__Parametros.CodJogo, .NUMETAPA = iSet, .CODTIME = iTime, .CODFUNDAMENTO = 48, .Status = MConfig.enumDBStatus.Add}.Submit()
+                         Next
+                         Chamar(f, "carregaPontos", iA)
+                         Chamar(f, "carregaPontos", iB)
+                     End Sub
+        Pontos(1, iA, 25) : Pontos(1, iB, 20)
+        ' Set 2: the teams change sides and the next set's starters are saved in frmInicioSet.
+        Dim lMsg = ComMensagens(Sub() Clicar(f, "btnPeriodoAtual_Click"), Sub(d)
+                                                                              For n As Integer = 1 To 6
+                                                                                  Privado(d, "AdicionaAtleta", Atleta(iB, n), False, True)
+                                                                                  Privado(d, "AdicionaAtleta", Atleta(iA, n), False, False)
+                                                                              Next
+                                                                              Privado(d, "SalvaTitulares")
+                                                                              f.carregarJogo()
+                                                                          End Sub)
+        Assert.Contains(lMsg, Function(s) s.Contains("TIME 1 foi o vencedor"))
+        Assert.Equal({"Set 2", "0", "1", "0", "0"}, {Texto(f, "btnPeriodoAtual"), Texto(f, "btnPlacarSetA"), Texto(f, "btnPlacarSetB"), Texto(f, "btnPontosEquipeA"), Texto(f, "btnPontosEquipeB")})
+        Dim lSets = New csEtapa().GetDetail("").OrderBy(Function(ET) ET.NUMETAPA).ToList()
+        Assert.Equal({iB, iB, Atleta(iB, 1)}, {lSets(1).CODTIMEESQUERDA, lSets(1).CODTIMESAQUE, lSets(1).CODATLETA1A})
+        Assert.NotEqual(Date.MinValue, lSets(0).DATFIM)
+
+        ' Set 2 to the visitor, set 3 to the home team; in set 4 (home team on the right) leading 24-10 is no win yet.
+        Pontos(2, iB, 25) : Pontos(2, iA, 10)
+        For n As Integer = 3 To 4
+            Call New csEtapa With {.NUMETAPA = n, .CODJOGO = MGlobal.__Parametros.CodJogo, .CODTIMESAQUE = iA, .CODTIMEESQUERDA = If(n = 3, iA, iB), .CODTIMEDIREITA = If(n = 3, iB, iA), .Status = MConfig.enumDBStatus.Add}.Submit()
+        Next
+        Campo(f, "iNumEtapa", 3) : Pontos(3, iA, 25)
+        Campo(f, "iNumEtapa", 4) : Pontos(4, iA, 24) : Pontos(4, iB, 10)
+        f.Controls.Find("btnIniciarJogo", True)(0).Text = "Finalizar Jogo"
+        Assert.Contains(ComMensagens(Sub() Clicar(f, "btnFinalizarJogo_Click")), Function(s) s.Contains("Ainda não há um vencedor"))
+        Dim oJogo As New csJogo
+        oJogo.GetDetail(MGlobal.__Parametros.CodJogo)
+        Assert.Equal(Date.MinValue, oJogo.DATTERMINO)
+
+        Pontos(4, iA, 1)
+        Assert.Contains(ComMensagens(Sub() Clicar(f, "btnPeriodoAtual_Click")), Function(s) s.Contains("TIME 1 venceu a partida"))
+        oJogo.GetDetail(MGlobal.__Parametros.CodJogo)
+        Assert.NotEqual(Date.MinValue, oJogo.DATTERMINO)
+        Assert.Equal({3, 1}, {oJogo.QTDPLACAREQUIPEA, oJogo.QTDPLACAREQUIPEB})
+        Assert.Equal({"1", "3"}, {Texto(f, "btnPlacarSetA"), Texto(f, "btnPlacarSetB")})
+        Assert.False(f.Controls.Find("btnPontoCasa", True)(0).Enabled)
+        Assert.False(f.Controls.Find("btnIniciarJogo", True)(0).Enabled)
+        f.Close()
+    End Sub
+
 End Class

@@ -48,6 +48,8 @@ Partial Public Class frmInputVlb
                 For li = 1 To iNumEtapa
                     Dim PontosTimeA = RetornaPontosEtapa(__Parametros.CodEquipeA, li)
                     Dim PontosTimeB = RetornaPontosEtapa(__Parametros.CodEquipeB, li)
+                    ' The set in play counts only once decided (the target and a 2-point lead).
+                    If li = iNumEtapa AndAlso (Math.Max(PontosTimeA, PontosTimeB) < iNumMaxPontos OrElse Math.Abs(PontosTimeA - PontosTimeB) < 2) Then Exit For
 
                     If PontosTimeA > PontosTimeB Then
                         iQtdEtEquipeA = iQtdEtEquipeA + 1
