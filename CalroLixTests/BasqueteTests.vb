@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports CalroLix
@@ -8,7 +7,6 @@ Imports Xunit
 ''' <summary>The basketball screen (frmInputBasquete) and its dialogs, driven through their own controls.</summary>
 Public Class BasqueteTests
 
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
     ''' <summary>
     ''' Game 1 (periods of 600 s), Alfa (10: athletes 1-6, shirts 1-6, coach 31) x Beta (20: athletes 7-12,
@@ -37,43 +35,13 @@ Public Class BasqueteTests
                                    i, iTime, If(i Mod 6 <> 0, 1, 0), If(i = 1 Or i = 7, 1, 0)))
             If i Mod 6 <> 0 Then sSql.Add(String.Format("INSERT INTO SUBSTITUICAO (COD_JOGO, COD_ATLETA_ENTRADA, NUM_ETAPA, DAT_TEMPO_JOGO, DAT_CTR_INCLUSAO) VALUES (1, {0}, 1, '2024-01-01 00:10:00', '2024-01-01 00:00:00')", i))
         Next
-        Executa(sSql.ToArray())
+        sSql.ForEach(Sub(x) Executar(x))
         If bIniciado Then IO.File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "\Tempo_Jogo_1.txt", "P1-600-1")
         Dim frm As New frmInputBasquete
         frm.Show()
         Application.DoEvents()
         Return frm
     End Function
-
-    Private Sub Executa(ByVal ParamArray sComandos() As String)
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            For Each s As String In sComandos
-                Using cmd As New SQLiteCommand(s, conn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
-
-    Private Function Valor(ByVal sSql As String) As Object
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            Using cmd As New SQLiteCommand(sSql, conn)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    ''' <summary>A control or field of a form, by name (WithEvents fields are properties).</summary>
-    Private Function C(ByVal o As Object, ByVal sNome As String) As Object
-        Dim p As PropertyInfo = o.GetType().GetProperty(sNome, Flags)
-        Return If(p IsNot Nothing, p.GetValue(o, Nothing), o.GetType().GetField(sNome, Flags).GetValue(o))
-    End Function
-
-    Private Sub Define(ByVal o As Object, ByVal sNome As String, ByVal oValor As Object)
-        o.GetType().GetField(sNome, Flags).SetValue(o, oValor)
-    End Sub
 
     Private Function Texto(ByVal o As Object, ByVal sNome As String) As String
         Return CType(C(o, sNome), Control).Text
@@ -139,7 +107,7 @@ Public Class BasqueteTests
         Assert.Equal("Iniciar jogo", Texto(frm, "btnFinalizarJogo"))
         Assert.False(CType(C(frm, "btnAcao1"), Button).Enabled)
         Clica(frm, "btnFinalizarJogo", "Yes")
-        Assert.Equal(True, Valor("SELECT IND_JOGO_INICIADO FROM JOGO"))
+        Assert.Equal(True, Executar("SELECT IND_JOGO_INICIADO FROM JOGO"))
         Assert.Equal("Finalizar Jogo", Texto(frm, "btnFinalizarJogo"))
 
         Clica(frm, "btnJogadorC2") : Clica(frm, "btnAcao1")
@@ -149,8 +117,8 @@ Public Class BasqueteTests
         Clica(frm, "btnEquipeVisitante") : Clica(frm, "btnAcao2", , Sub(f) CType(D(f, "btnPonto"), Button).PerformClick())
         Assert.Equal("3", Texto(frm, "btnPontosEquipeA"))
         Assert.Equal("5", Texto(frm, "btnPontosEquipeB"))
-        Assert.Equal(3L, Valor("SELECT QTD_PLACAR_EQUIPE_A FROM JOGO"))
-        Assert.Equal(5L, Valor("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
+        Assert.Equal(3L, Executar("SELECT QTD_PLACAR_EQUIPE_A FROM JOGO"))
+        Assert.Equal(5L, Executar("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
 
         ' The 3-point basket's delete column takes its points back.
         Dim dgv As DataGridView = C(frm, "dvgAcoes")
@@ -159,9 +127,9 @@ Public Class BasqueteTests
         Dim iColuna As Integer = CType(C(frm, "btnDeletarAcao"), DataGridViewColumn).Index
         Clica(frm, Nothing, "Yes", , Sub() frm.GetType().GetMethod("dvgAcoes_CellContentClick", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(iColuna, oLinha.Index)}))
         Assert.Equal("2", Texto(frm, "btnPontosEquipeB"))
-        Assert.Equal(2L, Valor("SELECT QTD_PLACAR_EQUIPE_B FROM JOGO"))
-        Assert.Equal(2L, Valor("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 3"))
+        Assert.Equal(2L, Executar("SELECT QTD_PLACAR_EQUIPE_B FROM JOGO"))
+        Assert.Equal(2L, Executar("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 3"))
         frm.Close()
     End Sub
 
@@ -169,20 +137,20 @@ Public Class BasqueteTests
     Public Sub FaltaPessoalComLancesLivresConvertidos()
         Dim frm = AbreJogo()
         Falta(frm, "btnJogadorC2", "btnAcao7", "btnAcaoValor2")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM ACAO_JOGO A JOIN FUNDAMENTO F USING (COD_FUNDAMENTO) WHERE F.SGL_FUNDAMENTO = 'P' AND A.COD_ATLETA = 2"))
-        Assert.Equal(1L, Valor("SELECT QTD_FALTA FROM ESCALACAO_JOGO WHERE COD_ATLETA = 2"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO A JOIN FUNDAMENTO F USING (COD_FUNDAMENTO) WHERE F.SGL_FUNDAMENTO = 'P' AND A.COD_ATLETA = 2"))
+        Assert.Equal(1L, Executar("SELECT QTD_FALTA FROM ESCALACAO_JOGO WHERE COD_ATLETA = 2"))
         Assert.Equal("Faltas Coletivas: 1", Texto(frm, "lblFaltasColetivasC"))
         ' Both free throws by Beta's first shooter (athlete 7), converted.
         Assert.Equal("2", Texto(frm, "btnPontosEquipeB"))
-        Assert.Equal(2L, Valor("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
+        Assert.Equal(2L, Executar("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
         frm.Close()
     End Sub
 
     <Fact>
     Public Sub QuintaFaltaDesqualificaEObrigaSubstituicao()
         Dim frm = AbreJogo()
-        Executa("INSERT INTO ACAO_JOGO (COD_JOGO, COD_ATLETA, COD_FUNDAMENTO, NUM_ETAPA, QTD_TEMPO_JOGO) SELECT 1, 3, 4, 1, 600 FROM ESCALACAO_JOGO LIMIT 4",
-                "UPDATE ESCALACAO_JOGO SET QTD_FALTA = 4 WHERE COD_ATLETA = 3")
+        Executar("INSERT INTO ACAO_JOGO (COD_JOGO, COD_ATLETA, COD_FUNDAMENTO, NUM_ETAPA, QTD_TEMPO_JOGO) SELECT 1, 3, 4, 1, 600 FROM ESCALACAO_JOGO LIMIT 4")
+        Executar("UPDATE ESCALACAO_JOGO SET QTD_FALTA = 4 WHERE COD_ATLETA = 3")
         Dim bObrigatoria As Boolean
         Falta(frm, "btnJogadorC3", "btnAcao7", "btnAcaoValor", "No",
               Sub(f)
@@ -193,10 +161,10 @@ Public Class BasqueteTests
                   CType(D(f, "btnSubstituir"), Button).PerformClick()
               End Sub)
         Assert.True(bObrigatoria)
-        Assert.Equal(5L, Valor("SELECT QTD_FALTA FROM ESCALACAO_JOGO WHERE COD_ATLETA = 3"))
-        Assert.Equal(True, Valor("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 3"))
-        Assert.Equal(6L, Valor("SELECT COD_ATLETA_ENTRADA FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 3"))
-        Assert.Equal(True, Valor("SELECT IND_TITULAR FROM ESCALACAO_JOGO WHERE COD_ATLETA = 6"))
+        Assert.Equal(5L, Executar("SELECT QTD_FALTA FROM ESCALACAO_JOGO WHERE COD_ATLETA = 3"))
+        Assert.Equal(True, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 3"))
+        Assert.Equal(6L, Executar("SELECT COD_ATLETA_ENTRADA FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 3"))
+        Assert.Equal(True, Executar("SELECT IND_TITULAR FROM ESCALACAO_JOGO WHERE COD_ATLETA = 6"))
         frm.Close()
     End Sub
 
@@ -204,13 +172,13 @@ Public Class BasqueteTests
     Public Sub DuasFaltasTecnicasDesqualificam()
         Dim frm = AbreJogo()
         Falta(frm, "btnJogadorV2", "btnAcao5", "btnAcaoValor")
-        Assert.Equal(False, Valor("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 8"))
+        Assert.Equal(False, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 8"))
         Dim sSubstituicao As String = Nothing
         Falta(frm, "btnJogadorV2", "btnAcao5", "btnAcaoValor", , Sub(f)
                                                                      sSubstituicao = f.GetType().Name
                                                                      f.Close()
                                                                  End Sub)
-        Assert.Equal(True, Valor("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 8"))
+        Assert.Equal(True, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 8"))
         Assert.Equal("frmSubstituicaoBasquete", sSubstituicao)
         frm.Close()
     End Sub
@@ -223,17 +191,17 @@ Public Class BasqueteTests
             Clica(frm, "btnTotalPedidoTempoEquipeA")
         Next
         ' Two per team in the first half: the third is refused, the other team still has its own.
-        Assert.Equal(2L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10"))
+        Assert.Equal(2L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10"))
         Assert.Equal("2", Texto(frm, "btnQtdPedidoTempoCasa"))
         Clica(frm, "btnTotalPedidoTempoEquipeB")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 20"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 20"))
         Clica(frm, "BtnExcluirTempo1")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10"))
         ' The second half starts a new count.
-        Executa("INSERT INTO PEDIDO_TEMPO (COD_JOGO, COD_TIME, NUM_ETAPA) VALUES (1, 10, 1)")
+        Executar("INSERT INTO PEDIDO_TEMPO (COD_JOGO, COD_TIME, NUM_ETAPA) VALUES (1, 10, 1)")
         Define(frm, "iNumEtapa", 3)
         Clica(frm, "btnTotalPedidoTempoEquipeA")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10 AND NUM_ETAPA = 3"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10 AND NUM_ETAPA = 3"))
         frm.Close()
     End Sub
 
@@ -248,16 +216,16 @@ Public Class BasqueteTests
         Assert.Equal("F:1", Texto(frm, "btnFaltaEquipeCasa"))
         ' The coach's second technical foul excludes him.
         Clica(frm, "btnEquipeCasa") : Clica(frm, "btnAcao6") : Clica(frm, "BtnAcao11") : Clica(frm, "btnFaltaTecnicaCC")
-        Assert.Equal(True, Valor("SELECT IND_DESQUALIFICADO FROM ESCALACAO_PROFISSIONAL WHERE COD_PROFISSIONAL_FILIADO = 31"))
-        Assert.Equal(False, Valor("SELECT IND_DESQUALIFICADO FROM ESCALACAO_PROFISSIONAL WHERE COD_PROFISSIONAL_FILIADO = 32"))
+        Assert.Equal(True, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_PROFISSIONAL WHERE COD_PROFISSIONAL_FILIADO = 31"))
+        Assert.Equal(False, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_PROFISSIONAL WHERE COD_PROFISSIONAL_FILIADO = 32"))
         ' A bench foul given after that and deleted leaves him excluded.
         Clica(frm, "btnEquipeCasa") : Clica(frm, "btnAcao6") : Clica(frm, "BtnAcao11") : Clica(frm, "btnFaltaBancoBC")
         Dim dgv As DataGridView = C(frm, "dvgAcoes")
         Dim oLinha = dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Nom_Fundamento").Value).Contains("BANCO"))
         dgv.CurrentCell = oLinha.Cells("Nom_Fundamento")
         Clica(frm, Nothing, "Yes", , Sub() frm.GetType().GetMethod("dvgAcoes_CellContentClick", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(CType(C(frm, "btnDeletarAcao"), DataGridViewColumn).Index, oLinha.Index)}))
-        Assert.Equal(2L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_PROFISSIONAL_FILIADO = 31"))
-        Assert.Equal(True, Valor("SELECT IND_DESQUALIFICADO FROM ESCALACAO_PROFISSIONAL WHERE COD_PROFISSIONAL_FILIADO = 31"))
+        Assert.Equal(2L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_PROFISSIONAL_FILIADO = 31"))
+        Assert.Equal(True, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_PROFISSIONAL WHERE COD_PROFISSIONAL_FILIADO = 31"))
         Clica(frm, "btnEquipeVisitante") : Clica(frm, "btnAcao6") : Clica(frm, "BtnAcao12")
         Assert.Equal("Faltas Anti-Jogo: 1", Texto(frm, "lblFaltasAjV"))
         frm.Close()
@@ -271,16 +239,16 @@ Public Class BasqueteTests
                                             CType(D(f, "clReservasVisitante"), ListBox).SetSelected(0, True)
                                             CType(D(f, "btnSubstituir"), Button).PerformClick()
                                         End Sub)
-        Assert.Equal(12L, Valor("SELECT COD_ATLETA_ENTRADA FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 7"))
-        Assert.Equal("00:10:00", Valor("SELECT time(DAT_TEMPO_JOGO) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 7"))
-        Assert.Equal(False, Valor("SELECT IND_TITULAR FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
+        Assert.Equal(12L, Executar("SELECT COD_ATLETA_ENTRADA FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 7"))
+        Assert.Equal("00:10:00", Executar("SELECT time(DAT_TEMPO_JOGO) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 7"))
+        Assert.Equal(False, Executar("SELECT IND_TITULAR FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
         Dim dgv As DataGridView = C(frm, "dvgAcoes")
         Dim oLinha = dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Num_Camisa").Value) = "12 / 7")
         dgv.CurrentCell = oLinha.Cells("Nom_Fundamento")
         Dim iColuna As Integer = CType(C(frm, "btnDeletarAcao"), DataGridViewColumn).Index
         Clica(frm, Nothing, , , Sub() frm.GetType().GetMethod("dvgAcoes_CellContentClick", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(iColuna, oLinha.Index)}))
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 7"))
-        Assert.Equal(True, Valor("SELECT IND_TITULAR FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 7"))
+        Assert.Equal(True, Executar("SELECT IND_TITULAR FROM ESCALACAO_JOGO WHERE COD_ATLETA = 7"))
         frm.Close()
     End Sub
 
@@ -303,11 +271,11 @@ Public Class BasqueteTests
                                               End Sub)
             Assert.Equal("P" & i, Texto(frm, "btnPeriodoAtual1"))
         Next
-        Assert.Equal(10L, Valor("SELECT COUNT(*) FROM SUBSTITUICAO WHERE NUM_ETAPA = 4 AND COD_ATLETA_ENTRADA > 0"))
+        Assert.Equal(10L, Executar("SELECT COUNT(*) FROM SUBSTITUICAO WHERE NUM_ETAPA = 4 AND COD_ATLETA_ENTRADA > 0"))
         Assert.Equal("2", Texto(frm, "btnPontosEquipeA"))
         Define(frm, "timeLeft", 0)
         Clica(frm, "btnFinalizarJogo", "No")
-        Assert.NotEqual(DBNull.Value, Valor("SELECT DAT_TERMINO FROM JOGO"))
+        Assert.NotEqual(DBNull.Value, Executar("SELECT DAT_TERMINO FROM JOGO"))
         Assert.False(CType(C(frm, "btnFinalizarJogo"), Button).Enabled)
         frm.Close()
 

@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports CalroLix
@@ -11,7 +10,6 @@ Imports Xunit
 ''' </summary>
 Public Class FutebolTests
 
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
     ''' <summary>
     ''' Game 1 of modality iModalidade: Alfa (10: athletes 1-6, shirts 1-6, 1-4 starters) x Beta (20: 7-12,
@@ -42,7 +40,7 @@ Public Class FutebolTests
             sSql.Add(String.Format("INSERT INTO ESCALACAO_JOGO (COD_JOGO, COD_ATLETA, NUM_CAMISA, COD_TIME, QTD_PONTUACAO, QTD_FALTA, IND_TITULAR, IND_DESQUALIFICADO) VALUES (1, {0}, {0}, {1}, 0, 0, {2}, 0)", i, If(i <= 6, 10, 20), If((i - 1) Mod 6 < 4, 1, 0)))
             If (i - 1) Mod 6 < 4 Then sSql.Add(String.Format("INSERT INTO SUBSTITUICAO (COD_JOGO, COD_ATLETA_ENTRADA, COD_ATLETA_SAIDA, NUM_ETAPA) VALUES (1, {0}, 0, 1)", i))
         Next
-        Executa(sSql.ToArray())
+        sSql.ForEach(Sub(x) Executar(x))
     End Sub
 
     Private Function Abre(Of T As {Form, New})(ByVal iModalidade As Integer, Optional ByVal iSubs As Integer = 3) As T
@@ -52,36 +50,6 @@ Public Class FutebolTests
         Application.DoEvents()
         Return frm
     End Function
-
-    Private Sub Executa(ByVal ParamArray sComandos() As String)
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            For Each s As String In sComandos
-                Using cmd As New SQLiteCommand(s, conn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
-
-    Private Function Valor(ByVal sSql As String) As Object
-        Using conn As New SQLiteConnection(Properties.ConnectionProperties.BuildStringConn())
-            conn.Open()
-            Using cmd As New SQLiteCommand(sSql, conn)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    ''' <summary>A control or field of a form, by name (WithEvents fields are properties).</summary>
-    Private Function C(ByVal o As Object, ByVal sNome As String) As Object
-        Dim p As PropertyInfo = o.GetType().GetProperty(sNome, Flags)
-        Return If(p IsNot Nothing, p.GetValue(o, Nothing), o.GetType().GetField(sNome, Flags).GetValue(o))
-    End Function
-
-    Private Sub Define(ByVal o As Object, ByVal sNome As String, ByVal oValor As Object)
-        o.GetType().GetField(sNome, Flags).SetValue(o, oValor)
-    End Sub
 
     Private Function Texto(ByVal o As Object, ByVal sNome As String) As String
         Return CType(C(o, sNome), Control).Text
@@ -173,10 +141,10 @@ Public Class FutebolTests
         Linha(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnGolContra")
         Assert.Equal("2", Texto(frm, "btnPontosEquipeA"))
         Assert.Equal("0", Texto(frm, "btnPontosEquipeB"))
-        Assert.Equal(2L, Valor("SELECT QTD_PLACAR_EQUIPE_A FROM JOGO"))
+        Assert.Equal(2L, Executar("SELECT QTD_PLACAR_EQUIPE_A FROM JOGO"))
         Deleta(frm, "GOL CONTRA", "dgvAcoes_CellContentClick_1")
         Assert.Equal("1", Texto(frm, "btnPontosEquipeA"))
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 67"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 67"))
         frm.Close()
     End Sub
 
@@ -184,16 +152,16 @@ Public Class FutebolTests
     Public Sub FutebolSegundoAmareloEVermelho()
         Dim frm = Abre(Of frmInputFutebol)(5)
         Linha(frm, "dgvTitularCasa", 1) : Clica(frm, "btnCartaoAmarelo")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 65 AND COD_ATLETA = 2"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 65 AND COD_ATLETA = 2"))
         Linha(frm, "dgvTitularCasa", 1) : Clica(frm, "btnCartaoAmarelo", sMinuto:="20")
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 65"))
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 66 AND COD_ATLETA = 2"))
-        Assert.Equal(True, Valor("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 2"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 65"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 66 AND COD_ATLETA = 2"))
+        Assert.Equal(True, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 2"))
         ' A coach's red card.
         Dim dgv As DataGridView = C(frm, "dgvComissaoVisitante")
         frm.GetType().GetMethod("dgvComissaoVisitante_CellClick", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(0, 0)})
         Clica(frm, "btnCartaoVermelho")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 66 AND COD_PROFISSIONAL_FILIADO = 201"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 66 AND COD_PROFISSIONAL_FILIADO = 201"))
         frm.Close()
     End Sub
 
@@ -204,7 +172,7 @@ Public Class FutebolTests
                      Linha(frm, "dgvTitularCasa", 3)
                      Linha(frm, "dgvReservaCasa", 0)
                  End Sub)
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 4 AND COD_ATLETA_ENTRADA = 5"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 4 AND COD_ATLETA_ENTRADA = 5"))
         Assert.Equal("Substituições: 1", Texto(frm, "lblSubsCasa"))
         ' Athlete 4 went off: he cannot come back.
         Dim lMsg = Responde(Sub()
@@ -223,13 +191,13 @@ Public Class FutebolTests
                             Linha(frm, "dgvReservaCasa", 1)
                         End Sub)
         Assert.Contains("Este time já fez todas as substituições possíveis.", lMsg)
-        Assert.Equal(2L, Valor("SELECT COUNT(*) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA <> 0"))
+        Assert.Equal(2L, Executar("SELECT COUNT(*) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA <> 0"))
         ' Deleting the substitution row undoes it.
         Dim dgv As DataGridView = C(frm, "dgvAcoes")
         Dim r = dgv.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("dgvCNumCamisa").Value) = "5 / 4")
         dgv.CurrentCell = r.Cells(0)
         Responde(Sub() frm.GetType().GetMethod("dgvAcoes_CellContentClick_1", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(2, r.Index)}))
-        Assert.Equal(True, Valor("SELECT IND_TITULAR FROM ESCALACAO_JOGO WHERE COD_ATLETA = 4"))
+        Assert.Equal(True, Executar("SELECT IND_TITULAR FROM ESCALACAO_JOGO WHERE COD_ATLETA = 4"))
         Assert.Equal("Substituições: 1", Texto(frm, "lblSubsCasa"))
         frm.Close()
     End Sub
@@ -239,9 +207,9 @@ Public Class FutebolTests
         Dim frm = Abre(Of frmInputFutebol)(5)
         Linha(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnGol")
         Responde(Sub() Call New frmFimJogo(frm, Nothing).ShowDialog())
-        Assert.NotEqual(DBNull.Value, Valor("SELECT DAT_TERMINO FROM JOGO"))
-        Assert.Equal(2L, Valor("SELECT COUNT(*) FROM ETAPA WHERE COD_JOGO = 1"))
-        Assert.Equal(1L, Valor("SELECT QTD_PLACAR_EQUIPE_B FROM JOGO"))
+        Assert.NotEqual(DBNull.Value, Executar("SELECT DAT_TERMINO FROM JOGO"))
+        Assert.Equal(2L, Executar("SELECT COUNT(*) FROM ETAPA WHERE COD_JOGO = 1"))
+        Assert.Equal(1L, Executar("SELECT QTD_PLACAR_EQUIPE_B FROM JOGO"))
         Assert.False(CType(C(frm, "btnGol"), Control).Enabled)
         frm.Close()
     End Sub
@@ -249,9 +217,9 @@ Public Class FutebolTests
     <Fact>
     Public Sub FutebolRelatorioDoAssistente()
         CriaJogo(5)
-        Executa("INSERT INTO OFICIAL (COD_OFICIAL, NOM_OFICIAL) VALUES (2, 'Ana')",
-                "INSERT INTO ESCALA_OFICIAL (COD_OFICIAL, COD_ESCALA_ARBITRAGEM, COD_FUNCAO_OFICIAL) VALUES (2, 1, 28)",
-                "INSERT INTO USUARIO (COD_USUARIO, NOM_ACESSO, DSC_SENHA, COD_OFICIAL, COD_FEDERACAO) VALUES (2, 'bandeira', '" & New GALRANIA.Security().EncryptString("456") & "', 2, 1)")
+        Executar("INSERT INTO OFICIAL (COD_OFICIAL, NOM_OFICIAL) VALUES (2, 'Ana')")
+        Executar("INSERT INTO ESCALA_OFICIAL (COD_OFICIAL, COD_ESCALA_ARBITRAGEM, COD_FUNCAO_OFICIAL) VALUES (2, 1, 28)")
+        Executar("INSERT INTO USUARIO (COD_USUARIO, NOM_ACESSO, DSC_SENHA, COD_OFICIAL, COD_FEDERACAO) VALUES (2, 'bandeira', '" & New GALRANIA.Security().EncryptString("456") & "', 2, 1)")
         Dim f As New frmRelatorioAssistente
         f.Show()
         CType(C(f, "txtRelatorio"), Control).Text = "Impedimento aos 30"
@@ -261,7 +229,7 @@ Public Class FutebolTests
             CType(C(f, "txtSenha"), Control).Text = sLogin.Split("/"c)(1)
             Assert.Single(Clica(f, "btnInserir"), If(sLogin.StartsWith("juiz"), "Você não tem permissão para fazer este relatório.", "Relatório salvo com sucesso."))
         Next
-        Assert.Equal("Impedimento aos 30", Valor("SELECT DSC_RELATORIO_ASSISTENTE FROM JOGO"))
+        Assert.Equal("Impedimento aos 30", Executar("SELECT DSC_RELATORIO_ASSISTENTE FROM JOGO"))
         Assert.Equal("Impedimento aos 30", CType(MRelatoriosBasquete.montaObservacoesFutebol(), DataTable).Rows(0)("relassistente"))
     End Sub
 
@@ -275,15 +243,15 @@ Public Class FutebolTests
         Next
         ' Beta's fouls are counted apart: its first goes to the first half.
         Clica(frm, "btnFaltaColetivaB")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 84 AND COD_TIME = 20 AND NUM_ETAPA = 1"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 84 AND COD_TIME = 20 AND NUM_ETAPA = 1"))
         ' Alfa's sixth can only go to the second half.
         Dim lMsg = Clica(frm, "btnFaltaColetivaA")
         Assert.Contains(lMsg, Function(s) s.StartsWith("Já foram cadastradas 5 faltas coletivas para este time no 1º tempo"))
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 84 AND COD_TIME = 10 AND NUM_ETAPA = 2"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 84 AND COD_TIME = 10 AND NUM_ETAPA = 2"))
         Assert.Equal(Drawing.Color.Green, CType(C(frm, "btnFaltaCasa1TC5"), Control).BackColor)
         Assert.Equal(Drawing.Color.Green, CType(C(frm, "btnFaltaCasa2TC1"), Control).BackColor)
         Linha(frm, "dgvTitularCasa", 0) : Clica(frm, "btnFaltaIndividual")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 83 AND COD_ATLETA = 1"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 83 AND COD_ATLETA = 1"))
         frm.Close()
     End Sub
 
@@ -302,7 +270,7 @@ Public Class FutebolTests
         Assert.Contains("Só é permitido um pedido por tempo", lMsg)
         Assert.Equal(Drawing.Color.Green, CType(C(frm, "btnTempoCasa1"), Control).BackColor)
         Clica(frm, "btnTempoCasa1")
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO"))
         frm.Close()
     End Sub
 
@@ -323,7 +291,7 @@ Public Class FutebolTests
     <Fact>
     Public Sub FutsalSaidaGolsFaltasPorTempoEDelecao()
         Dim frm = AbreFutsal()
-        Assert.Equal(10L, Valor("SELECT COD_TIME_SAIDA FROM JOGO"))
+        Assert.Equal(10L, Executar("SELECT COD_TIME_SAIDA FROM JOGO"))
         Assert.True(CType(C(frm, "btnStart"), Control).Enabled)
         Atleta(frm, "dgvTitularCasa", 0) : Clica(frm, "btnGol")
         Atleta(frm, "dgvTitularCasa", 1) : Clica(frm, "btnGolContra")
@@ -331,7 +299,7 @@ Public Class FutebolTests
         Assert.Equal("1", Texto(frm, "btnPontosEquipeB"))
         Deleta(frm, "GOL", "dgvAcoes_CellContentClick")
         Assert.Equal("0", Texto(frm, "btnPontosEquipeA"))
-        Assert.Equal(0L, Valor("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 1"))
+        Assert.Equal(0L, Executar("SELECT QTD_PONTUACAO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 1"))
         ' Direct and advantage fouls count; past five the warning comes.
         Dim lMsg As New List(Of String)
         For i As Integer = 1 To 6
@@ -355,7 +323,7 @@ Public Class FutebolTests
         Atleta(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnCartaoAmarelo")
         Atleta(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnCartaoAmarelo")
         ' The second yellow is the red: the team plays two minutes short, with the clock.
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 42 AND COD_ATLETA = 7"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 42 AND COD_ATLETA = 7"))
         Dim dt As DataTable = CType(C(frm, "dgvTitularVisitante"), DataGridView).DataSource
         Assert.Equal(2, dt.Rows(0)("QtdAmarelo"))
         For i As Integer = 1 To 119
@@ -369,7 +337,7 @@ Public Class FutebolTests
         Assert.Equal("00:00", dt.Rows(0)("Tempo"))
         ' Sent off: no more goals.
         Atleta(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnGol")
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 46"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 46"))
         frm.Close()
     End Sub
 
@@ -383,13 +351,13 @@ Public Class FutebolTests
         Clica(frm, "lblTempoCasa")
         Define(frm, "iNumEtapa", 3)
         Clica(frm, "lblTempoVisitante")
-        Assert.Equal(2L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10"))
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 20"))
+        Assert.Equal(2L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10"))
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 20"))
         Clica(frm, "btnTempoCasa2")
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10"))
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO WHERE COD_TIME = 10"))
         Assert.False(CType(C(frm, "btnTempoCasa2"), Control).Enabled)
         Clica(frm, "btnIniciarJogo")
-        Assert.NotEqual(DBNull.Value, Valor("SELECT DAT_TERMINO FROM JOGO"))
+        Assert.NotEqual(DBNull.Value, Executar("SELECT DAT_TERMINO FROM JOGO"))
         Assert.False(CType(C(frm, "btnGol"), Control).Enabled)
         frm.Close()
     End Sub
