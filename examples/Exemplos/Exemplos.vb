@@ -10,7 +10,9 @@ Module Exemplos
     Private ReadOnly cEnc As New Security
 
     Function Main(ByVal args() As String) As Integer
-        Dim sBanco As String = GameDb.Criar()
+        Dim sBanco As String = Path.Combine(Path.GetTempPath(), "Exemplos_" & Guid.NewGuid().ToString("N") & ".db")
+        Properties.ConnectionProperties.ServerName = sBanco
+        Executar(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")))
         Console.WriteLine("Banco: " & sBanco)
         Select Case If(args.Length > 0, args(0), "")
             Case "parametros" : Parametros()
@@ -32,10 +34,10 @@ Module Exemplos
         Console.WriteLine("Lido (padrão 99 ignorado): DIAS_SENHA = " & GetParSys("DIAS_SENHA", "127.0.0.1", , "99"))
     End Sub
 
-    ''' <summary>GetPAcesso for an administrator, a user with permission rows and a user without.</summary>
+    ''' <summary>GetPAcesso for an administrator, a user with permission rows and a user without; GenerateLog for them.</summary>
     Sub Permissoes()
         Dim iAdmin As Integer = Executar("INSERT INTO USUARIO (NOM_ACESSO, IND_ADMINISTRADOR) VALUES ('admin', 1); SELECT last_insert_rowid()")
-        Dim iOficial As Integer = Executar("INSERT INTO USUARIO (NOM_ACESSO, IND_ADMINISTRADOR) VALUES ('oficial', 0); SELECT last_insert_rowid()")
+        Dim iOficial As Integer = Executar("INSERT INTO USUARIO (NOM_ACESSO, IND_ADMINISTRADOR, IND_MONITORA_ACESSO) VALUES ('oficial', 0, 1); SELECT last_insert_rowid()")
         Dim iNovo As Integer = Executar("INSERT INTO USUARIO (NOM_ACESSO, IND_ADMINISTRADOR) VALUES ('novo', 0); SELECT last_insert_rowid()")
         Console.WriteLine("admin   frmJogo     : " & GetPAcesso(iAdmin, "frmJogo", "Jogo", 1, iTipoAcesso.Processamento).ToString())
         Console.WriteLine("admin   frmAtletas  : " & GetPAcesso(iAdmin, "frmAtletas", "Atletas", 1, iTipoAcesso.Cadastro).ToString())
@@ -47,6 +49,8 @@ Module Exemplos
         Console.WriteLine("novo    frmJogo     : " & GetPAcesso(iNovo, "frmJogo", "Jogo", 1, iTipoAcesso.Processamento).ToString())
         Console.WriteLine("novo    frmNova     : " & GetPAcesso(iNovo, "frmNova", "Nova", 1, iTipoAcesso.Consulta).ToString() &
                           " (rotinas registradas: " & Executar("SELECT COUNT(*) FROM ROTINA_SISTEMA") & ")")
+        Console.WriteLine("GenerateLog (monitorado?): usuário oficial " & GenerateLog("oficial", iTypeOfLog.Usuario) & ", usuário novo " &
+                          GenerateLog("novo", iTypeOfLog.Usuario) & ", rotina frmJogo " & GenerateLog("frmJogo", iTypeOfLog.Rotina))
     End Sub
 
     ''' <summary>SendMail and SendMail_CDO's three overloads, received by a local SMTP receiver.</summary>
