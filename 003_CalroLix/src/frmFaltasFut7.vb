@@ -66,14 +66,14 @@ Public Class frmFaltasFut7
             Dim timeLL As New GALRANIA.Dados.csTime
             Dim escalacaojogoLL As New GALRANIA.Dados.csEscalacaojogo
 
-            ' Keeps only codes 41 to 45 for the current match, using the shirt number from this
-            ' match's lineup. Grouping by shirt, name, code and team yields one count per athlete
-            ' per foul type.
+            ' Keeps only the cards and individual fouls (77, 78, 83) of the current match, using the
+            ' shirt number from this match's lineup. Grouping by shirt, name, code and team yields one
+            ' count per athlete per foul type.
             Dim query = From AJ In acaojogobLL.GetDetail(String.Empty) Join A In atletaLL.GetDetail(String.Empty) On AJ.CODATLETA Equals A.PKCODATLETA
                         Join T In timeLL.GetDetail(String.Empty) On A.CODFILIADO Equals T.CODFILIADO
                         Join F In fundamentoLL.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals F.PKCODFUNDAMENTO
                         Join EJ In escalacaojogoLL.GetDetail(String.Empty) On A.PKCODATLETA Equals EJ.CODATLETA
-                        Where F.PKCODFUNDAMENTO >= 41 And F.PKCODFUNDAMENTO <= 45 And AJ.CODJOGO = __Parametros.CodJogo And EJ.CODJOGO = __Parametros.CodJogo
+                        Where (F.PKCODFUNDAMENTO = 77 Or F.PKCODFUNDAMENTO = 78 Or F.PKCODFUNDAMENTO = 83) And AJ.CODJOGO = __Parametros.CodJogo And EJ.CODJOGO = __Parametros.CodJogo
                         Order By EJ.NUMCAMISA
                         Group By EJ.NUMCAMISA, A.NOMATLETA, F.PKCODFUNDAMENTO, T.PKCODTIME Into faltas = Count(True)
                         Select NOMATLETA, NUMCAMISA, PKCODFUNDAMENTO, faltas, PKCODTIME
@@ -137,11 +137,9 @@ Public Class frmFaltasFut7
                 ' assigned, not added. Two yellow-card actions give one group with faltas = 2, so
                 ' qtd_amarelo = 2.
                 Select Case atleta.PKCODFUNDAMENTO
-                    Case 41 : dtRow("qtd_amarelo") = atleta.faltas
-                    Case 42 : dtRow("qtd_vermelho") = atleta.faltas
-                    Case 43 : dtRow("qtd_FI") = atleta.faltas
-                    Case 44 : dtRow("qtd_FV") = atleta.faltas
-                    Case 45 : dtRow("qtd_FD") = atleta.faltas
+                    Case 77 : dtRow("qtd_amarelo") = atleta.faltas
+                    Case 78 : dtRow("qtd_vermelho") = atleta.faltas
+                    Case 83 : dtRow("qtd_FI") = atleta.faltas
                 End Select
 
                 ' Only new rows are added. Rows found by the lookup were already updated in place.

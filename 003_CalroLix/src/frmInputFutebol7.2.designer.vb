@@ -7,6 +7,7 @@ Partial Class frmInputFutebol7
     Friend WithEvents btnGol As CalroLix.btnPadrao
     Private WithEvents btnSumula As CalroLix.btnPadrao
     Private WithEvents btnObservacao As CalroLix.btnPadrao
+    Private WithEvents btnViualizarFaltas As CalroLix.btnPadrao
     Friend WithEvents btnCartaoAmarelo As CalroLix.btnPadrao
     Private WithEvents pnlCabecario As System.Windows.Forms.Panel
     Private WithEvents btnPontosEquipeB As System.Windows.Forms.Button

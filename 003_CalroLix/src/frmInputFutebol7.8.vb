@@ -202,6 +202,12 @@ Partial Public Class frmInputFutebol7
 
     End Sub
 
+    Private Sub btnViualizarFaltas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViualizarFaltas.Click
+        Dim frmFaltas As New frmFaltasFut7
+        frmFaltas.ShowDialog()
+        txtClick.Focus()
+    End Sub
+
     Private Sub btnFinalizarJogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinalizarJogo.Click
 
         Try

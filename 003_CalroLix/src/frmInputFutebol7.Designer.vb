@@ -17,6 +17,7 @@ Partial Class frmInputFutebol7
         Me.btnFinalizarJogo = New CalroLix.btnPadrao(Me.components)
         Me.btnSumula = New CalroLix.btnPadrao(Me.components)
         Me.btnObservacao = New CalroLix.btnPadrao(Me.components)
+        Me.btnViualizarFaltas = New CalroLix.btnPadrao(Me.components)
         Me.txtClick = New System.Windows.Forms.TextBox()
         Me.pnlBotoesInserir = New System.Windows.Forms.Panel()
         Me.btnFaltaIndividual = New System.Windows.Forms.Button()
@@ -113,6 +114,7 @@ Partial Class frmInputFutebol7
         Me.pnlBotoesFinais.Controls.Add(Me.btnFinalizarJogo)
         Me.pnlBotoesFinais.Controls.Add(Me.btnSumula)
         Me.pnlBotoesFinais.Controls.Add(Me.btnObservacao)
+        Me.pnlBotoesFinais.Controls.Add(Me.btnViualizarFaltas)
         Me.pnlBotoesFinais.Controls.Add(Me.txtClick)
         Me.pnlBotoesFinais.Location = New System.Drawing.Point(390, 395)
         Me.pnlBotoesFinais.Name = "pnlBotoesFinais"
@@ -182,6 +184,22 @@ Partial Class frmInputFutebol7
         Me.btnObservacao.TabIndex = 28
         Me.btnObservacao.Text = "Observações"
         Me.btnObservacao.UseVisualStyleBackColor = True
+        '
+        'btnViualizarFaltas
+        '
+        Me.btnViualizarFaltas.BackgroundImage = CType(resources.GetObject("btnViualizarFaltas.BackgroundImage"), System.Drawing.Image)
+        Me.btnViualizarFaltas.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnViualizarFaltas.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnViualizarFaltas.FlatAppearance.BorderSize = 0
+        Me.btnViualizarFaltas.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnViualizarFaltas.Font = New System.Drawing.Font("Arial", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+        Me.btnViualizarFaltas.ForeColor = System.Drawing.Color.White
+        Me.btnViualizarFaltas.Location = New System.Drawing.Point(7, 41)
+        Me.btnViualizarFaltas.Name = "btnViualizarFaltas"
+        Me.btnViualizarFaltas.Size = New System.Drawing.Size(130, 30)
+        Me.btnViualizarFaltas.TabIndex = 37
+        Me.btnViualizarFaltas.Text = "Visualizar Punições"
+        Me.btnViualizarFaltas.UseVisualStyleBackColor = True
         '
         'txtClick
         '
