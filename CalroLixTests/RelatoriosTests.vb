@@ -142,4 +142,32 @@ Public Class RelatoriosTests
         Assert.Contains("NOM_COMISSAO: Tito", sSumula)
     End Sub
 
+    ' ---- súmulas of football, handball and futsal (issue 20) ----
+
+    <Fact>
+    Public Sub SubstituicoesDoFutebolSemAsLinhasDosTitulares()
+        CriaJogo(5, "INSERT INTO SUBSTITUICAO (COD_JOGO, COD_ATLETA_ENTRADA, COD_ATLETA_SAIDA, NUM_ETAPA, DAT_TEMPO_CORRIDO) VALUES (1, 1, 0, 1, '2026-12-14 00:00:00'), (1, 3, 0, 1, '2026-12-14 00:00:00'), (1, 2, 1, 2, '2026-12-14 00:12:00')")
+        Assert.Equal("5 - Bia", MRelatoriosBasquete.montaSubsFutebol().Rows.Cast(Of DataRow).Single()("Entrou"))
+    End Sub
+
+    <Fact>
+    Public Sub JogadoresDoHandebolComGolsAdvertenciasEExclusoes()
+        CriaJogo(2, Acao(34, 1, 1, 10, 30), Acao(35, 1, 1, 10, 40), Acao(37, 1, 2, 10, 50), Acao(38, 2, 2, 10, 60))
+        Assert.Equal({"Ana|4|2|0|0", "Bia|5|0|1|1"}, CType(MRelatoriosBasquete.montarAtletasEquipe("A"), DataTable).Rows.Cast(Of DataRow).Take(2).Select(Function(r) String.Join("|", r("NmJogador"), r("NrCamisa"), r("NrGols"), r("NrAdvertencia"), r("Nr2Minutos"))))
+    End Sub
+
+    <Fact>
+    Public Sub GolsDoFutsalPorEquipeComOGolContraParaAOutra()
+        CriaJogo(3, Acao(46, 1, 1, 10, 30), Acao(53, 1, 3, 20, 90), Acao(46, 2, 4, 20, 60))
+        Assert.Equal({"00:30-4", "01:30-7", "-"}, {"HrGol1", "HrGol2", "HrGol3"}.Select(Function(c) CStr(MRelatoriosBasquete.GolsFutsal("A").Rows(0)(c))))
+        Assert.Equal({"11:00-8", "-"}, {"HrGol1", "HrGol2"}.Select(Function(c) CStr(MRelatoriosBasquete.GolsFutsal("B").Rows(0)(c))))
+    End Sub
+
+    <Fact>
+    Public Sub SeteMetrosDoHandebolSemOsDaDisputa()
+        CriaJogo(2, Acao(36, 1, 1, 10, 30), Acao(35, 2, 3, 20, 40), Acao(35, 2, 1, 10, 1, "frmSeteMetros"), Acao(36, 2, 2, 10, 2, "frmSeteMetros"), Acao(35, 2, 3, 20, 3, "frmSeteMetros"))
+        Dim a As DataRow = MRelatoriosBasquete.montarEquipe("A").Rows(0), b As DataRow = MRelatoriosBasquete.montarEquipe("B").Rows(0)
+        Assert.Equal({1, 0, 1, 1}, {a("Nr7Metros"), a("Nr7Certo"), b("Nr7Metros"), b("Nr7Certo")}.Select(Function(v) CInt(v)))
+    End Sub
+
 End Class

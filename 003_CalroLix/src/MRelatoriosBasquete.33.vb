@@ -75,7 +75,7 @@ Partial Public Module MRelatoriosBasquete
                           Select EJ.CODATLETA, Texto = EJ.NUMCAMISA & " - " & RetornaStringPrimeiraUpper(ATL.NOMATLETA), TI.NOMTIME).ToList()
         Dim i As Integer = 0
         For Each S In From SU In New csSubstituicao().GetDetail(String.Empty)
-                      Where SU.CODJOGO = __Parametros.CodJogo Order By SU.NUMETAPA, SU.DATTEMPOCORRIDO, SU.PKCODSUBSTITUICAO
+                      Where SU.CODJOGO = __Parametros.CodJogo And SU.CODATLETASAIDA <> 0 Order By SU.NUMETAPA, SU.DATTEMPOCORRIDO, SU.PKCODSUBSTITUICAO
             Dim oEntrou = lJogadores.FirstOrDefault(Function(j) j.CODATLETA = S.CODATLETAENTRADA)
             Dim oSaiu = lJogadores.FirstOrDefault(Function(j) j.CODATLETA = S.CODATLETASAIDA)
             i += 1

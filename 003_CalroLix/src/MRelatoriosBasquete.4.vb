@@ -37,7 +37,7 @@ Partial Public Module MRelatoriosBasquete
 
         ' Actions are matched through the lineup by athlete, so an action counts once for each
         ' lineup row of that athlete in this team.
-        Dim dAcao = From AJ In objAcao.GetDetail(String.Empty) Join EJ In objEscalacao.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA Where EJ.CODTIME = codEquipe Select AJ.CODFUNDAMENTO
+        Dim dAcao = From AJ In objAcao.GetDetail(String.Empty) Join EJ In objEscalacao.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA Where EJ.CODTIME = codEquipe And AJ.NOMCTRPROCESSO <> "frmSeteMetros" Select AJ.CODFUNDAMENTO
 
         For Each cod In dAcao
             If cod = 35 Then

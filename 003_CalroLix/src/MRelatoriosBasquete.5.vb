@@ -25,11 +25,10 @@ Partial Module MRelatoriosBasquete
             codEquipe = __Parametros.CodEquipeB
         End If
 
-        ' Only players marked for the report are listed, so qtd_relatorio is always 1, sorted by
-        ' shirt number.
+        ' The team's players, sorted by shirt number; qtd_relatorio marks those flagged for a report.
         Dim lstenum = From EJ In escala.GetDetail()
                       Join A In atleta.GetDetail() On EJ.CODATLETA Equals A.PKCODATLETA
-                      Where EJ.INDRELATORIO = True And EJ.CODTIME = codEquipe
+                      Where EJ.CODTIME = codEquipe
                       Order By EJ.NUMCAMISA
                       Select A.NOMATLETA, A.CODREGISTROFMB, A.PKCODATLETA, EJ.NUMCAMISA, EJ.INDRELATORIO
 
