@@ -233,4 +233,36 @@ Public Class HandebolTests
         frm.Close()
     End Sub
 
+    ' ---- shoot-out resumed (issue 20) ----
+
+    <Fact>
+    Public Sub DisputaRetomadaSemDesqualificadosNemAtletasDeOutroJogo()
+        Dim frm = AbreJogo()
+        ' Beta gets a sixth athlete and loses #7; athlete 11 (Alfa) is on another game's list only.
+        Executar("INSERT INTO ATLETA (COD_ATLETA, NOM_ATLETA, COD_FILIADO) VALUES (12, 'Atleta 12', 2)")
+        Executar("INSERT INTO ESCALACAO_JOGO (COD_JOGO, COD_ATLETA, NUM_CAMISA, COD_TIME, QTD_PONTUACAO, QTD_FALTA) VALUES (1, 12, 12, 20, 0, 0), (2, 11, 11, 10, 0, 0)")
+        Selecionar(C(frm, "DtgTimeB"), 1) : Clica(frm, "BtnDesqualificacao", "No")
+        Dim frmDisputa As New frmSeteMetros(frm)
+        frmDisputa.Show()
+        For Each sGrid In {"dgvTimeA", "dgvTimeB"}
+            Dim dt As DataTable = CType(C(frmDisputa, sGrid), DataGridView).DataSource
+            For i As Integer = 0 To 4
+                dt.Rows(i)("batedor") = CStr(i + 1)
+            Next
+        Next
+        Clica(frmDisputa, "btnDefinirLista")
+        Clica(frmDisputa, "btnAcerto")
+        Clica(frmDisputa, "btnAcerto")
+        frmDisputa.Close()
+
+        ' Reopened, the lists are rebuilt from the stored shots.
+        frmDisputa = New frmSeteMetros(frm)
+        Responde("OK", AddressOf frmDisputa.Show)
+        Dim fAtletas = Function(sGrid As String) CType(C(frmDisputa, sGrid), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(0).Value))
+        Assert.Equal({1, 2, 3, 4, 5}, fAtletas("dgvListaA"))
+        Assert.Equal({6, 8, 9, 10, 12}, fAtletas("dgvListaB"))
+        frmDisputa.Close()
+        frm.Close()
+    End Sub
+
 End Class

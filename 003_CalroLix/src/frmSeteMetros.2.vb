@@ -98,14 +98,14 @@ Partial Public Class frmSeteMetros
 
             'RECUPERAR todos OS JOGADORES QUE AINDA NAO BATERAM NO TIME A, ESTABELECIDOS PELO TÉCNICO
             Dim _tA_ As List(Of csAtletaFields) = _clsAtleta.GetDetail("cod_atleta not in(" & If(sCodsA, "0") & ")")
-            ' This holds team A's squad minus the players listed in sCodsA, ordered by shirt
-            ' number.
+            ' This holds team A's line-up of this game (not disqualified, as ListaAtletas) minus the
+            ' players listed in sCodsA, ordered by shirt number.
             Dim _tA_Escalados = From _a In _tA_
                 Join _escal In _clsEscalacao.GetDetail(String.Empty)
                 On _a.PKCODATLETA Equals _escal.CODATLETA
             Join _t In _clsTime.GetDetail(String.Empty)
             On _a.CODFILIADO Equals _t.CODFILIADO
-            Where _t.PKCODTIME = __Parametros.CodEquipeA
+            Where _t.PKCODTIME = __Parametros.CodEquipeA And _escal.CODJOGO = __Parametros.CodJogo And Not _escal.INDDESQUALIFICADO
             Order By _escal.NUMCAMISA
             Select _a.PKCODATLETA, _a.NOMATLETA
             '***************************************
@@ -116,7 +116,7 @@ Partial Public Class frmSeteMetros
                 On _a.PKCODATLETA Equals _escal.CODATLETA
             Join _t In _clsTime.GetDetail(String.Empty)
             On _a.CODFILIADO Equals _t.CODFILIADO
-            Where _t.PKCODTIME = __Parametros.CodEquipeB
+            Where _t.PKCODTIME = __Parametros.CodEquipeB And _escal.CODJOGO = __Parametros.CodJogo And Not _escal.INDDESQUALIFICADO
             Order By _escal.NUMCAMISA
             Select _a.PKCODATLETA, _a.NOMATLETA
 
