@@ -81,6 +81,8 @@ Partial Module MRelatoriosBasquete
                         qtd_FA = qtd_FA + 1
                     ElseIf ele.CODFUNDAMENTO = 42 Then
                         qtd_FD = qtd_FD + 1
+                    ElseIf ele.CODFUNDAMENTO = 46 Then
+                        qtd_GL = qtd_GL + 1
                     End If
                 Next
 
