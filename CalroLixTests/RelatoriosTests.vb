@@ -153,10 +153,11 @@ Public Class RelatoriosTests
     <Fact>
     Public Sub JogadoresDoHandebolEDoFutsalComSuasContagens()
         Dim fLinhas = Function(sEquipe As String) CType(MRelatoriosBasquete.montarAtletasEquipe(sEquipe), DataTable).Rows.Cast(Of DataRow).Take(2).Select(Function(r) String.Join("|", r("NmJogador"), r("NrCamisa"), r("NrGols"), r("NrAdvertencia"), r("Nr2Minutos")))
-        CriaJogo(2, Acao(34, 1, 1, 10, 30), Acao(35, 1, 1, 10, 40), Acao(37, 1, 2, 10, 50), Acao(38, 2, 2, 10, 60))
+        ' The shoot-out's throws (frmSeteMetros) are not the match's goals.
+        CriaJogo(2, Acao(34, 1, 1, 10, 30), Acao(35, 1, 1, 10, 40), Acao(37, 1, 2, 10, 50), Acao(38, 2, 2, 10, 60), Acao(35, 4, 1, 10, 1, "frmSeteMetros"))
         Assert.Equal({"Ana|4|2|0|0", "Bia|5|0|1|1"}, fLinhas("A"))
         ' Futsal: goal (46) and yellow card (41).
-        CriaJogo(3, Acao(46, 1, 3, 20, 30), Acao(41, 1, 4, 20, 40))
+        CriaJogo(3, Acao(46, 1, 3, 20, 30), Acao(41, 1, 4, 20, 40), Acao(46, 2, 3, 20, 1, "frmSeteMetros"))
         Assert.Equal({"Caio|7|1|0|0", "Davi|8|0|1|0"}, fLinhas("B"))
     End Sub
 

@@ -58,7 +58,7 @@ Partial Module MRelatoriosBasquete
             ' count at 0.
             If __Parametros.CodModalidade = 2 Then
 
-                Dim lstacoes = acoes.GetDetail.Where(Function(b) b.CODATLETA = row_1.PKCODATLETA And b.CODJOGO = __Parametros.CodJogo)
+                Dim lstacoes = acoes.GetDetail.Where(Function(b) b.CODATLETA = row_1.PKCODATLETA And b.CODJOGO = __Parametros.CodJogo And b.NOMCTRPROCESSO <> "frmSeteMetros")
                 For Each ele In lstacoes
 
                     If ele.CODFUNDAMENTO = 37 Then
@@ -74,7 +74,7 @@ Partial Module MRelatoriosBasquete
 
             ElseIf __Parametros.CodModalidade = 3 Then
 
-                Dim lstacoes = acoes.GetDetail.Where(Function(b) b.CODATLETA = row_1.PKCODATLETA And b.CODJOGO = __Parametros.CodJogo)
+                Dim lstacoes = acoes.GetDetail.Where(Function(b) b.CODATLETA = row_1.PKCODATLETA And b.CODJOGO = __Parametros.CodJogo And b.NOMCTRPROCESSO <> "frmSeteMetros")
                 For Each ele In lstacoes
 
                     If ele.CODFUNDAMENTO = 41 Then
