@@ -25,11 +25,10 @@ Partial Module MRelatoriosBasquete
             codEquipe = __Parametros.CodEquipeB
         End If
 
-        ' Only players marked for the report are listed, so qtd_relatorio is always 1, sorted by
-        ' shirt number.
+        ' The team's players, sorted by shirt number; qtd_relatorio marks those flagged for a report.
         Dim lstenum = From EJ In escala.GetDetail()
                       Join A In atleta.GetDetail() On EJ.CODATLETA Equals A.PKCODATLETA
-                      Where EJ.INDRELATORIO = True And EJ.CODTIME = codEquipe
+                      Where EJ.CODTIME = codEquipe
                       Order By EJ.NUMCAMISA
                       Select A.NOMATLETA, A.CODREGISTROFMB, A.PKCODATLETA, EJ.NUMCAMISA, EJ.INDRELATORIO
 
@@ -59,7 +58,7 @@ Partial Module MRelatoriosBasquete
             ' count at 0.
             If __Parametros.CodModalidade = 2 Then
 
-                Dim lstacoes = acoes.GetDetail.Where(Function(b) b.CODATLETA = row_1.PKCODATLETA And b.CODJOGO = __Parametros.CodJogo)
+                Dim lstacoes = acoes.GetDetail.Where(Function(b) b.CODATLETA = row_1.PKCODATLETA And b.CODJOGO = __Parametros.CodJogo And b.NOMCTRPROCESSO <> "frmSeteMetros")
                 For Each ele In lstacoes
 
                     If ele.CODFUNDAMENTO = 37 Then
@@ -75,13 +74,15 @@ Partial Module MRelatoriosBasquete
 
             ElseIf __Parametros.CodModalidade = 3 Then
 
-                Dim lstacoes = acoes.GetDetail.Where(Function(b) b.CODATLETA = row_1.PKCODATLETA And b.CODJOGO = __Parametros.CodJogo)
+                Dim lstacoes = acoes.GetDetail.Where(Function(b) b.CODATLETA = row_1.PKCODATLETA And b.CODJOGO = __Parametros.CodJogo And b.NOMCTRPROCESSO <> "frmSeteMetros")
                 For Each ele In lstacoes
 
                     If ele.CODFUNDAMENTO = 41 Then
                         qtd_FA = qtd_FA + 1
                     ElseIf ele.CODFUNDAMENTO = 42 Then
                         qtd_FD = qtd_FD + 1
+                    ElseIf ele.CODFUNDAMENTO = 46 Then
+                        qtd_GL = qtd_GL + 1
                     End If
                 Next
 
