@@ -236,7 +236,7 @@ Public Class HandebolTests
     ' ---- shoot-out resumed (issue 20) ----
 
     <Fact>
-    Public Sub DisputaRetomadaSemDesqualificadosNemAtletasDeOutroJogo()
+    Public Sub DisputaRetomadaMantemAListaDeclaradaSemDesqualificadosNemAtletasDeOutroJogo()
         Dim frm = AbreJogo()
         ' Beta gets a sixth athlete and loses #7; athlete 11 (Alfa) is on another game's list only.
         Executar("INSERT INTO ATLETA (COD_ATLETA, NOM_ATLETA, COD_FILIADO) VALUES (12, 'Atleta 12', 2)")
@@ -247,7 +247,7 @@ Public Class HandebolTests
         For Each sGrid In {"dgvTimeA", "dgvTimeB"}
             Dim dt As DataTable = CType(C(frmDisputa, sGrid), DataGridView).DataSource
             For i As Integer = 0 To 4
-                dt.Rows(i)("batedor") = CStr(i + 1)
+                dt.Rows(i)("batedor") = CStr(If(sGrid = "dgvTimeA", 5 - i, i + 1))
             Next
         Next
         Clica(frmDisputa, "btnDefinirLista")
@@ -255,13 +255,16 @@ Public Class HandebolTests
         Clica(frmDisputa, "btnAcerto")
         frmDisputa.Close()
 
-        ' Reopened, the lists are rebuilt from the stored shots.
-        frmDisputa = New frmSeteMetros(frm)
-        Responde("OK", AddressOf frmDisputa.Show)
+        ' Reopened, Alfa keeps its declared order; after a restart the lists are rebuilt from the stored shots.
         Dim fAtletas = Function(sGrid As String) CType(C(frmDisputa, sGrid), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(0).Value))
-        Assert.Equal({1, 2, 3, 4, 5}, fAtletas("dgvListaA"))
-        Assert.Equal({6, 8, 9, 10, 12}, fAtletas("dgvListaB"))
-        frmDisputa.Close()
+        For Each aEsperado In {({5, 4, 3, 2, 1}), ({5, 1, 2, 3, 4})}
+            frmDisputa = New frmSeteMetros(frm)
+            Responde("OK", AddressOf frmDisputa.Show)
+            Assert.Equal(aEsperado, fAtletas("dgvListaA"))
+            Assert.Equal({6, 8, 9, 10, 12}, fAtletas("dgvListaB"))
+            frmDisputa.Close()
+            GetType(frmSeteMetros).GetField("oListasDeclaradas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        Next
         frm.Close()
     End Sub
 

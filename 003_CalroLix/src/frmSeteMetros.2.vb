@@ -138,6 +138,8 @@ Partial Public Class frmSeteMetros
                 dtbTimeB.Rows.Add(newRowB)
             Next
 
+            ' Lists declared in this run of the program keep the coach's order.
+            If oListasDeclaradas IsNot Nothing AndAlso oListasDeclaradas.Item1 = __Parametros.CodJogo Then dtbTimeA = oListasDeclaradas.Item2 : dtbTimeB = oListasDeclaradas.Item3
             ' The sort is set again after the new rows are added, so the view lists the players
             ' who already shot first and then the rest.
             dtbTimeA.DefaultView.Sort = "ind_batedor asc"

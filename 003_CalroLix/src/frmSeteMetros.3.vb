@@ -97,6 +97,7 @@ Partial Public Class frmSeteMetros
                 MessageBox.Show("Numere de 1 a 5, sem repetir, os cinco batedores de cada equipe.", "Batedores", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
+            oListasDeclaradas = Tuple.Create(__Parametros.CodJogo, dtbTimeA, dtbTimeB)
             dgvListaA.DataSource = dtbTimeA.DefaultView
             dgvListaB.DataSource = dtbTimeB.DefaultView
             pnlJogadores.Visible = False

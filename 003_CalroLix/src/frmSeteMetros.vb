@@ -55,4 +55,7 @@ Partial Public Class frmSeteMetros
     Private dtbTimeA As DataTable
     Private dtbTimeB As DataTable
 
+    ''' <summary>The game and the lists declared by btnDefinirLista, kept while the program runs for a reopened shoot-out.</summary>
+    Private Shared oListasDeclaradas As Tuple(Of Integer, DataTable, DataTable)
+
 End Class
