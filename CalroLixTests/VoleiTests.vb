@@ -424,4 +424,123 @@ Public Class VoleiTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ValidacaoDaPreSumulaEDescartadaAoFechar()
+        Abrir().Close()
+        Dim oLista As New frmListarJogos, d As Form = Nothing
+        oLista.Show()
+        ComMensagens(Sub() Privado(oLista, "btnValidarPreSumulaA_Click", Nothing, EventArgs.Empty), Sub(x) d = x)
+        Assert.True(d.IsDisposed)
+        oLista.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ValidacaoDonaDaJanelaPrincipalAtualizaAListaDeJogos()
+        Abrir().Close()
+        ' Mono's ShowDialog makes the main window the owner; its active child is a pre-súmula window.
+        Dim oPrincipal As New Form With {.IsMdiContainer = True}
+        oPrincipal.Show()
+        Call New frmListarJogos With {.MdiParent = oPrincipal}.Show()
+        Call New Form With {.MdiParent = oPrincipal}.Show()
+        Dim d As New frmValidarPreSumulaVolei(MGlobal.__Parametros.CodEquipeA) With {.Owner = oPrincipal}
+        d.Show()
+        Assert.Empty(ComMensagens(Sub() d.Close()))
+        oPrincipal.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DesfazerSideOutDevolveOSaqueAoAdversario()
+        Dim f = Abrir()
+        Clicar(f, "btnPontoVisitante_Click")
+        Dim aAntes = Posicoes(f, "C")
+        Clicar(f, "btnPontoCasa_Click")
+        Chamar(f, "MontaDesfazerAcao")
+        ' The visitor serves again: the home team's next point rotates it, served by the visitor.
+        Clicar(f, "btnPontoCasa_Click")
+        Assert.Equal(aAntes.Skip(1).Concat(aAntes.Take(1)), Posicoes(f, "C"))
+        Assert.Equal(Atleta(MGlobal.__Parametros.CodEquipeB, 1), Acoes(48).Last().CODATLETASAQUE)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SubstituicoesContadasPorSetELadoSemAsDoLibero()
+        Dim f = Abrir()
+        Dim iA = MGlobal.__Parametros.CodEquipeA, iB = MGlobal.__Parametros.CodEquipeB
+        ' The visitor's libero replaces shirt 6 (back row): no substitution.
+        Campo(f, "iCodAtletaSelecionado", Atleta(iB, 6)) : Campo(f, "iCodReservaSelecionado", Atleta(iB, 14))
+        Chamar(f, "Substituicao", iB, False)
+        Assert.EndsWith(": 0", Texto(f, "btnSubstituicoesVisitante"))
+        ' Set 2 with the visitor on the left: its substitution counts on the left.
+        Call New csEtapa With {.NUMETAPA = 2, .CODJOGO = MGlobal.__Parametros.CodJogo, .CODTIMEESQUERDA = iB, .CODTIMEDIREITA = iA, .Status = MConfig.enumDBStatus.Add}.Submit()
+        Campo(f, "iNumEtapa", 2)
+        Campo(f, "iCodAtletaSelecionado", Atleta(iB, 2)) : Campo(f, "iCodReservaSelecionado", Atleta(iB, 7))
+        Chamar(f, "Substituicao", iB, False)
+        Assert.EndsWith(": 1", Texto(f, "btnSubstituicoesCasa"))
+        Assert.EndsWith(": 0", Texto(f, "btnSubstituicoesVisitante"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SubstituicaoDoLadoDireitoOferecidaDepoisDeOutra()
+        Dim f = Abrir()
+        Campo(f, "iCodAtletaSelecionado", Atleta(MGlobal.__Parametros.CodEquipeA, 2))
+        Campo(f, "iCodReservaSelecionado", Atleta(MGlobal.__Parametros.CodEquipeA, 7))
+        Chamar(f, "Substituicao", MGlobal.__Parametros.CodEquipeA, False)
+        ' The visitor's shirt 2 is picked on court, then its first reserve (shirt 7) in the grid.
+        Campo(f, "iCodAtletaSelecionado", Atleta(MGlobal.__Parametros.CodEquipeB, 2))
+        Dim lMsg = ComMensagens(Sub() Selecionar(CType(f.Controls.Find("dgvTitularVisitante", True)(0), DataGridView), 0))
+        Assert.Contains(lMsg, Function(s) s.Contains("Deseja substituir o atleta nº 2 pelo atleta nº 7"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RetardoComPontoPassaOSaqueDoLadoCerto()
+        Dim f = Abrir()
+        Dim iA = MGlobal.__Parametros.CodEquipeA, iB = MGlobal.__Parametros.CodEquipeB
+        Clicar(f, "btnPontoVisitante_Click")
+        Dim aCasa = Posicoes(f, "C"), aVisitante = Posicoes(f, "V")
+        ' The visitor's second delay: point and serve to the home team, which rotates.
+        Clicar(f, "btnRetardoVisitante_Click") : Clicar(f, "btnRetardoVisitante_Click")
+        Assert.Equal(aCasa.Skip(1).Concat(aCasa.Take(1)), Posicoes(f, "C"))
+        ' A first delay (warning) moves nobody.
+        Clicar(f, "btnRetardoCasa_Click")
+        Assert.Equal(aVisitante, Posicoes(f, "V"))
+        ' Set 2, visitor on the left: its third delay gives no point, the home team's second one is a point for the visitor.
+        Call New csEtapa With {.NUMETAPA = 2, .CODJOGO = MGlobal.__Parametros.CodJogo, .CODTIMEESQUERDA = iB, .CODTIMEDIREITA = iA, .Status = MConfig.enumDBStatus.Add}.Submit()
+        Campo(f, "iNumEtapa", 2)
+        Clicar(f, "btnRetardoCasa_Click") : Clicar(f, "btnRetardoVisitante_Click")
+        Assert.Equal({iB, iA}, Acoes(54).Skip(3).Select(Function(AJ) AJ.CODTIME))
+        Assert.Equal({iA, iB}, Acoes(51).Select(Function(AJ) AJ.CODTIME))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SumulaDaSolicitacaoIndevidaPontoDoAdversario()
+        Dim f = Abrir()
+        ComMensagens(Sub()
+                         Clicar(f, "btnSIcasa_Click")
+                         Clicar(f, "btnSIcasa_Click")
+                     End Sub)
+        Dim oSet = MRelatoriosBasquete.montaResultadosSets().Rows(0)
+        Assert.Equal({0, 1}, {CInt(oSet("PontosA")), CInt(oSet("PontosB"))})
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SumulaTrazAsSubstituicoesDoSet()
+        Dim f = Abrir()
+        Campo(f, "iCodAtletaSelecionado", Atleta(MGlobal.__Parametros.CodEquipeA, 2))
+        Campo(f, "iCodReservaSelecionado", Atleta(MGlobal.__Parametros.CodEquipeA, 7))
+        Chamar(f, "Substituicao", MGlobal.__Parametros.CodEquipeA, False)
+        Dim oSubs = MRelatoriosBasquete.montaSubsSets("A", "1").Rows(0)
+        Assert.Equal({"1", "2", "7"}, {CStr(oSubs("Iniciante1")), CStr(oSubs("Iniciante2")), CStr(oSubs("Substituto2"))})
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SumulaTrazOsLiberos()
+        Abrir().Close()
+        Assert.Equal("14", CStr(MRelatoriosBasquete.montaAtletasVolei("B", True).Rows(0)("NrCamisa")))
+    End Sub
+
 End Class

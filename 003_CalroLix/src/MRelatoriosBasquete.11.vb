@@ -161,9 +161,10 @@ Partial Public Module MRelatoriosBasquete
                  Join EJ In lstEJ On ATL.PKCODATLETA Equals EJ.CODATLETA Select ATL, EJ
 
         ' Take runs before the Order By below, so when more athletes qualify than the cap, the
-        ' ones kept do not depend on shirt number; only the kept rows are then sorted.
+        ' ones kept do not depend on shirt number; only the kept rows are then sorted. A libero is
+        ' never a starter.
         Dim liberos2 = From b In j1
-                       Where b.ATL.CODFILIADO = oTime.CODFILIADO AndAlso b.EJ.INDLIBERO = indLibero AndAlso b.EJ.INDTITULAR
+                       Where b.ATL.CODFILIADO = oTime.CODFILIADO AndAlso b.EJ.INDLIBERO = indLibero AndAlso (indLibero OrElse b.EJ.INDTITULAR)
                        Take qtdLitha
 
         Dim SortedJ1 = From b In liberos2

@@ -67,62 +67,62 @@ Partial Public Module MRelatoriosBasquete
         ' tied to the current game.
         With MGlobal.__Parametros
 
-            ' Starters are lineup rows for this team and game with both ESCALACAO and TITULAR
-            ' true. The inner joins drop a lineup row that has no matching athlete or stage row.
+            ' Starters are the set's athletes in positions 1 to 6 of this team (the A columns hold
+            ' the left team's). The inner joins drop a lineup row that has no matching athlete.
             Dim iniciantes = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA1A, ET.CODATLETA1B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
 
             Dim iniciantes2 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA2A, ET.CODATLETA2B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes3 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA3A, ET.CODATLETA3B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes4 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA4A, ET.CODATLETA4B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes5 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA5A, ET.CODATLETA5B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes6 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA6A, ET.CODATLETA6B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
 
             ' 0 marks a slot with no starter. Each substitution block below is skipped for a 0

@@ -209,11 +209,14 @@ Partial Public Module MRelatoriosBasquete
                     Join TI As csTimeFields In time.GetDetail("") On AJ.CODTIME Equals TI.PKCODTIME
                     Where AJ.CODJOGO = __Parametros.CodJogo AndAlso
                           AJ.NUMETAPA = iNumEtapa AndAlso
-                          TI.CODFILIADO = CodFilidado
+                          TI.CODFILIADO = CodFilidado AndAlso
+                          AJ.CODFUNDAMENTO <> 75
                     Select FU.QTDPONTO)
+        ' The opponent's improper requests (75, saved with the requesting team) add one point each beyond the first, as RetornaPontosEtapa.
+        Dim Solicitacoes = sets.Where(Function(AJ) AJ.CODFUNDAMENTO = 75 AndAlso AJ.NUMETAPA = iNumEtapa AndAlso AJ.CODTIME <> iCodTIme).Count()
 
         ' Sums the point value of each action's fundamental; no matching actions gives 0.
-        Return Acao.Sum()
+        Return Acao.Sum() + Math.Max(Solicitacoes - 1, 0)
 
     End Function
 

@@ -107,20 +107,21 @@ Partial Public Class frmInputVlb
             Dim etapas = From ET In oEtapa.GetDetail(String.Empty) _
                          Where (ET.CODTIMEESQUERDA = Jogo.CODEQUIPEA And ET.CODTIMEDIREITA = Jogo.CODEQUIPEB) Or _
                                (ET.CODTIMEESQUERDA = Jogo.CODEQUIPEB And ET.CODTIMEDIREITA = Jogo.CODEQUIPEA) _
+                         Where ET.NUMETAPA = iNumEtapa _
                          Select CODTIMEDIREITA = ET.CODTIMEDIREITA, CODTIMEESQUERDA = ET.CODTIMEESQUERDA
             ' If no set matches these two teams, the button texts stay as they were.
             If etapas.Count > 0 Then
                 ' The team of the outgoing athlete decides which side a substitution counts for.
-                ' Only substitutions in the current set are counted.
+                ' Only substitutions in the current set are counted; libero replacements are not substitutions.
                 Dim VisitanteEntra As Integer = (From SU In Sub1.GetDetail(String.Empty) _
                                                  Join EJentr In Escl.GetDetail(String.Empty) On SU.CODATLETAENTRADA Equals EJentr.CODATLETA _
                                                  Join EJsai In Escl.GetDetail(String.Empty) On SU.CODATLETASAIDA Equals EJsai.CODATLETA _
-                                                 Where EJsai.CODTIME = etapas(0).CODTIMEDIREITA And SU.NUMETAPA = iNumEtapa).Count
+                                                 Where EJsai.CODTIME = etapas(0).CODTIMEDIREITA And SU.NUMETAPA = iNumEtapa And Not (EJentr.INDLIBERO Or EJsai.INDLIBERO)).Count
 
                 Dim CasaEntra As Integer = (From SU In Sub1.GetDetail(String.Empty) _
                                             Join EJentr In Escl.GetDetail(String.Empty) On SU.CODATLETAENTRADA Equals EJentr.CODATLETA _
                                             Join EJsai In Escl.GetDetail(String.Empty) On SU.CODATLETASAIDA Equals EJsai.CODATLETA _
-                                            Where EJsai.CODTIME = etapas(0).CODTIMEESQUERDA And SU.NUMETAPA = iNumEtapa).Count
+                                            Where EJsai.CODTIME = etapas(0).CODTIMEESQUERDA And SU.NUMETAPA = iNumEtapa And Not (EJentr.INDLIBERO Or EJsai.INDLIBERO)).Count
 
                 btnSubstituicoesCasa.Text = "Substituições neste Set: " & CasaEntra
                 btnSubstituicoesVisitante.Text = "Substituições neste Set: " & VisitanteEntra

@@ -110,32 +110,32 @@ Partial Public Class frmInputVlb
     End Sub
     Private Sub btnRetardoCasa_Click(sender As Object, e As EventArgs) Handles btnRetardoCasa.Click
         Try
+            ' The left and right teams of the current set.
+            Dim ListaEtapa = From ET In New csEtapa().GetDetail() Where ET.NUMETAPA = iNumEtapa And ET.CODJOGO = __Parametros.CodJogo Select ET.CODTIMEDIREITA, ET.CODTIMEESQUERDA
             ' Set before InserirAcao(54, -1), which passes -1 instead of a team code.
-            Me.iCodTimeSelecionado = __Parametros.CodEquipeA
+            Me.iCodTimeSelecionado = ListaEtapa(0).CODTIMEESQUERDA
 
             With New csAcaojogo
                 Dim oJogo As New csJogo
                 oJogo.GetDetail(__Parametros.CodJogo)
                 ' The count runs before InserirAcao(54, -1), so it excludes the delay being
                 ' recorded now. It spans every set of the match, not only the current one.
-                ' Example: with one earlier delay for team A, Pontos = 1 and team B gets action
+                ' Example: with one earlier delay for the left team, Pontos = 1 and the right team gets action
                 ' 51. With none or with two, only the 54 is stored.
-                Dim Pontos As Integer = (From ET In .GetDetail() Where ET.CODJOGO = oJogo.PKCODJOGO And ET.CODFUNDAMENTO = 54 And ET.CODTIME = __Parametros.CodEquipeA).Count()
+                Dim Pontos As Integer = (From ET In .GetDetail() Where ET.CODJOGO = oJogo.PKCODJOGO And ET.CODFUNDAMENTO = 54 And ET.CODTIME = ListaEtapa(0).CODTIMEESQUERDA).Count()
                 InserirAcao(54, -1)
 
-                ' Only a count of exactly one awards the opposing point. Either way,
-                ' trocarPosicao(False) runs below, so after an awarded point it runs a second
-                ' time.
+                ' Only a count of exactly one awards the opposing point, and the right team
+                ' takes the serve.
                 If Pontos = 1 Then
                     bMontaTela = True
-                    InserirAcao(51, __Parametros.CodEquipeB)
+                    InserirAcao(51, ListaEtapa(0).CODTIMEDIREITA)
                     bEsperaRallyB = False
                     bEsperaRallyA = False
                     Me.trocarPosicao(False)
                     Me.ParadaTecnica()
                     bMontaTela = False
                 End If
-                Me.trocarPosicao(False)
 
             End With
         Catch ex As Exception
@@ -144,23 +144,24 @@ Partial Public Class frmInputVlb
     End Sub
     Private Sub btnRetardoVisitante_Click(sender As Object, e As EventArgs) Handles btnRetardoVisitante.Click
         Try
-            Me.iCodTimeSelecionado = __Parametros.CodEquipeB
+            Dim ListaEtapa = From ET In New csEtapa().GetDetail() Where ET.NUMETAPA = iNumEtapa And ET.CODJOGO = __Parametros.CodJogo Select ET.CODTIMEDIREITA, ET.CODTIMEESQUERDA
+            Me.iCodTimeSelecionado = ListaEtapa(0).CODTIMEDIREITA
             With New csAcaojogo
                 Dim oJogo As New csJogo
                 oJogo.GetDetail(__Parametros.CodJogo)
-                Dim Pontos As Integer = (From ET In .GetDetail() Where ET.CODJOGO = oJogo.PKCODJOGO And ET.CODFUNDAMENTO = 54 And ET.CODTIME = __Parametros.CodEquipeB).Count()
+                Dim Pontos As Integer = (From ET In .GetDetail() Where ET.CODJOGO = oJogo.PKCODJOGO And ET.CODFUNDAMENTO = 54 And ET.CODTIME = ListaEtapa(0).CODTIMEDIREITA).Count()
                 InserirAcao(54, -1)
 
+                ' The point and the serve go to the left team.
                 If Pontos = 1 Then
                     bMontaTela = True
-                    InserirAcao(51, __Parametros.CodEquipeA)
+                    InserirAcao(51, ListaEtapa(0).CODTIMEESQUERDA)
                     bEsperaRallyB = False
                     bEsperaRallyA = False
-                    Me.trocarPosicao(False)
+                    Me.trocarPosicao(True)
                     Me.ParadaTecnica()
                     bMontaTela = False
                 End If
-                Me.trocarPosicao(False)
             End With
         Catch ex As Exception
             MessageBox.Show(CStr(TrataErro(New Exception(ex.Message & " - btnRetardoVisitante_Click - linha: " & Erl()))))

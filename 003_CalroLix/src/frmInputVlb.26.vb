@@ -93,33 +93,12 @@ Partial Public Class frmInputVlb
                 ' case the selections are cleared.
                 If (Jogador_entrada.Count > 0 And Jogador_saida.Count > 0) Then
                     If Jogador_entrada(0).CODTIME = Jogador_saida(0).CODTIME Then
-                        ' /// já foi verificado se o jogador reserva pertence como titular da partida anterior
-                        ' /// o indicador de "Entrou" não precisa ser validado pois no JOIN da consulta da tabela csSubstituicao vai dar NULL
-                        Dim cSB As New csSubstituicao
-                        Dim ListSubs = From SU In cSB.GetDetail Join EJ In CLesc.GetDetail On SU.CODATLETAENTRADA Equals EJ.CODATLETA Where EJ.INDTITULAR Select CodEntra = SU.CODATLETAENTRADA, CodSai = SU.CODATLETASAIDA, SU.PKCODSUBSTITUICAO
-                        ' If no recorded substitution brought in a starter, the swap is offered
-                        ' straight away.
-                        If ListSubs.Count = 0 Then
-                            If MessageBox.Show("Deseja substituir o atleta nº " & Jogador_saida(0).NUMCAMISA & " pelo atleta nº " & Jogador_entrada(0).NUMCAMISA & "?" & IIf(bSaiuCapitao = True, " Caso sim, deverá escolher um novo capitão.", ""), "Substituição", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                                ' BeginInvoke: the bench grid is rebound after its mouse-down ends (rebinding inside it crashes Mono's DataGridView).
-                                BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
-                            Else
-                                limparGrids()
-                            End If
+                        ' The swap is offered as on the left side; Substituicao checks it.
+                        If MessageBox.Show("Deseja substituir o atleta nº " & Jogador_saida(0).NUMCAMISA & " pelo atleta nº " & Jogador_entrada(0).NUMCAMISA & "?" & IIf(bSaiuCapitao = True, " Caso sim, deverá escolher um novo capitão.", ""), "Substituição", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                            ' BeginInvoke: the bench grid is rebound after its mouse-down ends (rebinding inside it crashes Mono's DataGridView).
+                            BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
                         Else
-                            ' Otherwise the swap is allowed only if the chosen player was already
-                            ' substituted out in this stage.
-                            Dim sbReserva = From S As csSubstituicaoFields In cSB.GetDetail Where S.CODJOGO = __Parametros.CodJogo And S.CODATLETASAIDA = iCodReservaSelecionado And S.NUMETAPA = iNumEtapa
-                            'Verifica se já trocou o atleta titular por um reserva anteriormente
-                            If sbReserva.Count > 0 Then
-                                If MessageBox.Show("Deseja substituir o atleta nº " & Jogador_saida(0).NUMCAMISA & " pelo atleta nº " & Jogador_entrada(0).NUMCAMISA & "?" & IIf(bSaiuCapitao = True, " Caso sim, deverá escolher um novo capitão.", ""), "Substituição", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                                    BeginInvoke(New Action(Sub() Substituicao(IdEquipeMandante(0), False)))
-                                Else
-                                    limparGrids()
-                                End If
-                            Else
-                                limparGrids()
-                            End If
+                            limparGrids()
                         End If
                     Else
                         limparGrids()

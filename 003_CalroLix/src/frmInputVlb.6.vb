@@ -88,9 +88,8 @@ Partial Public Class frmInputVlb
       End If
 
       AcaoJogo.GetDetail(iCodAJ)
-      ' Actions with CODTIME equal to 0 are sorted newest first, so UltimoSaque(0) is the latest
-      ' one.
-      Dim UltimoSaque = (From AJ In AcaoJogo.GetDetail(String.Empty) Join FU In Fundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO Where AJ.CODTIME.Equals(0) Select AJ.CODATLETASAQUE, AJ.CODTIME, AJ.PKCODACAOJOGO Order By PKCODACAOJOGO Descending)
+      ' The undone point's server and its team serve again.
+      Dim UltimoSaque = (From AJ In AcaoJogo.GetDetail(String.Empty) Join EJ In Escalacao.GetDetail(String.Empty) On AJ.CODATLETASAQUE Equals EJ.CODATLETA Where AJ.PKCODACAOJOGO = iCodAJ Select AJ.CODATLETASAQUE, EJ.CODTIME)
 
       If UltimoSaque.Count > 0 Then
         Dim timeSaque As New GALRANIA.Dados.csTime
@@ -114,13 +113,8 @@ Partial Public Class frmInputVlb
         End If
       End If
 
-      Dim lJog = (From EJ In Escalacao.GetDetail(String.Empty) Where EJ.CODJOGO = jogo.PKCODJOGO _
-               Select EJ.CODATLETA)
-
-      ' iCodSaque takes the match's first lineup athlete and keeps its old value when the lineup
-      ' is empty.
-      If lJog.Count > 0 Then
-        iCodSaque = lJog(0)
+      If UltimoSaque.Count > 0 Then
+        iCodSaque = UltimoSaque(0).CODATLETASAQUE
       End If
     Catch ex As Exception
       Throw New Exception(ex.InnerException.Message.ToString)

@@ -283,6 +283,7 @@ Partial Public Class frmListarJogos
                 Dim frmFicha As New frmValidarPreSumulaVolei(__Parametros.CodEquipeA)
                 frmFicha.Owner = Me
                 frmFicha.ShowDialog()
+                frmFicha.Dispose() 'Mono: a dialog left undisposed is finalized later, after its owner
             Else
                 Dim frmFicha As New frmValidarPreSumula(__Parametros.CodEquipeA)
                 frmFicha.Owner = Me
@@ -303,6 +304,7 @@ Partial Public Class frmListarJogos
                 Dim frmFicha As New frmValidarPreSumulaVolei(__Parametros.CodEquipeB)
                 frmFicha.Owner = Me
                 frmFicha.ShowDialog()
+                frmFicha.Dispose() 'Mono: a dialog left undisposed is finalized later, after its owner
             Else
                 Dim frmFicha As New frmValidarPreSumula(__Parametros.CodEquipeB)
                 frmFicha.Owner = Me

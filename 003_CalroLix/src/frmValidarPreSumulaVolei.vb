@@ -378,7 +378,7 @@ Public Class frmValidarPreSumulaVolei
 
     Private Sub frmValidarPreSumula_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Try
-            Dim Frm As frmListarJogos = If(TypeOf Me.Owner Is frmListarJogos, Me.Owner, Me.Owner.ActiveMdiChild) 'Mono's ShowDialog makes the main window the owner
+            Dim Frm As frmListarJogos = If(TypeOf Me.Owner Is frmListarJogos, Me.Owner, Me.Owner.MdiChildren.OfType(Of frmListarJogos)().First()) 'Mono's ShowDialog makes the main window the owner
             Frm.CarregarJogo()
         Catch ex As Exception
             MessageBox.Show(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message & " - frmValidarPreSumula_FormClosed - linha: " & Erl)))
