@@ -534,6 +534,11 @@ Public Class VoleiTests
         Chamar(f, "Substituicao", MGlobal.__Parametros.CodEquipeA, False)
         Dim oSubs = MRelatoriosBasquete.montaSubsSets("A", "1").Rows(0)
         Assert.Equal({"1", "2", "7"}, {CStr(oSubs("Iniciante1")), CStr(oSubs("Iniciante2")), CStr(oSubs("Substituto2"))})
+        ' Set 2, shirt 2 starting again: no substitution in this set yet.
+        Call New csEtapa With {.NUMETAPA = 2, .CODJOGO = MGlobal.__Parametros.CodJogo, .CODTIMEESQUERDA = MGlobal.__Parametros.CodEquipeA, .CODTIMEDIREITA = MGlobal.__Parametros.CodEquipeB,
+            .CODATLETA2A = Atleta(MGlobal.__Parametros.CodEquipeA, 2), .Status = MConfig.enumDBStatus.Add}.Submit()
+        oSubs = MRelatoriosBasquete.montaSubsSets("A", "2").Rows(0)
+        Assert.Equal({"2", ""}, {CStr(oSubs("Iniciante2")), oSubs("Substituto2").ToString()})
         f.Close()
     End Sub
 

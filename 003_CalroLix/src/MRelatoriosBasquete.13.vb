@@ -144,7 +144,7 @@ Partial Public Module MRelatoriosBasquete
             row.Item("Iniciante5") = If(iniciantes5.Count > 0, iniciantes5(0).NUMCAMISA, 0)
             row.Item("Iniciante6") = If(iniciantes6.Count > 0, iniciantes6(0).NUMCAMISA, 0)
 
-            ' Looks for a substitution where this starter left. Its entering player becomes the
+            ' Looks for a substitution of this set where this starter left. Its entering player becomes the
             ' substitute, and its two point counts give the score at entry. The joins keep only
             ' substitutions where both players have lineup rows.
             If iCodAtletaEntr1 <> 0 Then
@@ -154,7 +154,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr1
+                             Where EJsaid.CODATLETA = iCodAtletaEntr1 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 ' With no substitution found, Substituto1, TempoEntrada1 and TempoSaida1 are left
@@ -178,7 +178,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs1(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs1(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
 
@@ -203,7 +203,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr2
+                             Where EJsaid.CODATLETA = iCodAtletaEntr2 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs2.Count > 0 Then
@@ -219,7 +219,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs2(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs2(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu1.Count > 0 Then
@@ -239,7 +239,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr3
+                             Where EJsaid.CODATLETA = iCodAtletaEntr3 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs3.Count > 0 Then
@@ -254,7 +254,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs3(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs3(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu3.Count > 0 Then
@@ -275,7 +275,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr4
+                             Where EJsaid.CODATLETA = iCodAtletaEntr4 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs4.Count > 0 Then
@@ -290,7 +290,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs4(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs4(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu4.Count > 0 Then
@@ -312,7 +312,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr5
+                             Where EJsaid.CODATLETA = iCodAtletaEntr5 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs5.Count > 0 Then
@@ -327,7 +327,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs5(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs5(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu5.Count > 0 Then
@@ -349,7 +349,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr6
+                             Where EJsaid.CODATLETA = iCodAtletaEntr6 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs6.Count > 0 Then
@@ -364,7 +364,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs6(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs6(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu6.Count > 0 Then
