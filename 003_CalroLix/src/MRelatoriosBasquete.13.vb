@@ -67,62 +67,62 @@ Partial Public Module MRelatoriosBasquete
         ' tied to the current game.
         With MGlobal.__Parametros
 
-            ' Starters are lineup rows for this team and game with both ESCALACAO and TITULAR
-            ' true. The inner joins drop a lineup row that has no matching athlete or stage row.
+            ' Starters are the set's athletes in positions 1 to 6 of this team (the A columns hold
+            ' the left team's). The inner joins drop a lineup row that has no matching athlete.
             Dim iniciantes = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA1A, ET.CODATLETA1B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
 
             Dim iniciantes2 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA2A, ET.CODATLETA2B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes3 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA3A, ET.CODATLETA3B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes4 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA4A, ET.CODATLETA4B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes5 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA5A, ET.CODATLETA5B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
             Dim iniciantes6 = From ET In clsetapa.GetDetail("")
                              Join EJ In cls.GetDetail("")
-                             On ET.PKCODETAPA Equals EJ.CODATLETA
+                             On If(ET.CODTIMEESQUERDA = tm.PKCODTIME, ET.CODATLETA6A, ET.CODATLETA6B) Equals EJ.CODATLETA
                              Join ATL In clsatleta.GetDetail("")
                              On EJ.CODATLETA Equals ATL.PKCODATLETA
                              Where EJ.CODTIME = tm.PKCODTIME _
                              And EJ.CODJOGO = .CodJogo _
-                             And EJ.INDTITULAR = True And EJ.INDTITULARENTRADA = True
+                             And ET.NUMETAPA = iNumEtapa
                              Select ATL.NOMATLETA, EJ.NUMCAMISA, ATL.PKCODATLETA
 
             ' 0 marks a slot with no starter. Each substitution block below is skipped for a 0
@@ -144,7 +144,7 @@ Partial Public Module MRelatoriosBasquete
             row.Item("Iniciante5") = If(iniciantes5.Count > 0, iniciantes5(0).NUMCAMISA, 0)
             row.Item("Iniciante6") = If(iniciantes6.Count > 0, iniciantes6(0).NUMCAMISA, 0)
 
-            ' Looks for a substitution where this starter left. Its entering player becomes the
+            ' Looks for a substitution of this set where this starter left. Its entering player becomes the
             ' substitute, and its two point counts give the score at entry. The joins keep only
             ' substitutions where both players have lineup rows.
             If iCodAtletaEntr1 <> 0 Then
@@ -154,7 +154,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr1
+                             Where EJsaid.CODATLETA = iCodAtletaEntr1 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 ' With no substitution found, Substituto1, TempoEntrada1 and TempoSaida1 are left
@@ -178,7 +178,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs1(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs1(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
 
@@ -203,7 +203,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr2
+                             Where EJsaid.CODATLETA = iCodAtletaEntr2 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs2.Count > 0 Then
@@ -219,7 +219,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs2(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs2(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu1.Count > 0 Then
@@ -239,7 +239,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr3
+                             Where EJsaid.CODATLETA = iCodAtletaEntr3 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs3.Count > 0 Then
@@ -254,7 +254,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs3(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs3(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu3.Count > 0 Then
@@ -275,7 +275,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr4
+                             Where EJsaid.CODATLETA = iCodAtletaEntr4 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs4.Count > 0 Then
@@ -290,7 +290,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs4(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs4(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu4.Count > 0 Then
@@ -312,7 +312,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr5
+                             Where EJsaid.CODATLETA = iCodAtletaEntr5 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs5.Count > 0 Then
@@ -327,7 +327,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs5(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs5(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu5.Count > 0 Then
@@ -349,7 +349,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr6
+                             Where EJsaid.CODATLETA = iCodAtletaEntr6 And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs6.Count > 0 Then
@@ -364,7 +364,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs6(0).CODATLETAENTRADA
+                             Where EJsaid.CODATLETA = subs6(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu6.Count > 0 Then
