@@ -112,7 +112,7 @@ Public Class frmPedidoTempo
         Try
             ' A refused request closes the dialog instead of letting the user enter another time.
             If Not VerificaPedido() Then
-                Me.Close()
+                Me.DialogResult = DialogResult.Cancel
                 Exit Sub
             End If
             Dim csPdT As New csPedidotempo
@@ -150,7 +150,8 @@ Public Class frmPedidoTempo
 
             End Try
             MessageBox.Show("Pedido de tempo inserido com sucesso!", "Pedido Tempo", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.Close()
+            ' Closes the dialog also when called from Load, where Close() is ignored under Mono.
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MessageBox.Show(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message & " - VerificaPedido - linha: " & Erl())))
         End Try

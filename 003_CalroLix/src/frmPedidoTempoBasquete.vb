@@ -135,7 +135,8 @@ Public Class frmPedidoTempoBasquete
                 End With
             Next
             frmIN.pedidoEquipe(iCodTime)
-            Me.Close()
+            ' Closes the dialog also when called from Load, where Close() is ignored under Mono.
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
