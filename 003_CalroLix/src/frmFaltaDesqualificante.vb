@@ -32,7 +32,6 @@ Public Class frmFaltaDesqualificante
     '---E utilizado para cancelamentos
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
         Me.Close()
-        MyBase.Dispose()
     End Sub
 
     Private Sub frmFaltasAtletas_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp

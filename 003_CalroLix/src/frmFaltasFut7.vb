@@ -10,7 +10,6 @@ Public Class frmFaltasFut7
 #Region "Buttons"
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
         Me.Close()
-        MyBase.Dispose()
     End Sub
 
     Private Sub btnSair_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSair.MouseEnter

@@ -5,7 +5,6 @@ Public Class frmFaltasFutsal
 
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
         Me.Close()
-        MyBase.Dispose()
     End Sub
 
     Dim sSql As String = String.Empty
