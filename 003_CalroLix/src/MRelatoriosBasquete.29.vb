@@ -275,7 +275,7 @@ Partial Public Module MRelatoriosBasquete
         End If
         If MembroPorFuncao(lComissao, "ASSISTENTE TECNICO") IsNot Nothing Then dr("AssistenteTecnico") = MembroPorFuncao(lComissao, "ASSISTENTE TECNICO").Nome
         If MembroPorFuncao(lComissao, "ASSISTENTE TECNICO 2") IsNot Nothing Then dr("AssistenteTecnico2") = MembroPorFuncao(lComissao, "ASSISTENTE TECNICO 2").Nome
-        dr("PossuiProtesto") = False
+        dr("PossuiProtesto") = New csProtestojogo().GetDetail(String.Empty).Any(Function(P) P.CODJOGO = __Parametros.CodJogo And P.CODTIME = iCodTime)
 
         Dim fTime As Func(Of csAcaojogoFields, Integer) = TimeDaAcao()
         Dim lAcoes = (From AJ In New csAcaojogo().GetDetail(String.Empty)

@@ -58,7 +58,7 @@ Partial Public Module MRelatoriosBasquete
         dtbLanceALance.Columns.Add("num_camisa", Type.GetType("System.Int32"))
         dtbLanceALance.Columns.Add("nom_fundamento", Type.GetType("System.String"))
         dtbLanceALance.Columns.Add("qtd_ponto", Type.GetType("System.Int32"))
-        dtbLanceALance.Columns.Add("dat_ctr_inclusao", Type.GetType("System.String"))
+        dtbLanceALance.Columns.Add("dat_ctr_inclusao", Type.GetType("System.DateTime"))
         dtbLanceALance.Columns.Add("cod_time", Type.GetType("System.Int32"))
         dtbLanceALance.Columns.Add("ind_acao", Type.GetType("System.Boolean"))
         dtbLanceALance.Columns.Add("Qtd_Tempo", Type.GetType("System.String"))
@@ -388,15 +388,13 @@ Partial Public Module MRelatoriosBasquete
 
         ' This recalculation overwrites every Placar set above, substitution and timeout rows
         ' included. For each row it sums FU.QTDPONTO, the fundamento's points rather than the
-        ' action's, over actions with a period up to the row's period and a clock value up to the
-        ' row's QTD_TEMPO_JOGO. The team is the one in the athlete's line-up row. The query runs
-        ' once per output row.
+        ' action's, over the actions included up to the row's inclusion time (the clock counts
+        ' down in basketball and up in handball and futsal). The team is the one in the athlete's
+        ' line-up row; fundamento 53 scores for the other team. The query runs once per output row.
         For Each drwLinha In dtoRetorno.Rows
 
-            ' These column names differ only in case from the ones set above. DataTable name
+            ' This column name differs only in case from the one set above. DataTable name
             ' lookup accepts this.
-            Dim intReposicaoNumEtapaUltimoLance As Integer = drwLinha("NUM_ETAPA")
-            Dim intReposicaoQtdTempoJogo As Integer = drwLinha("QTD_TEMPO_JOGO")
             Dim dtReposicaoDatCtrInclusao As Date = drwLinha("DAT_CTR_INCLUSAO")
             Dim intReposicaoPontosTimeA As Integer = 0
             Dim intReposicaoPontosTimeB As Integer = 0
@@ -404,8 +402,8 @@ Partial Public Module MRelatoriosBasquete
             For Each rwsAtualizacaoPlacar In (
                                                 From AJ In celAcaoJogo.GetDetail(String.Empty) Join FU In celFundamento.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                                 Join EJ In celEscalacaoJogo.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA
-                                                Where AJ.NUMETAPA <= intReposicaoNumEtapaUltimoLance And AJ.QTDTEMPOJOGO <= intReposicaoQtdTempoJogo
-                                                Select FU.QTDPONTO, EJ.CODTIME
+                                                Where AJ.DATCTRINCLUSAO <= dtReposicaoDatCtrInclusao
+                                                Select FU.QTDPONTO, CODTIME = If(FU.PKCODFUNDAMENTO <> 53, EJ.CODTIME, If(EJ.CODTIME = intTimeAEquipeCasa, intTimeBEquipeVisitante, intTimeAEquipeCasa))
                                              )
 
                 If rwsAtualizacaoPlacar.CODTIME = intTimeAEquipeCasa Then
