@@ -102,6 +102,32 @@ Public Class BasqueteTests
     End Sub
 
     <Fact>
+    Public Sub PedidoDeTempoComCronometroGravaUmaVezEFecha()
+        Dim frm = AbreJogo()
+        Define(frm, "usarCronometro", True) : Define(frm, "timeLeft", 300)
+        ' As in the program: the screen is an MDI child of the main window, shown modally and active.
+        Dim fPrincipal As New Form With {.IsMdiContainer = True}
+        frm.MdiParent = fPrincipal
+        Dim bAberto As Boolean, sPedidos As String = Nothing
+        AddHandler fPrincipal.Shown, Sub()
+                                         For i As Integer = 1 To 20
+                                             If Form.ActiveForm Is fPrincipal Then Exit For
+                                             Application.DoEvents() : Threading.Thread.Sleep(50)
+                                         Next
+                                         ' A dialog left open after its own save offers Inserir, and the user presses it.
+                                         Clica(frm, "btnTotalPedidoTempoEquipeA", , Sub(f)
+                                                                                        If f IsNot fPrincipal Then bAberto = True : CType(D(f, "btnInserir"), Button).PerformClick()
+                                                                                    End Sub)
+                                         sPedidos = Texto(frm, "btnQtdPedidoTempoCasa")
+                                         fPrincipal.Close()
+                                     End Sub
+        fPrincipal.ShowDialog()
+        Assert.False(bAberto)
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO"))
+        Assert.Equal("1", sPedidos)
+    End Sub
+
+    <Fact>
     Public Sub IniciaJogoCestasCestaContraEDelecaoDevolveOsPontos()
         Dim frm = AbreJogo(False)
         Assert.Equal("Iniciar jogo", Texto(frm, "btnFinalizarJogo"))
@@ -287,34 +313,6 @@ Public Class BasqueteTests
         Assert.Equal("P4", Texto(frm2, "btnPeriodoAtual1"))
         Assert.False(CType(C(frm2, "btnAcao1"), Button).Enabled)
         frm2.Close()
-    End Sub
-
-    ' ---- issue 19: the timeout dialog under Mono ----
-
-    <Fact>
-    Public Sub PedidoDeTempoComCronometroGravaUmaVezEFecha()
-        Dim frm = AbreJogo()
-        Define(frm, "usarCronometro", True) : Define(frm, "timeLeft", 300)
-        ' As in the program: the screen is an MDI child of the main window, shown modally and active.
-        Dim fPrincipal As New Form With {.IsMdiContainer = True}
-        frm.MdiParent = fPrincipal
-        Dim bAberto As Boolean, sPedidos As String = Nothing
-        AddHandler fPrincipal.Shown, Sub()
-                                         For i As Integer = 1 To 20
-                                             If Form.ActiveForm Is fPrincipal Then Exit For
-                                             Application.DoEvents() : Threading.Thread.Sleep(50)
-                                         Next
-                                         ' A dialog left open after its own save offers Inserir, and the user presses it.
-                                         Clica(frm, "btnTotalPedidoTempoEquipeA", , Sub(f)
-                                                                                        If f IsNot fPrincipal Then bAberto = True : CType(D(f, "btnInserir"), Button).PerformClick()
-                                                                                    End Sub)
-                                         sPedidos = Texto(frm, "btnQtdPedidoTempoCasa")
-                                         fPrincipal.Close()
-                                     End Sub
-        fPrincipal.ShowDialog()
-        Assert.False(bAberto)
-        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO"))
-        Assert.Equal("1", sPedidos)
     End Sub
 
 End Class

@@ -289,6 +289,39 @@ Public Class FutebolTests
     End Sub
 
     <Fact>
+    Public Sub FutsalFaltasSairFechaEATelaSegue()
+        ' On a thread of its own, so that a frozen screen (the dialog's loop never ending) fails the test.
+        Dim oErro As Exception = Nothing
+        Dim th As New Threading.Thread(Sub()
+                                           Try
+                                               Dim frm = AbreFutsal()
+                                               Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+                                               AddHandler t.Tick, Sub()
+                                                                      For Each f In Application.OpenForms.OfType(Of frmFaltasFutsal)().ToList()
+                                                                          ' Sair, and the messages that follow it handled.
+                                                                          t.Stop()
+                                                                          CType(C(f, "btnSair"), Button).PerformClick()
+                                                                          Application.DoEvents()
+                                                                      Next
+                                                                  End Sub
+                                               t.Start()
+                                               Clica(frm, "btnViualizarFaltas")
+                                               ' The screen goes on: a goal is saved once.
+                                               Atleta(frm, "dgvTitularCasa", 0) : Clica(frm, "btnGol")
+                                               frm.Close()
+                                           Catch ex As Exception
+                                               oErro = ex
+                                           End Try
+                                       End Sub)
+        th.SetApartmentState(Threading.ApartmentState.STA)
+        th.IsBackground = True
+        th.Start()
+        Assert.True(th.Join(30000))
+        Assert.Null(oErro)
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 46"))
+    End Sub
+
+    <Fact>
     Public Sub FutsalSaidaGolsFaltasPorTempoEDelecao()
         Dim frm = AbreFutsal()
         Assert.Equal(10L, Executar("SELECT COD_TIME_SAIDA FROM JOGO"))
@@ -360,41 +393,6 @@ Public Class FutebolTests
         Assert.NotEqual(DBNull.Value, Executar("SELECT DAT_TERMINO FROM JOGO"))
         Assert.False(CType(C(frm, "btnGol"), Control).Enabled)
         frm.Close()
-    End Sub
-
-    ' ---- issue 19: exit buttons under Mono ----
-
-    <Fact>
-    Public Sub FutsalFaltasSairFechaEATelaSegue()
-        ' On a thread of its own, so that a frozen screen (the dialog's loop never ending) fails the test.
-        Dim oErro As Exception = Nothing
-        Dim th As New Threading.Thread(Sub()
-                                           Try
-                                               Dim frm = AbreFutsal()
-                                               Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-                                               AddHandler t.Tick, Sub()
-                                                                      For Each f In Application.OpenForms.OfType(Of frmFaltasFutsal)().ToList()
-                                                                          ' Sair, and the messages that follow it handled.
-                                                                          t.Stop()
-                                                                          CType(C(f, "btnSair"), Button).PerformClick()
-                                                                          Application.DoEvents()
-                                                                      Next
-                                                                  End Sub
-                                               t.Start()
-                                               Clica(frm, "btnViualizarFaltas")
-                                               ' The screen goes on: a goal is saved once.
-                                               Atleta(frm, "dgvTitularCasa", 0) : Clica(frm, "btnGol")
-                                               frm.Close()
-                                           Catch ex As Exception
-                                               oErro = ex
-                                           End Try
-                                       End Sub)
-        th.SetApartmentState(Threading.ApartmentState.STA)
-        th.IsBackground = True
-        th.Start()
-        Assert.True(th.Join(30000))
-        Assert.Null(oErro)
-        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 46"))
     End Sub
 
 End Class

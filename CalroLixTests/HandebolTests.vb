@@ -58,6 +58,42 @@ Public Class HandebolTests
     End Sub
 
     <Fact>
+    Public Sub PedidoDeTempoComRelogioGravaUmaVezEFecha()
+        Dim frm = AbreJogo()
+        Define(frm, "iTempo", 10)
+        ' As in the program: the screen is an MDI child of the main window, shown modally and active.
+        Dim fPrincipal As New Form With {.IsMdiContainer = True}
+        frm.MdiParent = fPrincipal
+        Dim bAberto As Boolean, sPedidos As String = Nothing
+        ' A dialog left open after its own save offers Inserir, and the user presses it.
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.OfType(Of frmPedidoTempo)().Where(Function(x) x.Visible And x.Enabled).ToList()
+                                   bAberto = True
+                                   f.BeginInvoke(New MethodInvoker(Sub()
+                                                                       CType(C(f, "btnInserir"), Button).PerformClick()
+                                                                       f.DialogResult = DialogResult.Cancel
+                                                                   End Sub))
+                               Next
+                           End Sub
+        AddHandler fPrincipal.Shown, Sub()
+                                         For i As Integer = 1 To 20
+                                             If Form.ActiveForm Is fPrincipal Then Exit For
+                                             Application.DoEvents() : Threading.Thread.Sleep(50)
+                                         Next
+                                         t.Start()
+                                         Clica(frm, "btnTotalPedidoTempoEquipeA")
+                                         t.Stop()
+                                         sPedidos = CType(C(frm, "btnQtdPedidoTempoCasa"), Button).Text
+                                         fPrincipal.Close()
+                                     End Sub
+        fPrincipal.ShowDialog()
+        Assert.False(bAberto)
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO"))
+        Assert.Equal("1", sPedidos)
+    End Sub
+
+    <Fact>
     Public Sub GolSeteMetrosEDelecaoDevolveOGol()
         Dim frm = AbreJogo()
         Selecionar(C(frm, "DtgTimeA"), 0) : Clica(frm, "BtnGol")
@@ -231,44 +267,6 @@ Public Class HandebolTests
         Assert.False(IsDBNull(Executar("SELECT DAT_TERMINO FROM JOGO WHERE COD_JOGO = 1")))
         Assert.True(frmDisputa.IsDisposed)
         frm.Close()
-    End Sub
-
-    ' ---- issue 19: the timeout dialog under Mono ----
-
-    <Fact>
-    Public Sub PedidoDeTempoComRelogioGravaUmaVezEFecha()
-        Dim frm = AbreJogo()
-        Define(frm, "iTempo", 10)
-        ' As in the program: the screen is an MDI child of the main window, shown modally and active.
-        Dim fPrincipal As New Form With {.IsMdiContainer = True}
-        frm.MdiParent = fPrincipal
-        Dim bAberto As Boolean, sPedidos As String = Nothing
-        ' A dialog left open after its own save offers Inserir, and the user presses it.
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.OfType(Of frmPedidoTempo)().Where(Function(x) x.Visible And x.Enabled).ToList()
-                                   bAberto = True
-                                   f.BeginInvoke(New MethodInvoker(Sub()
-                                                                       CType(C(f, "btnInserir"), Button).PerformClick()
-                                                                       f.DialogResult = DialogResult.Cancel
-                                                                   End Sub))
-                               Next
-                           End Sub
-        AddHandler fPrincipal.Shown, Sub()
-                                         For i As Integer = 1 To 20
-                                             If Form.ActiveForm Is fPrincipal Then Exit For
-                                             Application.DoEvents() : Threading.Thread.Sleep(50)
-                                         Next
-                                         t.Start()
-                                         Clica(frm, "btnTotalPedidoTempoEquipeA")
-                                         t.Stop()
-                                         sPedidos = CType(C(frm, "btnQtdPedidoTempoCasa"), Button).Text
-                                         fPrincipal.Close()
-                                     End Sub
-        fPrincipal.ShowDialog()
-        Assert.False(bAberto)
-        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM PEDIDO_TEMPO"))
-        Assert.Equal("1", sPedidos)
     End Sub
 
 End Class

@@ -50,6 +50,25 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub SumulaDoBasqueteMarcaOProtestoDaEquipe()
+        CriaJogoBasquete()
+        Executar("INSERT INTO PROTESTO_JOGO (COD_JOGO, COD_TIME, DSC_PROTESTO) VALUES (1, 20, 'protesto')")
+        Assert.Equal(False, MRelatoriosBasquete.montarEquipeBasquete("A").Rows(0)("PossuiProtesto"))
+        Assert.Equal(True, MRelatoriosBasquete.montarEquipeBasquete("B").Rows(0)("PossuiProtesto"))
+    End Sub
+
+    <Fact>
+    Public Sub LanceALanceTrazOPlacarAposCadaLance()
+        Dim Placares = Function() MRelatoriosBasquete.montarLanceALance().Rows.Cast(Of DataRow)().Select(Function(r) r("Tempo") & " " & r("Placar")).OrderBy(Function(x) x)
+        ' Basketball: the clock counts down (seconds left); Caio's basket in period 2 comes after Ana's in period 1.
+        CriaJogo(1, FundBasquete, Acao(2, 1, 1, 0, 598), Acao(3, 2, 3, 0, 590))
+        Assert.Equal({"P1 - 09:58 2 x 0", "P2 - 09:50 2 x 3"}, Placares())
+        ' Futsal: the clock counts up; an own goal (53) scores for the other team.
+        CriaJogo(3, Acao(46, 1, 1, 10, 100), Acao(53, 1, 3, 20, 200), Acao(46, 2, 3, 20, 50))
+        Assert.Equal({"P1 - 01:40 1 x 0", "P1 - 03:20 2 x 0", "P2 - 00:50 2 x 1"}, Placares())
+    End Sub
+
+    <Fact>
     Public Sub SumulaEResumoDoBasqueteTrazemOsPontosPorPeriodoJogadoresFaltasETempos()
         CriaJogoBasquete()
 
@@ -140,27 +159,6 @@ Public Class RelatoriosTests
         Dim sSumula As String = TextoPdf(MRelatoriosBasquete.ExportarSumula())
         Assert.Contains("DsColetivaMandante \(1 linha\)", sSumula)
         Assert.Contains("NOM_COMISSAO: Tito", sSumula)
-    End Sub
-
-    ' ---- issue 19: súmula protest, lance-a-lance running score ----
-
-    <Fact>
-    Public Sub SumulaDoBasqueteMarcaOProtestoDaEquipe()
-        CriaJogoBasquete()
-        Executar("INSERT INTO PROTESTO_JOGO (COD_JOGO, COD_TIME, DSC_PROTESTO) VALUES (1, 20, 'protesto')")
-        Assert.Equal(False, MRelatoriosBasquete.montarEquipeBasquete("A").Rows(0)("PossuiProtesto"))
-        Assert.Equal(True, MRelatoriosBasquete.montarEquipeBasquete("B").Rows(0)("PossuiProtesto"))
-    End Sub
-
-    <Fact>
-    Public Sub LanceALanceTrazOPlacarAposCadaLance()
-        Dim Placares = Function() MRelatoriosBasquete.montarLanceALance().Rows.Cast(Of DataRow)().Select(Function(r) r("Tempo") & " " & r("Placar")).OrderBy(Function(x) x)
-        ' Basketball: the clock counts down (seconds left); Caio's basket in period 2 comes after Ana's in period 1.
-        CriaJogo(1, FundBasquete, Acao(2, 1, 1, 0, 598), Acao(3, 2, 3, 0, 590))
-        Assert.Equal({"P1 - 09:58 2 x 0", "P2 - 09:50 2 x 3"}, Placares())
-        ' Futsal: the clock counts up; an own goal (53) scores for the other team.
-        CriaJogo(3, Acao(46, 1, 1, 10, 100), Acao(53, 1, 3, 20, 200), Acao(46, 2, 3, 20, 50))
-        Assert.Equal({"P1 - 01:40 1 x 0", "P1 - 03:20 2 x 0", "P2 - 00:50 2 x 1"}, Placares())
     End Sub
 
 End Class
