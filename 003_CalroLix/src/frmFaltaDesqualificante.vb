@@ -31,7 +31,9 @@ Public Class frmFaltaDesqualificante
 
     '---E utilizado para cancelamentos
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
-        Me.Close()
+        ' Closes the dialog also while the window manager has not yet made it the active window,
+        ' where Close() is ignored under Mono.
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub frmFaltasAtletas_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp

@@ -9,7 +9,9 @@ Public Class frmFaltasFut7
 
 #Region "Buttons"
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
-        Me.Close()
+        ' Closes the dialog also while the window manager has not yet made it the active window,
+        ' where Close() is ignored under Mono.
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub btnSair_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSair.MouseEnter

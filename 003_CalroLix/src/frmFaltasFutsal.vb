@@ -4,7 +4,9 @@ Imports GALRANIA.Tools
 Public Class frmFaltasFutsal
 
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
-        Me.Close()
+        ' Closes the dialog also while the window manager has not yet made it the active window,
+        ' where Close() is ignored under Mono.
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Dim sSql As String = String.Empty
