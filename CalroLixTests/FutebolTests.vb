@@ -274,6 +274,28 @@ Public Class FutebolTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub Futebol7VisualizarPunicoesMostraCartoesEFaltasDoJogo()
+        Dim frm = Abre(Of frmInputFutebol7)(7)
+        Linha(frm, "dgvTitularCasa", 0) : Clica(frm, "btnCartaoAmarelo")
+        Linha(frm, "dgvTitularCasa", 0) : Clica(frm, "btnFaltaIndividual")
+        Linha(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnCartaoVermelho")
+        Dim sLinhas As String = Nothing
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.OfType(Of frmFaltasFut7)().ToList()
+                                   sLinhas = String.Join(";", {"dgvEquipeA", "dgvEquipeB"}.Select(Function(g) String.Join("|", CType(CType(C(f, g), DataGridView).DataSource, DataTable).Rows(0).ItemArray)))
+                                   f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        CType(C(frm, "btnViualizarFaltas"), Button).PerformClick()
+        t.Stop()
+        ' Shirt, name, yellow, red, individual fouls (FI); FV and FD have no football 7 code.
+        Assert.Equal("1|Atleta 1|1|0|1|0|0;7|Atleta 7|0|1|0|0|0", sLinhas)
+        frm.Close()
+    End Sub
+
     ' ---- futsal ----
 
     Private Function AbreFutsal() As frmInputFutsal
@@ -392,30 +414,6 @@ Public Class FutebolTests
         Clica(frm, "btnIniciarJogo")
         Assert.NotEqual(DBNull.Value, Executar("SELECT DAT_TERMINO FROM JOGO"))
         Assert.False(CType(C(frm, "btnGol"), Control).Enabled)
-        frm.Close()
-    End Sub
-
-    ' ---- football 7 fouls window (issue 20) ----
-
-    <Fact>
-    Public Sub Futebol7VisualizarPunicoesMostraCartoesEFaltasDoJogo()
-        Dim frm = Abre(Of frmInputFutebol7)(7)
-        Linha(frm, "dgvTitularCasa", 0) : Clica(frm, "btnCartaoAmarelo")
-        Linha(frm, "dgvTitularCasa", 0) : Clica(frm, "btnFaltaIndividual")
-        Linha(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnCartaoVermelho")
-        Dim sLinhas As String = Nothing
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.OfType(Of frmFaltasFut7)().ToList()
-                                   sLinhas = String.Join(";", {"dgvEquipeA", "dgvEquipeB"}.Select(Function(g) String.Join("|", CType(CType(C(f, g), DataGridView).DataSource, DataTable).Rows(0).ItemArray)))
-                                   f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        CType(C(frm, "btnViualizarFaltas"), Button).PerformClick()
-        t.Stop()
-        ' Shirt, name, yellow, red, individual fouls (FI); FV and FD have no football 7 code.
-        Assert.Equal("1|Atleta 1|1|0|1|0|0;7|Atleta 7|0|1|0|0|0", sLinhas)
         frm.Close()
     End Sub
 

@@ -269,8 +269,6 @@ Public Class HandebolTests
         frm.Close()
     End Sub
 
-    ' ---- shoot-out resumed (issue 20) ----
-
     <Fact>
     Public Sub DisputaRetomadaMantemAListaDeclaradaSemDesqualificadosNemAtletasDeOutroJogo()
         Dim frm = AbreJogo()

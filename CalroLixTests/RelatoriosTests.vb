@@ -161,8 +161,6 @@ Public Class RelatoriosTests
         Assert.Contains("NOM_COMISSAO: Tito", sSumula)
     End Sub
 
-    ' ---- súmulas of football, handball and futsal (issue 20) ----
-
     <Fact>
     Public Sub SubstituicoesDoFutebolSemAsLinhasDosTitulares()
         CriaJogo(5, "INSERT INTO SUBSTITUICAO (COD_JOGO, COD_ATLETA_ENTRADA, COD_ATLETA_SAIDA, NUM_ETAPA, DAT_TEMPO_CORRIDO) VALUES (1, 1, 0, 1, '2026-12-14 00:00:00'), (1, 3, 0, 1, '2026-12-14 00:00:00'), (1, 2, 1, 2, '2026-12-14 00:12:00')")
