@@ -84,8 +84,9 @@ Public Class VoleiTests
     End Function
 
     ''' <summary>Closes every message box the screen opens while <paramref name="a"/> runs and returns their texts;
-    ''' <paramref name="aDialogo"/>, if given, first fills and saves each other dialog (closed if it stays open).</summary>
-    Private Shared Function ComMensagens(ByVal a As Action, Optional ByVal aDialogo As Action(Of Form) = Nothing) As List(Of String)
+    ''' <paramref name="aDialogo"/>, if given, first fills and saves each other dialog (closed if it stays open);
+    ''' with <paramref name="bSim"/> each message box is answered Yes.</summary>
+    Private Shared Function ComMensagens(ByVal a As Action, Optional ByVal aDialogo As Action(Of Form) = Nothing, Optional ByVal bSim As Boolean = False) As List(Of String)
         Dim lTextos As New List(Of String), lFeitos As New HashSet(Of Form)
         Using t As New Timer With {.Interval = 200}
             AddHandler t.Tick, Sub()
@@ -95,7 +96,11 @@ Public Class VoleiTests
                                            Dim oTexto = oForm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                            lTextos.Add(oForm.Text & " " & If(oTexto Is Nothing, "", CStr(oTexto.GetValue(oForm))))
                                            If oTexto Is Nothing AndAlso aDialogo IsNot Nothing Then aDialogo(oForm)
-                                           If Not oForm.IsDisposed AndAlso oForm.Visible Then oForm.Close()
+                                           If oTexto IsNot Nothing AndAlso bSim Then
+                                               oForm.DialogResult = DialogResult.Yes
+                                           ElseIf Not oForm.IsDisposed AndAlso oForm.Visible Then
+                                               oForm.Close()
+                                           End If
                                        End If
                                    Next
                                End Sub
@@ -539,6 +544,59 @@ Public Class VoleiTests
             .CODATLETA2A = Atleta(MGlobal.__Parametros.CodEquipeA, 2), .Status = MConfig.enumDBStatus.Add}.Submit()
         oSubs = MRelatoriosBasquete.montaSubsSets("A", "2").Rows(0)
         Assert.Equal({"2", ""}, {CStr(oSubs("Iniciante2")), oSubs("Substituto2").ToString()})
+        f.Close()
+    End Sub
+
+    ''' <summary>As on the screen: the court picture box showing <paramref name="iQuadra"/> on one side, then the bench row of
+    ''' <paramref name="iBanco"/>; the question is answered Yes. Returns the messages shown.</summary>
+    Private Shared Function Substituir(ByVal f As frmInputVlb, ByVal sLado As String, ByVal iQuadra As Integer, ByVal iBanco As Integer) As List(Of String)
+        Dim iPosicao = Posicoes(f, sLado).IndexOf(CStr(iQuadra)) + 1
+        Clicar(f, "pb" & iPosicao & sLado & "_Click")
+        Dim dgv = CType(f.Controls.Find(If(sLado = "C", "dgvTitularCasa", "dgvTitularVisitante"), True)(0), DataGridView)
+        Dim iTime = If(sLado = "C", MGlobal.__Parametros.CodEquipeA, MGlobal.__Parametros.CodEquipeB)
+        Return ComMensagens(Sub()
+                                Selecionar(dgv, dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = Atleta(iTime, iBanco)).Index)
+                                For i As Integer = 1 To 5
+                                    Threading.Thread.Sleep(100) : Application.DoEvents()
+                                Next
+                            End Sub, bSim:=True)
+    End Function
+
+    <Fact>
+    Public Sub SubstituicaoNaoOlhaACamisaDoOutroTime()
+        Dim f = Abrir()
+        Substituir(f, "C", 3, 7)
+        ' The home team's shirt 3 went out: the visitor's shirt 3 may still go out.
+        Assert.DoesNotContain(Substituir(f, "V", 3, 13), Function(s) s.Contains("só é possível"))
+        Assert.Equal(Atleta(MGlobal.__Parametros.CodEquipeB, 13), New csSubstituicao().GetDetail("").Last().CODATLETAENTRADA)
+        Assert.Contains("13", Posicoes(f, "V"))
+        Assert.EndsWith(": 1", Texto(f, "btnSubstituicoesVisitante"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LiberoSaiSoPeloAtletaQueSubstituiuESumulaDoJogo()
+        Dim f = Abrir()
+        Dim iB = MGlobal.__Parametros.CodEquipeB
+        Substituir(f, "C", 2, 7)
+        Clicar(f, "btnPontoCasa_Click")
+        ' The visitor's libero replaces shirt 5 (back row), then may leave for shirt 5 alone.
+        Substituir(f, "V", 5, 14)
+        Assert.Contains("14", Posicoes(f, "V"))
+        Assert.Contains(Substituir(f, "V", 14, 7), Function(s) s.Contains("só é possível a entrada do atleta nº 5"))
+        Assert.Empty(Substituir(f, "V", 14, 5).Where(Function(s) s.Contains("só é possível")))
+        Assert.Equal({"1", "2", "3", "4", "5", "6"}, Posicoes(f, "V"))
+        Assert.EndsWith(": 0", Texto(f, "btnSubstituicoesVisitante"))
+        Clicar(f, "btnRetardoVisitante_Click") : Clicar(f, "btnRetardoVisitante_Click")
+
+        ' The súmula: the team's players of the game (captain marked), no libero replacement among the substitutions,
+        ' the delay's penalty on the sanctioned team.
+        Dim lAtletas = CType(MRelatoriosBasquete.montaAtletasVolei("B", False), Data.DataTable).Rows.Cast(Of Data.DataRow)().Where(Function(r) CStr(r("NrCamisa")) <> "").ToList()
+        Assert.Equal(Enumerable.Range(1, 12).Select(Function(i) CStr(i)), lAtletas.Select(Function(r) CStr(r("NrCamisa"))))
+        Assert.False(IsDBNull(lAtletas(0)("imgCapitao")))
+        Assert.Equal("", MRelatoriosBasquete.montaSubsSets("B", "1").Rows(0)("Substituto5").ToString())
+        Dim oSancao = MRelatoriosBasquete.montarSancoes().Rows.Cast(Of Data.DataRow)().Single()
+        Assert.Equal({"B", "T"}, {CStr(oSancao("SglTime")), CStr(oSancao("IndP"))})
         f.Close()
     End Sub
 

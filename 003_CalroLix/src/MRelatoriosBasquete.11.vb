@@ -161,10 +161,10 @@ Partial Public Module MRelatoriosBasquete
                  Join EJ In lstEJ On ATL.PKCODATLETA Equals EJ.CODATLETA Select ATL, EJ
 
         ' Take runs before the Order By below, so when more athletes qualify than the cap, the
-        ' ones kept do not depend on shirt number; only the kept rows are then sorted. A libero is
-        ' never a starter.
+        ' ones kept do not depend on shirt number; only the kept rows are then sorted. The list
+        ' holds the team's players of this game, on court or not.
         Dim liberos2 = From b In j1
-                       Where b.ATL.CODFILIADO = oTime.CODFILIADO AndAlso b.EJ.INDLIBERO = indLibero AndAlso (indLibero OrElse b.EJ.INDTITULAR)
+                       Where b.ATL.CODFILIADO = oTime.CODFILIADO AndAlso b.EJ.CODJOGO = __Parametros.CodJogo AndAlso b.EJ.INDLIBERO = indLibero
                        Take qtdLitha
 
         Dim SortedJ1 = From b In liberos2

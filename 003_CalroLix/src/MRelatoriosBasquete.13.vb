@@ -146,7 +146,8 @@ Partial Public Module MRelatoriosBasquete
 
             ' Looks for a substitution of this set where this starter left. Its entering player becomes the
             ' substitute, and its two point counts give the score at entry. The joins keep only
-            ' substitutions where both players have lineup rows.
+            ' substitutions where both players have lineup rows; a libero replacement is no
+            ' substitution.
             If iCodAtletaEntr1 <> 0 Then
                 '1
                 Dim subs1 = From SU In clssubs.GetDetail("")
@@ -154,7 +155,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr1 And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = iCodAtletaEntr1 And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 ' With no substitution found, Substituto1, TempoEntrada1 and TempoSaida1 are left
@@ -178,7 +179,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs1(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = subs1(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
 
@@ -203,7 +204,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr2 And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = iCodAtletaEntr2 And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs2.Count > 0 Then
@@ -219,7 +220,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs2(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = subs2(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu1.Count > 0 Then
@@ -239,7 +240,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr3 And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = iCodAtletaEntr3 And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs3.Count > 0 Then
@@ -254,7 +255,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs3(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = subs3(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu3.Count > 0 Then
@@ -275,7 +276,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr4 And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = iCodAtletaEntr4 And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs4.Count > 0 Then
@@ -290,7 +291,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs4(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = subs4(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu4.Count > 0 Then
@@ -312,7 +313,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr5 And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = iCodAtletaEntr5 And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs5.Count > 0 Then
@@ -327,7 +328,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs5(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = subs5(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu5.Count > 0 Then
@@ -349,7 +350,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = iCodAtletaEntr6 And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = iCodAtletaEntr6 And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                 If subs6.Count > 0 Then
@@ -364,7 +365,7 @@ Partial Public Module MRelatoriosBasquete
                              On SU.CODATLETAENTRADA Equals EJentr.CODATLETA
                              Join EJsaid In cls.GetDetail("")
                              On SU.CODATLETASAIDA Equals EJsaid.CODATLETA
-                             Where EJsaid.CODATLETA = subs6(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa
+                             Where EJsaid.CODATLETA = subs6(0).CODATLETAENTRADA And SU.NUMETAPA = iNumEtapa And Not EJentr.INDLIBERO And Not EJsaid.INDLIBERO
                              Select SU.CODATLETAENTRADA, SU.QTDPONTOA, SU.QTDPONTOB
 
                     If subQuandoSaiu6.Count > 0 Then

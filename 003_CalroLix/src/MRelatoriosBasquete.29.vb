@@ -367,6 +367,8 @@ Partial Public Module MRelatoriosBasquete
             Dim iCodAtleta As Integer = S.AJ.CODATLETA
             Dim oEJ As csEscalacaojogoFields = lEscalacao.FirstOrDefault(Function(e) e.CODATLETA = iCodAtleta And iCodAtleta <> 0)
             Dim iCodTime As Integer = If(oEJ IsNot Nothing, oEJ.CODTIME, S.AJ.CODTIME)
+            ' A penalty with no athlete (a delay's or a staff member's) is saved with the team that received its point.
+            If oEJ Is Nothing And S.FU.SGLFUNDAMENTO = "P" Then iCodTime = If(iCodTime = oJogo.CODEQUIPEA, oJogo.CODEQUIPEB, oJogo.CODEQUIPEA)
             i += 1
             Dim dr As DataRow = dt.NewRow
             dr("NrIndex") = i

@@ -76,13 +76,13 @@ Partial Public Class frmInputVlb
                 ' NAO PODE ENTRAR SE O ATLETA QUE SAIU JA TIVER TERMINADO AS SUBSTITUCOES
                 If lstATletas_JaRetornou.Count = 0 And reader_sai(0).INDLIBERO = False Then
 
-                    ' If substitutions already recorded in this set have an outgoing athlete with
-                    ' the same shirt number as the athlete now leaving, the request is refused.
+                    ' If substitutions already recorded in this set have an outgoing athlete of this
+                    ' team with the same shirt number as the athlete now leaving, the request is refused.
                     ' The message names the shirt of the first such outgoing athlete.
                     Dim reader_subs = obj_Substituicao.GetDetail().Join(obj_EscalacaoJogo.GetDetail(),
                                                                         Function(SU As GALRANIA.Dados.csSubstituicaoFields) SU.CODATLETASAIDA,
                                                                         Function(EJ As GALRANIA.Dados.csEscalacaojogoFields) EJ.CODATLETA,
-                                                                        Function(SU As GALRANIA.Dados.csSubstituicaoFields, EJ As GALRANIA.Dados.csEscalacaojogoFields) New With {SU, EJ}).Where(Function(b) b.SU.NUMETAPA = iNumEtapa And b.EJ.NUMCAMISA = reader_ent(0).NUMCAMISA).Select(Function(b) b.SU.CODATLETASAIDA)
+                                                                        Function(SU As GALRANIA.Dados.csSubstituicaoFields, EJ As GALRANIA.Dados.csEscalacaojogoFields) New With {SU, EJ}).Where(Function(b) b.SU.NUMETAPA = iNumEtapa And b.EJ.CODTIME = iCodTime And b.EJ.NUMCAMISA = reader_ent(0).NUMCAMISA).Select(Function(b) b.SU.CODATLETASAIDA)
 
                     If reader_subs.Count > 0 Then
                         Dim readInf = obj_EscalacaoJogo.GetDetail("cod_atleta = " + reader_subs(0).ToString + " and cod_jogo = " + __Parametros.CodJogo.ToString)
@@ -96,12 +96,12 @@ Partial Public Class frmInputVlb
             If reader_ent(0).INDLIBERO = False And reader_sai(0).INDLIBERO = False Then ' SE NAO FOR LIBERO
 
                 ' Regular substitution. When this set already has a substitution whose outgoing
-                ' athlete wears the leaving athlete's shirt, only that outgoing athlete may enter.
+                ' athlete of this team wears the leaving athlete's shirt, only that outgoing athlete may enter.
                 ' Otherwise only the per-set count limit applies.
                 Dim reader_subs = obj_Substituicao.GetDetail().Join(obj_EscalacaoJogo.GetDetail(),
                                                                         Function(SU As GALRANIA.Dados.csSubstituicaoFields) SU.CODATLETASAIDA,
                                                                         Function(EJ As GALRANIA.Dados.csEscalacaojogoFields) EJ.CODATLETA,
-                                                                        Function(SU As GALRANIA.Dados.csSubstituicaoFields, EJ As GALRANIA.Dados.csEscalacaojogoFields) New With {SU, EJ}).Where(Function(b) b.SU.NUMETAPA = iNumEtapa And b.EJ.NUMCAMISA = reader_ent(0).NUMCAMISA).Select(Function(b) b.SU.CODATLETASAIDA)
+                                                                        Function(SU As GALRANIA.Dados.csSubstituicaoFields, EJ As GALRANIA.Dados.csEscalacaojogoFields) New With {SU, EJ}).Where(Function(b) b.SU.NUMETAPA = iNumEtapa And b.EJ.CODTIME = iCodTime And b.EJ.NUMCAMISA = reader_ent(0).NUMCAMISA).Select(Function(b) b.SU.CODATLETASAIDA)
 
                 If reader_subs.Count > 0 Then
                     If reader_subs(0) <> obj_ent_atleta_sub.PKCODATLETA Then
@@ -206,12 +206,9 @@ Partial Public Class frmInputVlb
                 'SE FOR LIBERO E SUBSTITUICAO EM UM SET QUE NAO FOI
             ElseIf reader_ent(0).INDLIBERO = True And reader_sai(0).INDLIBERO = False Then
 
-                ' Libero entering for a regular player. Only the first substitution of the set is
-                ' checked, and the entrant must be its outgoing athlete.
-                Dim reader_subs = obj_Substituicao.GetDetail().Join(obj_EscalacaoJogo.GetDetail(),
-                                                                     Function(SU As GALRANIA.Dados.csSubstituicaoFields) SU.CODATLETASAIDA,
-                                                                     Function(EJ As GALRANIA.Dados.csEscalacaojogoFields) EJ.CODATLETA,
-                                                                     Function(SU As GALRANIA.Dados.csSubstituicaoFields, EJ As GALRANIA.Dados.csEscalacaojogoFields) New With {SU, EJ}).Where(Function(b) b.SU.NUMETAPA = iNumEtapa).Select(Function(b) b.SU.CODATLETASAIDA)
+                ' Libero leaving for a regular player. Only the player he replaced at his last entry
+                ' in this set may come back.
+                Dim reader_subs = obj_Substituicao.GetDetail().Where(Function(SU) SU.CODJOGO = __Parametros.CodJogo And SU.NUMETAPA = iNumEtapa And SU.CODATLETAENTRADA = iCodAtletaSelecionado).OrderByDescending(Function(SU) SU.PKCODSUBSTITUICAO).Select(Function(SU) SU.CODATLETASAIDA)
 
                 If reader_subs.Count > 0 Then
                     If reader_subs(0) <> obj_ent_atleta_sub.PKCODATLETA Then
