@@ -595,6 +595,8 @@ Public Class VoleiTests
         Assert.Equal(Enumerable.Range(1, 12).Select(Function(i) CStr(i)), lAtletas.Select(Function(r) CStr(r("NrCamisa"))))
         Assert.False(IsDBNull(lAtletas(0)("imgCapitao")))
         Assert.Equal("", MRelatoriosBasquete.montaSubsSets("B", "1").Rows(0)("Substituto5").ToString())
+        Dim oSet = MRelatoriosBasquete.montaResultadosSets().Rows(0)
+        Assert.Equal({1, 0}, {CInt(oSet("SubsA")), CInt(oSet("SubsB"))})
         Dim oSancao = MRelatoriosBasquete.montarSancoes().Rows.Cast(Of Data.DataRow)().Single()
         Assert.Equal({"B", "T"}, {CStr(oSancao("SglTime")), CStr(oSancao("IndP"))})
         f.Close()

@@ -41,6 +41,10 @@ Partial Public Module MRelatoriosBasquete
         ' the padding loop relies on.
         Dim col As Integer = 1
 
+        ' A libero replacement is no substitution: rows in which a libero of this game enters or
+        ' leaves are not counted.
+        Dim lLiberos = (From EJ In New csEscalacaojogo().GetDetail(String.Empty) Where EJ.CODJOGO = __Jogo.PKCODJOGO And EJ.INDLIBERO Select EJ.CODATLETA).ToList()
+
         For Each ETAPA In ETAPAS
 
 
@@ -60,14 +64,14 @@ Partial Public Module MRelatoriosBasquete
                          Join ATL In __Atleta.GetDetail(String.Empty) On SU.CODATLETAENTRADA Equals ATL.PKCODATLETA
                            Where SU.CODJOGO = __Jogo.PKCODJOGO And
                             ATL.CODFILIADO = TimeA.CODFILIADO And
-                            SU.NUMETAPA = ETAPA.NUMETAPA
+                            SU.NUMETAPA = ETAPA.NUMETAPA And Not (lLiberos.Contains(SU.CODATLETAENTRADA) Or lLiberos.Contains(SU.CODATLETASAIDA))
                            Select SU.CODATLETAENTRADA).Count
 
             Dim SubsB = (From SU In __Substituicao.GetDetail(String.Empty)
                          Join ATL In __Atleta.GetDetail(String.Empty) On SU.CODATLETAENTRADA Equals ATL.PKCODATLETA
                            Where SU.CODJOGO = __Jogo.PKCODJOGO And
                             ATL.CODFILIADO = TimeB.CODFILIADO And
-                            SU.NUMETAPA = ETAPA.NUMETAPA
+                            SU.NUMETAPA = ETAPA.NUMETAPA And Not (lLiberos.Contains(SU.CODATLETAENTRADA) Or lLiberos.Contains(SU.CODATLETASAIDA))
                            Select SU.CODATLETAENTRADA).Count
 
             Row("SubsA") = SubsA
