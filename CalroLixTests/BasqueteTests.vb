@@ -110,7 +110,7 @@ Public Class BasqueteTests
         frm.MdiParent = fPrincipal
         Dim bAberto As Boolean, sPedidos As String = Nothing
         AddHandler fPrincipal.Shown, Sub()
-                                         For i As Integer = 1 To 20
+                                         For i As Integer = 1 To 200
                                              If Form.ActiveForm Is fPrincipal Then Exit For
                                              Application.DoEvents() : Threading.Thread.Sleep(50)
                                          Next

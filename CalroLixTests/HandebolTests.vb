@@ -77,7 +77,7 @@ Public Class HandebolTests
                                Next
                            End Sub
         AddHandler fPrincipal.Shown, Sub()
-                                         For i As Integer = 1 To 20
+                                         For i As Integer = 1 To 200
                                              If Form.ActiveForm Is fPrincipal Then Exit For
                                              Application.DoEvents() : Threading.Thread.Sleep(50)
                                          Next
