@@ -217,16 +217,19 @@ Public Class frmAtualiza
             IO.File.AppendAllText(sFileLog, "Diretório criado." & vbCrLf)
             IO.File.AppendAllText(sFileLog, "Lendo o .zip." & vbCrLf)
             Dim newzipfile_ZipFile As ZipFile = ZipFile.Read(sPathFileZIP)
-            Dim sPathBase As String = IO.Path.GetFullPath(sPathTemp)
-            For Each item As ZipEntry In newzipfile_ZipFile
-                Dim sPathDestinoItem As String = IO.Path.GetFullPath(IO.Path.Combine(sPathBase, item.FileName))
-                If Not sPathDestinoItem.StartsWith(sPathBase, StringComparison.OrdinalIgnoreCase) Then
-                    newzipfile_ZipFile.Dispose()
-                    Throw New Exception("Entrada inválida no .zip: " & item.FileName)
-                End If
-                item.Extract(sPathTemp)
-            Next
-            newzipfile_ZipFile.Dispose()
+            Try
+                Dim sPathBase As String = IO.Path.GetFullPath(sPathTemp)
+                For Each item As ZipEntry In newzipfile_ZipFile
+                    Dim sPathDestinoItem As String = IO.Path.GetFullPath(IO.Path.Combine(sPathBase, item.FileName))
+                    If Not sPathDestinoItem.StartsWith(sPathBase, StringComparison.OrdinalIgnoreCase) Then
+                        newzipfile_ZipFile.Dispose()
+                        Throw New Exception("Entrada inválida no .zip: " & item.FileName)
+                    End If
+                    item.Extract(sPathTemp)
+                Next
+            Finally
+                newzipfile_ZipFile.Dispose()
+            End Try
             IO.File.AppendAllText(sFileLog, "Descompactação completa." & vbCrLf & vbCrLf)
             Return sPathTemp
         Catch ex As Exception
