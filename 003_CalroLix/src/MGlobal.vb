@@ -35,6 +35,7 @@ Public Module MGlobal
             objfrm.ShowDialog()
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.ToString(), "Erro", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 
         End Try
     End Sub
