@@ -51,7 +51,8 @@ Module MMProxy
             ' removing the existing one throws.
             ws.ChannelFactory.Endpoint.Behaviors.Remove(GetType(System.ServiceModel.Description.ClientCredentials))
             ws.ChannelFactory.Endpoint.Behaviors.Add(user)
-            ws.ChannelFactory.Credentials.Windows.ClientCredential = New System.Net.NetworkCredential(strUser, strPass, strDomain)
+            ws.ChannelFactory.Credentials.Windows.ClientCredential = New System.Net.NetworkCredential(strUser, strPass)
+            WebRequest.DefaultWebProxy = New WebProxy(strDomain) With {.Credentials = New NetworkCredential(strUser, strPass)}
 
             Return ws
         Catch ex As Exception
@@ -77,7 +78,8 @@ Module MMProxy
 
             ws.ChannelFactory.Endpoint.Behaviors.Remove(GetType(System.ServiceModel.Description.ClientCredentials))
             ws.ChannelFactory.Endpoint.Behaviors.Add(user)
-            ws.ChannelFactory.Credentials.Windows.ClientCredential = New System.Net.NetworkCredential(strUser, strPass, strDomain)
+            ws.ChannelFactory.Credentials.Windows.ClientCredential = New System.Net.NetworkCredential(strUser, strPass)
+            WebRequest.DefaultWebProxy = New WebProxy(strDomain) With {.Credentials = New NetworkCredential(strUser, strPass)}
 
             Return ws
         Catch ex As Exception
