@@ -73,6 +73,8 @@ Partial Public Module MRelatoriosBasquete
                         iLinha = 1
                         dtbRetorno.Rows(iContador).Item("Jogador" & iLinha & "_2_PONTOS") = iPlacar
                     End If
+                Else
+                    dtbRetorno.Rows(iContador).Item("Jogador" & iLinha & "_2_PONTOS") = iPlacar
                 End If
             Else
                 dtbRetorno.Rows(iContador).Item("Jogador" & iLinha & "_2_PONTOS") = iPlacar
