@@ -137,8 +137,9 @@ Partial Public Module MRelatoriosBasquete
         Dim image As New IO.MemoryStream
 
         ' The ball image is saved as PNG once and reused for each captain row at 20x19.
-        Dim bolajoga As System.Drawing.Bitmap = My.Resources.bola_jogador_a
-        bolajoga.Save(image, System.Drawing.Imaging.ImageFormat.Png)
+        Using bolajoga As System.Drawing.Bitmap = My.Resources.bola_jogador_a
+            bolajoga.Save(image, System.Drawing.Imaging.ImageFormat.Png)
+        End Using
 
 
         ' Any code other than "A" selects team B.
@@ -194,6 +195,7 @@ Partial Public Module MRelatoriosBasquete
             atletasTabela.Rows.Add(Row)
         Next
 
+        image.Dispose()
         Return atletasTabela
 
     End Function
