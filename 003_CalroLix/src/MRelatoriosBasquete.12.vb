@@ -53,7 +53,7 @@ Partial Public Module MRelatoriosBasquete
 			Cargo = String.Empty
 		Next
 
-		If Tabela.Rows.Count < 4 Then
+		If Tabela.Rows.Count < 5 Then
 			' Blank rows continue the numbering. For example, two filled rows get three blanks,
 			' numbered 3 to 5.
 			For i As Integer = Tabela.Rows.Count To 4 Step +1
