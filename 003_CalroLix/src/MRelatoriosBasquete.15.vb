@@ -89,8 +89,8 @@ Partial Module MRelatoriosBasquete
                 End If
 
             Else
-                If IsNothing(Linha("HrInicio" & I)) Then Linha("HrInicio" & I) = "N/D"
-                If IsNothing(Linha("HrFim" & I)) Then Linha("HrFim" & I) = "N/D"
+                If IsDBNull(Linha("HrInicio" & I)) Then Linha("HrInicio" & I) = "N/D"
+                If IsDBNull(Linha("HrFim" & I)) Then Linha("HrFim" & I) = "N/D"
             End If
         Next
 
