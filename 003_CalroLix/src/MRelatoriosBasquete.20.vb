@@ -132,7 +132,7 @@ Partial Public Module MRelatoriosBasquete
                 If gol.NUMETAPA <= oConfig(0).QTDPERIODOS Then
                     nTempoJogoAnterior = (gol.NUMETAPA - 1) * oConfig(0).QTDTEMPOPERIODO
                 Else
-                    nTempoJogoAnterior = ((gol.NUMETAPA - oConfig(0).QTDPERIODOS) * oConfig(0).QTDTEMPOPRORROGACAO) + (oConfig(0).QTDPERIODOS * oConfig(0).QTDTEMPOPERIODO)
+                    nTempoJogoAnterior = ((gol.NUMETAPA - oConfig(0).QTDPERIODOS - 1) * oConfig(0).QTDTEMPOPRORROGACAO) + (oConfig(0).QTDPERIODOS * oConfig(0).QTDTEMPOPERIODO)
                 End If
 
                 Dim cscartao As New GALRANIA.Dados.csEscalacaojogo
