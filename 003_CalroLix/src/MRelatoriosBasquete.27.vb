@@ -424,7 +424,7 @@ Partial Public Module MRelatoriosBasquete
 
             ' The viewer is never placed on a form here. It only hosts LocalReport, which produces
             ' the PDF below.
-            Dim report As New Microsoft.Reporting.WinForms.ReportViewer
+            Using report As New Microsoft.Reporting.WinForms.ReportViewer
 
             ' Same rule as the report path. A debug run writes the PDF into the project folder,
             ' and otherwise it goes into the application folder. For CodJogo 15 the file is
@@ -521,7 +521,6 @@ Partial Public Module MRelatoriosBasquete
                 .Add(dtContagemPontosTimeVisitante3)
                 .Add(dtContagemPontosTimeCasa4)
                 .Add(dtContagemPontosTimeVisitante4)
-                .Add(dtContagemPontosTimeVisitante4)
                 ' Fim VOLEI
 
                 ' FUTEBOL
@@ -558,7 +557,7 @@ Partial Public Module MRelatoriosBasquete
                 Dim psDeposito As New System.Drawing.Printing.PageSettings
                 With psDeposito
                     .PaperSize = New System.Drawing.Printing.PaperSize(
-                            "Custom", 16, 12)
+                            "Custom", 16 * 100, 12 * 100)
                     .Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
                     .Landscape = True
                 End With
@@ -599,15 +598,17 @@ Partial Public Module MRelatoriosBasquete
             ' memory before writing.
             Dim bytes As Byte() = report.LocalReport.Render("PDF")
             ' FileMode.Create overwrites an earlier report for the same game without prompting.
-            Dim strm As New System.IO.FileStream(_ArquivoPDF, IO.FileMode.Create, IO.FileAccess.Write)
+            Using strm As New System.IO.FileStream(_ArquivoPDF, IO.FileMode.Create, IO.FileAccess.Write)
 
             strm.Write(bytes, 0, bytes.Length)
             strm.Flush()
             strm.Close()
 
             strm.Dispose()
+            End Using
 
             report.Dispose()
+            End Using
 
         Catch Ex As Exception
 
