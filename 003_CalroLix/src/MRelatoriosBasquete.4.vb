@@ -90,7 +90,7 @@ Partial Public Module MRelatoriosBasquete
                                          Select C.QTDTEMPOPERIODO
 
                     ' Se só existe um tempo pedido e primeiro tempo já passou, força a apresentação do outro
-                    If etapa2 = 1 And adados.DATTEMPOJOGO > horaPartida.AddSeconds(tempoTotalJogo(0) - 300) Then
+                    If etapa2 = 1 And nr < 2 And adados.DATTEMPOJOGO > horaPartida.AddSeconds(tempoTotalJogo(0) - 300) Then
                         ' Skips one slot so a lone late second-period timeout lands in Tempo3;
                         ' raising etapa2 stops a second skip.
                         nr += 1
