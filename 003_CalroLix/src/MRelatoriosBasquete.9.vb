@@ -213,7 +213,7 @@ Partial Public Module MRelatoriosBasquete
 
 Completar:
         ' An empty table starts the padding at NrIndex 1, so with nQtde 4 it gets rows 1 to 4.
-        NumeroDuplicados = IIf(dt.Rows.Count = 0, 1, dt.Rows.Count)
+        NumeroDuplicados = dt.Rows.Count + 1
 
         For n As Integer = NumeroDuplicados To nQtde
             dr = dt.NewRow
