@@ -97,21 +97,24 @@ Public Class frmAlteracaoCapitao
             ' alteração de capitão durante o jogo
             Dim EscalacaoJogo As New GALRANIA.Dados.csEscalacaojogo
             With EscalacaoJogo
-                ' Every captain flag for this team in this game is cleared first, so after the
-                ' save only the chosen player is flagged.
-                For Each item In .GetDetail("cod_jogo = " & MGlobal.__Parametros.CodJogo & " and cod_time = " & iCodTime & " and ind_capitao = 1")
-                    .GetDetail(item.PKCODESCALACAOJOGO)
-                    .INDCAPITAO = False
-                    .Submit()
-                    .LimpaVar()
-                Next
                 ' With an empty list SelectedValue is Nothing, no row matches and novoCapitao(0)
                 ' throws; the Catch rethrows it and Finally still closes the form.
                 Dim novoCapitao = EscalacaoJogo.GetDetail(String.Empty).Where(Function(EJ) EJ.CODATLETA = lbCap.SelectedValue And EJ.CODJOGO = MGlobal.__Parametros.CodJogo)
-                .GetDetail(novoCapitao(0).PKCODESCALACAOJOGO)
+                Dim iCodNovoCapitao = novoCapitao(0).PKCODESCALACAOJOGO
+                .GetDetail(iCodNovoCapitao)
                 .INDCAPITAO = True
                 .Submit()
                 .LimpaVar()
+                ' Every other captain flag for this team in this game is then cleared, so after the
+                ' save only the chosen player is flagged.
+                For Each item In .GetDetail("cod_jogo = " & MGlobal.__Parametros.CodJogo & " and cod_time = " & iCodTime & " and ind_capitao = 1")
+                    If item.PKCODESCALACAOJOGO <> iCodNovoCapitao Then
+                        .GetDetail(item.PKCODESCALACAOJOGO)
+                        .INDCAPITAO = False
+                        .Submit()
+                        .LimpaVar()
+                    End If
+                Next
             End With
             ' The history row points at the captain read back after saving; if none is flagged, no
             ' history is written.
