@@ -144,6 +144,7 @@ Public Class frmAtletaConversao
                 MessageBox.Show("Arremesso(s) salvo(s) com sucesso!")
                 Me.Close()
             End If
+            frmPtosConv.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - " & "btnProsseguir_Click" & " - " & "linha: " & Erl)))
