@@ -198,6 +198,7 @@ Public Class frmDefinirFuncao
                 funcoesToCheck.Add("tecnico")
                 funcoesToCheck.Add("treinador")
                 funcoesToCheck.Add("assistente técnico")
+                funcoesToCheck.Add("assistente tecnico")
 
                 ' Trim and ToLower make the list lookup ignore surrounding spaces and case.
                 Dim nomeFuncao = MRelatoriosBasquete.RetiraAcentuacao(dbFuncao.NOMFUNCAOTECNICA).Trim.ToLower
