@@ -19,11 +19,13 @@ Public Class frmExportarDados
         Dim cJogo As New GALRANIA.Dados.csJogo
         Dim cBordero As New GALRANIA.Dados.csBordero
         Dim cAcaoJogo As New GALRANIA.Dados.csAcaojogo
+        Dim wsConexaoMM As CalroLix.ConexaoSqlServer.wsConexaoMMSoapClient = Nothing
+        Dim wsConexaoCYRERO As CalroLix.wsConexaoCYRERO.wsConexaoMMSoapClient = Nothing
         Try
 
 
-            Dim wsConexaoMM As CalroLix.ConexaoSqlServer.wsConexaoMMSoapClient = MMProxy.SetProxyWS(New CalroLix.ConexaoSqlServer.wsConexaoMMSoapClient())
-            Dim wsConexaoCYRERO As CalroLix.wsConexaoCYRERO.wsConexaoMMSoapClient = MMProxy.SetProxyWSFMF(New CalroLix.wsConexaoCYRERO.wsConexaoMMSoapClient())
+            wsConexaoMM = MMProxy.SetProxyWS(New CalroLix.ConexaoSqlServer.wsConexaoMMSoapClient())
+            wsConexaoCYRERO = MMProxy.SetProxyWSFMF(New CalroLix.wsConexaoCYRERO.wsConexaoMMSoapClient())
             Dim dtBordero As New DataTable
             Dim qryBordero = From BO In cBordero.GetDetail(String.Empty) Where BO.CODJOGO = __Parametros.CodJogo Select New With {BO.CODOFICIAL, BO.CODPROFISSIONALFILIADO}
             Dim qryAcao = From AJ In cAcaoJogo.GetDetail(String.Empty) Where AJ.CODJOGO = __Parametros.CodJogo And AJ.NOMCTRPROCESSO = "frmSeteMetros" Select AJ
@@ -295,11 +297,26 @@ Public Class frmExportarDados
             End If
 
         Finally
+            FecharCliente(wsConexaoMM)
+            FecharCliente(wsConexaoCYRERO)
             bExportado = True
             Me.Close()
         End Try
 
 
+    End Sub
+
+    Private Sub FecharCliente(ByVal cliente As System.ServiceModel.ICommunicationObject)
+        If cliente Is Nothing Then Exit Sub
+        Try
+            If cliente.State = System.ServiceModel.CommunicationState.Faulted Then
+                cliente.Abort()
+            Else
+                cliente.Close()
+            End If
+        Catch
+            cliente.Abort()
+        End Try
     End Sub
 
     Private Sub frmExportarDados_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -1074,18 +1091,23 @@ Public Class frmExportarDados
         Dim wsConexaoMM As CalroLix.ConexaoSqlServer.wsConexaoMMSoapClient = MMProxy.SetProxyWS(New CalroLix.ConexaoSqlServer.wsConexaoMMSoapClient())
         Dim wsConexaoCYRERO As CalroLix.wsConexaoCYRERO.wsConexaoMMSoapClient = MMProxy.SetProxyWSFMF(New CalroLix.wsConexaoCYRERO.wsConexaoMMSoapClient())
         Dim bDados As Byte() = Nothing
-        Using fs As New IO.FileStream(sLocal, IO.FileMode.Open, IO.FileAccess.Read)
-            Do
-                If __Parametros.CodFederacao = 10 Then
-                    wsConexaoCYRERO.WriteFile(sID, sRemoto, bDados, bDados IsNot Nothing)
-                Else
-                    wsConexaoMM.WriteFile(sID, sRemoto, bDados, bDados IsNot Nothing)
-                End If
-                Application.DoEvents()
-                ReDim bDados(CInt(Math.Min(81920, fs.Length - fs.Position)) - 1)
-                fs.Read(bDados, 0, bDados.Length)
-            Loop While bDados.Length > 0
-        End Using
+        Try
+            Using fs As New IO.FileStream(sLocal, IO.FileMode.Open, IO.FileAccess.Read)
+                Do
+                    If __Parametros.CodFederacao = 10 Then
+                        wsConexaoCYRERO.WriteFile(sID, sRemoto, bDados, bDados IsNot Nothing)
+                    Else
+                        wsConexaoMM.WriteFile(sID, sRemoto, bDados, bDados IsNot Nothing)
+                    End If
+                    Application.DoEvents()
+                    ReDim bDados(CInt(Math.Min(81920, fs.Length - fs.Position)) - 1)
+                    fs.Read(bDados, 0, bDados.Length)
+                Loop While bDados.Length > 0
+            End Using
+        Finally
+            FecharCliente(wsConexaoMM)
+            FecharCliente(wsConexaoCYRERO)
+        End Try
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
