@@ -231,9 +231,11 @@ Public Class frmFaltaDesqualificante
             icount = 0
             ' Clearing the other grid keeps at most one selected row across both teams.
             ' DefineAtleta relies on this to pick a single player.
-            For Each row As DataGridViewRow In dgvEquipeB.Rows
-                row.Selected = False
-            Next
+            If dgvEquipeA.SelectedRows.Count > 0 Then
+                For Each row As DataGridViewRow In dgvEquipeB.Rows
+                    row.Selected = False
+                Next
+            End If
         Catch ex As Exception
             MessageBox.Show(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message + " - dgvEquipeA_SelectionChanged - linha: " + CStr(Erl()))))
         End Try
@@ -246,9 +248,11 @@ Public Class frmFaltaDesqualificante
             Dim icount As Integer
 
             icount = 0
-            For Each row As DataGridViewRow In dgvEquipeA.Rows
-                row.Selected = False
-            Next
+            If dgvEquipeB.SelectedRows.Count > 0 Then
+                For Each row As DataGridViewRow In dgvEquipeA.Rows
+                    row.Selected = False
+                Next
+            End If
         Catch ex As Exception
             MessageBox.Show(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message + " - dgvEquipeB_SelectionChanged - linha: " + CStr(Erl()))))
         End Try
