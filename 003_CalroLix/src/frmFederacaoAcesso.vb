@@ -19,7 +19,7 @@ Public Class frmFederacaoAcesso
             Me.cmbFederacao.ValueMember = "cod_federacao"
             Me.cmbFederacao.DisplayMember = "nom_razao_social"
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message), ex)
         End Try
     End Sub
 
