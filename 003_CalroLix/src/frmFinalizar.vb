@@ -21,7 +21,7 @@ Public Class frmFinalizar
             bValidado = True
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message))
         End Try
     End Sub
 
@@ -45,7 +45,8 @@ Public Class frmFinalizar
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            Throw
         End Try
     End Sub
     Private Sub ValidateInput()
