@@ -59,7 +59,7 @@ Public Class frmGerenciaJogo
 150:
             Me.dgvJogo.DataSource = dtJogos
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message))
         End Try
     End Sub
 
@@ -439,7 +439,10 @@ Public Class frmGerenciaJogo
             fsOutput.Close()
 
         Catch ex As Exception
-
+            Throw
+        Finally
+            If fsInput IsNot Nothing Then fsInput.Close()
+            If fsOutput IsNot Nothing Then fsOutput.Close()
         End Try
     End Sub
 
@@ -519,7 +522,7 @@ Public Class frmGerenciaJogo
             Me.dgvExportar.DataSource = dt
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message))
         End Try
     End Sub
 
@@ -545,9 +548,9 @@ Public Class frmGerenciaJogo
             End If
 
             Try
+                Dim fs As FileStream = Nothing
                 Try
 
-                    Dim fs As FileStream
                     fs = New FileStream(sLocalOriginal, FileMode.Create, FileAccess.Write)
 
                     Application.DoEvents()
@@ -598,16 +601,20 @@ Public Class frmGerenciaJogo
                     fs.Close()
                     fs.Dispose()
                 Catch ex As Exception
-                    Throw New Exception("Não foi possível fazer o download do arquivo. Por favor, verifique a conexão com a internet e tente novamente." & vbCrLf & ex.Message & vbCrLf & ex.InnerException.Message.ToString)
+                    If fs IsNot Nothing Then fs.Close()
+                    Throw New Exception("Não foi possível fazer o download do arquivo. Por favor, verifique a conexão com a internet e tente novamente." & vbCrLf & ex.Message & vbCrLf & If(ex.InnerException Is Nothing, "", ex.InnerException.Message))
                 End Try
 
                 Call EncryptOrDecryptFile(sLocalOriginal, sLocalOriginalESumula, CreateKey(), CreateIV(), CryptoAction.ActionEncrypt)
 
                 My.Computer.FileSystem.DeleteFile(sLocalOriginal)
             Catch ex As Exception
-                My.Computer.FileSystem.DeleteFile(sLocalOriginal)
-                My.Computer.FileSystem.DeleteFile(sLocalOriginalESumula)
+                File.Delete(sLocalOriginal)
+                File.Delete(sLocalOriginalESumula)
                 MessageBox.Show("Erro ao fazer download do banco.", "Erro", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                lblExporta.Visible = False
+                pbExporta.Visible = False
+                btnExportar.Visible = True
                 Exit Sub
             End Try
 
