@@ -24,7 +24,7 @@ Public Class frmInicioSet
             Next
             Return bTemEspaco
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Function
 
@@ -188,7 +188,7 @@ Public Class frmInicioSet
 
             Return True
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Function
 
@@ -313,7 +313,7 @@ Public Class frmInicioSet
                 dgvTitularesB = dgvNovo
             End If
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
@@ -397,7 +397,7 @@ Public Class frmInicioSet
                 dgvTitularesB = dgvNovo
             End If
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
