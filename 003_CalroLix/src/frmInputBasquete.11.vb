@@ -64,7 +64,6 @@ Partial Public Class frmInputBasquete
             sTime = If(sData <> String.Empty, sData, tempoFaltas)
 
             sData = String.Empty
-            sTempoFaltas = String.Empty
             With cAcao
                 .LimpaVar()
                 .CODJOGO = cJogo.PKCODJOGO
@@ -79,15 +78,16 @@ Partial Public Class frmInputBasquete
                     .DATTEMPOCORRIDO = sTime
                 End If
                 If sDataInclusao <> String.Empty Then
-                    .DATCTRINCLUSAO = CDate("'" & sDataInclusao & "'")
+                    .DATCTRINCLUSAO = CDate(sDataInclusao)
                 Else
                     If sTempoFaltas <> String.Empty Then
-                        .DATCTRINCLUSAO = CDate("'" & sTempoFaltas & "'")
+                        .DATCTRINCLUSAO = CDate(sTempoFaltas)
                     Else
                         .DATCTRINCLUSAO = Date.Now()
                     End If
                 End If
                 sDataInclusao = String.Empty
+                sTempoFaltas = String.Empty
                 .Submit()
             End With
 
