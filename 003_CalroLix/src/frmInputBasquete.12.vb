@@ -150,7 +150,7 @@ Partial Public Class frmInputBasquete
 
         Try
 
-            Dim frmTmp As New frmFaltaBancoBasquete(CodAtletaSelecionado)
+            Using frmTmp As New frmFaltaBancoBasquete(CodAtletaSelecionado)
             frmTmp.ShowDialog()
 
             CodAtletaSelecionado = frmTmp.CodJogador
@@ -176,6 +176,7 @@ Partial Public Class frmInputBasquete
             indSextaFalta = False
 
             txtClick.Focus()
+            End Using
 
         Catch ex As Exception
             Throw New Exception(TrataErro(New Exception(ex.Message & " - sextaFalta - linha: " & Erl)))
