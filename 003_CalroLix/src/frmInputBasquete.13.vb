@@ -37,7 +37,7 @@ Partial Public Class frmInputBasquete
                 '============= VERIFICAR PONTUACAO ============================================================================================================
                 '============= Pontuação ======================================================================================================================
                 If lAcao(0).INDPONTO Then
-                    lCodTime = (From TI In csTime.GetDetail(String.Empty) Join ATL In CsAtleta.GetDetail(String.Empty) On TI.CODFILIADO Equals ATL.CODFILIADO Where ATL.PKCODATLETA = lAcao(0).CODATLETA Select TI.PKCODTIME)
+                    lCodTime = (From EJ In csEjec.GetDetail(String.Empty) Where EJ.CODATLETA = lAcao(0).CODATLETA Select EJ.CODTIME)
 
                     lEjecA = csEjec.GetDetail("cod_atleta = " & lAcao(0).CODATLETA)
 
