@@ -59,9 +59,6 @@ Partial Public Class frmInputBasquete
             btnEquipeVisitante.Text = ma(0)
             CarregarTecnico()
             CarregarTitulares()
-            ' Runs before the Select Case below sets iNumEtapa, so actions load with the value
-            ' left from the previous call.
-            CarregarAcoes(iNumEtapa, 0)
             ' The period button's text selects the branch. Both period buttons are always set to
             ' the same text.
             Select Case btnPeriodoAtual1.Text
@@ -178,6 +175,7 @@ Partial Public Class frmInputBasquete
                     End If
 
             End Select
+            CarregarAcoes(iNumEtapa, 0)
             txtClick.Focus()
         Catch ex As Exception
             ' The error is rethrown with the method name attached, so the caller sees where it
