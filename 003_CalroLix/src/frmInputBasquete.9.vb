@@ -44,6 +44,8 @@ Partial Public Class frmInputBasquete
             Dim iSeq As Integer
             Dim iTempoJogo As Integer
             Dim sTempoJogo As String
+            ' sTipoFalta drives all the checks below.
+            sTipoFalta = sFalta.Substring(0, 1).ToUpper()
             ' A new foul gets the next sequence, for example a highest nonzero sequence of 130
             ' gives 140. If no nonzero sequence exists, iSeq stays 0.
             If iSequencia = 0 Then
@@ -56,9 +58,6 @@ Partial Public Class frmInputBasquete
                     iSeq = IIf(IsDBNull(iSeqValor), 0, iSeqValor) + 10
                 End If
             Else
-                ' sTipoFalta drives all the checks below and is only assigned on this branch. On
-                ' the new-foul path it keeps the value it already holds.
-                sTipoFalta = sFalta.Substring(0, 1).ToUpper()
                 iSeq = iSequencia
             End If
             ' The parameter is ByVal, so this clears only the local copy, and False converts to 0.
@@ -80,7 +79,6 @@ Partial Public Class frmInputBasquete
             End If
             sData = String.Empty
 
-            sTempoFaltas = String.Empty
 
             With cla
                 .LimpaVar()
@@ -109,6 +107,7 @@ Partial Public Class frmInputBasquete
                     End If
                 End If
                 sDataInclusao = String.Empty
+                sTempoFaltas = String.Empty
                 .Submit()
 
             End With
@@ -222,7 +221,7 @@ Partial Public Class frmInputBasquete
                     End If
 
 
-                    Dim listIndTitular = From EJ In cls.GetDetail() Where EJ.INDTITULAR Select EJ.INDTITULAR
+                    Dim listIndTitular = From EJ In cls.GetDetail() Where EJ.CODJOGO = __Parametros.CodJogo And EJ.CODATLETA = CodAtletaSelecionado Select EJ.INDTITULAR
 
                     'Agora verifica se o Jogador é Titular ou Reserva
                     If listIndTitular.Count > 0 Then
@@ -256,9 +255,8 @@ Partial Public Class frmInputBasquete
                 End If
 
                 ' This check runs for every foul kind whenever the team's captain/coach flag is
-                ' set. listEJ(0) needs a lineup row. Without one the exception goes to the message
-                ' box, and the refresh steps are skipped.
-                If (bCapitaoTecnicoB And CodTimeSelecionado = CodTimeB) Or (bCapitaoTecnicoA And CodTimeSelecionado = CodTimeA) Then
+                ' set. listEJ(0) needs a lineup row. Without one the check is skipped.
+                If ((bCapitaoTecnicoB And CodTimeSelecionado = CodTimeB) Or (bCapitaoTecnicoA And CodTimeSelecionado = CodTimeA)) AndAlso listEJ.Count > 0 Then
                     'é capitão?
                     cls.GetDetail(listEJ(0).PKCODESCALACAOJOGO)
                     If cls.INDCAPITAO = True Then
