@@ -341,6 +341,7 @@ Partial Public Class frmInputFutebol
                         ' passed and the staff key is 0.
                         Dim frmDT As New frmDefineTempo(Me, Nothing, lstesc(0).CODTIME, 66, csAtleta.PKCODATLETA, 0)
                         frmDT.ShowDialog()
+                        frmDT.Dispose()
                     Else
                         limparGrids()
                     End If
@@ -357,6 +358,7 @@ Partial Public Class frmInputFutebol
                         ' instead.
                         Dim frmDT As New frmDefineTempo(Me, Nothing, lstProfa(0).CODTIME, 66, 0, csProfsion.PKCODPROFISSIONALFILIADO)
                         frmDT.ShowDialog()
+                        frmDT.Dispose()
                     Else
                         limparGrids()
                     End If
@@ -368,6 +370,7 @@ Partial Public Class frmInputFutebol
                     If MessageBox.Show("Deseja aplicar um cartão vermelho para o atleta: " & csAtleta.NOMATLETA & " ?", "Cartão Vermelho", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                         Dim frmDT As New frmDefineTempo(Me, Nothing, lstesc(0).CODTIME, 66, csAtleta.PKCODATLETA, 0)
                         frmDT.ShowDialog()
+                        frmDT.Dispose()
                     Else
                         limparGrids()
                     End If
