@@ -36,8 +36,9 @@ Partial Public Class frmInputFutebol
                     Dim x1 As New DialogResult
                     x1 = MessageBox.Show("Deseja aplicar um cartão amarelo para o atleta: " & objAtleta.NOMATLETA & " ?", "Cartão Amarelo", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                     If x1 = Windows.Forms.DialogResult.Yes Then
-                        Dim pfd As New frmDefineTempo(Me, Nothing, oEss.Item(0).CODTIME, enumTipoEvento.CARTAO_AMARELO, objAtleta.PKCODATLETA, 0)
-                        pfd.ShowDialog()
+                        Using pfd As New frmDefineTempo(Me, Nothing, oEss.Item(0).CODTIME, enumTipoEvento.CARTAO_AMARELO, objAtleta.PKCODATLETA, 0)
+                            pfd.ShowDialog()
+                        End Using
                     Else
                         limparGrids()
                     End If
@@ -57,8 +58,9 @@ Partial Public Class frmInputFutebol
                     Dim x1 As New DialogResult
                     x1 = MessageBox.Show("Deseja aplicar um cartão amarelo para: " & objTecDet.NOMPROFISSIONALFILIADO & " ?", "Cartão Amarelo", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                     If x1 = Windows.Forms.DialogResult.Yes Then
-                        Dim pfd As New frmDefineTempo(Me, Nothing, oEsT.Item(0).CODTIME, enumTipoEvento.CARTAO_AMARELO, 0, objTecDet.PKCODPROFISSIONALFILIADO)
-                        pfd.ShowDialog()
+                        Using pfd As New frmDefineTempo(Me, Nothing, oEsT.Item(0).CODTIME, enumTipoEvento.CARTAO_AMARELO, 0, objTecDet.PKCODPROFISSIONALFILIADO)
+                            pfd.ShowDialog()
+                        End Using
                     Else
                         limparGrids()
                     End If
@@ -90,8 +92,9 @@ Partial Public Class frmInputFutebol
                 Dim x1 As New DialogResult
                 x1 = MessageBox.Show("Deseja marcar um gol contra com o atleta: " & objAtleta.NOMATLETA & " ?", "Gol Contra", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                 If x1 = Windows.Forms.DialogResult.Yes Then
-                    Dim pfd As New frmDefineTempo(Me, Nothing, oEss.Item(0).CODTIME, enumTipoEvento.GOLCONTRA, objAtleta.PKCODATLETA, 0)
-                    pfd.ShowDialog()
+                    Using pfd As New frmDefineTempo(Me, Nothing, oEss.Item(0).CODTIME, enumTipoEvento.GOLCONTRA, objAtleta.PKCODATLETA, 0)
+                        pfd.ShowDialog()
+                    End Using
                 Else
                     limparGrids()
 
