@@ -127,7 +127,7 @@ Partial Public Class frmInputFutebol7
 
         Catch ex As Exception
             ' An exception from either query skips the focus move below.
-            Throw New Exception(ex.InnerException.Message.ToString())
+            Throw New Exception(If(ex.InnerException, ex).Message.ToString())
         End Try
 
         txtClick.Focus()
