@@ -121,12 +121,12 @@ Partial Public Class frmInputFutebol7
 
                         Dim colAJ = From AJ In csAJ.GetDetail() _
                                     Join FU In csF.GetDetail() On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO _
-                                    Where AJ.PKCODACAOJOGO <> csAc(0).PKCODACAOJOGO _
+                                    Where AJ.PKCODACAOJOGO <> csAc(0).PKCODACAOJOGO And AJ.CODATLETA = csAc(0).CODATLETA And (AJ.CODFUNDAMENTO = 65 Or AJ.CODFUNDAMENTO = 77) _
                                     Select AJ.PKCODACAOJOGO _
                                     Order By PKCODACAOJOGO Descending
 
-                        ' Only when exactly two other actions exist, the one with the highest id
-                        ' is also deleted.
+                        ' Only when exactly two other yellows of this athlete exist, the one with
+                        ' the highest id is also deleted.
                         If colAJ.Count = 2 Then
                             csAJ.GetDetail(colAJ(0))
                             csAJ.DeleteRecord()
