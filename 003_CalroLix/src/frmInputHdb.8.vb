@@ -259,6 +259,7 @@ Partial Public Class frmInputHdb
             ' score button does not hold a number.
             Dim frm As New frmPedidoTempo(Me, __Parametros.CodEquipeA, iNumEtapa, CInt(btnPontosEquipeA.Text), CInt(btnPontosEquipeB.Text), iTempo, iTempoTotal)
             frm.ShowDialog()
+            frm.Dispose()
 
             ' PedidoTempo runs after the dialog closes, whatever the dialog's result.
             PedidoTempo(__Parametros.CodEquipeA, True, False)
@@ -273,6 +274,7 @@ Partial Public Class frmInputHdb
         Try
             Dim frm As New frmPedidoTempo(Me, __Parametros.CodEquipeB, iNumEtapa, CInt(btnPontosEquipeA.Text), CInt(btnPontosEquipeB.Text), iTempo, iTempoTotal)
             frm.ShowDialog()
+            frm.Dispose()
 
             PedidoTempo(__Parametros.CodEquipeB, False, False)
 
@@ -324,6 +326,7 @@ Partial Public Class frmInputHdb
         Try
             Dim frm As New frmObservacao
             frm.ShowDialog()
+            frm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(__CB.Properties.TrataErro(New Exception(ex.Message & " - btnObservacao_Click - linha: " & Erl())), "Observação", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -335,6 +338,7 @@ Partial Public Class frmInputHdb
         Try
             Dim frm As New frmProtestos
             frm.ShowDialog()
+            frm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(__CB.Properties.TrataErro(New Exception(ex.Message & " - btnProtesto_Click - linha: " & Erl())), "Protesto", MessageBoxButtons.OK, MessageBoxIcon.Error)
