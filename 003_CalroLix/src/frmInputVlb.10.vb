@@ -138,6 +138,7 @@ Partial Public Class frmInputVlb
 
 
         Catch ex As Exception
+            bMontaTela = False
             ' Only the message of the inner exception, or of ex when there is none, is passed up.
             ' The exception type and stack are lost.
             Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException, ex).Message.ToString)
