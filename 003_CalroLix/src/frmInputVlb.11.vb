@@ -83,8 +83,9 @@ Partial Public Class frmInputVlb
                 pb6V = DefineBordaLibero(pb6V, iCodTime, LblV6.Text)
             End If
         Catch ex As Exception
-            ' Only the inner exception's message is passed on, not its type or stack.
-            Throw New Exception(ex.InnerException.Message.ToString)
+            ' Only the inner exception's message, or the exception's own when there is none, is
+            ' passed on, not its type or stack.
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
@@ -147,7 +148,7 @@ Partial Public Class frmInputVlb
                 lAtletasB = lAtletas
             End If
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
