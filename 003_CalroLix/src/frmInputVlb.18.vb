@@ -49,7 +49,7 @@ Partial Public Class frmInputVlb
             End If
 
         Catch ex As System.Exception
-            Throw New System.Exception(ex.InnerException.Message.ToString)
+            Throw New System.Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
 
     End Sub
@@ -250,20 +250,6 @@ Partial Public Class frmInputVlb
 
                     csEscalacao.Submit()
 
-                ElseIf Not Me.iCodTecnicoSelecionado = Nothing Then
-
-                    Dim iCodEscalacao = csEscalacaoProfissional.GetDetail("cod_profissional_filiado = " & Me.iCodTecnicoSelecionado & " and cod_jogo = " & __Parametros.CodJogo)
-
-                    csEscalacao.GetDetail(iCodEscalacao(0).PKCODESCALACAOPROFISSIONAL)
-
-                    With csEscalacao
-
-                        .INDDESQUALIFICADOSET = True
-
-                    End With
-
-                    csEscalacao.Submit()
-
                 End If
 
             End If
@@ -333,8 +319,12 @@ Partial Public Class frmInputVlb
                         .NOMCTRPROCESSO = "Input Volei"
                         .NUMETAPA = Me.iNumEtapa
                         ' The score at the moment of the request is saved with it.
-                        .QTDPLACAREQUIPEA = Me.btnPontosEquipeA.Text
-                        .QTDPLACAREQUIPEB = Me.btnPontosEquipeB.Text
+                        Dim csJogo As New csJogo
+                        Dim csEtapa As New csEtapa
+                        csJogo.GetDetail(__Parametros.CodJogo)
+                        Dim etapa = csEtapa.GetDetail(String.Empty).Where(Function(ET) ET.CODJOGO = __Parametros.CodJogo And ET.NUMETAPA = Me.iNumEtapa).Select(Function(ET) New With {ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA})
+                        .QTDPLACAREQUIPEA = IIf(etapa(0).CODTIMEESQUERDA = csJogo.CODEQUIPEA, Me.btnPontosEquipeA.Text, Me.btnPontosEquipeB.Text)
+                        .QTDPLACAREQUIPEB = IIf(etapa(0).CODTIMEDIREITA = csJogo.CODEQUIPEB, Me.btnPontosEquipeB.Text, Me.btnPontosEquipeA.Text)
 
                     End With
 
@@ -518,7 +508,7 @@ Partial Public Class frmInputVlb
             InserirAcao(iCodFundamento, IIf(iCodTime = CInt(etapa(0).CODTIMEESQUERDA), CInt(etapa(0).CODTIMEDIREITA), CInt(etapa(0).CODTIMEESQUERDA)))
 
         Catch ex As System.Exception
-            Throw New System.Exception(ex.InnerException.Message.ToString)
+            Throw New System.Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
 
     End Sub
