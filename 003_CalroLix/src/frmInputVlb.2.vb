@@ -62,7 +62,7 @@ Partial Public Class frmInputVlb
             sizeT.Width = (imgToResize.Size.Width * sU)
             Return (New Bitmap(imgToResize, sizeT))
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message), ex)
         End Try
     End Function
 
@@ -102,7 +102,7 @@ Partial Public Class frmInputVlb
             End If
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message), ex)
         End Try
     End Sub
 
