@@ -42,6 +42,7 @@ Partial Public Class frmInputVlb
                 ' score that jumps past 8 never triggers it. CInt throws if the score text is not
                 ' numeric.
                 If (CInt(btnPontosEquipeA.Text) = 8 Or CInt(btnPontosEquipeB.Text) = 8) And (Not b1ParadaTec) Then
+                    b1ParadaTec = True
                     Dim rsEtapa = From ET In oEtapa.GetDetail(String.Empty) Where ET.NUMETAPA = iNumEtapa Select ET.CODTIMEESQUERDA, ET.CODTIMEDIREITA, ET.PKCODETAPA
                     ' Slots 0 to 5 hold team A's six athletes while the A and B line-ups are
                     ' exchanged.
@@ -356,7 +357,7 @@ Partial Public Class frmInputVlb
 
     Private Sub DtgTimeB_Layout(sender As Object, e As LayoutEventArgs)
 
-        dgvTitularCasa.CurrentCell = Nothing
+        dgvTitularVisitante.CurrentCell = Nothing
 
     End Sub
 
