@@ -176,11 +176,13 @@ Partial Public Class frmInputVlb
                 iCodAtletaSelecionado = 0
                 ' Staff actions are tied to the team on the left for the current stage.
                 iCodTimeSelecionado = CodTimes(0)
-                iCodTecnicoSelecionado = dgvComissaoCasa.SelectedRows(0).Cells(0).Value
+                Dim iCodTecnico As Integer = dgvComissaoCasa.SelectedRows(0).Cells(0).Value
 
                 If dgvTitularCasa.Rows.Count > 0 Then dgvTitularCasa.Rows(0).Selected = False
                 ' Deselecting the player row can raise the player grid's SelectionChanged handler,
-                ' so the player id is cleared again after it.
+                ' which clears the staff id and the staff row, so the staff id is stored and the
+                ' player id cleared again after it.
+                iCodTecnicoSelecionado = iCodTecnico
                 iCodAtletaSelecionado = 0
             End If
         Catch ex As Exception
@@ -229,9 +231,10 @@ Partial Public Class frmInputVlb
 
             iCodAtletaSelecionado = 0
             iCodTimeSelecionado = CodTimes(0)
-            iCodTecnicoSelecionado = dgvComissaoVisitante.SelectedRows(0).Cells(0).Value
+            Dim iCodTecnico As Integer = dgvComissaoVisitante.SelectedRows(0).Cells(0).Value
 
             If dgvTitularVisitante.Rows.Count > 0 Then dgvTitularVisitante.Rows(0).Selected = False
+            iCodTecnicoSelecionado = iCodTecnico
             iCodAtletaSelecionado = 0
         End If
     End Sub
