@@ -72,12 +72,12 @@ Partial Public Class frmInputVlb
 				sPath = System.AppDomain.CurrentDomain.BaseDirectory & "Tempo_Jogo_" & __Parametros.CodJogo & ".xml"
 			End If
 
-			If Not File.Exists(sPath) Then Return String.Empty
+			If Not File.Exists(sPath) Then Return 0
 
 			Dim dsDados As New DataSet
 			dsDados.ReadXml(sPath)
 
-			If dsDados.Tables.Count = 0 Then Return String.Empty
+			If dsDados.Tables.Count = 0 Then Return 0
 
 			' Reads only the first row of the first table, so the file needs at least one row.
 			Return dsDados.Tables(0).Rows(0).Item("num_etapa")
@@ -96,12 +96,12 @@ Partial Public Class frmInputVlb
 				sPath = System.AppDomain.CurrentDomain.BaseDirectory & "Tempo_Jogo_" & __Parametros.CodJogo & ".xml"
 			End If
 
-			If Not File.Exists(sPath) Then Return String.Empty
+			If Not File.Exists(sPath) Then Return False
 
 			Dim dsDados As New DataSet
 			dsDados.ReadXml(sPath)
 
-			If dsDados.Tables.Count = 0 Then Return String.Empty
+			If dsDados.Tables.Count = 0 Then Return False
 
 			' fim_etapa is returned only when the file refers to the requested set. Any other set
 			' gives False.
