@@ -53,7 +53,7 @@ Partial Public Class frmInputVlb
 
                     If PontosTimeA > PontosTimeB Then
                         iQtdEtEquipeA = iQtdEtEquipeA + 1
-                    Else
+                    ElseIf PontosTimeB > PontosTimeA Then
                         iQtdEtEquipeB = iQtdEtEquipeB + 1
                     End If
                 Next
@@ -212,7 +212,7 @@ Partial Public Class frmInputVlb
 
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException, ex).Message.ToString)
         End Try
 
 
