@@ -117,7 +117,7 @@ Partial Public Class frmInputVlb
         iCodSaque = UltimoSaque(0).CODATLETASAQUE
       End If
     Catch ex As Exception
-      Throw New Exception(ex.InnerException.Message.ToString)
+      Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message.ToString))
     End Try
   End Sub
 #End Region
