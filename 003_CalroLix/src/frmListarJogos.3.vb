@@ -21,7 +21,7 @@ Partial Public Class frmListarJogos
             cdCorTime.ShowDialog()
             Return cdCorTime.Color
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString())
+            Throw New Exception(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message), ex)
         End Try
     End Function
 
