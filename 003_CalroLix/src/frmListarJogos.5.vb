@@ -121,7 +121,7 @@ vpulafluxograma:
                 Try
                     Dim FatiaArquivo As Byte()
                     Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "Bancos")
-                    Dim streamLarge As New FileStream(destinoConfig, FileMode.Create, FileAccess.Write)
+                    Using streamLarge As New FileStream(destinoConfig, FileMode.Create, FileAccess.Write)
 
                     Application.DoEvents()
 
@@ -176,6 +176,7 @@ vpulafluxograma:
                     streamLarge.Flush()
                     streamLarge.Close()
                     streamLarge.Dispose()
+                    End Using
 
 
                 Catch ex As Exception
@@ -186,6 +187,10 @@ vpulafluxograma:
             Catch ex As Exception
                 MessageBox.Show("Erro ao gerar o banco." & vbNewLine & "Erro: """ & ex.Message & """ .", "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.Cursor = Cursors.Default
+                Me.pbDownload.Visible = False
+                Me.pbDownload.Value = 0
+                Me.lblProgress.Visible = False
+                Me.btnCarregarJogo.Visible = True
                 Exit Sub
             End Try
 
