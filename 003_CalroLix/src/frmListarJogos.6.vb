@@ -63,7 +63,7 @@ Partial Public Class frmListarJogos
                 count = count + 1
             Next
         Catch ex As Exception
-            MessageBox.Show("Erro! - " & ex.InnerException.Message.ToString())
+            MessageBox.Show("Erro! - " & If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message).ToString())
         End Try
     End Sub
 
