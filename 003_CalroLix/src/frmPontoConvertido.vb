@@ -291,7 +291,7 @@ Friend Class frmPontoConvertido
         RegistrarCesta()
       Next
     Catch ex As Exception
-
+      MessageBox.Show(Properties.TrataErro(New Exception(ex.Message & " - btnConfirmarArremessos_Click - linha: " & Erl())))
     End Try
   End Sub
 
