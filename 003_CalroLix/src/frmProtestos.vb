@@ -80,7 +80,10 @@ Public Class frmProtestos
     Private Sub LogIn()
         Try
 
+            Dim loginDigitado As String = txtLogin.Text
             ValidateInput()
+            Dim loginValidado As String = txtLogin.Text
+            txtLogin.Text = loginDigitado
 
             Dim security As New GALRANIA.Security
             Dim usu As New GALRANIA.Dados.csUsuario
@@ -94,7 +97,7 @@ Public Class frmProtestos
                 prtxt = " and cod_confederacao = " & Jogo.CODCONFEDERACAO
             End If
 
-            Dim loginFiltro As String = EscapeLike(txtLogin.Text.ToUpper)
+            Dim loginFiltro As String = EscapeLike(loginValidado.ToUpper)
             Dim lstUsu = usu.GetDetail("nom_acesso like '" & loginFiltro & "' escape '\'" & prtxt)
 
 30:         If lstUsu.Count = 0 Then
@@ -126,7 +129,7 @@ Public Class frmProtestos
                     If lstEP.Count > 0 Then
                         Dim Erro As Boolean = False
                         For Each item In lstEP
-                            If item.CODPROFISSIONALFILIADO = lstUsu(0).CODPROFISSIONALFILIADO Then
+                            If item.CODPROFISSIONALFILIADO = lstUsuSenha(0).CODPROFISSIONALFILIADO Then
                                 Erro = True
                             End If
                         Next
