@@ -33,7 +33,7 @@ Public Class frmProxy
             End If
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message.ToString), ex)
         End Try
     End Sub
 
