@@ -96,6 +96,7 @@ Public Class frmRedesignacao
             If dt.Rows.Count = 0 Then
                 MessageBox.Show("Não há substitutos disponíveis.", "Sem Substitutos")
                 Me.Close()
+                Exit Sub
             End If
 
 
