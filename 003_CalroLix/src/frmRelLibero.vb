@@ -24,7 +24,7 @@ Public Class frmRelLibero
 
       Dim paper As New System.Drawing.Printing.PageSettings
       With paper
-        .PaperSize = New System.Drawing.Printing.PaperSize("Custom", 16, 12)
+        .PaperSize = New System.Drawing.Printing.PaperSize("Custom", 16 * 100, 12 * 100)
         .Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
         .Landscape = True
 
@@ -89,10 +89,9 @@ Public Class frmRelLibero
       dsSet5Coluna3.DataSource = Nothing
       '***carrega os DataSources das sumulas com numero máximo de sets de acordo com competição
 40:   vlNumEtapas = (From ET In objEtapa.GetDetail("") _
-                    Where ET.CODJOGO = __Parametros.CodJogo Take 5 _
-                    Select ET.NUMETAPA).OrderBy(Function(NUMETAPA) NUMETAPA).Distinct
-      ' Take 5 runs before ordering and Distinct, so it keeps the first five matching rows as
-      ' GetDetail returns them, not five distinct stages.
+                    Where ET.CODJOGO = __Parametros.CodJogo _
+                    Select ET.NUMETAPA).Distinct.OrderBy(Function(NUMETAPA) NUMETAPA).Take(5)
+      ' Take 5 runs after Distinct and ordering, so it keeps the five lowest distinct stages.
       For Each item In vlNumEtapas
         Select Case item
           ' Select Case takes the first match, so the last stage always goes to the three-column
