@@ -1,5 +1,7 @@
 Public Class frmRelatorioAssistente
 
+    Private strLogin As String = String.Empty
+
 
 #Region "Private Methods"
 
@@ -7,14 +9,14 @@ Public Class frmRelatorioAssistente
 
         Try
 
-            txtLogin.Text = Replace(LCase(txtLogin.Text), "drop", String.Empty)
-            txtLogin.Text = Replace(LCase(txtLogin.Text), "select", String.Empty)
-            txtLogin.Text = Replace(LCase(txtLogin.Text), "--", String.Empty)
-            txtLogin.Text = Replace(LCase(txtLogin.Text), ";", String.Empty)
-            txtLogin.Text = Replace(LCase(txtLogin.Text), "insert", String.Empty)
-            txtLogin.Text = Replace(LCase(txtLogin.Text), "update", String.Empty)
-            txtLogin.Text = Replace(LCase(txtLogin.Text), "xp_", String.Empty)
-            txtLogin.Text = Replace(LCase(txtLogin.Text), "'", "''")
+            strLogin = Replace(LCase(txtLogin.Text), "drop", String.Empty)
+            strLogin = Replace(LCase(strLogin), "select", String.Empty)
+            strLogin = Replace(LCase(strLogin), "--", String.Empty)
+            strLogin = Replace(LCase(strLogin), ";", String.Empty)
+            strLogin = Replace(LCase(strLogin), "insert", String.Empty)
+            strLogin = Replace(LCase(strLogin), "update", String.Empty)
+            strLogin = Replace(LCase(strLogin), "xp_", String.Empty)
+            strLogin = Replace(LCase(strLogin), "'", "''")
 
         Catch ex As Exception
             Throw New Exception(GALRANIA.Tools.Properties.TrataErro(New Exception(ex.Message + " - ValidateInput - linha: " & Erl())))
@@ -62,7 +64,7 @@ Public Class frmRelatorioAssistente
             objUsuario.LimpaVar()
 
 
-            Dim dsPesquisa = objUsuario.GetDetail("Nom_Acesso = '" & txtLogin.Text & "'" & Fede)
+            Dim dsPesquisa = objUsuario.GetDetail("Nom_Acesso = '" & strLogin & "'" & Fede)
 30:         If dsPesquisa.Count = 0 Then
 40:             MessageBox.Show("Usuário não encontrado.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtLogin.Text = String.Empty
@@ -71,7 +73,7 @@ Public Class frmRelatorioAssistente
             End If
 
 210:        objUsuario.LimpaVar()
-            USUARIO = objUsuario.GetDetail("Nom_Acesso = '" & txtLogin.Text & "'" & Fede & " and dsc_senha = '" & SC.EncryptString(txtSenha.Text).Replace("'", "''") & "'")
+            USUARIO = objUsuario.GetDetail("Nom_Acesso = '" & strLogin & "'" & Fede & " and dsc_senha = '" & SC.EncryptString(txtSenha.Text).Replace("'", "''") & "'")
 290:        If USUARIO.Count = 0 Then
 300:            MessageBox.Show("Senha incorreta para este usuário!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtSenha.Text = String.Empty
