@@ -210,7 +210,7 @@ Public Class frmSubstituicao
             Return True
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(ex.Message.ToString)
         End Try
 
     End Function
@@ -314,7 +314,7 @@ Public Class frmSubstituicao
             Return dt
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(ex.Message.ToString)
         End Try
     End Function
 
@@ -538,7 +538,7 @@ Public Class frmSubstituicao
             Return dt
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(ex.Message.ToString)
         End Try
     End Function
 
@@ -561,9 +561,9 @@ Public Class frmSubstituicao
 
             If dt.Rows.Count = 0 Then
                 MessageBox.Show("Não há substitutos disponíveis.", "Sem Substitutos")
-                ' Close does not leave this method; the remaining lines still run on the empty
-                ' table.
+                ' Close does not leave this method, so it is left explicitly here.
                 Me.Close()
+                Exit Sub
             End If
 
             clReservas.DisplayMember = "Nom_Atleta"
@@ -582,7 +582,7 @@ Public Class frmSubstituicao
             End If
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(ex.Message.ToString)
         End Try
     End Sub
 
