@@ -306,7 +306,7 @@ Public Class frmSubstituicaoBasquete
         Dim subsDao As New GALRANIA.Dados.csSubstituicao
 
         Dim subs As IEnumerable(Of Date) = subsDao.GetDetail(String.Empty) _
-                                        .Where(Function(SU) SU.CODJOGO = __Parametros.CodJogo And SU.NUMETAPA = iNumEtapa And SU.CODATLETAENTRADA = codigoAtleta).Take(1).OrderBy(Function(SU) SU.PKCODSUBSTITUICAO) _
+                                        .Where(Function(SU) SU.CODJOGO = __Parametros.CodJogo And SU.NUMETAPA = iNumEtapa And SU.CODATLETAENTRADA = codigoAtleta).OrderByDescending(Function(SU) SU.PKCODSUBSTITUICAO).Take(1) _
                                         .Select(Function(SU) SU.DATTEMPOJOGO)
 
         ' Current clock in seconds; text "0310" gives 3 * 60 + 10 = 190.
