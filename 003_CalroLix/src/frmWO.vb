@@ -138,8 +138,8 @@ Public Class frmWO
                 ' Setting DATTERMINO as well means the load query no longer returns this game.
                 .INDWO = True
                 .INDJOGOINICIADO = True
-                ' "hh" is a 12-hour clock with no AM/PM, so 14:05 is written as 02:05:00.
-                .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("hh:mm:ss") & "."
+                ' "HH" is a 24-hour clock, so 14:05 is written as 14:05:00.
+                .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("HH:mm:ss") & "."
                 .DATTERMINO = Date.Now
                 If bAmbos = False Then
                     .QTDPLACAREQUIPEA = IIf(bCasa = False, 1, 0)
@@ -168,7 +168,7 @@ Public Class frmWO
                 If txtObservacao.Text.Trim <> String.Empty Then
                     .DSCOBSERVACAO = txtObservacao.Text.Trim.Replace("'", "")
                 Else
-                    .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("hh:mm:ss") & "."
+                    .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("HH:mm:ss") & "."
                 End If
                 .DATTERMINO = Date.Now
                 If bAmbos = False Then
@@ -196,7 +196,7 @@ Public Class frmWO
                 .GetDetail(__Parametros.CodJogo)
                 .INDWO = True
                 .INDJOGOINICIADO = True
-                .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("hh:mm:ss") & "."
+                .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("HH:mm:ss") & "."
                 .DATTERMINO = Date.Now
                 .Submit()
             End With
@@ -220,7 +220,7 @@ Public Class frmWO
                 .GetDetail(__Parametros.CodJogo)
                 .INDWO = True
                 .INDJOGOINICIADO = True
-                .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("hh:mm:ss") & "."
+                .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("HH:mm:ss") & "."
                 .DATTERMINO = Date.Now
                 If bAmbos = False Then
                     .QTDPLACAREQUIPEA = IIf(bCasa = False, placar, 0)
@@ -242,7 +242,7 @@ Public Class frmWO
                 .GetDetail(__Parametros.CodJogo)
                 .INDWO = True
                 .INDJOGOINICIADO = True
-                .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("hh:mm:ss") & "."
+                .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("HH:mm:ss") & "."
                 .DATTERMINO = Date.Now
                 If bAmbos = False Then
                     ' Basketball forfeit score is 20-0.
@@ -268,7 +268,7 @@ Public Class frmWO
                 If txtObservacao.Text.Trim <> String.Empty Then
                     .DSCOBSERVACAO = txtObservacao.Text.Trim.Replace("'", "")
                 Else
-                    .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("hh:mm:ss") & "."
+                    .DSCOBSERVACAO = IIf(bAmbos, "As duas equipes não apareceram para o jogo", "A equipe " & IIf(bCasa, lblEquipeA.Text, lblEquipeB.Text) & " não apareceu para o jogo") & ". WO concedido " & Date.Now.ToString("dd/MM/yyyy") & " " & Date.Now.ToString("HH:mm:ss") & "."
                 End If
 
                 .DATTERMINO = Date.Now
