@@ -42,7 +42,7 @@ Public Class ucSumula
 
 90:             Dim printDocument1 As New PageSettings()
                 With printDocument1
-                    .PaperSize = New PaperSize("Custom", 16, 12)
+                    .PaperSize = New PaperSize("Custom", 16 * 100, 12 * 100)
                     .Margins = New Margins(0, 0, 0, 0)
                     .Landscape = True
                 End With
