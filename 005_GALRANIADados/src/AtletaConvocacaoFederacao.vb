@@ -31,9 +31,8 @@ Public Class csAtletaConvocacaoFederacao
                                           & strTag & "IND_EMAIL_CONVOCACAO," _
                                           & strTag & "IND_EFETIVO," _
                                           & strTag & "NOM_CTR_PROCESSO" _
-                                          & ")"
+                                          & ");SELECT last_insert_rowid();"
                             .Parameters.Add(strTag & "COD_ATLETA_CONVOCACAO_FEDERACAO", DbType.Int32)
-                            .Parameters(strTag & "COD_ATLETA_CONVOCACAO_FEDERACAO").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE ATLETA_CONVOCACAO_FEDERACAO " _
                                           & "SET " _
@@ -65,10 +64,11 @@ Public Class csAtletaConvocacaoFederacao
                         .Parameters.Add(strTag & "COD_ATLETA_CONVOCACAO_FEDERACAO", DbType.Int32).Value = csTmp.PKCODATLETACONVOCACAOFEDERACAO
                 End Select
             End With
-            ADados.ExecuteCommand(tmpCommand, CommandType.Text)
+            Dim iNovaChave As Integer
+            If tmpCommand.CommandText <> String.Empty Then iNovaChave = ADados.ExecuteCommand(tmpCommand, CommandType.Text)
             'atribui o valor da chave 
             If csTmp.Status = MConfig.enumDBStatus.Add Then
-                csTmp.PKCODATLETACONVOCACAOFEDERACAO = CInt(tmpCommand.Parameters(strTag & "COD_ATLETA_CONVOCACAO_FEDERACAO").Value)
+                csTmp.PKCODATLETACONVOCACAOFEDERACAO = iNovaChave
             End If
             csTmp.Status = MConfig.enumDBStatus.NoChange
         Next
