@@ -128,6 +128,8 @@ Public Class csPunicao
 
 				For Each oCSfield As csPunicaoFields In csFieldsClass
 
+					If oCSfield.Status = MConfig.enumDBStatus.NoChange Then Continue For
+
 					oDBCommand = New SQLite.SQLiteCommand
 
 					With oDBCommand
