@@ -155,10 +155,10 @@ Public Class csProfissionalMidiaRTime
 strPrefixoParametro & "COD_PROFISSIONAL_MIDIA," & _
 strPrefixoParametro & "DAT_CTR_INCLUSAO," & _
 strPrefixoParametro & "NOM_CTR_ACESSO," & _
-strPrefixoParametro & "NOM_CTR_PROCESSO)"
+strPrefixoParametro & "NOM_CTR_PROCESSO);"
+                            .CommandText += "SELECT last_insert_rowid();"
 
                             .Parameters.Add(strPrefixoParametro & "COD_PROFISSIONAL_MIDIA_R_TIME", DbType.Int32)
-                            .Parameters(strPrefixoParametro & "COD_PROFISSIONAL_MIDIA_R_TIME").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE PROFISSIONAL_MIDIA_R_TIME SET " & _
 "COD_TIME = " & strPrefixoParametro & "COD_TIME," & _
@@ -180,8 +180,8 @@ strPrefixoParametro & "NOM_CTR_PROCESSO)"
                         .Parameters.Add(strPrefixoParametro & "COD_PROFISSIONAL_MIDIA_R_TIME", DbType.Int32).Value = csFields.PKCODPROFISSIONALMIDIARTIME
                 End Select
             End With
-            ADados.ExecuteCommand(cmdCommand, CommandType.Text)
-            If csFields.Status = MConfig.enumDBStatus.Add Then csFields.PKCODPROFISSIONALMIDIARTIME = cmdCommand.Parameters(strPrefixoParametro & "COD_PROFISSIONAL_MIDIA_R_TIME").Value
+            Dim intCodigoOut As Integer = ADados.ExecuteCommand(cmdCommand, CommandType.Text)
+            If csFields.Status = MConfig.enumDBStatus.Add Then csFields.PKCODPROFISSIONALMIDIARTIME = intCodigoOut
             csFields.Status = MConfig.enumDBStatus.NoChange
         Next
     End Sub
