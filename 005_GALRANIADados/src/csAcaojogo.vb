@@ -174,7 +174,11 @@ Public Class csAcaojogo
 
         ' A blank filter reads every action in the table, for all games.
         If Trim(sWhere) <> String.Empty Then
-            strSQL += " where " + sWhere
+            If System.Text.RegularExpressions.Regex.IsMatch(sWhere, "^\s*where\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                strSQL += " " + sWhere
+            Else
+                strSQL += " where " + sWhere
+            End If
         End If
 
         Dim dtbDados As New DataTable
