@@ -14,7 +14,7 @@ End Sub
 Public Sub Submit(csFieldsClass As List(Of csCategoriacompeticaoFields))
 	Dim param As String = "@"
 	For Each item As csCategoriacompeticaoFields In csFieldsClass
-		Dim Comm As New SQLiteCommand
+		Using Comm As New SQLiteCommand
 		With Comm
 			Select Case item.Status
 				Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Edit
@@ -63,6 +63,7 @@ Public Sub Submit(csFieldsClass As List(Of csCategoriacompeticaoFields))
 		Dim ret As Integer = ADados.ExecuteCommand(Comm, CommandType.Text)
 		If item.Status = MConfig.enumDBStatus.Add Then item.PKCODCATEGORIACOMPETICAO = ret
 		item.Status = MConfig.enumDBStatus.NoChange
+		End Using
 	Next
 
 End Sub
