@@ -33,6 +33,9 @@ Public Class csCompeticao : Inherits csCompeticaoFields
         ' failing record and the ones after it keep their Status.
         For Each Comp In csFieldsClass
 
+            ' A record with nothing pending has no SQL to run.
+            If Comp.Status = enumDBStatus.NoChange Then Continue For
+
             ' A fresh command per record keeps one record's parameters from carrying over into
             ' the next one.
             cmdSQL = New SQLiteCommand
