@@ -74,6 +74,8 @@ Public Class csConvocacaoFederacao
                     Case MConfig.enumDBStatus.Delete
                         .CommandText = "DELETE FROM CONVOCACAO_FEDERACAO WHERE COD_CONVOCACAO_FEDERACAO = " & sDBParameter & "COD_CONVOCACAO_FEDERACAO"
                         .Parameters.Add(sDBParameter & "COD_CONVOCACAO_FEDERACAO", DbType.Int32).Value = row.PKCODCONVOCACAOFEDERACAO
+                    Case Else
+                        Continue For
                 End Select
             End With
             ADados.ExecuteCommand(cmdToExecute, CommandType.Text)
