@@ -27,6 +27,7 @@ Public Class csDestaqueSite
     Public Sub Submit(ByVal csFieldsClass As List(Of csDestaqueSiteFields))
         Dim sprmt As String = "@"
         For Each csFields As csDestaqueSiteFields In csFieldsClass
+            If csFields.Status = enumDBStatus.NoChange Then Continue For
             Dim sCmd As New SQLiteCommand
 
             With sCmd
@@ -79,6 +80,7 @@ Public Class csDestaqueSite
             End If
 
             csFields.Status = enumDBStatus.NoChange
+            sCmd.Dispose()
         Next
 
     End Sub
