@@ -155,6 +155,7 @@ Public Class csDinamicasistema
         Call AtualizaCampos(dtbAtualiza)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Overloads Function GetDetail(ByVal sWhere As String) As List(Of csDinamicasistemaFields)
         Dim csParam As List(Of csDinamicasistemaFields)
 
