@@ -71,14 +71,18 @@ Public Class csDivulgacaoMidia
                         .Parameters.Add(Param & "COD_DIVULGACAO_MIDIA", DbType.Int32).Value = csTableClass.PKCODDIVULGACAOMIDIA
                 End Select
             End With
-            ADados.ExecuteCommand(cmdCommand, CommandType.Text)
-            ' This must run before the status is reset to NoChange. Otherwise the new key
-            ' would never be copied back. While the status is still Add, setting the key does
-            ' not switch it to Edit.
-            If csTableClass.Status = MConfig.enumDBStatus.Add Then
-                csTableClass.PKCODDIVULGACAOMIDIA = CInt(cmdCommand.Parameters.Item(Param & "COD_DIVULGACAO_MIDIA").Value)
-            End If
-            csTableClass.Status = MConfig.enumDBStatus.NoChange
+            Try
+                ADados.ExecuteCommand(cmdCommand, CommandType.Text)
+                ' This must run before the status is reset to NoChange. Otherwise the new key
+                ' would never be copied back. While the status is still Add, setting the key does
+                ' not switch it to Edit.
+                If csTableClass.Status = MConfig.enumDBStatus.Add Then
+                    csTableClass.PKCODDIVULGACAOMIDIA = CInt(cmdCommand.Parameters.Item(Param & "COD_DIVULGACAO_MIDIA").Value)
+                End If
+                csTableClass.Status = MConfig.enumDBStatus.NoChange
+            Finally
+                cmdCommand.Dispose()
+            End Try
         Next
     End Sub
 
