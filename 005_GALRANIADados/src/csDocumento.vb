@@ -32,6 +32,7 @@ Public Class csDocumento
         Dim Param As String = "@"
         For Each csTableClass As csDocumentoFields In csFieldsClass
             cmdCommand = New SQLiteCommand
+            Try
             With cmdCommand
                 ' Only Add, Edit and Delete set CommandText and parameters here. Any other
                 ' status reaches ExecuteCommand with a fresh, empty command.
@@ -85,6 +86,9 @@ Public Class csDocumento
                 csTableClass.PKCODDOCUMENTO = CInt(cmdCommand.Parameters.Item(Param & "COD_DOCUMENTO").Value)
             End If
             csTableClass.Status = MConfig.enumDBStatus.NoChange
+            Finally
+                cmdCommand.Dispose()
+            End Try
         Next
     End Sub
 
