@@ -53,9 +53,8 @@ Public Class csExtratoRita
                                 _ARROBA & "NOM_CTR_PROCESSO," & _
                                 _ARROBA & "IND_CREDITO," & _
                                 _ARROBA & "VLR_SALDO," & _
-                                _ARROBA & "COD_CONVOCACAO_FEDERACAO)"
+                                _ARROBA & "COD_CONVOCACAO_FEDERACAO);SELECT last_insert_rowid();"
                             .Parameters.Add(_ARROBA & "COD_EXTRATO_RITA", DbType.Int32)
-                            .Parameters.Item(_ARROBA & "COD_EXTRATO_RITA").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE EXTRATO_RITA SET " & _
                                 "COD_ATLETA = " & _ARROBA & "COD_ATLETA," & _
@@ -89,9 +88,9 @@ Public Class csExtratoRita
                 End Select
             End With
 
-            ADados.ExecuteCommand(cmdInsert, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(cmdInsert, CommandType.Text)
 
-            If clsTable.Status = MConfig.enumDBStatus.Add Then clsTable.PKCODEXTRATORITA = cmdInsert.Parameters.Item(_ARROBA & "COD_EXTRATO_RITA").Value
+            If clsTable.Status = MConfig.enumDBStatus.Add Then clsTable.PKCODEXTRATORITA = iNovaChave
 
             clsTable.Status = MConfig.enumDBStatus.NoChange
 
