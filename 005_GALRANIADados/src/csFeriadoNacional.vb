@@ -8,7 +8,7 @@ Public Class csFeriadoNacional
     Public Sub Submit(ByVal csFieldsClass As List(Of csFeriadoNacionalFields))
         Dim sParam As String = "@"
         For Each iFields In csFieldsClass
-            Dim sqlComm As New Data.SQLite.SQLiteCommand
+            Using sqlComm As New Data.SQLite.SQLiteCommand
             With sqlComm
                 Select Case iFields.Status
                     Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Edit
@@ -61,6 +61,7 @@ Public Class csFeriadoNacional
             If iFields.Status = MConfig.enumDBStatus.Add Then iFields.PKCODFERIADONACIONAL = sqlComm.Parameters(sParam & "COD_FERIADO_NACIONAL").Value
 
             iFields.Status = MConfig.enumDBStatus.NoChange
+            End Using
         Next
     End Sub
 
