@@ -39,9 +39,8 @@ Public Class csFormaDisputa
                                            sParSeparator & "NOM_FORMA_DISPUTA," & _
                                            sParSeparator & "DAT_CTR_INCLUSAO," & _
                                            sParSeparator & "NOM_CTR_ACESSO," & _
-                                           sParSeparator & "NOM_CTR_PROCESSO)"
+                                           sParSeparator & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
                             .Parameters.Add(sParSeparator & "COD_FORMA_DISPUTA", DbType.Int32)
-                            .Parameters(sParSeparator & "COD_FORMA_DISPUTA").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE FORMA_DISPUTA SET " & _
                                            "NOM_FORMA_DISPUTA = " & sParSeparator & "NOM_FORMA_DISPUTA," & _
@@ -61,9 +60,9 @@ Public Class csFormaDisputa
                         .Parameters.Add(sParSeparator & "COD_FORMA_DISPUTA", DbType.Int32).Value = sField.PKCODFORMADISPUTA
                 End Select
             End With
-            ADados.ExecuteCommand(SQL, Data.CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(SQL, Data.CommandType.Text)
             If sField.Status = MConfig.enumDBStatus.Add Then
-                sField.PKCODFORMADISPUTA = CInt(SQL.Parameters(sParSeparator & "COD_FORMA_DISPUTA").Value)
+                sField.PKCODFORMADISPUTA = iNovaChave
             End If
             sField.Status = MConfig.enumDBStatus.NoChange
         Next
