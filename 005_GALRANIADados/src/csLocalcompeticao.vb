@@ -2,6 +2,7 @@ Imports System.Data.SQLite
 Public Class csLocalcompeticao
     Inherits csLocalcompeticaoFields
     Private ADados As DBAccess
+    Private bRetMultiAtual As Boolean
     Public Sub New()
         ADados = New DBAccess
     End Sub
@@ -73,7 +74,7 @@ Public Class csLocalcompeticao
         End Try
     End Sub
     Private Function AtualizaCampos(ByVal dtbAtualiza As DataTable) As List(Of csLocalcompeticaoFields)
-        Dim bRetMulti As Boolean = (New System.Diagnostics.StackTrace(True)).GetFrame(1).GetMethod.GetParameters()(0).Name = "sWhere"
+        Dim bRetMulti As Boolean = bRetMultiAtual
         Dim lstRet As List(Of csLocalcompeticaoFields)
         If bRetMulti Then lstRet = New List(Of csLocalcompeticaoFields)
         Dim obj As csLocalcompeticaoFields
@@ -125,6 +126,7 @@ Public Class csLocalcompeticao
         Dim sSQL As String = "select * from LOCAL_COMPETICAO where cod_LOCAL_COMPETICAO = " & PKCODLOCALCOMPETICAO
         Dim dtbDados As New DataTable
         dtbDados = ADados.ConsultarSQL(sSQL)
+        bRetMultiAtual = False
         AtualizaCampos(dtbDados)
     End Sub
     Public Overloads Function GetDetail(ByVal sWhere As String) As List(Of csLocalcompeticaoFields)
@@ -132,6 +134,7 @@ Public Class csLocalcompeticao
         If Trim(sWhere) <> String.Empty Then sSQL &= " where " & sWhere
         Dim dtbDados As New DataTable
         dtbDados = ADados.ConsultarSQL(sSQL)
+        bRetMultiAtual = True
         Dim lstRet As List(Of csLocalcompeticaoFields) = AtualizaCampos(dtbDados)
         If IsNothing(lstRet) Then lstRet = New List(Of csLocalcompeticaoFields)
         Return lstRet
