@@ -47,9 +47,8 @@ Public Class csMudancaJogo
                                 sDBQuote & "NOM_CTR_PROCESSO," & _
                                 sDBQuote & "DSC_MOTIVO_ALTERACAO," & _
                                 sDBQuote & "ind_finalizado" & _
-                                ")"
+                                ");SELECT last_insert_rowid();"
                             .Parameters.Add(sDBQuote & "COD_MUDANCA_JOGO", DbType.Int32)
-                            .Parameters(sDBQuote & "COD_MUDANCA_JOGO").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE MUDANCA_JOGO SET " & _
                                 "COD_JOGO = " & sDBQuote & "COD_JOGO," & _
@@ -96,9 +95,9 @@ Public Class csMudancaJogo
                 End Select
             End With
             'executa o comando
-            ADados.ExecuteCommand(objCommand, Data.CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(objCommand, Data.CommandType.Text)
             If item.Status = MConfig.enumDBStatus.Add Then
-                item.PKCODMUDANCAJOGO = CInt(objCommand.Parameters(sDBQuote & "COD_MUDANCA_JOGO").Value)
+                item.PKCODMUDANCAJOGO = iNovaChave
             End If
             item.Status = MConfig.enumDBStatus.NoChange
         Next
