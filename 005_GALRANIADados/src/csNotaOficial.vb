@@ -120,7 +120,7 @@ Public Class csNotaOficial
 
     Public Sub GetDetail(ByVal PKCODNOTAOFICIAL As Integer)
         Dim sSQL As String
-        sSQL = "select * from nota_oficial where cod_federacao = " & PKCODNOTAOFICIAL
+        sSQL = "select * from nota_oficial where cod_nota_oficial = " & PKCODNOTAOFICIAL
         Dim dtb As DataTable = New DataTable
 
         dtb = ADados.ConsultarSQL(sSQL)
