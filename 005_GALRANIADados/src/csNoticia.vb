@@ -123,7 +123,7 @@ Public Class csNoticia
 
     Public Sub GetDetail(ByVal PKCODNOTICIA As Integer)
         Dim sSQL As String
-        sSQL = "select * from noticia where cod_federacao = " & PKCODNOTICIA
+        sSQL = "select * from noticia where cod_noticia = " & PKCODNOTICIA
         Dim dtb As DataTable = New DataTable
 
         dtb = ADados.ConsultarSQL(sSQL)
