@@ -554,12 +554,13 @@ Public Class csOficio
                 End Select
             End With
 
-            ADados.ExecuteCommand(cmdInsert, CommandType.Text)
+            If Not String.IsNullOrEmpty(cmdInsert.CommandText) Then ADados.ExecuteCommand(cmdInsert, CommandType.Text)
             If pField.Status = MConfig.enumDBStatus.Add Then
                 pField.PKCODOFICIO = cmdInsert.Parameters.Item(pPrefix & "COD_OFICIO").Value
             End If
 
             pField.Status = MConfig.enumDBStatus.NoChange
+            cmdInsert.Dispose()
         Next
     End Sub
 
