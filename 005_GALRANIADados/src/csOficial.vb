@@ -1,6 +1,7 @@
 Public Class csOficial
     Inherits csOficialFields
     Dim ADados As New DBAccess
+    Private bRetornaLista As Boolean
 #Region "Metodos Acesso ao Banco"
     Sub Submit()
         Submit(New List(Of csOficialFields)(New csOficialFields() {Me}))
@@ -191,7 +192,7 @@ Public Class csOficial
 
     Private Function AtualizaCampos(ByVal dtbAtualiza As DataTable) As List(Of csOficialFields)
         Dim _var As csOficialFields
-        Dim sWhere As Boolean = (New StackTrace(True)).GetFrame(1).GetMethod.GetParameters(0).Name = "sWhere"
+        Dim sWhere As Boolean = bRetornaLista
         If sWhere Then
             AtualizaCampos = New List(Of csOficialFields)
         End If
@@ -252,6 +253,7 @@ Public Class csOficial
         Dim sSQL As String = "select * from OFICIAL where cod_OFICIAL = " & PKCODOFICIAL
         Dim dtb As New DataTable
         dtb = ADados.ConsultarSQL(sSQL)
+        bRetornaLista = False
         AtualizaCampos(dtb)
     End Sub
     Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csOficialFields)
@@ -261,6 +263,7 @@ Public Class csOficial
         End If
         Dim dtb As New DataTable
         dtb = ADados.ConsultarSQL(sSQL)
+        bRetornaLista = True
         GetDetail = AtualizaCampos(dtb)
         If IsNothing(GetDetail) Then
             GetDetail = New List(Of csOficialFields)
