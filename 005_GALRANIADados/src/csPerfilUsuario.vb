@@ -78,6 +78,7 @@ Public Class csPerfilUsuario : Inherits csPerfilUsuarioFields
             ADados.ExecuteCommand(cmdSQL, CommandType.Text)
             If itemCampos.Status = MConfig.enumDBStatus.Add Then itemCampos.PKCODPERFILUSUARIO = cmdSQL.Parameters(ParamChar & "COD_PERFIL_USUARIO").Value
             itemCampos.Status = MConfig.enumDBStatus.NoChange
+            cmdSQL.Dispose()
         Next
     End Sub
 
