@@ -43,9 +43,8 @@ Public Class csPermissaoAcesso
                                            strPrefix & "IND_PERMISSAO_PERFIL," &
                                            strPrefix & "DAT_CTR_INCLUSAO," &
                                            strPrefix & "NOM_CTR_ACESSO," &
-                                           strPrefix & "NOM_CTR_PROCESSO)"
+                                           strPrefix & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
                             .Parameters.Add(strPrefix & "COD_PERMISSAO_ACESSO", DbType.Int32)
-                            .Parameters(strPrefix & "COD_PERMISSAO_ACESSO").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE PERMISSAO_ACESSO SET " &
                                             "DAT_ULTIMO_ACESSO = " & strPrefix & "DAT_ULTIMO_ACESSO," &
@@ -82,10 +81,10 @@ Public Class csPermissaoAcesso
                 End Select
             End With
 
-            ADados.ExecuteCommand(oCommand, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(oCommand, CommandType.Text)
 
             If dados.Status = MConfig.enumDBStatus.Add Then
-                dados.PKCODPERMISSAOACESSO = CType(oCommand.Parameters(strPrefix & "COD_PERMISSAO_ACESSO").Value, Integer)
+                dados.PKCODPERMISSAOACESSO = iNovaChave
             End If
 
             dados.Status = MConfig.enumDBStatus.NoChange
