@@ -30,9 +30,8 @@ Public Class csPermissaoPerfil
                             .CommandText = "INSERT INTO PERMISSAO_PERFIL " & _
                                 "(COD_ROTINA_SISTEMA,COD_EMPRESA,COD_PERFIL_USUARIO,IND_INCLUSAO,IND_ALTERACAO,IND_EXCLUSAO,DAT_CTR_INCLUSAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO)" & _
                                 "VALUES " & _
-                                "(" & strParameter & "COD_ROTINA_SISTEMA," & strParameter & "COD_EMPRESA," & strParameter & "COD_PERFIL_USUARIO," & strParameter & "IND_INCLUSAO," & strParameter & "IND_ALTERACAO," & strParameter & "IND_EXCLUSAO," & strParameter & "DAT_CTR_INCLUSAO," & strParameter & "NOM_CTR_ACESSO," & strParameter & "NOM_CTR_PROCESSO)"
+                                "(" & strParameter & "COD_ROTINA_SISTEMA," & strParameter & "COD_EMPRESA," & strParameter & "COD_PERFIL_USUARIO," & strParameter & "IND_INCLUSAO," & strParameter & "IND_ALTERACAO," & strParameter & "IND_EXCLUSAO," & strParameter & "DAT_CTR_INCLUSAO," & strParameter & "NOM_CTR_ACESSO," & strParameter & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
                             .Parameters.Add(strParameter & "COD_PERMISSAO_PERFIL", DbType.Int32)
-                            .Parameters(strParameter & "COD_PERMISSAO_PERFIL").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE PERMISSAO_PERFIL SET " & _
                                 "COD_ROTINA_SISTEMA = " & strParameter & "COD_ROTINA_SISTEMA," & _
@@ -64,8 +63,8 @@ Public Class csPermissaoPerfil
                         .Parameters.Add(strParameter & "COD_PERMISSAO_PERFIL", DbType.Int32).Value = classe.PKCODPERMISSAOPERFIL
                 End Select
             End With
-            ADados.ExecuteCommand(cmd, CommandType.Text)
-            If classe.Status = MConfig.enumDBStatus.Add Then classe.PKCODPERMISSAOPERFIL = cmd.Parameters(strParameter & "COD_PERMISSAO_PERFIL").Value
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(cmd, CommandType.Text)
+            If classe.Status = MConfig.enumDBStatus.Add Then classe.PKCODPERMISSAOPERFIL = iNovaChave
             classe.Status = MConfig.enumDBStatus.NoChange
         Next
     End Sub
