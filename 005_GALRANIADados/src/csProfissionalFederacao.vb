@@ -24,9 +24,8 @@ Public Class csProfissionalFederacao
 					Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Edit
 						If Item.Status = MConfig.enumDBStatus.Add Then
 							.CommandText = "INSERT INTO PROFISSIONAL_FEDERACAO (COD_FEDERACAO,NOM_PROFISSIONAL_FEDERACAO,DAT_CTR_INCLUSAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO,DAT_NASCIMENTO,IND_MASCULINO_FEMININO,COD_FUNCAO_TECNICA,DSC_FORMACAO_PROFISSIONAL,NUM_CPF,DSC_ENDERECO,NUM_TELEFONE,DSC_EMAIL,NUM_CELULAR,IMG_FOTO,IND_ATIVO,NOM_APELIDO_PROFISSIONAL_FEDERACAO)" & _
-							  "VALUES (" & ParamPref & "COD_FEDERACAO," & ParamPref & "NOM_PROFISSIONAL_FEDERACAO," & ParamPref & "DAT_CTR_INCLUSAO," & ParamPref & "NOM_CTR_ACESSO," & ParamPref & "NOM_CTR_PROCESSO," & ParamPref & "DAT_NASCIMENTO," & ParamPref & "IND_MASCULINO_FEMININO," & ParamPref & "COD_FUNCAO_TECNICA," & ParamPref & "DSC_FORMACAO_PROFISSIONAL," & ParamPref & "NUM_CPF," & ParamPref & "DSC_ENDERECO," & ParamPref & "NUM_TELEFONE," & ParamPref & "DSC_EMAIL," & ParamPref & "NUM_CELULAR," & ParamPref & "IMG_FOTO," & ParamPref & "IND_ATIVO," & ParamPref & "NOM_APELIDO_PROFISSIONAL_FEDERACAO)"
+							  "VALUES (" & ParamPref & "COD_FEDERACAO," & ParamPref & "NOM_PROFISSIONAL_FEDERACAO," & ParamPref & "DAT_CTR_INCLUSAO," & ParamPref & "NOM_CTR_ACESSO," & ParamPref & "NOM_CTR_PROCESSO," & ParamPref & "DAT_NASCIMENTO," & ParamPref & "IND_MASCULINO_FEMININO," & ParamPref & "COD_FUNCAO_TECNICA," & ParamPref & "DSC_FORMACAO_PROFISSIONAL," & ParamPref & "NUM_CPF," & ParamPref & "DSC_ENDERECO," & ParamPref & "NUM_TELEFONE," & ParamPref & "DSC_EMAIL," & ParamPref & "NUM_CELULAR," & ParamPref & "IMG_FOTO," & ParamPref & "IND_ATIVO," & ParamPref & "NOM_APELIDO_PROFISSIONAL_FEDERACAO);SELECT last_insert_rowid();"
 							.Parameters.Add(ParamPref & "COD_PROFISSIONAL_FEDERACAO", DbType.Int32)
-							.Parameters(ParamPref & "COD_PROFISSIONAL_FEDERACAO").Direction = ParameterDirection.Output
 						Else
 							.CommandText = "UPDATE PROFISSIONAL_FEDERACAO SET COD_FEDERACAO = " & ParamPref & "COD_FEDERACAO,NOM_PROFISSIONAL_FEDERACAO = " & ParamPref & "NOM_PROFISSIONAL_FEDERACAO,DAT_CTR_INCLUSAO = " & ParamPref & "DAT_CTR_INCLUSAO,NOM_CTR_ACESSO = " & ParamPref & "NOM_CTR_ACESSO,NOM_CTR_PROCESSO = " & ParamPref & "NOM_CTR_PROCESSO,DAT_NASCIMENTO = " & ParamPref & "DAT_NASCIMENTO,IND_MASCULINO_FEMININO = " & ParamPref & "IND_MASCULINO_FEMININO,COD_FUNCAO_TECNICA = " & ParamPref & "COD_FUNCAO_TECNICA,DSC_FORMACAO_PROFISSIONAL = " & ParamPref & "DSC_FORMACAO_PROFISSIONAL,NUM_CPF = " & ParamPref & "NUM_CPF,DSC_ENDERECO = " & ParamPref & "DSC_ENDERECO,NUM_TELEFONE = " & ParamPref & "NUM_TELEFONE,DSC_EMAIL = " & ParamPref & "DSC_EMAIL,NUM_CELULAR = " & ParamPref & "NUM_CELULAR,IMG_FOTO = " & ParamPref & "IMG_FOTO,IND_ATIVO = " & ParamPref & "IND_ATIVO,NOM_APELIDO_PROFISSIONAL_FEDERACAO = " & ParamPref & "NOM_APELIDO_PROFISSIONAL_FEDERACAO WHERE COD_PROFISSIONAL_FEDERACAO  = " & ParamPref & "COD_PROFISSIONAL_FEDERACAO"
 							.Parameters.Add(ParamPref & "COD_PROFISSIONAL_FEDERACAO", DbType.Int32).Direction = ParameterDirection.Input
@@ -54,9 +53,9 @@ Public Class csProfissionalFederacao
 						.Parameters.Add(ParamPref & "COD_PROFISSIONAL_FEDERACAO", DbType.Int32).Value = Item.PKCODPROFISSIONALFEDERACAO
 				End Select
 			End With
-			ADados.ExecuteCommand(cmd, CommandType.Text)
+			Dim iNovaChave As Integer = ADados.ExecuteCommand(cmd, CommandType.Text)
 			If Item.Status = MConfig.enumDBStatus.Add Then
-				Item.PKCODPROFISSIONALFEDERACAO = CInt(cmd.Parameters(ParamPref & "COD_PROFISSIONAL_FEDERACAO").Value)
+				Item.PKCODPROFISSIONALFEDERACAO = iNovaChave
 			End If
 			Item.Status = MConfig.enumDBStatus.NoChange
 		Next
