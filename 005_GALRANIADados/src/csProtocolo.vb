@@ -175,7 +175,7 @@ Public Class csProtocolo
         Dim sSQL As String
         Dim dtbDados As DataTable
 
-        sSQL = "select * from protocolo where cod_federacao = " & PKCODPROTOCOLO
+        sSQL = "select * from protocolo where cod_protocolo = " & PKCODPROTOCOLO
 
         dtbDados = New DataTable
 
