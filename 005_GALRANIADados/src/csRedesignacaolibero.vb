@@ -2,6 +2,7 @@ Imports System.Data.SQLite
 Public Class csRedesignacaolibero
     Inherits csRedesignacaoliberoFields
     Private ADados As New DBAccess
+    Private bModoLista As Boolean
 
     Public Overloads Sub Submit()
         Dim csTemp() As csRedesignacaoliberoFields = {Me}
@@ -74,7 +75,7 @@ Public Class csRedesignacaolibero
     End Sub
 
     Private Function AtualizaCampos(dtbAtualiza As DataTable) As List(Of csRedesignacaoliberoFields)
-        Dim bRetList As Boolean = (New System.Diagnostics.StackTrace(True)).GetFrame(1).GetMethod.GetParameters(0).Name = "sWhere"
+        Dim bRetList As Boolean = bModoLista
         Dim csRowTable As csRedesignacaoliberoFields
         Dim csRetList As List(Of csRedesignacaoliberoFields)
         If bRetList Then csRetList = New List(Of csRedesignacaoliberoFields)
@@ -110,6 +111,7 @@ Public Class csRedesignacaolibero
         Dim dtbDados As New DataTable
 
         dtbDados = ADados.ConsultarSQL(sSQL)
+        bModoLista = False
         AtualizaCampos(dtbDados)
 
     End Sub
@@ -120,6 +122,7 @@ Public Class csRedesignacaolibero
         Dim dtbDados As New DataTable
         Dim csReturn As List(Of csRedesignacaoliberoFields)
         dtbDados = ADados.ConsultarSQL(sSQL)
+        bModoLista = True
         csReturn = AtualizaCampos(dtbDados)
         If IsNothing(csReturn) Then csReturn = New List(Of csRedesignacaoliberoFields)
         Return csReturn
