@@ -29,9 +29,8 @@ Public Class csSelecao
                         If csFieldBase.Status = MConfig.enumDBStatus.Add Then
                             .CommandText = "INSERT INTO SELECAO (NOM_SELECAO,DAT_CTR_INCLUSAO,IND_MASCULINO_FEMININO,COD_CATEGORIA_COMPETICAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO,VLR_RITA,COD_FEDERACAO)" & _
                             "VALUES (" &
-                            sArrobroba & "NOM_SELECAO," & sArrobroba & "DAT_CTR_INCLUSAO," & sArrobroba & "IND_MASCULINO_FEMININO," & sArrobroba & "COD_CATEGORIA_COMPETICAO," & sArrobroba & "NOM_CTR_ACESSO," & sArrobroba & "NOM_CTR_PROCESSO," & sArrobroba & "VLR_RITA," & sArrobroba & "COD_FEDERACAO)"
+                            sArrobroba & "NOM_SELECAO," & sArrobroba & "DAT_CTR_INCLUSAO," & sArrobroba & "IND_MASCULINO_FEMININO," & sArrobroba & "COD_CATEGORIA_COMPETICAO," & sArrobroba & "NOM_CTR_ACESSO," & sArrobroba & "NOM_CTR_PROCESSO," & sArrobroba & "VLR_RITA," & sArrobroba & "COD_FEDERACAO);SELECT last_insert_rowid();"
                             .Parameters.Add(sArrobroba & "COD_SELECAO", DbType.Int32)
-                            .Parameters(sArrobroba & "COD_SELECAO").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE SELECAO SET " &
               "NOM_SELECAO = " & sArrobroba & "NOM_SELECAO," &
@@ -63,8 +62,8 @@ Public Class csSelecao
                 End Select
             End With
 
-            ADados.ExecuteCommand(scmSQL, CommandType.Text)
-            If csFieldBase.Status = MConfig.enumDBStatus.Add Then csFieldBase.PKCODSELECAO = scmSQL.Parameters(sArrobroba & "COD_SELECAO").Value
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(scmSQL, CommandType.Text)
+            If csFieldBase.Status = MConfig.enumDBStatus.Add Then csFieldBase.PKCODSELECAO = iNovaChave
             csFieldBase.Status = MConfig.enumDBStatus.NoChange
 
         Next
