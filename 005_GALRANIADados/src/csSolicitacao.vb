@@ -29,10 +29,9 @@ Public Class csSolicitacao
                     Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Edit
                         If cField.Status = MConfig.enumDBStatus.Add Then
                             .CommandText = "INSERT INTO SOLICITACAO (TIPO_SOLICITACAO,FILIADO_SOLICITANTE,DAT_CTR_INCLUSAO,NOM_CTR_ACESSO,COD_USUARIO,IND_EFETIVADA,IND_DELETADA,COD_FILIADO,COD_TRANSFERENCIA,COD_ATLETA,COD_BID,NOME_SOLICITANTE,cod_federacao)" & _
-                                           "VALUES (" & sParam & "TIPO_SOLICITACAO," & sParam & "FILIADO_SOLICITANTE," & sParam & "DAT_CTR_INCLUSAO," & sParam & "NOM_CTR_ACESSO," & sParam & "COD_USUARIO," & sParam & "IND_EFETIVADA," & sParam & "IND_DELETADA," & sParam & "COD_FILIADO," & sParam & "COD_TRANSFERENCIA," & sParam & "COD_ATLETA," & sParam & "COD_BID," & sParam & "NOME_SOLICITANTE," & sParam & "cod_federacao)"
+                                           "VALUES (" & sParam & "TIPO_SOLICITACAO," & sParam & "FILIADO_SOLICITANTE," & sParam & "DAT_CTR_INCLUSAO," & sParam & "NOM_CTR_ACESSO," & sParam & "COD_USUARIO," & sParam & "IND_EFETIVADA," & sParam & "IND_DELETADA," & sParam & "COD_FILIADO," & sParam & "COD_TRANSFERENCIA," & sParam & "COD_ATLETA," & sParam & "COD_BID," & sParam & "NOME_SOLICITANTE," & sParam & "cod_federacao);SELECT last_insert_rowid();"
 
                             .Parameters.Add(sParam & "COD_SOLICITACAO", DbType.Int32)
-                            .Parameters(sParam & "COD_SOLICITACAO").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE SOLICITACAO SET TIPO_SOLICITACAO = " & sParam & "TIPO_SOLICITACAO,FILIADO_SOLICITANTE = " & sParam & "FILIADO_SOLICITANTE,DAT_CTR_INCLUSAO = " & sParam & "DAT_CTR_INCLUSAO,NOM_CTR_ACESSO = " & sParam & "NOM_CTR_ACESSO,COD_USUARIO = " & sParam & "COD_USUARIO,IND_EFETIVADA = " & sParam & "IND_EFETIVADA,IND_DELETADA = " & sParam & "IND_DELETADA,COD_FILIADO = " & sParam & "COD_FILIADO,COD_TRANSFERENCIA = " & sParam & "COD_TRANSFERENCIA,COD_ATLETA = " & sParam & "COD_ATLETA,COD_BID = " & sParam & "COD_BID,NOME_SOLICITANTE = " & sParam & "NOME_SOLICITANTE,cod_federacao = " & sParam & "cod_federacao WHERE COD_SOLICITACAO  = " & sParam & "COD_SOLICITACAO"
                             .Parameters.Add(sParam & "COD_SOLICITACAO", DbType.Int32).Direction = ParameterDirection.Input
@@ -58,8 +57,8 @@ Public Class csSolicitacao
                 End Select
             End With
 
-            ADados.ExecuteCommand(oCommand, CommandType.Text)
-            If cField.Status = MConfig.enumDBStatus.Add Then cField.PKCODSOLICITACAO = oCommand.Parameters(sParam & "COD_SOLICITACAO").Value
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(oCommand, CommandType.Text)
+            If cField.Status = MConfig.enumDBStatus.Add Then cField.PKCODSOLICITACAO = iNovaChave
             cField.Status = MConfig.enumDBStatus.NoChange
         Next
 
