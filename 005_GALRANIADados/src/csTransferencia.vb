@@ -100,9 +100,8 @@ Public Class csTransferencia
                                     sDB & "COD_FILIADODESTINO," & _
                                     sDB & "FEDERACAO_DESTINO," & _
                                     sDB & "FEDERACAO_ATUAL" & _
-                                    ")"
+                                    ");SELECT last_insert_rowid();"
                   .Parameters.Add(sDB & "COD_TRANSFERENCIA", DbType.Int32)
-                  .Parameters(sDB & "COD_TRANSFERENCIA").Direction = ParameterDirection.Output
                Else
                   .CommandText = "UPDATE TRANSFERENCIA SET " & _
                                     "DAT_ULTIMATRANSF = " & sDB & "DAT_ULTIMATRANSF," & _
@@ -192,8 +191,8 @@ Public Class csTransferencia
 
             End Select
          End With
-         ADados.ExecuteCommand(cmd, CommandType.Text)
-         If FieldClass.Status = MConfig.enumDBStatus.Add Then FieldClass.PKCODTRANSFERENCIA = cmd.Parameters(sDB & "COD_TRANSFERENCIA").Value
+         Dim iNovaChave As Integer = ADados.ExecuteCommand(cmd, CommandType.Text)
+         If FieldClass.Status = MConfig.enumDBStatus.Add Then FieldClass.PKCODTRANSFERENCIA = iNovaChave
          FieldClass.Status = MConfig.enumDBStatus.NoChange
 
       Next
