@@ -33,9 +33,8 @@ Public Class csVersaoesumula
 
 						If csFields.Status = enumDBStatus.Add Then
 
-							.CommandText = "INSERT INTO versao_esumula(DAT_CTR_INCLUSAO,NUM_VERSAO_ESUMULA,NOM_CTR_ACESSO,DSC_OBSERVACAO,NOM_CTR_PROCESSO,NOM_ARQUIVO_ATUALIZACAO,cod_federacao)VALUES (" & auxParam & "DAT_CTR_INCLUSAO," & auxParam & "NUM_VERSAO_ESUMULA," & auxParam & "NOM_CTR_ACESSO," & auxParam & "DSC_OBSERVACAO," & auxParam & "NOM_CTR_PROCESSO," & auxParam & "NOM_ARQUIVO_ATUALIZACAO," & auxParam & "cod_federacao)"
+							.CommandText = "INSERT INTO versao_esumula(DAT_CTR_INCLUSAO,NUM_VERSAO_ESUMULA,NOM_CTR_ACESSO,DSC_OBSERVACAO,NOM_CTR_PROCESSO,NOM_ARQUIVO_ATUALIZACAO,cod_federacao)VALUES (" & auxParam & "DAT_CTR_INCLUSAO," & auxParam & "NUM_VERSAO_ESUMULA," & auxParam & "NOM_CTR_ACESSO," & auxParam & "DSC_OBSERVACAO," & auxParam & "NOM_CTR_PROCESSO," & auxParam & "NOM_ARQUIVO_ATUALIZACAO," & auxParam & "cod_federacao);SELECT last_insert_rowid();"
 							.Parameters.Add(auxParam & "COD_VERSAO_ESUMULA", DbType.Int32)
-							.Parameters(auxParam & "COD_VERSAO_ESUMULA").Direction = ParameterDirection.Output
 
 						Else
 
