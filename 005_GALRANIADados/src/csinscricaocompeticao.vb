@@ -20,7 +20,7 @@ Public Class csInscricaoCompeticao
 	End Sub
 
 	Public Sub Submit(ByVal csFieldsClass As List(Of csInscricaoCompeticaoFields))
-		Dim cmCommand As SQLiteCommand
+		Dim cmCommand As SQLiteCommand = Nothing
 		Dim sParam As String
 
 		sParam = "@"
@@ -70,8 +70,12 @@ Public Class csInscricaoCompeticao
 				' Set last, because once Status is NoChange any setter call would mark the record
 				' Edit.
 				csInscricao.Status = enumDBStatus.NoChange
+
+				cmCommand.Dispose()
+				cmCommand = Nothing
 			Next
 		Finally
+			If cmCommand IsNot Nothing Then cmCommand.Dispose()
 
 		End Try
 	End Sub
