@@ -184,6 +184,19 @@ Public Class OnlineTests
         Assert.True(New ConexaoSqlServer.wsConexaoMMSoapClient().ExisteBackup(sId, 3))
     End Sub
 
+    ''' <summary>GERENCIAMENTO as administrator: an exported game file cut short is refused on import.</summary>
+    <Fact>
+    Public Sub ImportacaoDeArquivoIncompletoFalha()
+        Dim sArquivo As String = Path.Combine(Path.GetTempPath(), "Sumula_4.esumula")
+        File.WriteAllBytes(sArquivo, New Byte(99) {})
+        Using frm As New frmGerenciaJogo(Nothing, "ADMINISTRADOR")
+            Dim ofd As OpenFileDialog = C(frm, "ofdImportar")
+            ofd.FileName = sArquivo
+            Assert.Equal({"Erro ao importar os jogos."}, Dialogos(Sub() GetType(FileDialog).GetMethod("OnFileOk", Flags).Invoke(ofd, {New System.ComponentModel.CancelEventArgs})))
+        End Using
+        File.Delete(Banco(4))
+    End Sub
+
     ''' <summary>The update zip comes down in pieces; the updater refuses an entry that leaves its folder.</summary>
     <Fact>
     Public Sub AtualizacaoBaixaOZipEORecusaEntradaForaDaPasta()
