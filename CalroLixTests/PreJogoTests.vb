@@ -216,6 +216,28 @@ Public Class PreJogoTests
     End Sub
 
     <Fact>
+    Public Sub PreSumula_SegundoAssistenteTecnicoRecusado()
+        CriarJogo(1)
+        Executar("insert into PROFISSIONAL_FILIADO(COD_PROFISSIONAL_FILIADO, COD_FILIADO, NOM_PROFISSIONAL_FILIADO, IND_ATIVO, IND_REVALIDACAO) values(3, 1, 'AUXILIAR', 1, 1)")
+        Dim iAssistente = Valor("select COD_FUNCAO_TECNICA from FUNCAO_TECNICA where COD_MODALIDADE_ESPORTIVA = 1 and NOM_FUNCAO_TECNICA = 'ASSISTENTE TÉCNICO'")
+        Using tela As New Tela, frm As New frmPreSumula("equipea")
+            tela.Ao(Of frmDefinirFuncao)(Sub(f)
+                                             Ctl(Of ComboBox)(f, "cmbFuncao").SelectedValue = iAssistente
+                                             Chamar(f, "btnSalvar_Click")
+                                             f.Close()
+                                         End Sub)
+            Abrir(frm)
+            Chamar(frm, "btnMembro_Click")
+            For i As Integer = 1 To 2
+                Selecionar(Ctl(Of DataGridView)(frm, "dgvMembrosNaoRelacionados"), 0)
+                Chamar(frm, "btnRelacionarMembro_Click")
+            Next
+            Assert.Contains("Já existe um profissional escalado para essa função!", tela.Textos)
+            Assert.Equal(1, Valor("select count(*) from ESCALACAO_PROFISSIONAL where COD_FUNCAO_TECNICA = @p0", iAssistente))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ValidarPreSumula_SenhaErradaRecusadaTecnicoEArbitroValidam()
         CriarJogo(1)
         Escalar(5, 1)
@@ -362,6 +384,38 @@ Public Class PreJogoTests
                 Chamar(frm, "btnInserir_Click")
             End Using
             Assert.Equal(1, Valor("select count(*) from PROTESTO_JOGO where COD_JOGO = 1 and COD_TIME = 1 and COD_PROFISSIONAL_FILIADO = 1"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RelatorioAssistenteEProtesto_LoginComApostrofoEntraAposSenhaErrada()
+        CriarJogo(1)
+        Escalar(5, 1)
+        Executar("update USUARIO set NOM_ACESSO = 'd''avila' where COD_USUARIO = 2") ' apontador, official 3
+        Using tela As New Tela
+            Using frm As New frmRelatorioAssistente
+                Abrir(frm)
+                Ctl(Of TextBox)(frm, "txtRelatorio").Text = "Sem ocorrências."
+                Ctl(Of TextBox)(frm, "txtLogin").Text = "d'avila"
+                For Each sSenha In {"errada", "123"}
+                    Ctl(Of TextBox)(frm, "txtSenha").Text = sSenha
+                    Chamar(frm, "btnInserir_Click")
+                Next
+            End Using
+            Assert.Equal(1, Valor("select count(*) from JOGO where DSC_RELATORIO_ASSISTENTE = 'Sem ocorrências.'"))
+
+            Using frm As New frmProtestos
+                Abrir(frm)
+                Ctl(Of ComboBox)(frm, "cbbEquipe").SelectedValue = 2
+                Ctl(Of TextBox)(frm, "txtLogin").Text = "d'avila"
+                Ctl(Of TextBox)(frm, "txtProtesto").Text = "Placar não conferido."
+                For Each sSenha In {"errada", "123"}
+                    Ctl(Of TextBox)(frm, "txtSenha").Text = sSenha
+                    Chamar(frm, "btnInserir_Click")
+                Next
+            End Using
+            Assert.Equal(1, Valor("select count(*) from PROTESTO_JOGO where COD_JOGO = 1 and COD_TIME = 2"))
+            Assert.DoesNotContain(tela.Textos, Function(s) s.Contains("não encontrado"))
         End Using
     End Sub
 
