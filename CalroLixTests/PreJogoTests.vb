@@ -420,6 +420,19 @@ Public Class PreJogoTests
     End Sub
 
     <Fact>
+    Public Sub AlteracaoCapitao_SemOutroAtletaOCapitaoFica()
+        CriarJogo(1)
+        Escalar(0, 1)
+        Executar("update ESCALACAO_JOGO set IND_DESQUALIFICADO = 1 where COD_TIME = 1 and IND_CAPITAO = 0")
+        Using tela As New Tela, frm As New frmAlteracaoCapitao("CASA", 1, Nothing)
+            Abrir(frm)
+            Assert.Equal(0, Ctl(Of ListBox)(frm, "lbCap").Items.Count)
+            Assert.ThrowsAny(Of Exception)(Sub() Chamar(frm, "btnSalvar_Click"))
+        End Using
+        Assert.Equal(1, Valor("select count(*) from ESCALACAO_JOGO where COD_TIME = 1 and IND_CAPITAO = 1"))
+    End Sub
+
+    <Fact>
     Public Sub FimJogo_HorariosDigitadosFicamVisiveis()
         CriarJogo(5)
         Using tela As New Tela, frm As New frmFimJogo(Nothing, Nothing)
