@@ -160,6 +160,21 @@ Public Class BasqueteTests
     End Sub
 
     <Fact>
+    Public Sub DelecaoDeCestaComOsDoisTimesDoMesmoClube()
+        Dim frm = AbreJogo()
+        ' Beta belongs to Alfa's club: the deleted basket's points come off the shooter's own side.
+        Executar("UPDATE TIME SET COD_FILIADO = 1") : Executar("UPDATE ATLETA SET COD_FILIADO = 1")
+        Clica(frm, "btnJogadorV1") : Clica(frm, "btnAcao3")
+        Dim dgv As DataGridView = C(frm, "dvgAcoes")
+        Dim oLinha = dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Nom_Fundamento").Value) = "ARREMESSO 3 PONTOS")
+        dgv.CurrentCell = oLinha.Cells("Nom_Fundamento")
+        Clica(frm, Nothing, "Yes", , Sub() frm.GetType().GetMethod("dvgAcoes_CellContentClick", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(CType(C(frm, "btnDeletarAcao"), DataGridViewColumn).Index, oLinha.Index)}))
+        Assert.Equal(0L, Executar("SELECT QTD_PLACAR_EQUIPE_A FROM JOGO"))
+        Assert.Equal(0L, Executar("SELECT QTD_PLACAR_EQUIPE_B FROM JOGO"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub FaltaPessoalComLancesLivresConvertidos()
         Dim frm = AbreJogo()
         Falta(frm, "btnJogadorC2", "btnAcao7", "btnAcaoValor2")
