@@ -275,6 +275,20 @@ Public Class FutebolTests
     End Sub
 
     <Fact>
+    Public Sub Futebol7DelecaoDoVermelhoMantemOsGols()
+        Dim frm = Abre(Of frmInputFutebol7)(7)
+        Linha(frm, "dgvTitularCasa", 0) : Clica(frm, "btnGol")
+        Linha(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnGol")
+        Linha(frm, "dgvTitularCasa", 1) : Clica(frm, "btnCartaoVermelho")
+        ' Undoing a direct red removes the red alone, not the goals logged before it.
+        Deleta(frm, "CARTÃO VERMELHO", "dgvAcoes_CellContentClick_1")
+        Assert.Equal(0L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 78"))
+        Assert.Equal(2L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 82"))
+        Assert.Equal(False, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 2"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Futebol7VisualizarPunicoesMostraCartoesEFaltasDoJogo()
         Dim frm = Abre(Of frmInputFutebol7)(7)
         Linha(frm, "dgvTitularCasa", 0) : Clica(frm, "btnCartaoAmarelo")
