@@ -183,6 +183,9 @@ Public Class RelatoriosTests
         CriaJogo(3, Acao(46, 1, 1, 10, 30), Acao(53, 1, 3, 20, 90), Acao(46, 2, 4, 20, 60))
         Assert.Equal({"00:30-4", "01:30-7", "-"}, {"HrGol1", "HrGol2", "HrGol3"}.Select(Function(c) CStr(MRelatoriosBasquete.GolsFutsal("A").Rows(0)(c))))
         Assert.Equal({"11:00-8", "-"}, {"HrGol1", "HrGol2"}.Select(Function(c) CStr(MRelatoriosBasquete.GolsFutsal("B").Rows(0)(c))))
+        ' A goal 30 s into the first extra period comes after the two 600 s periods only.
+        CriaJogo(3, "UPDATE COMPETICAO SET QTD_PERIODOS = 2", Acao(46, 3, 1, 10, 30))
+        Assert.Equal("20:30-4", MRelatoriosBasquete.GolsFutsal("A").Rows(0)("HrGol1"))
     End Sub
 
     <Fact>
@@ -190,6 +193,28 @@ Public Class RelatoriosTests
         CriaJogo(2, Acao(36, 1, 1, 10, 30), Acao(35, 2, 3, 20, 40), Acao(35, 2, 1, 10, 1, "frmSeteMetros"), Acao(36, 2, 2, 10, 2, "frmSeteMetros"), Acao(35, 2, 3, 20, 3, "frmSeteMetros"))
         Dim a As DataRow = MRelatoriosBasquete.montarEquipe("A").Rows(0), b As DataRow = MRelatoriosBasquete.montarEquipe("B").Rows(0)
         Assert.Equal({1, 0, 1, 1}, {a("Nr7Metros"), a("Nr7Certo"), b("Nr7Metros"), b("Nr7Certo")}.Select(Function(v) CInt(v)))
+    End Sub
+
+    <Fact>
+    Public Sub TemposDoHandebolComDoisNoPrimeiroEUmNosUltimosCincoMinutos()
+        ' Periods of 600 s: the second-period time-out at 06:00 falls in the last five minutes.
+        Dim fPedido = Function(iEtapa As Integer, sHora As String) String.Format("INSERT INTO PEDIDO_TEMPO (COD_JOGO, COD_TIME, NUM_ETAPA, DAT_TEMPO_JOGO) VALUES (1, 10, {0}, date('now', 'localtime') || ' 00:{1}')", iEtapa, sHora)
+        CriaJogo(2, fPedido(1, "02:00"), fPedido(1, "04:00"), fPedido(2, "06:00"))
+        Dim a As DataRow = MRelatoriosBasquete.montarEquipe("A").Rows(0)
+        Assert.Equal({"02:00", "04:00", "06:00"}, {a("Tempo1"), a("Tempo2"), a("Tempo3")})
+    End Sub
+
+    <Fact>
+    Public Sub SumulaDoVoleiMarcaSetsNaoJogadosEPreencheSaquesEComissao()
+        CriaJogo(4, "INSERT INTO ETAPA (COD_JOGO, NUM_ETAPA, COD_TIME_ESQUERDA, COD_TIME_DIREITA, COD_TIME_SAQUE, COD_TIME_A, COD_TIME_B, DAT_INICIO, DAT_FIM) VALUES (1, 1, 10, 20, 10, 10, 20, '2026-12-14 19:05:00', '2026-12-14 19:30:00')",
+                 "INSERT INTO ACAO_JOGO (COD_FUNDAMENTO, COD_JOGO, NUM_ETAPA, COD_TIME, COD_ATLETA_SAQUE, QTD_PLACAR_EQUIPE_A, QTD_PLACAR_EQUIPE_B, DAT_CTR_INCLUSAO) VALUES (48, 1, 1, 10, 1, 1, 0, '2026-12-14 19:06:00')",
+                 "INSERT INTO ESCALACAO_PROFISSIONAL (COD_JOGO, COD_PROFISSIONAL_FILIADO, COD_FUNCAO_TECNICA, COD_TIME) VALUES (1, 1, 2, 10), (1, 1, 3, 10), (1, 1, 4, 10)")
+        Dim cab As DataRow = MRelatoriosBasquete.CabecalhoSetsVolei().Rows(0)
+        Assert.Equal({"19:05", "N/D", "N/D"}, {cab("HrInicio1"), cab("HrInicio2"), cab("HrFim4")})
+        ' Set 1 of four rows: the serve row and rows 2 to 4.
+        Assert.Equal({1, 2, 3, 4}, CType(MRelatoriosBasquete.montaPontosSaque("A", 1), DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NrIndex"))))
+        ' Four roles staffed: the staff list still has its five rows.
+        Assert.Equal({1, 2, 3, 4, 5}, CType(MRelatoriosBasquete.montaComissaoTecnicaVolei(), DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NrIndex"))))
     End Sub
 
 End Class
