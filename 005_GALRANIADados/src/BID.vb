@@ -28,9 +28,8 @@ Public Class csBid
                                           & strTag & "COD_FEDERACAO," _
                                           & strTag & "NUM_BID," _
                                           & strTag & "NUM_ULTIMO_BID" _
-                                          & ")"
+                                          & ");SELECT last_insert_rowid();"
                             .Parameters.Add(strTag & "COD_BID", DbType.Int32)
-                            .Parameters(strTag & "COD_BID").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE BID " _
                                           & "SET " _
@@ -56,10 +55,10 @@ Public Class csBid
                         .Parameters.Add(strTag & "COD_BID", DbType.Int32).Value = csTmp.PKCODBID
                 End Select
             End With
-            ADados.ExecuteCommand(tmpCommand, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(tmpCommand, CommandType.Text)
             'atribui o valor da chave 
             If csTmp.Status = MConfig.enumDBStatus.Add Then
-                csTmp.PKCODBID = CInt(tmpCommand.Parameters(strTag & "COD_BID").Value)
+                csTmp.PKCODBID = iNovaChave
             End If
             csTmp.Status = MConfig.enumDBStatus.NoChange
         Next

@@ -41,9 +41,8 @@ Public Class csConvocacaoFederacao
                                                  sDBParameter & "DAT_INICIO" & "," & _
                                                  sDBParameter & "DAT_FIM" & "," & _
                                                  sDBParameter & "DAT_EFETIVACAO" & _
-                                           ")"
+                                           ");SELECT last_insert_rowid();"
                             .Parameters.Add(sDBParameter & "COD_CONVOCACAO_FEDERACAO", DbType.Int32)
-                            .Parameters(sDBParameter & "COD_CONVOCACAO_FEDERACAO").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE CONVOCACAO_FEDERACAO " & _
                                            "SET " & _
@@ -78,9 +77,9 @@ Public Class csConvocacaoFederacao
                         Continue For
                 End Select
             End With
-            ADados.ExecuteCommand(cmdToExecute, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(cmdToExecute, CommandType.Text)
             If row.Status = MConfig.enumDBStatus.Add Then
-                row.PKCODCONVOCACAOFEDERACAO = cmdToExecute.Parameters(sDBParameter & "COD_CONVOCACAO_FEDERACAO").Value
+                row.PKCODCONVOCACAOFEDERACAO = iNovaChave
             End If
             row.Status = MConfig.enumDBStatus.NoChange
         Next

@@ -36,9 +36,8 @@ Public Class csDepartamento
 
                             .CommandText = "INSERT INTO DEPARTAMENTO " & _
                                            "(NOM_DEPARTAMENTO,DSC_EMAIL,COD_FEDERACAO,DAT_CTR_INCLUSAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO)" & _
-                                           "VALUES (" & sprmt & "NOM_DEPARTAMENTO," & sprmt & "DSC_EMAIL," & sprmt & "COD_FEDERACAO," & sprmt & "DAT_CTR_INCLUSAO," & sprmt & "NOM_CTR_ACESSO," & sprmt & "NOM_CTR_PROCESSO)"
+                                           "VALUES (" & sprmt & "NOM_DEPARTAMENTO," & sprmt & "DSC_EMAIL," & sprmt & "COD_FEDERACAO," & sprmt & "DAT_CTR_INCLUSAO," & sprmt & "NOM_CTR_ACESSO," & sprmt & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
                             .Parameters.Add(sprmt & "COD_DEPARTAMENTO", DbType.Int32)
-                            .Parameters.Item(sprmt & "COD_DEPARTAMENTO").Direction = ParameterDirection.Output
 
                         Else
                             .CommandText = "UPDATE DEPARTAMENTO SET " & _
@@ -68,10 +67,10 @@ Public Class csDepartamento
                 End Select
             End With
 
-            ADados.ExecuteCommand(sCmd, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(sCmd, CommandType.Text)
 
             If csFields.Status = enumDBStatus.Add Then
-                csFields.PKCODDEPARTAMENTO = sCmd.Parameters.Item(sprmt & "COD_DEPARTAMENTO").Value
+                csFields.PKCODDEPARTAMENTO = iNovaChave
             End If
 
             csFields.Status = enumDBStatus.NoChange

@@ -37,9 +37,8 @@ Public Class csDestaqueSite
 
                             .CommandText = "INSERT INTO DESTAQUE_SITE " & _
                                            "(DSC_TITULO,DSC_TEXTO,NOM_IMAGEM,COD_FEDERACAO,DAT_CTR_INCLUSAO,NUM_ORDEM,NOM_CTR_ACESSO,NOM_CTR_PROCESSO)" & _
-                                           "VALUES (" & sprmt & "DSC_TITULO," & sprmt & "DSC_TEXTO," & sprmt & "NOM_IMAGEM," & sprmt & "COD_FEDERACAO," & sprmt & "DAT_CTR_INCLUSAO," & sprmt & "NUM_ORDEM," & sprmt & "NOM_CTR_ACESSO," & sprmt & "NOM_CTR_PROCESSO)"
+                                           "VALUES (" & sprmt & "DSC_TITULO," & sprmt & "DSC_TEXTO," & sprmt & "NOM_IMAGEM," & sprmt & "COD_FEDERACAO," & sprmt & "DAT_CTR_INCLUSAO," & sprmt & "NUM_ORDEM," & sprmt & "NOM_CTR_ACESSO," & sprmt & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
                             .Parameters.Add(sprmt & "COD_DESTAQUE_SITE", DbType.Int32)
-                            .Parameters.Item(sprmt & "COD_DESTAQUE_SITE").Direction = ParameterDirection.Output
 
                         Else
                             .CommandText = "UPDATE DESTAQUE_SITE SET " & _
@@ -73,10 +72,10 @@ Public Class csDestaqueSite
                 End Select
             End With
 
-            ADados.ExecuteCommand(sCmd, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(sCmd, CommandType.Text)
 
             If csFields.Status = enumDBStatus.Add Then
-                csFields.PKCODDESTAQUESITE = sCmd.Parameters.Item(sprmt & "COD_DESTAQUE_SITE").Value
+                csFields.PKCODDESTAQUESITE = iNovaChave
             End If
 
             csFields.Status = enumDBStatus.NoChange

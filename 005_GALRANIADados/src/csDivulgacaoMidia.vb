@@ -40,12 +40,11 @@ Public Class csDivulgacaoMidia
                         'StatusAdd/Edit
                         If csTableClass.Status = MConfig.enumDBStatus.Add Then
                             .CommandText = "INSERT INTO DIVULGACAO_MIDIA (COD_PROFISSIONAL_MIDIA,COD_COMPETICAO,DAT_CTR_INCLUSAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO)VALUES " &
-                                           "(" & Param & "COD_PROFISSIONAL_MIDIA," & Param & "COD_COMPETICAO," & Param & "DAT_CTR_INCLUSAO," & Param & "NOM_CTR_ACESSO," & Param & "NOM_CTR_PROCESSO)"
-                            ' The INSERT text does not use this parameter. After
-                            ' ExecuteCommand, its value is read back as the new key for
-                            ' records with status Add.
+                                           "(" & Param & "COD_PROFISSIONAL_MIDIA," & Param & "COD_COMPETICAO," & Param & "DAT_CTR_INCLUSAO," & Param & "NOM_CTR_ACESSO," & Param & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
+                            ' The INSERT text does not use this parameter. The new key for
+                            ' records with status Add is the last_insert_rowid() that
+                            ' ExecuteCommand returns.
                             .Parameters.Add(Param & "COD_DIVULGACAO_MIDIA", DbType.Int32)
-                            .Parameters.Item(Param & "COD_DIVULGACAO_MIDIA").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE DIVULGACAO_MIDIA SET COD_PROFISSIONAL_MIDIA = " & Param & "COD_PROFISSIONAL_MIDIA,COD_COMPETICAO = " & Param & "COD_COMPETICAO," &
                                            "DAT_CTR_INCLUSAO = " & Param & "DAT_CTR_INCLUSAO,NOM_CTR_ACESSO = " & Param & "NOM_CTR_ACESSO,NOM_CTR_PROCESSO = " & Param & "NOM_CTR_PROCESSO " &
@@ -72,12 +71,12 @@ Public Class csDivulgacaoMidia
                 End Select
             End With
             Try
-                ADados.ExecuteCommand(cmdCommand, CommandType.Text)
+                Dim iNovaChave As Integer = ADados.ExecuteCommand(cmdCommand, CommandType.Text)
                 ' This must run before the status is reset to NoChange. Otherwise the new key
                 ' would never be copied back. While the status is still Add, setting the key does
                 ' not switch it to Edit.
                 If csTableClass.Status = MConfig.enumDBStatus.Add Then
-                    csTableClass.PKCODDIVULGACAOMIDIA = CInt(cmdCommand.Parameters.Item(Param & "COD_DIVULGACAO_MIDIA").Value)
+                    csTableClass.PKCODDIVULGACAOMIDIA = iNovaChave
                 End If
                 csTableClass.Status = MConfig.enumDBStatus.NoChange
             Finally

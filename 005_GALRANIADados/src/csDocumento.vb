@@ -41,12 +41,11 @@ Public Class csDocumento
                         'StatusAdd/Edit
                         If csTableClass.Status = MConfig.enumDBStatus.Add Then
                             .CommandText = "INSERT INTO DOCUMENTO (DSC_DOCUMENTO,DSC_CAMINHO_IMAGEM,COD_PROFISSIONAL_FILIADO,COD_OFICIAL,COD_ATLETA,DAT_CTR_INCLUSAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO,COD_PROFISSIONAL_FEDERACAO)VALUES " &
-                                           "(" & Param & "DSC_DOCUMENTO," & Param & "DSC_CAMINHO_IMAGEM," & Param & "COD_PROFISSIONAL_FILIADO," & Param & "COD_OFICIAL," & Param & "COD_ATLETA," & Param & "DAT_CTR_INCLUSAO," & Param & "NOM_CTR_ACESSO," & Param & "NOM_CTR_PROCESSO," & Param & "COD_PROFISSIONAL_FEDERACAO)"
-                            ' The INSERT text does not use this parameter. After
-                            ' ExecuteCommand, its value is read back as the new key for
-                            ' records with status Add.
+                                           "(" & Param & "DSC_DOCUMENTO," & Param & "DSC_CAMINHO_IMAGEM," & Param & "COD_PROFISSIONAL_FILIADO," & Param & "COD_OFICIAL," & Param & "COD_ATLETA," & Param & "DAT_CTR_INCLUSAO," & Param & "NOM_CTR_ACESSO," & Param & "NOM_CTR_PROCESSO," & Param & "COD_PROFISSIONAL_FEDERACAO);SELECT last_insert_rowid();"
+                            ' The INSERT text does not use this parameter. The new key for
+                            ' records with status Add is the last_insert_rowid() that
+                            ' ExecuteCommand returns.
                             .Parameters.Add(Param & "COD_DOCUMENTO", DbType.Int32)
-                            .Parameters.Item(Param & "COD_DOCUMENTO").Direction = ParameterDirection.Output
                         Else
                             ' The key is an input here and selects the row to update. All nine
                             ' other columns are overwritten, including with NULL.
@@ -78,12 +77,12 @@ Public Class csDocumento
                         .Parameters.Add(Param & "COD_DOCUMENTO", DbType.Int32).Value = csTableClass.PKCODDOCUMENTO
                 End Select
             End With
-            ADados.ExecuteCommand(cmdCommand, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(cmdCommand, CommandType.Text)
             ' This must run before the status is reset to NoChange. Otherwise the new key
             ' would never be copied back. While the status is still Add, setting the key does
             ' not switch it to Edit.
             If csTableClass.Status = MConfig.enumDBStatus.Add Then
-                csTableClass.PKCODDOCUMENTO = CInt(cmdCommand.Parameters.Item(Param & "COD_DOCUMENTO").Value)
+                csTableClass.PKCODDOCUMENTO = iNovaChave
             End If
             csTableClass.Status = MConfig.enumDBStatus.NoChange
             Finally

@@ -37,11 +37,10 @@ Public Class csEscalaConvocacaoFederacao
                                  iCmd & "NOM_CTR_ACESSO," & _
                             iCmd & "NOM_CTR_PROCESSO," & _
                             iCmd & "IND_EMAIL_CONVOCACAO," & _
-                        iCmd & "COD_FUNCAO_TECNICA)"
+                        iCmd & "COD_FUNCAO_TECNICA);SELECT last_insert_rowid();"
 
                         'adiciona Parameter
                         cmd.Parameters.Add(iCmd & "COD_ESCALA_CONVOCACAO_FEDERACAO", DbType.Int32)
-                        cmd.Parameters(iCmd & "COD_ESCALA_CONVOCACAO_FEDERACAO").Direction = ParameterDirection.Output
                     Else
                         'update
 
@@ -75,11 +74,11 @@ Public Class csEscalaConvocacaoFederacao
 
             End Select
 
-            ADados.ExecuteCommand(cmd, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(cmd, CommandType.Text)
 
             '//Update Add PK
             If iData.Status = MConfig.enumDBStatus.Add Then
-                iData.PKCODESCALACONVOCACAOFEDERACAO = CInt(cmd.Parameters(iCmd & "COD_ESCALA_CONVOCACAO_FEDERACAO").Value)
+                iData.PKCODESCALACONVOCACAOFEDERACAO = iNovaChave
             End If
 
             iData.Status = MConfig.enumDBStatus.NoChange

@@ -27,9 +27,8 @@ Public Class csFeriadoNacional
                                         sParam & "DSC_FERIADO," &
                                         sParam & "DAT_CTR_INCLUSAO," &
                                         sParam & "NOM_CTR_ACESSO," &
-                                        sParam & "NOM_CTR_PROCESSO)"
+                                        sParam & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
                             .Parameters.Add(sParam & "COD_FERIADO_NACIONAL", DbType.Int32)
-                            .Parameters(sParam & "COD_FERIADO_NACIONAL").Direction = Data.ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE FERIADO_NACIONAL SET " &
                                                         "NUM_DIA_FERIADO = " & sParam & "NUM_DIA_FERIADO," &
@@ -57,8 +56,8 @@ Public Class csFeriadoNacional
                         .Parameters.Add(sParam & "COD_FERIADO_NACIONAL", DbType.Int32).Value = iFields.PKCODFERIADONACIONAL
                 End Select
             End With
-            ADados.ExecuteCommand(sqlComm, CommandType.Text)
-            If iFields.Status = MConfig.enumDBStatus.Add Then iFields.PKCODFERIADONACIONAL = sqlComm.Parameters(sParam & "COD_FERIADO_NACIONAL").Value
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(sqlComm, CommandType.Text)
+            If iFields.Status = MConfig.enumDBStatus.Add Then iFields.PKCODFERIADONACIONAL = iNovaChave
 
             iFields.Status = MConfig.enumDBStatus.NoChange
             End Using

@@ -29,11 +29,10 @@ Public Class csNotaOficial
                             .CommandText = "INSERT INTO NOTA_OFICIAL " &
                                "(DAT_NOTA_OFICIAL,NUM_NOTA_OFICIAL,DSC_NOTA_OFICIAL,NOM_ARQUIVO,DAT_CTR_INCLUSAO,COD_FEDERACAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO)" &
                                "VALUES " &
-                               "(" & sArroba & "DAT_NOTA_OFICIAL," & sArroba & "NUM_NOTA_OFICIAL," & sArroba & "DSC_NOTA_OFICIAL," & sArroba & "NOM_ARQUIVO," & sArroba & "DAT_CTR_INCLUSAO," & sArroba & "COD_FEDERACAO," & sArroba & "NOM_CTR_ACESSO," & sArroba & "NOM_CTR_PROCESSO)"
+                               "(" & sArroba & "DAT_NOTA_OFICIAL," & sArroba & "NUM_NOTA_OFICIAL," & sArroba & "DSC_NOTA_OFICIAL," & sArroba & "NOM_ARQUIVO," & sArroba & "DAT_CTR_INCLUSAO," & sArroba & "COD_FEDERACAO," & sArroba & "NOM_CTR_ACESSO," & sArroba & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
 
 
                             .Parameters.Add(sArroba & "COD_NOTA_OFICIAL", DbType.Int32)
-                            .Parameters(sArroba & "COD_NOTA_OFICIAL").Direction = ParameterDirection.Output
 
 
                         Else
@@ -67,9 +66,9 @@ Public Class csNotaOficial
                         .Parameters.Add(sArroba & "COD_NOTA_OFICIAL", DbType.Int32).Value = p.PKCODNOTAOFICIAL
                 End Select
             End With
-            ADados.ExecuteCommand(Comando, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(Comando, CommandType.Text)
             If p.Status = MConfig.enumDBStatus.Add Then
-                p.PKCODNOTAOFICIAL = Comando.Parameters(sArroba & "COD_NOTA_OFICIAL").Value
+                p.PKCODNOTAOFICIAL = iNovaChave
             End If
             p.Status = MConfig.enumDBStatus.NoChange
         Next

@@ -29,11 +29,10 @@ Public Class csNoticia
                             .CommandText = "INSERT INTO NOTICIA " &
                                "(DAT_NOTICIA,COD_FEDERACAO,DSC_TITULO,DSC_NOTICIA,DAT_CTR_INCLUSAO,NOM_CTR_ACESSO,NOM_CTR_PROCESSO,IMG_NOTICIA,DSC_LINK)" &
                                "VALUES " &
-                               "(" & sArroba & "DAT_NOTICIA," & sArroba & "COD_FEDERACAO," & sArroba & "DSC_TITULO," & sArroba & "DSC_NOTICIA," & sArroba & "DAT_CTR_INCLUSAO," & sArroba & "NOM_CTR_ACESSO," & sArroba & "NOM_CTR_PROCESSO," & sArroba & "IMG_NOTICIA," & sArroba & "DSC_LINK)"
+                               "(" & sArroba & "DAT_NOTICIA," & sArroba & "COD_FEDERACAO," & sArroba & "DSC_TITULO," & sArroba & "DSC_NOTICIA," & sArroba & "DAT_CTR_INCLUSAO," & sArroba & "NOM_CTR_ACESSO," & sArroba & "NOM_CTR_PROCESSO," & sArroba & "IMG_NOTICIA," & sArroba & "DSC_LINK);SELECT last_insert_rowid();"
 
 
                             .Parameters.Add(sArroba & "COD_NOTICIA", DbType.Int32)
-                            .Parameters(sArroba & "COD_NOTICIA").Direction = ParameterDirection.Output
 
 
                         Else
@@ -69,9 +68,9 @@ Public Class csNoticia
                         .Parameters.Add(sArroba & "COD_NOTICIA", DbType.Int32).Value = p.PKCODNOTICIA
                 End Select
             End With
-            ADados.ExecuteCommand(Comando, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(Comando, CommandType.Text)
             If p.Status = MConfig.enumDBStatus.Add Then
-                p.PKCODNOTICIA = Comando.Parameters(sArroba & "COD_NOTICIA").Value
+                p.PKCODNOTICIA = iNovaChave
             End If
             p.Status = MConfig.enumDBStatus.NoChange
         Next

@@ -529,9 +529,8 @@ Public Class csOficio
                             pPrefix & "COD_FEDERACAO," & _
                             pPrefix & "DAT_CTR_INCLUSAO," & _
                             pPrefix & "NOM_CTR_ACESSO," & _
-                            pPrefix & "NOM_CTR_PROCESSO)"
+                            pPrefix & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
                             .Parameters.Add((pPrefix & "COD_OFICIO"), DbType.Int32)
-                            .Parameters.Item(pPrefix & "COD_OFICIO").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE OFICIO SET " & _
                             "DSC_OFICIO = " & pPrefix & "DSC_OFICIO," & _
@@ -554,9 +553,10 @@ Public Class csOficio
                 End Select
             End With
 
-            If Not String.IsNullOrEmpty(cmdInsert.CommandText) Then ADados.ExecuteCommand(cmdInsert, CommandType.Text)
+            Dim iNovaChave As Integer
+            If Not String.IsNullOrEmpty(cmdInsert.CommandText) Then iNovaChave = ADados.ExecuteCommand(cmdInsert, CommandType.Text)
             If pField.Status = MConfig.enumDBStatus.Add Then
-                pField.PKCODOFICIO = cmdInsert.Parameters.Item(pPrefix & "COD_OFICIO").Value
+                pField.PKCODOFICIO = iNovaChave
             End If
 
             pField.Status = MConfig.enumDBStatus.NoChange

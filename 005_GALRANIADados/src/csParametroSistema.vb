@@ -43,9 +43,8 @@ Public Class csParametroSistema
                                           & CmdPrefix & "DAT_CTR_INCLUSAO" & "," _
                                           & CmdPrefix & "NOM_CTR_ACESSO" & "," _
                                           & CmdPrefix & "NOM_CTR_PROCESSO" _
-                                       & ")"
+                                       & ");SELECT last_insert_rowid();"
                         .Parameters.Add(CmdPrefix & "COD_PARAMETRO_SISTEMA", DbType.Int32)
-                        .Parameters(CmdPrefix & "COD_PARAMETRO_SISTEMA").Direction = ParameterDirection.Output
                     Else
                         .CommandText = "UPDATE PARAMETRO_SISTEMA SET " & "NOM_PARAMETRO_SISTEMA" & " = " & CmdPrefix & "NOM_PARAMETRO_SISTEMA," & "DSC_PARAMETRO_SISTEMA" & " = " & CmdPrefix & "DSC_PARAMETRO_SISTEMA," & "DSC_SISTEMA" & " = " & CmdPrefix & "DSC_SISTEMA," & "IND_NUMERICO" & " = " & CmdPrefix & "IND_NUMERICO," & "IND_LOGICO" & " = " & CmdPrefix & "IND_LOGICO," & "IND_LITERAL" & " = " & CmdPrefix & "IND_LITERAL," & "DAT_CTR_INCLUSAO" & " = " & CmdPrefix & "DAT_CTR_INCLUSAO," & "NOM_CTR_ACESSO" & " = " & CmdPrefix & "NOM_CTR_ACESSO," & "NOM_CTR_PROCESSO" & " = " & CmdPrefix & "NOM_CTR_PROCESSO WHERE COD_PARAMETRO_SISTEMA " & " = " & CmdPrefix & "COD_PARAMETRO_SISTEMA"
                         .Parameters.Add(CmdPrefix & "COD_PARAMETRO_SISTEMA", DbType.Int32).Direction = ParameterDirection.Input
@@ -67,9 +66,9 @@ Public Class csParametroSistema
 
                 End Select
             End With
-            ADados.ExecuteCommand(MyCmd, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(MyCmd, CommandType.Text)
             If MyFieldClass.Status = MConfig.enumDBStatus.Add Then
-                MyFieldClass.PKCODPARAMETROSISTEMA = MyCmd.Parameters(CmdPrefix & "COD_PARAMETRO_SISTEMA").Value
+                MyFieldClass.PKCODPARAMETROSISTEMA = iNovaChave
             End If
             MyFieldClass.Status = MConfig.enumDBStatus.NoChange
         Next

@@ -40,9 +40,8 @@ Public Class csPerfilUsuario : Inherits csPerfilUsuarioFields
                                     ParamChar & "DAT_TERMINO_BLOQUEIO," &
                                     ParamChar & "DAT_CTR_INCLUSAO," &
                                     ParamChar & "NOM_CTR_ACESSO," &
-                                    ParamChar & "NOM_CTR_PROCESSO)"
+                                    ParamChar & "NOM_CTR_PROCESSO);SELECT last_insert_rowid();"
                             .Parameters.Add(ParamChar & "COD_PERFIL_USUARIO", DbType.Int32)
-                            .Parameters(ParamChar & "COD_PERFIL_USUARIO").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE PERFIL_USUARIO SET " &
                                  "DAT_ULTIMA_ALTERACAO_SENHA = " & ParamChar & "DAT_ULTIMA_ALTERACAO_SENHA," &
@@ -75,8 +74,8 @@ Public Class csPerfilUsuario : Inherits csPerfilUsuarioFields
                         .Parameters.Add(ParamChar & "COD_PERFIL_USUARIO", DbType.Int32).Value = itemCampos.PKCODPERFILUSUARIO
                 End Select
             End With
-            ADados.ExecuteCommand(cmdSQL, CommandType.Text)
-            If itemCampos.Status = MConfig.enumDBStatus.Add Then itemCampos.PKCODPERFILUSUARIO = cmdSQL.Parameters(ParamChar & "COD_PERFIL_USUARIO").Value
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(cmdSQL, CommandType.Text)
+            If itemCampos.Status = MConfig.enumDBStatus.Add Then itemCampos.PKCODPERFILUSUARIO = iNovaChave
             itemCampos.Status = MConfig.enumDBStatus.NoChange
             cmdSQL.Dispose()
         Next

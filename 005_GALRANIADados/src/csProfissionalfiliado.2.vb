@@ -602,10 +602,9 @@ Public Class csProfissionalMidia
                                                 cParam & "NOM_CTR_PROCESSO," & _
                                                 cParam & "IND_SUMULA," & _
                                                 cParam & "IND_RESUMO," & _
-                                                cParam & "IND_LANCE)"
+                                                cParam & "IND_LANCE);SELECT last_insert_rowid();"
 
                             .Parameters.Add(cParam & "COD_PROFISSIONAL_MIDIA", DbType.Int32)
-                            .Parameters(cParam & "COD_PROFISSIONAL_MIDIA").Direction = ParameterDirection.Output
 
                         Else
                             .CommandText = "UPDATE PROFISSIONAL_MIDIA SET " & _
@@ -643,10 +642,10 @@ Public Class csProfissionalMidia
             End With
 
 
-            ADados.ExecuteCommand(SQLCmd, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(SQLCmd, CommandType.Text)
 
             If csField.Status = MConfig.enumDBStatus.Add Then
-                csField.PKCODPROFISSIONALMIDIA = CInt(SQLCmd.Parameters(cParam & "COD_PROFISSIONAL_MIDIA").Value)
+                csField.PKCODPROFISSIONALMIDIA = iNovaChave
             End If
 
             csField.Status = MConfig.enumDBStatus.NoChange

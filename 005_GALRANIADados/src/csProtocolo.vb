@@ -70,9 +70,8 @@ Public Class csProtocolo
                         sPrefix & "COD_BID," &
                         sPrefix & "NOM_ATLETA," &
                         sPrefix & "cod_federacao" &
-                                                                    ")"
+                                                                    ");SELECT last_insert_rowid();"
                             .Parameters.Add(sPrefix & "COD_PROTOCOLO", DbType.Int32)
-                            .Parameters(sPrefix & "COD_PROTOCOLO").Direction = ParameterDirection.Output
                         Else
                             sWhere = " WHERE COD_PROTOCOLO  = " & sPrefix & "COD_PROTOCOLO"
                             .CommandText = "UPDATE PROTOCOLO SET NOM_RAZAO_SOCIAL = " & sPrefix & "NOM_RAZAO_SOCIAL,DAT_CTR_INCLUSAO = " & sPrefix & "DAT_CTR_INCLUSAO,NOM_CTR_ACESSO = " & sPrefix & "NOM_CTR_ACESSO,DSC_DOCUMENTOS = " & sPrefix & "DSC_DOCUMENTOS,TIPO_PROTOCOLO = " & sPrefix & "TIPO_PROTOCOLO,COD_USUARIO = " & sPrefix & "COD_USUARIO,COD_TRANSFERENCIA = " & sPrefix & "COD_TRANSFERENCIA,COD_FILIADO = " & sPrefix & "COD_FILIADO,COD_ATLETA = " & sPrefix & "COD_ATLETA,COD_BID = " & sPrefix & "COD_BID,NOM_ATLETA = " & sPrefix & "NOM_ATLETA,cod_federacao = " & sPrefix & "cod_federacao" & sWhere
@@ -99,10 +98,10 @@ Public Class csProtocolo
                 End Select
             End With
 
-            ADados.ExecuteCommand(iCmd, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(iCmd, CommandType.Text)
 
             If itm.Status = enumDBStatus.Add Then
-                itm.PKCODPROTOCOLO = CInt(iCmd.Parameters(sPrefix & "COD_PROTOCOLO").Value)
+                itm.PKCODPROTOCOLO = iNovaChave
             End If
 
             itm.Status = enumDBStatus.NoChange

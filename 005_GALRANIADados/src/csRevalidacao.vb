@@ -26,10 +26,9 @@ Public Class csRevalidacao
                             cParam & "COD_USUARIO," &
                             cParam & "DAT_REVALIDACAO," &
                             cParam & "DAT_CTR_INCLUSAO," &
-                            cParam & "NOM_CTR_ACESSO)"
+                            cParam & "NOM_CTR_ACESSO);SELECT last_insert_rowid();"
 
                             .Parameters.Add(cParam & "COD_REVALIDACAO", DbType.Int32)
-                            .Parameters(cParam & "COD_REVALIDACAO").Direction = System.Data.ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE REVALIDACAO SET " &
                                            "COD_ATLETA = " & cParam & "COD_ATLETA," &
@@ -53,10 +52,10 @@ Public Class csRevalidacao
 
             End With
 
-            ADados.ExecuteCommand(csCommand, CommandType.Text)
+            Dim iNovaChave As Integer = ADados.ExecuteCommand(csCommand, CommandType.Text)
 
             If csRow.Status = enumDBStatus.Add Then
-                csRow.PKCODREVALIDACAO = CInt(csCommand.Parameters(cParam & "COD_REVALIDACAO").Value)
+                csRow.PKCODREVALIDACAO = iNovaChave
             End If
             csRow.Status = enumDBStatus.NoChange
 

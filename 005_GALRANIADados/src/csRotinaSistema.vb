@@ -58,9 +58,8 @@ Public Class csRotinaSistema
                                         sCommandParametre & "IND_USUARIO," & _
                                         sCommandParametre & "IND_ADMINISTRADOR," & _
                                         sCommandParametre & "IND_FINANCEIRO" & _
-                                        ")"
+                                        ");SELECT last_insert_rowid();"
                             .Parameters.Add(sCommandParametre & "COD_ROTINA_SISTEMA", DbType.Int32)
-                            .Parameters(sCommandParametre & "COD_ROTINA_SISTEMA").Direction = ParameterDirection.Output
                         Else
                             .CommandText = "UPDATE " & _
                                     "ROTINA_SISTEMA " & _
@@ -110,9 +109,9 @@ Public Class csRotinaSistema
 
                 End Select
 
-                ADados.ExecuteCommand(cm, CommandType.Text)
+                Dim iNovaChave As Integer = ADados.ExecuteCommand(cm, CommandType.Text)
                 If _csRotinaSistemaFields.Status = MConfig.enumDBStatus.Add Then
-                    _csRotinaSistemaFields.PKCODROTINASISTEMA = .Parameters.Item(sCommandParametre & "COD_ROTINA_SISTEMA").Value
+                    _csRotinaSistemaFields.PKCODROTINASISTEMA = iNovaChave
                 End If
                 _csRotinaSistemaFields.Status = MConfig.enumDBStatus.NoChange
             End With

@@ -33,9 +33,8 @@ Public Class csInscricaoCompeticao
 					Select Case csInscricao.Status
 						Case enumDBStatus.Add, enumDBStatus.Edit
 							If csInscricao.Status = enumDBStatus.Add Then
-								.CommandText = "INSERT INTO INSCRICAO_COMPETICAO (COD_COMPETICAO,DAT_CTR_INCLUSAO,COD_TIME,NOM_CTR_ACESSO,NOM_CTR_PROCESSO,NUM_RANKING,QTD_PONTUACAO)VALUES (" & sParam & "COD_COMPETICAO," & sParam & "DAT_CTR_INCLUSAO," & sParam & "COD_TIME," & sParam & "NOM_CTR_ACESSO," & sParam & "NOM_CTR_PROCESSO," & sParam & "NUM_RANKING," & sParam & "QTD_PONTUACAO)"
+								.CommandText = "INSERT INTO INSCRICAO_COMPETICAO (COD_COMPETICAO,DAT_CTR_INCLUSAO,COD_TIME,NOM_CTR_ACESSO,NOM_CTR_PROCESSO,NUM_RANKING,QTD_PONTUACAO)VALUES (" & sParam & "COD_COMPETICAO," & sParam & "DAT_CTR_INCLUSAO," & sParam & "COD_TIME," & sParam & "NOM_CTR_ACESSO," & sParam & "NOM_CTR_PROCESSO," & sParam & "NUM_RANKING," & sParam & "QTD_PONTUACAO);SELECT last_insert_rowid();"
 								.Parameters.Add(sParam & "COD_INSCRICAO_COMPETICAO", DbType.Int32)
-								.Parameters(sParam & "COD_INSCRICAO_COMPETICAO").Direction = ParameterDirection.Output
 							Else
 								.CommandText = "UPDATE INSCRICAO_COMPETICAO SET COD_COMPETICAO = " & sParam & "COD_COMPETICAO,DAT_CTR_INCLUSAO = " & sParam & "DAT_CTR_INCLUSAO,COD_TIME = " & sParam & "COD_TIME,NOM_CTR_ACESSO = " & sParam & "NOM_CTR_ACESSO,NOM_CTR_PROCESSO = " & sParam & "NOM_CTR_PROCESSO,NUM_RANKING = " & sParam & "NUM_RANKING,QTD_PONTUACAO = " & sParam & "QTD_PONTUACAO WHERE COD_INSCRICAO_COMPETICAO  = " & sParam & "COD_INSCRICAO_COMPETICAO" 
 								.Parameters.Add(sParam & "COD_INSCRICAO_COMPETICAO", DbType.Int32).Direction = ParameterDirection.Input
@@ -63,9 +62,9 @@ Public Class csInscricaoCompeticao
 					End Select
 				End With
 
-				ADados.ExecuteCommand(cmCommand, Data.CommandType.Text)
+				Dim iNovaChave As Integer = ADados.ExecuteCommand(cmCommand, Data.CommandType.Text)
 
-				If csInscricao.Status = enumDBStatus.Add Then csInscricao.PKCODINSCRICAOCOMPETICAO = cmCommand.Parameters(sParam & "COD_INSCRICAO_COMPETICAO").Value
+				If csInscricao.Status = enumDBStatus.Add Then csInscricao.PKCODINSCRICAOCOMPETICAO = iNovaChave
 
 				' Set last, because once Status is NoChange any setter call would mark the record
 				' Edit.
