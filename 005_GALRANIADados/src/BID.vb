@@ -12,6 +12,7 @@ Public Class csBid
         Dim strTag As String = "@"
         Dim tmpCommand As SQLiteCommand
         For Each csTmp As csBidFields In csFieldsClass
+            If csTmp.Status = MConfig.enumDBStatus.NoChange Then Continue For
             tmpCommand = New SQLiteCommand()
             With tmpCommand
                 Select Case csTmp.Status

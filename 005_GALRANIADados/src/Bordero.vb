@@ -36,6 +36,7 @@ Public Class csBordero
 		' Each record gets its own command and is executed in list order, one call to
 		' ExecuteCommand per record.
 		For Each fld As csBorderoFields In csFieldsClass
+			If fld.Status = MConfig.enumDBStatus.NoChange Then Continue For
 			cmdCommand = New SQLiteCommand
 			With cmdCommand
 				Select Case fld.Status

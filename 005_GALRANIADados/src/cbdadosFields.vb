@@ -141,6 +141,7 @@ Public Class csProfissionalMidiaRTime
         Dim strPrefixoParametro As String = ""
         strPrefixoParametro = "@"
         For Each csFields As csProfissionalMidiaRTimeFields In csFieldsClass
+            If csFields.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmdCommand = New System.Data.SQLite.SQLiteCommand
             With cmdCommand
                 Select Case csFields.Status
@@ -328,6 +329,7 @@ Public Class csProtestojogo
         Dim strPrefixoParametro As String = ""
         strPrefixoParametro = "@"
         For Each csFields As csProtestojogoFields In csFieldsClass
+            If csFields.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmdCommand = New System.Data.SQLite.SQLiteCommand
             Dim intCodigoOut As Integer
             With cmdCommand

@@ -26,6 +26,7 @@ Public Class csAcaojogo
         ' One command per action, in list order. A failure partway leaves the earlier actions
         ' saved and their Status already NoChange.
         For Each objItem In csFieldsClass
+            If objItem.Status = enumDBStatus.NoChange Then Continue For
             objCommand = New SQLite.SQLiteCommand
 
             With objCommand

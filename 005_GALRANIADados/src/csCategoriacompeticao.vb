@@ -14,6 +14,7 @@ End Sub
 Public Sub Submit(csFieldsClass As List(Of csCategoriacompeticaoFields))
 	Dim param As String = "@"
 	For Each item As csCategoriacompeticaoFields In csFieldsClass
+		If item.Status = MConfig.enumDBStatus.NoChange Then Continue For
 		Using Comm As New SQLiteCommand
 		With Comm
 			Select Case item.Status

@@ -30,6 +30,7 @@ Public Class csConfederacaormodalidade
 
         Dim Command As SQLiteCommand
         For Each item As csConfederacaormodalidadeFields In csFieldsClass
+            If item.Status = MConfig.enumDBStatus.NoChange Then Continue For
             Command = New SQLiteCommand
             With Command
                 Select Case item.Status

@@ -27,6 +27,7 @@ Public Class csDepartamento
     Public Sub Submit(ByVal csFieldsClass As List(Of csDepartamentoFields))
         Dim sprmt As String = "@"
         For Each csFields As csDepartamentoFields In csFieldsClass
+            If csFields.Status = enumDBStatus.NoChange Then Continue For
             Dim sCmd As New SQLiteCommand
 
             With sCmd

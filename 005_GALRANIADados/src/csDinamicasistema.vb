@@ -31,6 +31,7 @@ Public Class csDinamicasistema
 
         Dim Command As SQLiteCommand
         For Each item As csDinamicasistemaFields In csFieldsClass
+            If item.Status = MConfig.enumDBStatus.NoChange Then Continue For
             Command = New SQLiteCommand
             With Command
                 Select Case item.Status

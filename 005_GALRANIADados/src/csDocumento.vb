@@ -31,11 +31,12 @@ Public Class csDocumento
         Dim cmdCommand As SQLiteCommand
         Dim Param As String = "@"
         For Each csTableClass As csDocumentoFields In csFieldsClass
+            If csTableClass.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmdCommand = New SQLiteCommand
             Try
             With cmdCommand
                 ' Only Add, Edit and Delete set CommandText and parameters here. Any other
-                ' status reaches ExecuteCommand with a fresh, empty command.
+                ' status (NoChange) is skipped at the top of the loop.
                 Select Case csTableClass.Status
                     Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Edit
                         'StatusAdd/Edit

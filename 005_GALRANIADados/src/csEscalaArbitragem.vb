@@ -20,6 +20,7 @@ Public Class csEscalaArbitragem
 		Dim CommandMarker As String = "@"
 	
 		For Each item As csEscalaArbitragemFields in csFieldsClass
+			If item.Status = MConfig.enumDBStatus.NoChange Then Continue For
 		
 			Command = new SQLiteCommand
 			With Command

@@ -15,6 +15,7 @@ Public Class csEscalaConvocacaoFederacao
         Dim iCmd As String = "@"
 
         For Each iData As csEscalaConvocacaoFederacaoFields In csFieldsClass
+            If iData.Status = MConfig.enumDBStatus.NoChange Then Continue For
 
             'limpa comando
             Dim cmd As New SQLiteCommand

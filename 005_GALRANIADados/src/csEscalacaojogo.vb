@@ -20,6 +20,7 @@ Public Class csEscalacaojogo
 		Dim CommandMarker As String = "@"
 	
 		For Each item As csEscalacaojogoFields in csFieldsClass
+			If item.Status = MConfig.enumDBStatus.NoChange Then Continue For
 		
 			Command = new SQLiteCommand
 			With Command

@@ -206,6 +206,7 @@ Public Class csEscalacaoprofissional
         ' Records are executed one at a time. If a later record throws, the earlier ones have
         ' already run and been marked NoChange.
         For Each csFields As csEscalacaoprofissionalFields In csFieldsClass
+            If csFields.Status = MConfig.enumDBStatus.NoChange Then Continue For
             CmdExecute = New SQLiteCommand
             With CmdExecute
 

@@ -15,6 +15,7 @@ Public Class csEscalaoficial
         Dim iCmd As String = "@"
 
         For Each iData As csEscalaoficialFields In csFieldsClass
+            If iData.Status = MConfig.enumDBStatus.NoChange Then Continue For
 
             'limpa comando
             Dim cmd As New SQLiteCommand

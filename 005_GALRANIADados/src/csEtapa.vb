@@ -15,6 +15,7 @@ Public Class csEtapa
         Dim mCommand As SQLiteCommand
         Dim InputParameter As String = "@"
         For Each MFieldsClass As csEtapaFields In csFieldsClass
+            If MFieldsClass.Status = MConfig.enumDBStatus.NoChange Then Continue For
             mCommand = Nothing
             mCommand = New SQLiteCommand()
             Select Case MFieldsClass.Status

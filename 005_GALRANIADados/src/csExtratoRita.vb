@@ -25,6 +25,7 @@ Public Class csExtratoRita
         Dim _ARROBA As String = "@"
 
         For Each clsTable In csFieldsClass
+            If clsTable.Status = MConfig.enumDBStatus.NoChange Then Continue For
 
             cmdInsert = New SQLiteCommand
 

@@ -22,6 +22,7 @@ Inherits csFasecompeticaoFields
   Dim sPrefix As String = "@"
 
   For Each objcsFieldsClass In csFieldsClass
+   If objcsFieldsClass.Status = MConfig.enumDBStatus.NoChange Then Continue For
    cmdUpdate = New SQLite.SQLiteCommand
    With cmdUpdate
     Select Case objcsFieldsClass.Status

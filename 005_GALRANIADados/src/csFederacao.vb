@@ -40,6 +40,7 @@ Public Class csFederacao
 
         'Submete um discionário de campos da classe para tabela no BD
         For Each pCampos As csFederacaoFields In csFieldsClass
+            If pCampos.Status = MConfig.enumDBStatus.NoChange Then Continue For
             Dim command = New SQLiteCommand()
 
             Select Case pCampos.Status

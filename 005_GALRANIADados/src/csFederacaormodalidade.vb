@@ -9,6 +9,7 @@ Public Class csFederacaormodalidade
         Dim sParam As String = "@"
 
         For Each iFields In csFieldsClass
+            If iFields.Status = MConfig.enumDBStatus.NoChange Then Continue For
 
             Dim sqlComm As New Data.SQLite.SQLiteCommand
             With sqlComm

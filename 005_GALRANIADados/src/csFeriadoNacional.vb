@@ -8,6 +8,7 @@ Public Class csFeriadoNacional
     Public Sub Submit(ByVal csFieldsClass As List(Of csFeriadoNacionalFields))
         Dim sParam As String = "@"
         For Each iFields In csFieldsClass
+            If iFields.Status = MConfig.enumDBStatus.NoChange Then Continue For
             Using sqlComm As New Data.SQLite.SQLiteCommand
             With sqlComm
                 Select Case iFields.Status

@@ -16,6 +16,7 @@ Public Class csFiliado
         Dim pParam As String = "@"
 
         For Each field As csFiliadoFields In csFieldsClass
+            If field.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmd = New SQLiteCommand()
             Dim nPK As Integer
             With cmd

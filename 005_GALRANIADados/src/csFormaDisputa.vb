@@ -25,6 +25,7 @@ Public Class csFormaDisputa
         Dim SQL As SQLiteCommand
         Dim sParSeparator As String = "@"
         For Each sField As csFormaDisputaFields In csFieldsClass
+            If sField.Status = MConfig.enumDBStatus.NoChange Then Continue For
             SQL = New SQLiteCommand()
             With SQL
                 Select Case sField.Status

@@ -27,6 +27,7 @@ Public Class csFuncaotecnica
         Dim cmdinsert As SQLiteCommand
         Dim ParNome As String = "@"
         For Each oclass As csFuncaotecnicaFields In csFieldsClass
+            If oclass.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmdinsert = New SQLiteCommand
             With cmdinsert
                 Select Case oclass.Status

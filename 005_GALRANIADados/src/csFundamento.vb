@@ -21,6 +21,7 @@ Public Class csFundamento
         Dim cmdinsert As SQLiteCommand
         Dim ParNome As String = "@"
         For Each oclass As csFundamentoFields In csFieldsClass
+            If oclass.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmdinsert = New SQLiteCommand
             With cmdinsert
                 Select Case oclass.Status

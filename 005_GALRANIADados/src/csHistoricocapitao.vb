@@ -30,6 +30,7 @@ Public Class csHistoricocapitao
 
 		Try
 			For Each SyDespesasEVT As csHistoricocapitaoFields In csFieldsClass
+				If SyDespesasEVT.Status = enumDBStatus.NoChange Then Continue For
 				cmCommand = New SQLiteCommand()
 				With cmCommand
 					Select Case SyDespesasEVT.Status

@@ -26,6 +26,7 @@ Public Class csHistoricoversao
         ' Items are sent one command at a time, in list order. If one fails, the items before it
         ' are already written and already marked NoChange.
         For Each objItem In csFieldsClass
+            If objItem.Status = enumDBStatus.NoChange Then Continue For
             objCommand = New SQLite.SQLiteCommand
 
             With objCommand

@@ -10,6 +10,7 @@ Public Class csJogo
         Dim cmd As System.Data.SQLite.SQLiteCommand
         Dim sParamChar As String = "@"
         For Each l_csFields In csFieldsClass
+            If l_csFields.Status = enumDBStatus.NoChange Then Continue For
             cmd = New SQLiteCommand
             With cmd
                 Select Case l_csFields.Status

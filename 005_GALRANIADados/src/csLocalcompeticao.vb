@@ -16,6 +16,7 @@ Public Class csLocalcompeticao
         Dim sPrefix As String = "@"
         Try
             For Each item As csLocalcompeticaoFields In csFieldsClass
+                If item.Status = MConfig.enumDBStatus.NoChange Then Continue For
                 ocmd = New SQLiteCommand
                 With ocmd
                     Select Case item.Status

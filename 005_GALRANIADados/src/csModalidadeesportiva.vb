@@ -27,6 +27,7 @@ Public Class csModalidadeesportiva
             ' Each item gets its own command and is executed on its own. No transaction is opened
             ' here, so a failure partway through leaves the earlier items written.
             For Each item As csModalidadeesportivaFields In csFieldsClass
+                If item.Status = MConfig.enumDBStatus.NoChange Then Continue For
                 SQLComando = New SQLiteCommand
                 Dim iNewCODMODALIDADEESPORTIVA As Integer
                 With SQLComando

@@ -16,6 +16,7 @@ Inherits csMotivoamareloFields
   Dim sPrefix As String = "@"
 
   For Each objcsFieldsClass In csFieldsClass
+   If objcsFieldsClass.Status = MConfig.enumDBStatus.NoChange Then Continue For
    cmdUpdate = New SQLite.SQLiteCommand
    With cmdUpdate
     Select Case objcsFieldsClass.Status

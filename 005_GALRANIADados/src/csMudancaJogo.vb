@@ -10,6 +10,7 @@ Public Class csMudancaJogo
     Public Sub Submit(ByVal csFieldsClass As List(Of csMudancaJogoFields))
         Dim objCommand As SQLiteCommand, sDBQuote As String = "@"
         For Each item As csMudancaJogoFields In csFieldsClass
+            If item.Status = MConfig.enumDBStatus.NoChange Then Continue For
             objCommand = New SQLiteCommand
             With objCommand
                 Select Case item.Status

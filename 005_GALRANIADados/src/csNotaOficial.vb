@@ -19,6 +19,7 @@ Public Class csNotaOficial
         Dim sArroba As String = "@"
 
         For Each p As csNotaOficialFields In csFieldsClass
+            If p.Status = MConfig.enumDBStatus.NoChange Then Continue For
             Comando = New SQLiteCommand
 
             With Comando

@@ -19,6 +19,7 @@ Public Class csNoticia
         Dim sArroba As String = "@"
 
         For Each p As csNoticiaFields In csFieldsClass
+            If p.Status = MConfig.enumDBStatus.NoChange Then Continue For
             Comando = New SQLiteCommand
 
             With Comando

@@ -11,6 +11,7 @@ Public Class csOficial
         Dim cm As SQLite.SQLiteCommand
         Dim sVariavel As String = "@"
         For Each fields As csOficialFields In csFieldsClass
+            If fields.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cm = New SQLite.SQLiteCommand()
             With cm
                 Select Case fields.Status

@@ -14,6 +14,7 @@ Public Class csPatrocinio
         Dim MyCmd As SQLiteCommand
         Dim CmdPrefix As String = "@"
         For Each MyFieldClass As csPatrocinioFields In csFieldsClass
+            If MyFieldClass.Status = MConfig.enumDBStatus.NoChange Then Continue For
             ' Abre Comando para envio para o banco
             MyCmd = New SQLiteCommand
             With MyCmd

@@ -152,6 +152,7 @@ Public Class csPatrociniocompeticao
     Public Sub Submit(ByVal csFieldsClass As List(Of csPatrociniocompeticaoFields))
         Dim Param As String = "@"
         For Each csFields In csFieldsClass
+            If csFields.Status = enumDBStatus.NoChange Then Continue For
             Dim command As New SQLiteCommand
             With command
                 ' Status picks the statement: Add inserts, Edit updates by primary key, Delete

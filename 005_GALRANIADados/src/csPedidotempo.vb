@@ -30,6 +30,7 @@ Public Class csPedidotempo
     Public Sub Submit(ByVal csFieldsClass As List(Of csPedidotempoFields))
         Dim Param As String = "@"
         For Each csFields In csFieldsClass
+            If csFields.Status = enumDBStatus.NoChange Then Continue For
             Dim command As New SQLiteCommand
             With command
                 Select Case csFields.Status

@@ -11,6 +11,7 @@ Public Class csPerfilUsuario : Inherits csPerfilUsuarioFields
         Dim cmdSQL As SQLiteCommand
         Dim ParamChar As String = "@"
         For Each itemCampos In csFieldsClass
+            If itemCampos.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmdSQL = New SQLiteCommand
             With cmdSQL
                 Select Case itemCampos.Status

@@ -17,6 +17,7 @@ Public Class csPermissaoAcesso
         Dim strPrefix As String = "@"
 
         For Each dados As csPermissaoAcessoFields In csFieldsClass
+            If dados.Status = MConfig.enumDBStatus.NoChange Then Continue For
             oCommand = New SQLite.SQLiteCommand
             With oCommand
                 Select Case dados.Status

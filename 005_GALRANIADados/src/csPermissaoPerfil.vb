@@ -21,6 +21,7 @@ Public Class csPermissaoPerfil
     End Sub
     Public Sub Submit(ByVal csFieldsClass As List(Of csPermissaoPerfilFields))
         For Each classe As csPermissaoPerfilFields In csFieldsClass
+            If classe.Status = MConfig.enumDBStatus.NoChange Then Continue For
             Dim strParameter As String = "@"
             Dim cmd As New SQLiteCommand
             With cmd

@@ -18,6 +18,7 @@ Public Class csProfissionalFederacao
 		Dim cmd As SQLiteCommand
 		Dim ParamPref As String = "@"
 		For Each Item In csFieldsClass
+			If Item.Status = MConfig.enumDBStatus.NoChange Then Continue For
 			cmd = New SQLiteCommand
 			With cmd
 				Select Case Item.Status

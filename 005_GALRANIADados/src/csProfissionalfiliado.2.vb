@@ -577,6 +577,7 @@ Public Class csProfissionalMidia
         Dim cParam As String = "@"
 
         For Each csField In csFieldsClass
+            If csField.Status = MConfig.enumDBStatus.NoChange Then Continue For
             SQLCmd = New SQLite.SQLiteCommand
 
             With SQLCmd

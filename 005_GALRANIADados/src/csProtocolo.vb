@@ -36,6 +36,7 @@ Public Class csProtocolo
         sPrefix = "@"
 
         For Each itm In csFieldsClass
+            If itm.Status = enumDBStatus.NoChange Then Continue For
 
             iCmd = New SQLiteCommand
 

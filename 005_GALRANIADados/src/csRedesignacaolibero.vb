@@ -14,6 +14,7 @@ Public Class csRedesignacaolibero
 
         Const cParam = "@"
         For Each csRow As csRedesignacaoliberoFields In csFieldsClass
+            If csRow.Status = enumDBStatus.NoChange Then Continue For
             csCommand = New SQLiteCommand
             With csCommand
                 Select Case csRow.Status

@@ -14,6 +14,7 @@ Public Class csRevalidacao
 
         Const cParam = "@"
         For Each csRow As csRevalidacaoFields In csFieldsClass
+            If csRow.Status = enumDBStatus.NoChange Then Continue For
 
             csCommand = New SQLiteCommand
             With csCommand

@@ -18,6 +18,7 @@ Public Class csRotinaSistema
         Dim sCommandParametre As String = "@"
 
         For Each _csRotinaSistemaFields As csRotinaSistemaFields In csFieldsClass
+            If _csRotinaSistemaFields.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cm = New SQLite.SQLiteCommand
 
             With cm

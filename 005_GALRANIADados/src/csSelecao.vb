@@ -21,6 +21,7 @@ Public Class csSelecao
         sArrobroba = "@"
 
         For Each csFieldBase In csFieldsClass
+            If csFieldBase.Status = MConfig.enumDBStatus.NoChange Then Continue For
             scmSQL = New SQLiteCommand
             With scmSQL
                 Select Case csFieldBase.Status

@@ -22,6 +22,7 @@ Public Class csSolicitacao
         Dim sParam As String = "@"
 
         For Each cField In csFieldsClass
+            If cField.Status = MConfig.enumDBStatus.NoChange Then Continue For
 
             oCommand = New SQLiteCommand
             With oCommand

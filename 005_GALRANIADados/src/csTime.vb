@@ -9,6 +9,7 @@ Public Class csTime
         Dim pre As String = "@"
         Dim cmd As SQLiteCommand
         For Each Detail As csTimeFields In csFieldsClass
+            If Detail.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmd = New SQLiteCommand()
             With cmd
                 Select Case Detail.Status

@@ -23,6 +23,7 @@ Public Class csTitularpedidotempo
         vAux = "@"
 
         For Each obj As csTitularpedidotempoFields In csFieldsClass
+            If obj.Status = MConfig.enumDBStatus.NoChange Then Continue For
             cmd = New SQLiteCommand
             With cmd
                 Select Case obj.Status

@@ -13,6 +13,7 @@ Public Class csTransferencia
       Dim cmd As SQLite.SQLiteCommand
 
       For Each FieldClass As csTransferenciaFields In csFieldsClass
+         If FieldClass.Status = MConfig.enumDBStatus.NoChange Then Continue For
          cmd = New SQLite.SQLiteCommand
 
          With cmd

@@ -18,6 +18,7 @@ Public Class csUsuario
         Dim CMD As SQLiteCommand
 		Dim sPrefix As String = "@"
         For Each C In csFieldsClass
+            If C.Status = enumDBStatus.NoChange Then Continue For
             CMD = New SQLiteCommand()
             Dim iLast As Integer
             With CMD

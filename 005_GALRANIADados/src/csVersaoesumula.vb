@@ -22,6 +22,7 @@ Public Class csVersaoesumula
 		Dim auxParam As String = "@"
 
 		For Each csFields As csVersaoesumulaFields In csFieldsClass
+			If csFields.Status = enumDBStatus.NoChange Then Continue For
 
 			cmd = New SQLiteCommand
 

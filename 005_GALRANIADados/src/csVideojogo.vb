@@ -19,6 +19,7 @@ Public Class csVideojogo
         ' the SQL text.
         Dim sCampo As String = "@"
         For Each csFields As csVideojogoFields In csFieldsClass
+            If csFields.Status = MConfig.enumDBStatus.NoChange Then Continue For
             Dim Cmd As New SQLiteCommand
             With Cmd
                 ' Status picks the statement: Add inserts, Edit updates by key, Delete removes by

@@ -27,6 +27,7 @@ Public Class csInscricaoCompeticao
 
 		Try
 			For Each csInscricao As csInscricaoCompeticaoFields In csFieldsClass
+				If csInscricao.Status = enumDBStatus.NoChange Then Continue For
 				cmCommand = New SQLiteCommand()
 				With cmCommand
 

@@ -17,6 +17,7 @@ Public Class csProfissionalfiliado
             With cmd
                 Select Case Cls.Status
                     Case MConfig.enumDBStatus.NoChange
+                        Continue For
                     Case MConfig.enumDBStatus.Add, MConfig.enumDBStatus.Edit
                         If Cls.Status = MConfig.enumDBStatus.Add Then
                             .CommandText = "INSERT INTO " & _
