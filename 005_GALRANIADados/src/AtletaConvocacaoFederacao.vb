@@ -111,6 +111,7 @@ Public Class csAtletaConvocacaoFederacao
         dtbCampos = ADados.ConsultarSQL(myCommand)
         AtualizaCampos(dtbCampos)
     End Sub
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csAtletaConvocacaoFederacaoFields)
         Dim myCommand As String = "select * from atleta_convocacao_federacao "
         If Trim(sWhere) <> String.Empty Then myCommand &= " where " & sWhere

@@ -99,6 +99,7 @@ Public Class csBid
         dtbCampos = ADados.ConsultarSQL(myCommand)
         AtualizaCampos(dtbCampos)
     End Sub
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csBidFields)
         Dim myCommand As String = "select * from bid "
         If Trim(sWhere) <> String.Empty Then myCommand &= " where " & sWhere

@@ -265,6 +265,7 @@ Public Class csBordero
 	''' Criação: 14/04/2013
 	''' </summary>
 	''' <remarks></remarks>
+	<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 	Public Function GetDetail(ByVal sWhere As String) As List(Of csBorderoFields)
 		Dim ListBordero As List(Of csBorderoFields)
 		Dim sConsultaBordero As String = "select * from bordero"

@@ -302,6 +302,7 @@ Public Class csPunicao
 		End Sub
 
 
+		<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 		Public Function GetDetail(ByVal sWhere As String) As List(Of csPunicaoFields)
 
 			Dim sSQL As String

@@ -219,6 +219,7 @@ strPrefixoParametro & "NOM_CTR_PROCESSO);"
         AtualizaCampos(dtb)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of GALRANIA.Dados.csProfissionalMidiaRTimeFields)
         Dim Sql As String = "select * from profissional_midia_r_time "
         If Trim(sWhere) <> String.Empty Then Sql += " where " & sWhere
@@ -423,6 +424,7 @@ strPrefixoParametro & "NOM_CTR_PROCESSO);"
         AtualizaCampos(dtb)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of GALRANIA.Dados.csProtestojogoFields)
         Dim Sql As String = "select * from protesto_jogo"
         If Trim(sWhere) <> String.Empty Then Sql += " where " & sWhere

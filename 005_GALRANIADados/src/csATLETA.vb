@@ -317,6 +317,7 @@ Public Class csAtleta
 		dtbResult = ADados.ConsultarSQL(strSQL)
 		AtualizaCampos(dtbResult)
 	End Sub
+	<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 	Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csAtletaFields)
 		Dim sqlFrom As String = "select * from ATLETA"
 		If Trim(sWhere) <> String.Empty Then

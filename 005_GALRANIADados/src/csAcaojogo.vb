@@ -169,6 +169,7 @@ Public Class csAcaojogo
     '''    deve-se passar com o ALIAS da tabela.
     '''    Ex: Where NomeCampo = 1 ou NomeTabela.NomeCampo = 1
     ''' </param>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csAcaojogoFields)
         Dim strSQL As String
         strSQL = "select * from ACAO_JOGO"

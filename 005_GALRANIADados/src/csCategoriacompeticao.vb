@@ -109,6 +109,7 @@ Public Sub GetDetail(PKCODCATEGORIACOMPETICAO As Integer)
 	dtb = ADados.ConsultarSQL(sSql)
 	AtualizaCampos(dtb)
 End Sub
+<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 Public Function GetDetail(sWhere As String) As List(Of csCategoriacompeticaoFields)
 	Dim sSql As String = "select * from CATEGORIA_COMPETICAO"
 	If Trim(sWhere) <> String.Empty Then sSql &= " where " & sWhere

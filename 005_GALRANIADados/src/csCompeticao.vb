@@ -295,6 +295,7 @@ Public Class csCompeticao : Inherits csCompeticaoFields
     ''' Carrega múltiplos registros
     ''' </summary>
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csCompeticaoFields)
 
         Dim strSQL As String = "select * from COMPETICAO"

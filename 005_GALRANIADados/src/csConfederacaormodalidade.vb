@@ -130,6 +130,7 @@ Public Class csConfederacaormodalidade
         Call AtualizaCampos(dtbAtualiza)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Overloads Function GetDetail(ByVal sWhere As String) As List(Of csConfederacaormodalidadeFields)
         Dim csParam As List(Of csConfederacaormodalidadeFields)
 

@@ -128,6 +128,7 @@ Public Class csConvocacaoFederacao
         AtualizaCampos(dtbAtualiza)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csConvocacaoFederacaoFields)
         Dim sSQL As String
         Dim lstReturn As List(Of csConvocacaoFederacaoFields)

@@ -121,6 +121,7 @@ Public Class csDepartamento
 
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csDepartamentoFields)
         Dim sqlSelect As String = "select * from departamento "
         If Trim(sWhere) <> String.Empty Then sqlSelect = sqlSelect & " where " & sWhere

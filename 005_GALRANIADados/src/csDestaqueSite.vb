@@ -128,6 +128,7 @@ Public Class csDestaqueSite
 
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csDestaqueSiteFields)
         Dim sqlSelect As String = "select * from destaque_site "
         If Trim(sWhere) <> String.Empty Then sqlSelect = sqlSelect & " where " & sWhere

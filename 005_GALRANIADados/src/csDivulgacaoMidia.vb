@@ -146,6 +146,7 @@ Public Class csDivulgacaoMidia
     ''' sWhere is inserted as raw SQL after WHERE, with no parameters. A blank or
     ''' whitespace-only value returns every row.
     ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csDivulgacaoMidiaFields)
         Dim sSQL As String = "select * from divulgacao_midia "
         If Trim(sWhere) <> String.Empty Then

@@ -156,6 +156,7 @@ Public Class csDocumento
     ''' sWhere is inserted as raw SQL after WHERE, with no parameters. A blank or
     ''' whitespace-only value returns every row.
     ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csDocumentoFields)
         Dim sSQL As String = "select * from documento "
         If Trim(sWhere) <> String.Empty Then

@@ -121,6 +121,7 @@ Public Class csEscalaArbitragem
 			AtualizaCampos(dtbAtualiza)
 		End Sub
 		 
+		<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 		Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEscalaArbitragemFields)
 			Dim sSQL As String = "select * from escala_arbitragem "
 			

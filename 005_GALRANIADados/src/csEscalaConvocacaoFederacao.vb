@@ -140,6 +140,7 @@ Public Class csEscalaConvocacaoFederacao
         AtualizaCampos(dt)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csEscalaConvocacaoFederacaoFields)
         Dim strSQL As String
         strSQL = "select * from escala_convocacao_federacao "

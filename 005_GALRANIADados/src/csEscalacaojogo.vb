@@ -186,6 +186,7 @@ Public Class csEscalacaojogo
 			AtualizaCampos(dtbAtualiza)
 		End Sub
 		 
+		<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 		Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEscalacaojogoFields)
 			Dim sSQL As String = "select * from ESCALACAO_JOGO"
 			

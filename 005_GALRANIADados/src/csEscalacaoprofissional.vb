@@ -378,6 +378,7 @@ Public Class csEscalacaoprofissional
     '--------------------------------------------------------------------------------
     'GET ALL DETAiLS - RETORNA UM RECORDCOUNT - Use para consultas simples com UM retorno
     '--------------------------------------------------------------------------------
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEscalacaoprofissionalFields)
 
         Dim Result As List(Of csEscalacaoprofissionalFields)

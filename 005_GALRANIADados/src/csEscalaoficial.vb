@@ -145,6 +145,7 @@ Public Class csEscalaoficial
         AtualizaCampos(dt)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEscalaoficialFields)
         Dim strSQL As String
         strSQL = "select * from escala_oficial"

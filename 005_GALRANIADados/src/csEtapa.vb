@@ -129,6 +129,7 @@ Public Class csEtapa
         dtbAtualiza = ADados.ConsultarSQL(strSQL)
         AtualizaCampos(dtbAtualiza)
     End Sub
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csEtapaFields)
         Dim strSQL As String = "select * from ETAPA"
         If (Trim(sWhere) <> String.Empty) Then strSQL &= " where " & sWhere

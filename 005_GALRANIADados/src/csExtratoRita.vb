@@ -149,6 +149,7 @@ Public Class csExtratoRita
 
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csExtratoRitaFields)
 
         Dim sSQL As String = "select * from extrato_rita "

@@ -124,6 +124,7 @@ Inherits csFasecompeticaoFields
 
   AtualizaCampos(dtbDados)
  End Sub
+ <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
  Public Overloads Function GetDetail(ByVal sWhere As String) As List(Of csFasecompeticaoFields)
   Dim strSQL As String
 

@@ -204,6 +204,7 @@ Public Class csFederacao
     ''' <revisionHistory>
     ''' <revision date="04/26/2016">Transportada classe para o projeto DBEsumula</revision>
     ''' </revisionHistory>  
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csFederacaoFields)
         'Consulta SQL
         Dim strSQL As String = "select * from FEDERACAO"

@@ -103,6 +103,7 @@ Public Class csFederacaormodalidade
         AtualizaCampos(dtb)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csFederacaormodalidadeFields)
         Dim sSQL As String
         sSQL = "select * from FEDERACAO_R_MODALIDADE"

@@ -104,6 +104,7 @@ Public Class csFeriadoNacional
         AtualizaCampos(dtb)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csFeriadoNacionalFields)
         Dim sSQL As String
         sSQL = "select * from feriado_nacional "

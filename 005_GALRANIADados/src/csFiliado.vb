@@ -198,6 +198,7 @@ Public Class csFiliado
     End Sub
 
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csFiliadoFields)
         Dim pRetorno As List(Of csFiliadoFields)
         Dim Sql As String = "select * from Filiado"

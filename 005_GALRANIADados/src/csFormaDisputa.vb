@@ -113,6 +113,7 @@ Public Class csFormaDisputa
         AtualizaCampos(dtbDado)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csFormaDisputaFields)
         Dim sSQL As String = "select * from forma_disputa "
         If Trim(sWhere) <> String.Empty Then

@@ -129,6 +129,7 @@ Public Class csFuncaooficial
         AtualizaCampos(dtbDado)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csFuncaooficialFields)
         Dim sSQL As String = "select * from funcao_oficial"
         If Trim(sWhere) <> String.Empty Then

@@ -130,6 +130,7 @@ Public Class csFuncaotecnica
     ''' sWhere is appended after "where" as raw SQL. A blank or whitespace-only value returns every
     ''' row. Always returns a list, which is empty when nothing matches.
     ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csFuncaotecnicaFields)
         Dim sSql As String = "select * from FUNCAO_TECNICA"
         If Trim(sWhere) <> String.Empty Then

@@ -114,6 +114,7 @@ Public Class csFundamento
     ''' <summary>
     ''' sWhere goes in as raw SQL after "where". A blank value returns all rows.
     ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csFundamentoFields)
         Dim sSql As String = "select * from fundamento"
         If Trim(sWhere) <> String.Empty Then

@@ -121,6 +121,7 @@ Public Class csHistoricocapitao
 
 	End Sub
 
+	<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 	Public Function GetDetail(ByVal sWhere As String) As List(Of csHistoricocapitaoFields)
 		Dim sSQL As String = "select * from historico_capitao"
 		Dim dtbAtualiza As New DataTable

@@ -152,6 +152,7 @@ Public Class csHistoricoversao
     '''    deve-se passar com o ALIAS da tabela.
     '''    Ex: Where NomeCampo = 1 ou NomeTabela.NomeCampo = 1
     ''' </param>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csHistoricoversaoFields)
         Dim strSQL As String
         strSQL = "select * from HISTORICO_VERSAO"

@@ -174,6 +174,7 @@ Public Class csJogo
         dt = ADados.ConsultarSQL(sqlQuery)
         AtualizaCampos(dt)
     End Sub
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Overloads Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csJogoFields)
         Dim sqlQuery As String = "select * from JOGO"
         If Trim(sWhere) <> String.Empty Then sqlQuery += " where " & sWhere

@@ -182,6 +182,7 @@ Public Class csModalidadeesportiva
     
     ''' <summary> preenche os valores e retorna uma lista baseados em um filtro </summary>
     ''' <param> sWhere como string </param>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csModalidadeesportivaFields)
         Dim sSQL As String = "select * from MODALIDADE_ESPORTIVA"
         ' sWhere is appended as raw SQL after "where", so it must be a complete SQLite condition.

@@ -98,6 +98,7 @@ Inherits csMotivoamareloFields
 
   AtualizaCampos(dtbDados)
  End Sub
+ <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
  Public Overloads Function GetDetail(ByVal sWhere As String) As List(Of csMotivoamareloFields)
   Dim strSQL As String
 

@@ -146,6 +146,7 @@ Public Class csMudancaJogo
         dtbResultado = ADados.ConsultarSQL(sSQL)
         AtualizaCampos(dtbResultado)
     End Sub
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csMudancaJogoFields)
         Dim sSQL As String = "select * from mudanca_jogo "
         If Trim(sWhere) <> String.Empty Then

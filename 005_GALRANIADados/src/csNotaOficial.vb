@@ -128,6 +128,7 @@ Public Class csNotaOficial
         AtualizaCampos(dtb)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csNotaOficialFields)
         Dim sSQL As String
         Dim dtb As DataTable = New DataTable

@@ -131,6 +131,7 @@ Public Class csNoticia
         AtualizaCampos(dtb)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csNoticiaFields)
         Dim sSQL As String
         Dim dtb As DataTable = New DataTable

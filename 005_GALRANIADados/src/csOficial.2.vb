@@ -606,6 +606,7 @@ Public Class csOficio
         AtualizaCampos(dtbOficio)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csOficioFields)
         Dim sSQL As String = "select * from oficio "
         If Trim(sWhere) <> String.Empty Then

@@ -122,6 +122,7 @@ Public Class csParametroSistema
         AtualizaCampos(dtbGeral)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csParametroSistemaFields)
         Dim sSql As String = "select * from parametro_sistema "
         If Trim(sWhere) <> String.Empty Then sSql &= " where " & sWhere

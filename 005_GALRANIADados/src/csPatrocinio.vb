@@ -159,6 +159,7 @@ Public Class csPatrocinio
         AtualizaCampos(dtbGeral)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csPatrocinioFields)
         Dim sSql As String = "select * from PATROCINIO"
         If Trim(sWhere) <> String.Empty Then sSql &= " where " & sWhere

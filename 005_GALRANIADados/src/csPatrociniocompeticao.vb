@@ -287,6 +287,7 @@ Public Class csPatrociniocompeticao
     ''' sWhere is appended as raw SQL after WHERE, not as a parameter. A blank, whitespace-only
     ''' or Nothing filter returns every row.
     ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csPatrociniocompeticaoFields)
         Dim strSQL As String
         Dim dtbAtualiza As DataTable

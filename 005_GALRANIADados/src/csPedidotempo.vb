@@ -174,6 +174,7 @@ Public Class csPedidotempo
     ''' sWhere is raw SQL placed after WHERE; a blank or Nothing filter returns all requests.
     ''' The result is never Nothing.
     ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csPedidotempoFields)
         Dim strSQL As String
         Dim dtbAtualiza As DataTable

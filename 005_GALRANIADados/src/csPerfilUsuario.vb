@@ -118,6 +118,7 @@ Public Class csPerfilUsuario : Inherits csPerfilUsuarioFields
         AtualizaCampos(dtbDados)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(sWhere As String) As List(Of csPerfilUsuarioFields)
         Dim cmdSQL As String = "select * from perfil_usuario "
         If Trim(sWhere) <> vbNullString Then cmdSQL &= " where " & sWhere

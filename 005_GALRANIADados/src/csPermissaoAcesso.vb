@@ -138,6 +138,7 @@ Public Class csPermissaoAcesso
         AtualizaCampos(dtbCampos)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csPermissaoAcessoFields)
         Dim sSql As String = "select * from permissao_acesso "
 

@@ -108,6 +108,7 @@ Public Class csPermissaoPerfil
         dtbDados = ADados.ConsultarSQL(strSQL)
         AtualizaCampos(dtbDados)
     End Sub
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csPermissaoPerfilFields)
         Dim strSQL As String
         strSQL = "select * from permissao_perfil "

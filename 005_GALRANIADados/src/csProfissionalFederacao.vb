@@ -108,6 +108,7 @@ Public Class csProfissionalFederacao
 		AtualizaCampos(dtbAtualiza)
 	End Sub
 
+	<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 	Public Function GetDetail(sWhere As String) As List(Of csProfissionalFederacaoFields)
 		Dim sFrom As String = "select * from profissional_federacao "
 		If Trim(sWhere) <> String.Empty Then sFrom += " where " & sWhere

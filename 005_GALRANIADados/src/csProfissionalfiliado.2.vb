@@ -716,6 +716,7 @@ Public Class csProfissionalMidia
     ''' </summary>
     ''' <param name="sWhere">Condicao para filtro</param>
     ''' <returns>Lista de objetos ProfissionalMidia</returns>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csProfissionalMidiaFields)
         Dim lstCampos As List(Of csProfissionalMidiaFields)
         Dim psSQL As String = "select * from profissional_midia "

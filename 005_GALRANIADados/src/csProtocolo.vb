@@ -189,6 +189,7 @@ Public Class csProtocolo
     ''' </summary>
     ''' <param name="sWhere">Condição da busca</param>
     ''' <remarks></remarks>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csProtocoloFields)
         Dim sSQL As String
         Dim dtbDados As DataTable

@@ -100,6 +100,7 @@ Public Class csRevalidacao
 
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Overloads Function GetDetail(sWhere As String) As List(Of csRevalidacaoFields)
         Dim sSQL As String = "select * from revalidacao "
         If Trim(sWhere) <> String.Empty Then sSQL = sSQL & " where " & sWhere

@@ -180,6 +180,7 @@ Public Class csRotinaSistema
 
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(
          ByVal sWhere As String) As List(Of csRotinaSistemaFields)
 

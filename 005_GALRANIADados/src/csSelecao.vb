@@ -124,6 +124,7 @@ Public Class csSelecao
 
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csSelecaoFields)
         Dim strSQL As String
         Dim dtdDados As New DataTable

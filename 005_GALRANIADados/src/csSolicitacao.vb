@@ -115,6 +115,7 @@ Public Class csSolicitacao
     End Sub
 
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csSolicitacaoFields)
         Dim sSQL As String
         Dim dtbDados As DataTable

@@ -141,6 +141,7 @@ Public Class csSubstituicao
         dtbRecordSet = ADados.ConsultarSQL(str)
         AtualizaCampos(dtbRecordSet)
     End Sub
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csSubstituicaoFields)
         Dim str As String = "select * from SUBSTITUICAO"
         If Trim(sWhere) <> String.Empty Then

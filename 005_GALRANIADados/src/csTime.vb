@@ -122,6 +122,7 @@ Public Class csTime
         dtbRecordSet = ADados.ConsultarSQL(str)
         AtualizaCampos(dtbRecordSet)
     End Sub
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csTimeFields)
         Dim str As String = "select * from TIME"
         If Trim(sWhere) <> String.Empty Then

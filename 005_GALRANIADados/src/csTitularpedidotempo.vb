@@ -110,6 +110,7 @@ Public Class csTitularpedidotempo
         AtualizaCampos(dt)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csTitularpedidotempoFields)
         Dim sSql As String
         sSql = "select * from titular_pedido_tempo"

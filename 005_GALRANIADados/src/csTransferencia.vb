@@ -268,6 +268,7 @@ Public Class csTransferencia
       AtualizaCampos(dtbDados)
    End Sub
 
+   <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
    Public Function GetDetail(ByVal sWhere As String) As List(Of csTransferenciaFields)
       Dim sSQL As String = "select * from transferencia "
 

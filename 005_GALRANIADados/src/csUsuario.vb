@@ -179,6 +179,7 @@ Public Class csUsuario
         AtualizaCampos(dt)
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csUsuarioFields)
         Dim sSQL = "select * from USUARIO"
         If Trim(sWhere) <> String.Empty Then sSQL &= " where " & sWhere

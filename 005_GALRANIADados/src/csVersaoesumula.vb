@@ -140,6 +140,7 @@ Public Class csVersaoesumula
 
 	End Sub
 
+	<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 	Public Function GetDetail(ByVal sWhere As String) As List(Of csVersaoesumulaFields)
 
 		Dim sSQL As String = "select * from versao_esumula"

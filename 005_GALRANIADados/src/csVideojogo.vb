@@ -159,6 +159,7 @@ Public Class csVideojogo
     ''' <summary>
     ''' The parameter name sWhere is what makes the loader build a list.
     ''' </summary>
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(ByVal sWhere As String) As List(Of csVideojogoFields)
         Dim sSQL As String
         sSQL = "select * from video_jogo"

@@ -132,6 +132,7 @@ Public Class csInscricaoCompeticao
 
 	End Sub
 
+	<System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 	Public Function GetDetail(ByVal sWhere As String) As List(Of csInscricaoCompeticaoFields)
 		Dim sSQL As String = "select * from inscricao_competicao "
 		Dim dtbAtualiza As New DataTable

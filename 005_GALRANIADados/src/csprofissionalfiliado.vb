@@ -186,6 +186,7 @@ Public Class csProfissionalfiliado
 
     End Sub
 
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
     Public Function GetDetail(Optional ByVal sWhere As String = "") As List(Of csProfissionalfiliadoFields)
         Dim sSQL As String = "select * from PROFISSIONAL_FILIADO"
         If Trim(sWhere) <> String.Empty Then sSQL &= " where " & sWhere
