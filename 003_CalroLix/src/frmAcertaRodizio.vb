@@ -16,7 +16,7 @@ Public Class frmAcertaRodizio
             sz.Width = imgToResize.Size.Width * percentual
             Return (New Bitmap(imgToResize, sz))
         Catch ex As Exception
-            Throw (New Exception(ex.InnerException.Message.ToString))
+            Throw (New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message)))
         End Try
     End Function
 
@@ -24,7 +24,7 @@ Public Class frmAcertaRodizio
         Try
             Return ResizeImage(My.Resources.ResourceManager.GetObject(sNome, My.Resources.Culture))
         Catch ex As Exception
-            Throw (New Exception(ex.InnerException.Message.ToString))
+            Throw (New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message)))
         End Try
     End Function
     Private Sub DefineElementos(ByVal lbl As Label, ByVal pb As PictureBox, ByVal bEnabled As Boolean, Optional ByVal iNum As Integer = 0)
@@ -193,7 +193,7 @@ Public Class frmAcertaRodizio
             dgvTitulares.DataSource = dt
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
     Private Sub ValidateInput(ByVal txt As TextBox)
