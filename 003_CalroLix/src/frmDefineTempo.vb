@@ -142,7 +142,7 @@ Public Class frmDefineTempo
 
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Function
 
@@ -362,7 +362,7 @@ Public Class frmDefineTempo
             Return True
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Function
 
@@ -432,7 +432,7 @@ Public Class frmDefineTempo
 
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Function
 
@@ -459,7 +459,7 @@ Public Class frmDefineTempo
             End Select
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Function
 
@@ -518,7 +518,7 @@ Public Class frmDefineTempo
             End If
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
@@ -540,7 +540,7 @@ Public Class frmDefineTempo
 
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Function
 
@@ -850,7 +850,7 @@ Public Class frmDefineTempo
 
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
@@ -1017,7 +1017,7 @@ Public Class frmDefineTempo
             End If
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
