@@ -70,7 +70,7 @@ Partial Public Class frmInputFutebol
                 End If
             End If
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
@@ -139,7 +139,7 @@ Partial Public Class frmInputFutebol
 
             carregaSubs()
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
