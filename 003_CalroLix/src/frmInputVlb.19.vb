@@ -21,7 +21,7 @@ Partial Public Class frmInputVlb
 
         Catch ex As Exception
             ' Only the inner exception's message is passed on to the caller.
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
     Private Sub WoSET(ByVal clsTime As GALRANIA.Dados.csTime)
@@ -89,7 +89,7 @@ Partial Public Class frmInputVlb
 
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
 
     End Sub
@@ -251,7 +251,7 @@ Partial Public Class frmInputVlb
             Call carregaAcao()
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 End Class
