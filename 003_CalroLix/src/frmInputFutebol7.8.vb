@@ -43,6 +43,7 @@ Partial Public Class frmInputFutebol7
                         ' the same 78, so a change here must be made in both.
                         Dim frm As New frmDefineTempo(Nothing, Me, EscaladoAtleta(0).CODTIME, 78, cAtleta.PKCODATLETA, 0)
                         frm.ShowDialog()
+                        frm.Dispose()
                     Else
                         'limpa a escalação
                         limparGrids()
@@ -63,6 +64,7 @@ Partial Public Class frmInputFutebol7
                         ' of the athlete branches.
                         Dim frm As New frmDefineTempo(Nothing, Me, Tecnico(0).CODTIME, 78, 0, _CsProfFiliado.PKCODPROFISSIONALFILIADO)
                         frm.ShowDialog()
+                        frm.Dispose()
                     Else
                         'limpa a escalação
                         limparGrids()
@@ -79,6 +81,7 @@ Partial Public Class frmInputFutebol7
                     If MessageBox.Show("Deseja aplicar um cartão vermelho para o atleta: " & cAtleta.NOMATLETA & " ?", "Cartão Vermelho", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                         Dim frm As New frmDefineTempo(Nothing, Me, EscaladoAtleta(0).CODTIME, 78, cAtleta.PKCODATLETA, 0)
                         frm.ShowDialog()
+                        frm.Dispose()
                     Else
                         'limpa a escalação
                         limparGrids()
@@ -128,6 +131,7 @@ Partial Public Class frmInputFutebol7
                     ' The yellow card uses action code 77 and passes 0 as the professional.
                     Dim frm As New frmDefineTempo(Nothing, Me, EscaladoAtleta(0).CODTIME, 77, cAtleta.PKCODATLETA, 0)
                     frm.ShowDialog()
+                    frm.Dispose()
                 Else
                     'limpa a escalação
                     limparGrids()
@@ -171,6 +175,7 @@ Partial Public Class frmInputFutebol7
                     ' line-up row.
                     Dim frm As New frmDefineTempo(Nothing, Me, EscaladoAtleta(0).CODTIME, 79, cAtleta.PKCODATLETA, 0)
                     frm.ShowDialog()
+                    frm.Dispose()
                 Else
                     'limpa a escalação
                     limparGrids()
