@@ -28,6 +28,7 @@ Partial Public Class frmInputHdb
             End If
             Dim fra As New frmInsereAtleta(Me, iCodTimeSelecionado)
             fra.ShowDialog()
+            fra.Dispose()
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - btnObservacao_Click - linha: " & Erl())), "Observação", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -44,6 +45,7 @@ Partial Public Class frmInputHdb
             End If
             Dim obj As New frmRelSumulaHandebol
             obj.ShowDialog()
+            obj.Dispose()
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - btnVisualizarSumula_Click - linha: " & Erl())), "Sumula", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -59,6 +61,7 @@ Partial Public Class frmInputHdb
             End If
             Dim obj As New frmRelLanceALance
             obj.ShowDialog()
+            obj.Dispose()
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - btnLanceALance_Click - linha: " & Erl())), "Lance", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -230,6 +233,7 @@ Partial Public Class frmInputHdb
         Try
             Dim frm As New frmFaltasHandebol
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             MessageBox.Show(TrataErro(New Exception(ex.Message & " - btnProtesto_Click - linha: " & Erl())), "Protesto", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -324,6 +328,7 @@ Partial Public Class frmInputHdb
                 If iNumEtapa = (CompeticaoCar.QTDPRORROGACAO + CompeticaoCar.QTDPERIODOS) And btnPontosEquipeA.Text = btnPontosEquipeB.Text And iTempo = iTempoTotal Then
                     Dim obj As New frmSeteMetros(Me)
                     obj.ShowDialog()
+                    obj.Dispose()
                 Else
                     MessageBox.Show("Só é possível fazer a disputa de 7 metros ao final da última etapa, com o jogo empatado.")
                 End If
