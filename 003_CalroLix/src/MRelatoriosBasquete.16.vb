@@ -34,9 +34,15 @@ Partial Public Module MRelatoriosBasquete
         Dim msTracoVertical As New MemoryStream
 
         'Image para bytearray
-        My.Resources.bola_jogador_a.Save(msBolaJogador, Imaging.ImageFormat.Png)
-        My.Resources.traco_diagonal_a.Save(msBolaJogadora, Imaging.ImageFormat.Png)
-        My.Resources.traco_reto_v.Save(msTracoVertical, Imaging.ImageFormat.Png)
+        Using bolajoga As System.Drawing.Bitmap = My.Resources.bola_jogador_a
+            bolajoga.Save(msBolaJogador, Imaging.ImageFormat.Png)
+        End Using
+        Using traco As System.Drawing.Bitmap = My.Resources.traco_diagonal_a
+            traco.Save(msBolaJogadora, Imaging.ImageFormat.Png)
+        End Using
+        Using tracoV As System.Drawing.Bitmap = My.Resources.traco_reto_v
+            tracoV.Save(msTracoVertical, Imaging.ImageFormat.Png)
+        End Using
 
         '---PEGO O NUMERO DA FASE / ETAPA
         Dim PossuiTimeOficial = From ET In oEtapa.GetDetail("") _
@@ -173,6 +179,9 @@ Partial Public Module MRelatoriosBasquete
 
         Next
 
+        msBolaJogador.Dispose()
+        msBolaJogadora.Dispose()
+        msTracoVertical.Dispose()
         Return dtPontos
 
     End Function
