@@ -82,18 +82,13 @@ Partial Public Class frmInputBasquete
                 sTempoAcao = tempoFaltas
             End If
             sData = String.Empty
-            sTempoFaltas = String.Empty
 
 
             ' On the bench path the foul is charged to the coach of the athlete's team, and the
             ' block ends with Exit Sub. So the refresh of actions, team fouls and buttons at the
             ' end of the method does not run for bench fouls.
             If indBanco Then
-                Dim csListaTimes As List(Of csTimeFields) = csListaTime.GetDetail(String.Empty)
-                Dim csListaAtletas As List(Of csAtletaFields) = csListaAtleta.GetDetail(String.Empty)
-
-                Dim aRetTime = (From TI In csListaTimes Join ATL In csListaAtletas On TI.CODFILIADO Equals ATL.CODFILIADO _
-                                    Where ATL.PKCODATLETA = CodAtletaSelecionado Select TI.PKCODTIME)
+                Dim aRetTime = (From EJ In csListaEscalacaoBanco Select EJ.CODTIME)
                 Dim iCodTecnico As Integer = 0
 
                 ' If the athlete's team is not found, iCodTecnico stays 0 and is saved as 0.
@@ -124,12 +119,13 @@ Partial Public Class frmInputBasquete
                         .DATCTRINCLUSAO = sDataInclusao
                     Else
                         If sTempoFaltas <> String.Empty Then
-                            .DATCTRINCLUSAO = "'" & sTempoFaltas & "'"
+                            .DATCTRINCLUSAO = sTempoFaltas
                         Else
                             .DATCTRINCLUSAO = Date.Now
                         End If
                     End If
                     sDataInclusao = String.Empty
+                    sTempoFaltas = String.Empty
                     .Submit()
                 End With
 
@@ -236,12 +232,13 @@ Partial Public Class frmInputBasquete
                             .DATCTRINCLUSAO = sDataInclusao
                         Else
                             If sTempoFaltas <> String.Empty Then
-                                .DATCTRINCLUSAO = "'" & sTempoFaltas & "'"
+                                .DATCTRINCLUSAO = sTempoFaltas
                             Else
                                 .DATCTRINCLUSAO = Date.Now
                             End If
                         End If
                         sDataInclusao = String.Empty
+                        sTempoFaltas = String.Empty
                         .Submit()
                     End With
 
@@ -284,12 +281,13 @@ Partial Public Class frmInputBasquete
                                 .DATCTRINCLUSAO = sDataInclusao
                             Else
                                 If sTempoFaltas <> String.Empty Then
-                                    .DATCTRINCLUSAO = "'" & sTempoFaltas & "'"
+                                    .DATCTRINCLUSAO = sTempoFaltas
                                 Else
                                     .DATCTRINCLUSAO = Date.Now
                                 End If
                             End If
                             sDataInclusao = String.Empty
+                            sTempoFaltas = String.Empty
                             .Submit()
                         End With
 
@@ -328,12 +326,13 @@ Partial Public Class frmInputBasquete
                                 .DATCTRINCLUSAO = sDataInclusao
                             Else
                                 If sTempoFaltas <> String.Empty Then
-                                    .DATCTRINCLUSAO = "'" & sTempoFaltas & "'"
+                                    .DATCTRINCLUSAO = sTempoFaltas
                                 Else
                                     .DATCTRINCLUSAO = Date.Now
                                 End If
                             End If
                             sDataInclusao = String.Empty
+                            sTempoFaltas = String.Empty
                             .Submit()
                         End With
                         If csListaEscalacaoTecnicoB.Count > 0 Then
@@ -374,12 +373,13 @@ Partial Public Class frmInputBasquete
                             .DATCTRINCLUSAO = sDataInclusao
                         Else
                             If sTempoFaltas <> String.Empty Then
-                                .DATCTRINCLUSAO = "'" & sTempoFaltas & "'"
+                                .DATCTRINCLUSAO = sTempoFaltas
                             Else
                                 .DATCTRINCLUSAO = Date.Now
                             End If
                         End If
                         sDataInclusao = String.Empty
+                        sTempoFaltas = String.Empty
                         .Submit()
                     End With
                     If csListaEscalacaoTecnico.Count > 0 Then
@@ -415,12 +415,13 @@ Partial Public Class frmInputBasquete
                             .DATCTRINCLUSAO = sDataInclusao
                         Else
                             If sTempoFaltas <> String.Empty Then
-                                .DATCTRINCLUSAO = "'" & sTempoFaltas & "'"
+                                .DATCTRINCLUSAO = sTempoFaltas
                             Else
                                 .DATCTRINCLUSAO = Date.Now
                             End If
                         End If
                         sDataInclusao = String.Empty
+                        sTempoFaltas = String.Empty
                         .Submit()
                     End With
 
