@@ -14,26 +14,24 @@ Public Module FuncoesPublicas
             If __Parametros.UsaInternet Then
                 Dim ds As New DataSet("bancos")
                 Dim dt As DataTable, dt2 As Object
-                Dim timeProxy As New GALRANIA.Dados.csTime
-                Dim atletaProxy As New GALRANIA.Dados.csAtleta
+                Dim escalacaoProxy As New GALRANIA.Dados.csEscalacaojogo
                 If tipo = "Lance" Then
 
                     Dim acaojogoProxy As New GALRANIA.Dados.csAcaojogo
                     Dim jogoProxy As New GALRANIA.Dados.csJogo
                     Dim fundamentoProxy As New GALRANIA.Dados.csFundamento
 
-                    ' The team is reached through the athlete's CODFILIADO, not through the play
+                    ' The team is reached through the athlete's lineup row, not through the play
                     ' itself. QTDPONTO becomes 0 when the fundamento has no point value.
                     dt2 = From AJ In acaojogoProxy.GetDetail(String.Empty) _
                           Join J In jogoProxy.GetDetail(String.Empty) On AJ.CODJOGO Equals J.PKCODJOGO _
                           Join F In fundamentoProxy.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals F.PKCODFUNDAMENTO _
-                          Join A In atletaProxy.GetDetail(String.Empty) On AJ.CODATLETA Equals A.PKCODATLETA _
-                          Join T In timeProxy.GetDetail(String.Empty) On A.CODFILIADO Equals T.CODFILIADO _
+                          Join EJ In escalacaoProxy.GetDetail(String.Empty) On AJ.CODATLETA Equals EJ.CODATLETA _
                           Where AJ.CODJOGO = codigo _
                           Select PKCODACAOJOGO = AJ.PKCODACAOJOGO,
                                  CODJOGO = AJ.CODJOGO,
                                  QTDTEMPOJOGO = AJ.QTDTEMPOJOGO,
-                                 PKCODTIME = T.PKCODTIME,
+                                 PKCODTIME = EJ.CODTIME,
                                  CODATLETA = AJ.CODATLETA,
                                  CODFUNDAMENTO = AJ.CODFUNDAMENTO,
                                  NUMETAPA = AJ.NUMETAPA,
@@ -57,12 +55,12 @@ Public Module FuncoesPublicas
                 ElseIf tipo = "Substituicao" Then
 
                     Dim substituicaoProxy As New GALRANIA.Dados.csSubstituicao
-                    dt2 = From S In substituicaoProxy.GetDetail(String.Empty), A In atletaProxy.GetDetail(String.Empty) _
-                          Join T In timeProxy.GetDetail(String.Empty) On A.CODFILIADO Equals T.CODFILIADO _
+                    dt2 = From S In substituicaoProxy.GetDetail(String.Empty) _
+                          Join EJ In escalacaoProxy.GetDetail(String.Empty) On S.CODATLETAENTRADA Equals EJ.CODATLETA _
                           Where S.CODJOGO = codigo _
                           Select PKCODSUBSTITUICAO = S.PKCODSUBSTITUICAO,
                                  CODJOGO = S.CODJOGO,
-                                 PKCODTIME = T.PKCODTIME,
+                                 PKCODTIME = EJ.CODTIME,
                                  CODATLETAENTRADA = S.CODATLETAENTRADA,
                                  CODATLETASAIDA = S.CODATLETASAIDA,
                                  NUMETAPA = S.NUMETAPA,
