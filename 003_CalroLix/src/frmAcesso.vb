@@ -52,6 +52,7 @@ Public Class frmAcesso
     End Sub
 
     Private Sub btnAcesso_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcesso.Click
+        Dim loginDigitado As String = txtLogin.Text
         Try
             If Trim(cmbBanco.Text) = "" Then
                 MessageBox.Show("Selecione um banco!", "Mensagem", MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -75,6 +76,7 @@ Public Class frmAcesso
                 MessageBox.Show(Properties.TrataErro(New Exception(ex.Message + " - BtLogin_Click - linha: " + Erl.ToString)))
             End If
         End Try
+        If txtLogin.Text <> String.Empty Then txtLogin.Text = loginDigitado
     End Sub
 
     Private Sub btnCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelar.Click
@@ -288,7 +290,7 @@ Public Class frmAcesso
                 End If
             End If
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
     End Sub
 
@@ -394,7 +396,7 @@ Public Class frmAcesso
             End If
 
         Catch ex As Exception
-            Throw New Exception(ex.InnerException.Message.ToString)
+            Throw New Exception(If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
         End Try
 
     End Sub
