@@ -290,7 +290,9 @@ Public Class frmInsereDigital
                 Exit Sub
             End If
 
+            Dim loginDigitado As String = txtLogin.Text
             If Not LogIn() Then
+                If txtLogin.Text <> String.Empty Then txtLogin.Text = loginDigitado
                 Exit Sub
             End If
 
@@ -394,7 +396,7 @@ Public Class frmInsereDigital
             Else
 
                 Dim listaUsuario = From User In objUsuario.GetDetail(String.Empty)
-                                   Where (User.CODFEDERACAO = __Parametros.CodFederacao And User.NOMACESSO Like txtLogin.Text And User.DSCSENHA Like Security.EncryptString(txtSenha.Text))
+                                   Where (User.CODFEDERACAO = __Parametros.CodFederacao And User.NOMACESSO Like Replace(txtLogin.Text, "''", "'") And User.DSCSENHA Like Security.EncryptString(txtSenha.Text))
                                    Select User.INDBLOQUEIO, User.INDADMINISTRADOR, User.ENDEMAIL, User.NOMACESSO, User.PKCODUSUARIO
 
 30:             If listaUsuario.Count = 0 Then
