@@ -116,7 +116,7 @@ Public Class BasqueteTests
                                          Next
                                          ' A dialog left open after its own save offers Inserir, and the user presses it.
                                          Clica(frm, "btnTotalPedidoTempoEquipeA", , Sub(f)
-                                                                                        If f IsNot fPrincipal Then bAberto = True : CType(D(f, "btnInserir"), Button).PerformClick()
+                                                                                        If f IsNot fPrincipal AndAlso f.DialogResult = DialogResult.None Then bAberto = True : CType(D(f, "btnInserir"), Button).PerformClick()
                                                                                     End Sub)
                                          sPedidos = Texto(frm, "btnQtdPedidoTempoCasa")
                                          fPrincipal.Close()
