@@ -160,7 +160,7 @@ Public Class BasqueteTests
     End Sub
 
     <Fact>
-    Public Sub DelecaoDeCestaComOsDoisTimesDoMesmoClube()
+    Public Sub DoisTimesDoMesmoClubeCestaDeletadaEFaltaDeBanco()
         Dim frm = AbreJogo()
         ' Beta belongs to Alfa's club: the deleted basket's points come off the shooter's own side.
         Executar("UPDATE TIME SET COD_FILIADO = 1") : Executar("UPDATE ATLETA SET COD_FILIADO = 1")
@@ -171,6 +171,14 @@ Public Class BasqueteTests
         Clica(frm, Nothing, "Yes", , Sub() frm.GetType().GetMethod("dvgAcoes_CellContentClick", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(CType(C(frm, "btnDeletarAcao"), DataGridViewColumn).Index, oLinha.Index)}))
         Assert.Equal(0L, Executar("SELECT QTD_PLACAR_EQUIPE_A FROM JOGO"))
         Assert.Equal(0L, Executar("SELECT QTD_PLACAR_EQUIPE_B FROM JOGO"))
+        ' A sixth foul of a Beta player goes to the bench foul of Beta's own coach (32), not Alfa's.
+        For k As Integer = 1 To 4
+            Falta(frm, "btnJogadorV2", "btnAcao7", "btnAcaoValor")
+        Next
+        Falta(frm, "btnJogadorV2", "btnAcao7", "btnAcaoValor", "Yes", Sub(f)
+                                                                         If TypeOf f Is frmFaltaBancoBasquete Then CType(D(f, "btnFaltaBancoB2"), Button).PerformClick() Else f.Close()
+                                                                     End Sub)
+        Assert.Equal(32L, Executar("SELECT A.COD_PROFISSIONAL_FILIADO FROM ACAO_JOGO A JOIN FUNDAMENTO F ON F.COD_FUNDAMENTO = A.COD_FUNDAMENTO WHERE F.SGL_FUNDAMENTO = 'B2'"))
         frm.Close()
     End Sub
 
