@@ -603,6 +603,52 @@ Public Class VoleiTests
     End Sub
 
     <Fact>
+    Public Sub TecnicoEscolhidoDepoisDeUmReservaEExcluidoDoSet()
+        Dim f = Abrir()
+        Dim iA = MGlobal.__Parametros.CodEquipeA
+        Dim oProf As New csProfissionalfiliado With {.NOMPROFISSIONALFILIADO = "Técnico", .CODFILIADO = New csTime().GetDetail("").First(Function(TI) TI.PKCODTIME = iA).CODFILIADO, .Status = MConfig.enumDBStatus.Add}
+        oProf.Submit()
+        Call New csEscalacaoprofissional With {.CODJOGO = MGlobal.__Parametros.CodJogo, .CODPROFISSIONALFILIADO = oProf.PKCODPROFISSIONALFILIADO, .CODTIME = iA, .Status = MConfig.enumDBStatus.Add}.Submit()
+        Chamar(f, "carregaProfissional", iA)
+        ' As clicked: the home team's first reserve, then its coach; then the expulsion.
+        Selecionar(CType(f.Controls.Find("dgvTitularCasa", True)(0), DataGridView), 0)
+        Selecionar(CType(f.Controls.Find("dgvComissaoCasa", True)(0), DataGridView), 0)
+        ComMensagens(Sub() Clicar(f, "btnFaltaECasa_Click"))
+        Assert.Equal(oProf.PKCODPROFISSIONALFILIADO, Acoes(50).Single().CODPROFISSIONALFILIADO)
+        ' Expelled for the set only: no player's line-up row is marked, nor the coach disqualified.
+        Assert.DoesNotContain(New csEscalacaojogo().GetDetail(""), Function(EJ) EJ.INDDESQUALIFICADOSET)
+        Assert.False(New csEscalacaoprofissional().GetDetail("").Single().INDDESQUALIFICADO)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SetDecisivoTrocaDeLadoUmaVezAosOitoPontos()
+        Dim f = Abrir()
+        Dim iA = MGlobal.__Parametros.CodEquipeA, iB = MGlobal.__Parametros.CodEquipeB
+        ' Sets 2 to 5 with set 1's sides and line-ups; in set 5, the deciding one, the home team has 7 points.
+        For n As Integer = 2 To 5
+            Dim oSet As New csEtapa
+            oSet.GetDetail(New csEtapa().GetDetail("").First().PKCODETAPA)
+            oSet.NUMETAPA = n : oSet.Status = MConfig.enumDBStatus.Add : oSet.Submit()
+        Next
+        Campo(f, "iNumEtapa", 5)
+        For i As Integer = 1 To 7
+            Call New csAcaojogo With {.CODJOGO = MGlobal.__Parametros.CodJogo, .NUMETAPA = 5, .CODTIME = iA, .CODFUNDAMENTO = 48, .Status = MConfig.enumDBStatus.Add}.Submit()
+        Next
+        Chamar(f, "carregaPontos", iA)
+        ' Its 8th point changes sides; the other team's point at 8-1 (now on the left) changes nothing.
+        Dim lMsg = ComMensagens(Sub()
+                                    Clicar(f, "btnPontoCasa_Click")
+                                    Clicar(f, "btnPontoCasa_Click")
+                                End Sub)
+        Assert.Single(lMsg.Where(Function(s) s.Contains("Troca de lado")))
+        Assert.Single(Acoes(63))
+        Assert.Equal(iB, New csEtapa().GetDetail("").Single(Function(ET) ET.NUMETAPA = 5).CODTIMEESQUERDA)
+        Assert.Equal({"1", "8"}, {Texto(f, "btnPontosEquipeA"), Texto(f, "btnPontosEquipeB")})
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub SumulaTrazOsLiberos()
         Abrir().Close()
         Assert.Equal("14", CStr(MRelatoriosBasquete.montaAtletasVolei("B", True).Rows(0)("NrCamisa")))
