@@ -654,4 +654,22 @@ Public Class VoleiTests
         Assert.Equal("14", CStr(MRelatoriosBasquete.montaAtletasVolei("B", True).Rows(0)("NrCamisa")))
     End Sub
 
+    <Fact>
+    Public Sub SemSubstitutoDisponivelAvisaUmaVez()
+        Dim f = Abrir()
+        ' Every eligible player of B is out for the set: the libero redesignation warns once and closes.
+        GameDb.Executar("UPDATE ESCALACAO_JOGO SET IND_DESQUALIFICADO_SET = 1 WHERE COD_TIME = @p0 AND IND_LIBERO = 0", MGlobal.__Parametros.CodEquipeB)
+        Dim lMsg = ComMensagens(Sub() Clicar(f, "btnRedLiberoVisitante_Click"))
+        Assert.Single(lMsg, Function(s) s.Contains("Não há substitutos"))
+        ' Every reserve of A is disqualified: the substitution warns once and closes.
+        Dim iTime = MGlobal.__Parametros.CodEquipeA
+        GameDb.Executar("update ESCALACAO_JOGO set IND_DESQUALIFICADO = 1 where COD_TIME = @p0 and NUM_CAMISA between 7 and 13", iTime)
+        lMsg = ComMensagens(Sub()
+                                Using s As New frmSubstituicao(1, 0, 0, Atleta(iTime, 2))
+                                    s.ShowDialog()
+                                End Using
+                            End Sub)
+        Assert.Single(lMsg, Function(s) s.Contains("Não há substitutos disponíveis."))
+        f.Close()
+    End Sub
 End Class
