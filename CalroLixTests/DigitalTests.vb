@@ -6,7 +6,7 @@ Imports GALRANIA.Tools
 Imports Xunit
 
 ''' <summary>
-''' Fingerprints (issue 13) through the forms' own code and the DPUruNet stand-in: the finger on the reader is the
+''' Fingerprints through the forms' own code and the DPUruNet stand-in: the finger on the reader is the
 ''' file named by CALROLIX_DEDO (empty: no finger). Message boxes and the main menu are closed as they open.
 ''' Needs DISPLAY; the online test needs the federation stand-in on 127.0.0.1:8090 (.ci/run).
 ''' </summary>

@@ -6,8 +6,8 @@ Imports GALRANIA.Tools
 Imports Xunit
 
 ''' <summary>
-''' Login, federation choice, password change, download and offline login (issue 3); export, backup and
-''' update (issue 12); Form1. Against the federation stand-in that .ci/run starts on 127.0.0.1:8090
+''' Login, federation choice, password change, download and offline login; export, backup and
+''' update; Form1. Against the federation stand-in that .ci/run starts on 127.0.0.1:8090
 ''' (made-up logins of its seed.sql). Needs DISPLAY.
 ''' </summary>
 Public Class OnlineTests

@@ -4,7 +4,7 @@ Imports CalroLix
 Imports GALRANIA.Tools
 Imports Xunit
 
-''' <summary>Pre-game (issue 4) and end of game (issue 11) jobs, through the forms' own handlers on a game database.</summary>
+''' <summary>Pre-game and end of game jobs, through the forms' own handlers on a game database.</summary>
 Public Class PreJogoTests
 
     ''' <summary>Answers the message boxes and drives the dialogs that a handler opens with ShowDialog.</summary>
