@@ -216,10 +216,10 @@ Public Class OnlineTests
         Assert.Equal(File.ReadAllBytes(sZip), File.ReadAllBytes(sBaixado))
 
         Dim sRaiz As String = AppDomain.CurrentDomain.BaseDirectory
-        While Not Directory.Exists(Path.Combine(sRaiz, "001_AtualizaCalroLix"))
+        While Not Directory.Exists(Path.Combine(sRaiz, "AtualizaCalroLix"))
             sRaiz = Path.GetDirectoryName(sRaiz.TrimEnd("/"c, "\"c))
         End While
-        Dim tAtualiza As Type = Assembly.LoadFrom(Path.Combine(sRaiz, "001_AtualizaCalroLix", "src", "bin", "Debug", "net48", "AtualizaCalroLix.exe")).GetType("AtualizaCalroLix.frmAtualiza")
+        Dim tAtualiza As Type = Assembly.LoadFrom(Path.Combine(sRaiz, "AtualizaCalroLix", "bin", "Debug", "net48", "AtualizaCalroLix.exe")).GetType("AtualizaCalroLix.frmAtualiza")
         Dim ex = Assert.Throws(Of TargetInvocationException)(Sub() tAtualiza.GetMethod("ExtraiZIP", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Activator.CreateInstance(tAtualiza), {sBaixado}))
         Assert.Contains("Entrada inválida", ex.InnerException.Message)
     End Sub

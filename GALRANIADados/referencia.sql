@@ -1,5 +1,5 @@
--- Reference rows the screens of 003_CalroLix need. Runs after schema.sql (SQLite, UTF-8, NFC).
--- "file:line" = where 003_CalroLix/src reads the row. Booleans are 0/1; unset columns stay NULL.
+-- Reference rows the screens of CalroLix need. Runs after schema.sql (SQLite, UTF-8, NFC).
+-- "file:line" = where CalroLix reads the row. Booleans are 0/1; unset columns stay NULL.
 --
 -- FUNDAMENTO codes are global ids, but several lookups go by sigla, name or point value without
 -- a modality filter (frmInputHdb.LoadAcoes.vb:109-260 "SGL_FUNDAMENTO like 'A1%'/'A2%'", frmInputHdb.DesqualificacaoCronometro.vb:49
