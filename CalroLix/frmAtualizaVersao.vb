@@ -148,6 +148,7 @@ Public Class frmAtualizaVersao
     End Sub
 
     Private Sub frmExportarDados_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         Dim result As DialogResult = MessageBox.Show("O processo de atualização ainda não foi concluído. Deseja abortar?", "Atualização Incompleta", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
 
         If result = DialogResult.Yes Then

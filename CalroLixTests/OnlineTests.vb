@@ -224,6 +224,16 @@ Public Class OnlineTests
         Assert.Contains("Entrada inválida", ex.InnerException.Message)
     End Sub
 
+    ''' <summary>Once the updater is started, the exit it asks for closes the download window with no abort prompt.</summary>
+    <Fact>
+    Public Sub AtualizacaoIniciadaFechaSemPerguntarSeAborta()
+        Using frm As New frmAtualizaVersao("9.9.9.9", Nothing)
+            Dim e As New FormClosingEventArgs(CloseReason.ApplicationExitCall, False)
+            Assert.Empty(Dialogos(Sub() GetType(frmAtualizaVersao).GetMethod("frmExportarDados_FormClosing", Flags).Invoke(frm, {frm, e}), False))
+            Assert.False(e.Cancel)
+        End Using
+    End Sub
+
     ''' <summary>Form1 ("Teste SQL LITE", opened by nothing) lists, adds and deletes *PREF* affiliates of a game database.</summary>
     <Fact>
     Public Sub Form1ListaIncluiEExcluiFiliadosNoBancoDoJogo()
