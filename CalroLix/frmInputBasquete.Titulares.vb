@@ -131,7 +131,7 @@ Partial Public Class frmInputBasquete
 
     ''' <summary>
     ''' For every starter of the team in this game, writes an exit row with zero time, then clears
-    ''' INDTITULAR and adds the time taken from that athlete's latest exit row.
+    ''' INDTITULAR and adds the time taken from that athlete's latest entry row.
     ''' </summary>
     Private Sub RegistraSaidaTitularesTime(ByVal codigoJogo As Integer, ByVal codigoTime As Integer, ByVal etapa As Integer)
 
@@ -181,10 +181,10 @@ Partial Public Class frmInputBasquete
                 Dim QtdMinutosAtletaJogando As Integer = 0
                 Dim UltimaData As Date
 
-                ' Not filtered by game, so this is the athlete's highest-keyed exit row from any
+                ' Not filtered by game, so this is the athlete's highest-keyed entry row from any
                 ' game. The > 0 condition skips rows without an assigned key.
                 Dim UltimasSubstituicoes As IEnumerable(Of csSubstituicaoFields) = (From SU In oSubstituicao.GetDetail()
-                                                                             Where SU.CODATLETASAIDA = codigoAtleta _
+                                                                             Where SU.CODATLETAENTRADA = codigoAtleta _
                                                                                  And SU.PKCODSUBSTITUICAO > 0
                                                                              Order By SU.PKCODSUBSTITUICAO Descending
                                                                              Take 1)

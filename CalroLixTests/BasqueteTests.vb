@@ -302,6 +302,21 @@ Public Class BasqueteTests
     End Sub
 
     <Fact>
+    Public Sub TitularesGanhamOTempoDoPeriodoAoTrocarDePeriodo()
+        Dim frm = AbreJogo()
+        Define(frm, "timeLeft", 0)
+        Clica(frm, "btnProximoPeriodo", , Sub(f)
+                                              For Each s As String In {"clAtletasEquipeCasa", "clAtletasEquipeVisitante"}
+                                                  For j As Integer = 0 To 4 : CType(D(f, s), ListBox).SetSelected(j, True) : Next
+                                              Next
+                                              CType(D(f, "btnAlterar"), Button).PerformClick()
+                                          End Sub)
+        ' Athlete 1 started the first period (entry at 10:00) and played it through.
+        Assert.Equal(600L, Executar("SELECT QTD_TEMPO_JOGADO FROM ESCALACAO_JOGO WHERE COD_ATLETA = 1"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub RelogioPeriodosFimEReabertura()
         Dim frm = AbreJogo()
         Clica(frm, "btnRetTempo")
