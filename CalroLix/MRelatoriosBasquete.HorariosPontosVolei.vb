@@ -71,15 +71,15 @@ Partial Public Module MRelatoriosBasquete
             PontosEquipeB = CalculaPontosVolei(MGlobal.__Parametros.CodEquipeB, NumSet)
             If PontosEquipeA > PontosEquipeB Then
                 quantidadeSetsA += 1
-            Else
+            ElseIf PontosEquipeB > PontosEquipeA Then
                 quantidadeSetsB += 1
             End If
         Next
 
-        ' If both teams have won the same number of sets, team B is reported as the winner.
+        ' If both teams have won the same number of sets, no winner is named.
         If quantidadeSetsA > quantidadeSetsB Then
             time.GetDetail(MGlobal.__Parametros.CodEquipeA)
-        Else
+        ElseIf quantidadeSetsB > quantidadeSetsA Then
             time.GetDetail(MGlobal.__Parametros.CodEquipeB)
         End If
 

@@ -102,7 +102,7 @@ Partial Public Module MRelatoriosBasquete
                 Row("VitoriaB") = 0
             Else
                 Row("VitoriaA") = 0
-                Row("VitoriaB") = 1
+                Row("VitoriaB") = IIf(CInt(Row("PontosB")) > CInt(Row("PontosA")), 1, 0)
             End If
 
 

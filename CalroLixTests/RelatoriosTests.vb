@@ -217,4 +217,16 @@ Public Class RelatoriosTests
         Assert.Equal({1, 2, 3, 4, 5}, CType(MRelatoriosBasquete.montaComissaoTecnicaVolei(), DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("NrIndex"))))
     End Sub
 
+    <Fact>
+    Public Sub SumulaDoVoleiNaoDaOSetEmpatadoANenhumaEquipe()
+        ' Viewed during set 3, level at 1-1, after Alfa won set 1 and Beta set 2.
+        Dim fEtapa = Function(i As Integer) String.Format("INSERT INTO ETAPA (COD_JOGO, NUM_ETAPA, COD_TIME_ESQUERDA, COD_TIME_DIREITA, COD_TIME_A, COD_TIME_B, DAT_INICIO) VALUES (1, {0}, 10, 20, 10, 20, '2026-12-14 19:{0}0:00')", i)
+        CriaJogo(4, "UPDATE JOGO SET DAT_TERMINO = NULL", fEtapa(1), fEtapa(2), fEtapa(3),
+                 Acao(48, 1, 0, 10, 10), Acao(48, 2, 0, 20, 10), Acao(48, 3, 0, 10, 10), Acao(48, 3, 0, 20, 20))
+        Dim oSet As DataRow = MRelatoriosBasquete.montaResultadosSets().Rows(2)
+        Assert.Equal({"0", "0"}, {CStr(oSet("VitoriaA")), CStr(oSet("VitoriaB"))})
+        Dim oHorario As DataRow = MRelatoriosBasquete.montaHorariosVolei().Rows(0)
+        Assert.Equal({"1:1", ""}, {CStr(oHorario("dscPlacar")), oHorario("NmVencedor").ToString()})
+    End Sub
+
 End Class
