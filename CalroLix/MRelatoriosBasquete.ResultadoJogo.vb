@@ -60,10 +60,11 @@ Partial Public Module MRelatoriosBasquete
             Dim Ata = oAtleta.GetDetail(String.Empty)
 
             ' Inner joins mean an action counts only if its fundamento and its athlete are both
-            ' found; with no matching action the Sum is 0.
+            ' found; with no matching action the Sum is 0. An own goal (fundamento 53) counts for
+            ' the other team.
             Dim ResultTempoA = (From b In Temp
                                Join ATL As csAtletaFields In Ata On b.AJ.CODATLETA Equals ATL.PKCODATLETA
-                               Where b.AJ.CODTIME = oJogo.CODEQUIPEA
+                               Where b.AJ.CODTIME = If(b.AJ.CODFUNDAMENTO = 53, oJogo.CODEQUIPEB, oJogo.CODEQUIPEA)
                                Select b.FU.QTDPONTO).Sum()
 
             Dim AcaoB = oAcaojogo.GetDetail(String.Empty)
@@ -76,7 +77,7 @@ Partial Public Module MRelatoriosBasquete
 
             Dim ResultTempoB = (From b In TempB
                               Join ATL As csAtletaFields In AtaB On b.AJ.CODATLETA Equals ATL.PKCODATLETA
-                              Where b.AJ.CODTIME = oJogo.CODEQUIPEB
+                              Where b.AJ.CODTIME = If(b.AJ.CODFUNDAMENTO = 53, oJogo.CODEQUIPEA, oJogo.CODEQUIPEB)
                               Select b.FU.QTDPONTO).Sum()
 
 

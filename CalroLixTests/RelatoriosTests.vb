@@ -189,6 +189,14 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub ResultadoDoFutsalEmAndamentoDaOGolContraAOutraEquipe()
+        ' Unfinished: the score comes from the actions, and Caio's own goal (53) is Alfa's.
+        CriaJogo(3, "UPDATE JOGO SET DAT_TERMINO = NULL", Acao(46, 1, 1, 10, 30), Acao(53, 1, 3, 20, 90))
+        Dim r As DataRow = MRelatoriosBasquete.montarResultadoJogo().Rows(0)
+        Assert.Equal({2, 0}, {CInt(r("NrPlacarEquipeCasa")), CInt(r("NrPlacarEquipeVisitante"))})
+    End Sub
+
+    <Fact>
     Public Sub SeteMetrosDoHandebolSemOsDaDisputa()
         CriaJogo(2, Acao(36, 1, 1, 10, 30), Acao(35, 2, 3, 20, 40), Acao(35, 2, 1, 10, 1, "frmSeteMetros"), Acao(36, 2, 2, 10, 2, "frmSeteMetros"), Acao(35, 2, 3, 20, 3, "frmSeteMetros"))
         Dim a As DataRow = MRelatoriosBasquete.montarEquipe("A").Rows(0), b As DataRow = MRelatoriosBasquete.montarEquipe("B").Rows(0)
