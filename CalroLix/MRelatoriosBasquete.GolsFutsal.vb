@@ -31,7 +31,7 @@ Partial Public Module MRelatoriosBasquete
         Dim _listGolAEquipeA = (From AJ In csAJ.GetDetail(String.Empty)
                                 Join FU In csF.GetDetail(String.Empty) On AJ.CODFUNDAMENTO Equals FU.PKCODFUNDAMENTO
                                 Join ATL In csATL.GetDetail(String.Empty) On AJ.CODATLETA Equals ATL.PKCODATLETA
-                                Where AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = csT.PKCODTIME And AJ.CODFUNDAMENTO <> 53 And
+                                Where AJ.CODJOGO = __Parametros.CodJogo And AJ.CODTIME = csT.PKCODTIME And AJ.CODFUNDAMENTO <> 53 And Not EhDisputa(AJ) And
                                       FU.INDPONTO = True And
                                       FU.QTDPONTO = 1 And
                                       FU.INDFALTA = False

@@ -180,7 +180,8 @@ Public Class RelatoriosTests
 
     <Fact>
     Public Sub GolsDoFutsalPorEquipeComOGolContraParaAOutra()
-        CriaJogo(3, Acao(46, 1, 1, 10, 30), Acao(53, 1, 3, 20, 90), Acao(46, 2, 4, 20, 60))
+        ' The shoot-out's kicks (frmSeteMetros) are not the match's goals.
+        CriaJogo(3, Acao(46, 1, 1, 10, 30), Acao(53, 1, 3, 20, 90), Acao(46, 2, 4, 20, 60), Acao(46, 2, 2, 10, 1, "frmSeteMetros"))
         Assert.Equal({"00:30-4", "01:30-7", "-"}, {"HrGol1", "HrGol2", "HrGol3"}.Select(Function(c) CStr(MRelatoriosBasquete.GolsFutsal("A").Rows(0)(c))))
         Assert.Equal({"11:00-8", "-"}, {"HrGol1", "HrGol2"}.Select(Function(c) CStr(MRelatoriosBasquete.GolsFutsal("B").Rows(0)(c))))
         ' A goal 30 s into the first extra period comes after the two 600 s periods only.
