@@ -249,7 +249,11 @@ Namespace DPUruNet
             Try
                 Dim path As String = FingerPath()
                 If path = "" OrElse Not File.Exists(path) Then Return Nothing
-                Return File.ReadAllBytes(path)
+                ' Shared for writing, as whoever lays the finger may rewrite the file while the reader polls it.
+                Using fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), ms As New MemoryStream
+                    fs.CopyTo(ms)
+                    Return ms.ToArray()
+                End Using
             Catch ex As IOException
                 Return Nothing
             End Try
