@@ -390,10 +390,10 @@ Public Class frmDefineTempo
             dtAT.GetDetail(iCodAtletaSaida)
 
             ' Checks the outgoing athlete's own actions. Any action in a higher etapa code, or at
-            ' or after the chosen second in the same etapa, blocks the substitution. With two
-            ' periods (INT is 3), a card stored as ANT, INT or TER (7 to 9) therefore always
-            ' blocks.
-            Dim ultima = (From AJ In dtAcaoJogo.GetDetail Where AJ.CODJOGO = dtJogo.PKCODJOGO And AJ.CODATLETA = dtAT.PKCODATLETA Select AJ.NUMETAPA, AJ.QTDTEMPOJOGO).OrderBy(Function(b) b.NUMETAPA).ThenBy(Function(b) b.QTDTEMPOJOGO)
+            ' or after the chosen second in the same etapa, blocks the substitution. A card stored
+            ' as ANT, INT or TER (7 to 9) is left out: it is not in a period, and a card there
+            ' may follow the athlete's exit (as VerificaAptoAcaoAtleta lets it).
+            Dim ultima = (From AJ In dtAcaoJogo.GetDetail Where AJ.CODJOGO = dtJogo.PKCODJOGO And AJ.CODATLETA = dtAT.PKCODATLETA And (AJ.NUMETAPA < 7 Or AJ.NUMETAPA > 9) Select AJ.NUMETAPA, AJ.QTDTEMPOJOGO).OrderBy(Function(b) b.NUMETAPA).ThenBy(Function(b) b.QTDTEMPOJOGO)
 
             For Each ut In ultima
                 If ut.NUMETAPA > cmbEtapa.SelectedValue Then

@@ -203,6 +203,20 @@ Public Class FutebolTests
     End Sub
 
     <Fact>
+    Public Sub FutebolAmareloNoIntervaloNaoImpedeASubstituicaoNo2Tempo()
+        Dim frm = Abre(Of frmInputFutebol)(5)
+        ' A yellow at the interval (etapa row 3: INT), then the booked starter goes off at minute 20 of T2.
+        Linha(frm, "dgvTitularCasa", 0) : Clica(frm, "btnCartaoAmarelo", iEtapa:=3)
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_FUNDAMENTO = 65 AND NUM_ETAPA = 8"))
+        Responde(Sub()
+                     Linha(frm, "dgvTitularCasa", 0)
+                     Linha(frm, "dgvReservaCasa", 0)
+                 End Sub, sMinuto:="20", iEtapa:=1)
+        Assert.Equal(1L, Executar("SELECT COUNT(*) FROM SUBSTITUICAO WHERE COD_ATLETA_SAIDA = 1 AND COD_ATLETA_ENTRADA = 5 AND NUM_ETAPA = 2"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub FutebolFimDeJogoComTempos()
         Dim frm = Abre(Of frmInputFutebol)(5)
         Linha(frm, "dgvTitularVisitante", 0) : Clica(frm, "btnGol")
