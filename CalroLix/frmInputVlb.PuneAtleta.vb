@@ -160,10 +160,10 @@ Partial Public Class frmInputVlb
                               Where SB.CODATLETASAIDA = iCodAtleta _
                               AndAlso SB.NUMETAPA = iNumEtapa
 
-                ' If the newest substitution key for this athlete in this set is still the one
-                ' captured before the dialog, no substitution was recorded, so the set is
-                ' forfeited. Return skips the action-log reload at the end.
-                If iCodSubst = fdtbSub(fdtbSub.Count - 1).PKCODSUBSTITUICAO Then
+                ' If there is no substitution for this athlete in this set, or the newest key is
+                ' still the one captured before the dialog, no substitution was recorded, so the
+                ' set is forfeited. Return skips the action-log reload at the end.
+                If fdtbSub.Count = 0 OrElse iCodSubst = fdtbSub(fdtbSub.Count - 1).PKCODSUBSTITUICAO Then
                     WoSET(sTim)
                     Return
                 Else

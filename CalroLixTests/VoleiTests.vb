@@ -672,4 +672,20 @@ Public Class VoleiTests
         Assert.Single(lMsg, Function(s) s.Contains("Não há substitutos disponíveis."))
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub DesqualificadoSemReservaDisponivelPerdeOSet()
+        Dim f = Abrir()
+        Dim iB = MGlobal.__Parametros.CodEquipeB
+        ' The visitor's shirt 2 is disqualified; substitution is wanted but no reserve can come in.
+        GameDb.Executar("update ESCALACAO_JOGO set IND_DESQUALIFICADO = 1 where COD_TIME = @p0 and NUM_CAMISA > 6", iB)
+        Campo(f, "iCodAtletaSelecionado", Atleta(iB, 2))
+        Dim lMsg = ComMensagens(Sub() Clicar(f, "btnFaltaDVisitante_Click"), bSim:=True)
+        Assert.Contains(lMsg, Function(s) s.Contains("Não há substitutos"))
+        Dim oPonto = Acoes(48).Single()
+        Assert.Equal({MGlobal.__Parametros.CodEquipeA, 25, 0}, {oPonto.CODTIME, oPonto.QTDPLACAREQUIPEA, oPonto.QTDPLACAREQUIPEB})
+        ' The break between sets is counting down: stopped before closing, or its ticks on the closed screen show errors.
+        CType(GetType(frmInputVlb).GetField("TimerJogo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Timers.Timer).Stop()
+        f.Close()
+    End Sub
 End Class
