@@ -143,7 +143,7 @@ Partial Public Class frmInputVlb
             oJg.GetDetail(__Parametros.CodJogo)
 
             Dim rst = (From en In oEsc.GetDetail(String.Empty)
-                    Where en.CODATLETA = iCodTime AndAlso en.NUMCAMISA = iNumCamisa Select en.INDLIBERO, en.CODATLETA)
+                    Where en.CODTIME = iCodTime AndAlso en.NUMCAMISA = iNumCamisa Select en.INDLIBERO, en.CODATLETA)
             ' Only the first matching line-up entry counts. With no match the player is treated as
             ' a non-libero and gets the plain team colour.
             If rst.Count > 0 Then

@@ -688,4 +688,33 @@ Public Class VoleiTests
         CType(GetType(frmInputVlb).GetField("TimerJogo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Timers.Timer).Stop()
         f.Close()
     End Sub
+
+    ''' <summary>Records the names of the images the program asks for.</summary>
+    Private Class Recursos
+        Inherits Resources.ResourceManager
+        Public ReadOnly lNomes As New List(Of String)
+        Public Sub New()
+            MyBase.New("CalroLix.Resources", GetType(frmInputVlb).Assembly)
+        End Sub
+        Public Overrides Function GetObject(ByVal name As String, ByVal culture As Globalization.CultureInfo) As Object
+            lNomes.Add(name)
+            Return MyBase.GetObject(name, culture)
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub LiberoEmQuadraComACorDeLibero()
+        Dim f = Abrir()
+        Dim oCampo = GetType(frmInputVlb).Assembly.GetType("CalroLix.My.Resources.Resources").GetField("resourceMan", BindingFlags.Static Or BindingFlags.NonPublic)
+        Dim oRec As New Recursos
+        oCampo.SetValue(Nothing, oRec)
+        Try
+            ' The visitor's libero (shirt 14) wears the visitor's libero colour.
+            Chamar(f, "DefineBordaLibero", New PictureBox, MGlobal.__Parametros.CodEquipeB, 14)
+        Finally
+            oCampo.SetValue(Nothing, Nothing)
+        End Try
+        Assert.Equal({"Vermelho"}, oRec.lNomes)
+        f.Close()
+    End Sub
 End Class
