@@ -905,7 +905,11 @@ Public Class frmAcesso
                                     Me.BeginInvoke(Function()
                                                        lblInfo.BackColor = Color.LightGreen
                                                        lblInfo.Text = userIdList1(identifyResult.Indexes(0)(0))
-                                                       LogIn(lblInfo.Text)
+                                                       Try
+                                                           LogIn(lblInfo.Text)
+                                                       Catch ex As Exception
+                                                           MessageBox.Show(Properties.TrataErro(New Exception(ex.Message + " - IdentifyThread")))
+                                                       End Try
                                                        timer1.Tag = "Identificar Digital"
                                                        timer1.Enabled = True
                                                        Return True
@@ -935,7 +939,11 @@ Public Class frmAcesso
                                         Me.BeginInvoke(Function()
                                                            lblInfo.BackColor = Color.LightGreen
                                                            lblInfo.Text = userIdList2(identifyResult.Indexes(0)(0))
-                                                           LogIn(lblInfo.Text)
+                                                           Try
+                                                               LogIn(lblInfo.Text)
+                                                           Catch ex As Exception
+                                                               MessageBox.Show(Properties.TrataErro(New Exception(ex.Message + " - IdentifyThread")))
+                                                           End Try
                                                            Return True
                                                        End Function)
                                         Threading.Thread.Sleep(1000)

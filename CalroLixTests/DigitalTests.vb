@@ -153,7 +153,25 @@ Public Class DigitalTests
         Dim aEsq As Byte() = NovoDedo(), aDir As Byte() = NovoDedo()
         Jogo()
         Cadastrar("Jogo", "arbitro", "senha123", aEsq, aDir, bParaNaTerceira:=True)
-        ' Bancos.xml and Bancos\Jogo_1.db where the program looks for them (its base folder and a plain "&"), as a download leaves them.
+        Dim sBase As String = Bancos()
+        Try
+            Using frm As New frmAcesso
+                AcessoAoJogo(frm)
+                Dedo(aDir)
+                Assert.True(Ate(Function() lsFechadas.Contains("frmPrincipalSistema")))
+                Dedo(Nothing)
+            End Using
+            Assert.Equal("arbitro", __Parametros.NomAcesso)
+            Assert.Equal(1, CInt(__Parametros.CodJogo))
+        Finally
+            File.Delete(sBase & "Bancos.xml")
+            File.Delete(sBase & "Bancos/Jogo_1.db")
+        End Try
+    End Sub
+
+    ''' <summary>Bancos.xml and Bancos\Jogo_1.db where the program looks for them (its base folder and a plain "&"), as a download
+    ''' leaves them; answers the base folder.</summary>
+    Private Function Bancos() As String
         Dim sBase As String = AppDomain.CurrentDomain.BaseDirectory
         Directory.CreateDirectory(sBase & "Bancos")
         File.Copy(Properties.ConnectionProperties.ServerName, sBase & "Bancos/Jogo_1.db", True)
@@ -163,19 +181,34 @@ Public Class DigitalTests
         ds.Tables(0).Columns.Add("detalhe", GetType(String))
         ds.Tables(0).Rows.Add(1, Now, "AURORA x BOA VISTA")
         ds.WriteXml(sBase & "Bancos.xml", XmlWriteMode.WriteSchema)
+        Return sBase
+    End Function
+
+    ''' <summary>frmAcesso on JOGO, game 1 chosen: its fingers are loaded and the reader waits.</summary>
+    Private Sub AcessoAoJogo(ByVal frm As frmAcesso)
+        frm.Show()
+        frm.cmbBanco.SelectedIndex = frm.cmbBanco.Items.IndexOf("JOGO")
+        Assert.True(Ate(Function() Controle(Of DataGridView)(frm, "dgvJogo").Rows.Count = 1))
+        Controle(Of DataGridView)(frm, "dgvJogo").Rows(0).Selected = True
+        Controle(Of Button)(frm, "BtProximo").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub DedoSemUsuarioNoJogoMostraOErro()
+        Dim aEsq As Byte() = NovoDedo()
+        Jogo()
+        Cadastrar("Jogo", "arbitro", "senha123", aEsq, NovoDedo())
+        Dim sBase As String = Bancos()
         Try
             Using frm As New frmAcesso
-                frm.Show()
-                frm.cmbBanco.SelectedIndex = frm.cmbBanco.Items.IndexOf("JOGO")
-                Assert.True(Ate(Function() Controle(Of DataGridView)(frm, "dgvJogo").Rows.Count = 1))
-                Controle(Of DataGridView)(frm, "dgvJogo").Rows(0).Selected = True
-                Controle(Of Button)(frm, "BtProximo").PerformClick()
-                Dedo(aDir)
-                Assert.True(Ate(Function() lsFechadas.Contains("frmPrincipalSistema")))
+                AcessoAoJogo(frm)
+                ' The user leaves the game's database after the fingers were loaded: the login by finger fails.
+                Executar("DELETE FROM USUARIO WHERE NOM_ACESSO = 'arbitro'")
+                lsFechadas.Clear()
+                Dedo(aEsq)
+                Assert.True(Ate(Function() lsFechadas.Contains("MessageBoxForm"), 8000))
                 Dedo(Nothing)
             End Using
-            Assert.Equal("arbitro", __Parametros.NomAcesso)
-            Assert.Equal(1, CInt(__Parametros.CodJogo))
         Finally
             File.Delete(sBase & "Bancos.xml")
             File.Delete(sBase & "Bancos/Jogo_1.db")
