@@ -233,8 +233,8 @@ Public Class frmSubstituicaoBasquete
             DefinirTitularidadeEscalacao(escalacaoCodigo, False)
 
             ' The starter at position n is paired with the reserve at position n of the selection;
-            ' the loop stops once no reserve is left to pair.
-            If indiceAtletaReserva >= listBoxReservas.SelectedItems.Count Then Exit For
+            ' a starter left with no reserve to pair leaves the court with no substitution record.
+            If indiceAtletaReserva >= listBoxReservas.SelectedItems.Count Then Continue For
             ' Index 1 is COD_ATLETA because ObterDtbAtletas adds NOM_ATLETA first; reordering
             ' those columns breaks this.
             Dim atletaReservaCodigo As Integer = CInt(listBoxReservas.SelectedItems(indiceAtletaReserva)(1).ToString)

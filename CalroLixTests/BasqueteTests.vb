@@ -302,6 +302,19 @@ Public Class BasqueteTests
     End Sub
 
     <Fact>
+    Public Sub TresTitularesSaemParaUmReservaEntrar()
+        Dim frm = AbreJogo()
+        Clica(frm, "btnSubstituicao", , Sub(f)
+                                            For j As Integer = 0 To 2 : CType(D(f, "clTitularesVisitante"), ListBox).SetSelected(j, True) : Next
+                                            CType(D(f, "clReservasVisitante"), ListBox).SetSelected(0, True)
+                                            CType(D(f, "btnSubstituir"), Button).PerformClick()
+                                        End Sub)
+        ' All three leave, one comes in: three on court.
+        Assert.Equal(3L, Executar("SELECT COUNT(*) FROM ESCALACAO_JOGO WHERE COD_TIME = 20 AND IND_TITULAR = 1"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub TitularesGanhamOTempoDoPeriodoAoTrocarDePeriodo()
         Dim frm = AbreJogo()
         Define(frm, "timeLeft", 0)
