@@ -107,8 +107,8 @@ Partial Public Class frmInputBasquete
                 ' An official is disqualified by one disqualifying foul, one personal foul, three
                 ' bench fouls (B*, counted as technicals), two coach fouls (C*, counted as
                 ' unsportsmanlike), or bench and coach fouls adding up to three (for example 2 + 1).
-                If QtdFaltaDecisoria = 1 Or QtdFaltaPessoal = 1 Or QtdFaltaTecnica = 3 Or QtdFaltaDesportiva = 2 Or _
-                    QtdFaltaTecnica + QtdFaltaDesportiva = 3 Then
+                If QtdFaltaDecisoria >= 1 Or QtdFaltaPessoal >= 1 Or QtdFaltaTecnica >= 3 Or QtdFaltaDesportiva >= 2 Or _
+                    QtdFaltaTecnica + QtdFaltaDesportiva >= 3 Then
                     ' As with players, no matching row means no write, and only the first match is
                     ' updated.
                     If result.Count > 0 Then

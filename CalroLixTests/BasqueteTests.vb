@@ -315,6 +315,24 @@ Public Class BasqueteTests
     End Sub
 
     <Fact>
+    Public Sub TecnicoAlemDoLimiteSegueExcluidoAposDelecao()
+        Dim frm = AbreJogo()
+        ' Alfa's coach: three coach fouls and two bench fouls; one bench foul is deleted.
+        For Each iFund As Integer In {11, 11, 11, 14, 14}
+            Executar("INSERT INTO ACAO_JOGO (COD_JOGO, COD_PROFISSIONAL_FILIADO, COD_TIME, COD_FUNDAMENTO, NUM_ETAPA, QTD_TEMPO_JOGO, DAT_CTR_INCLUSAO) VALUES (1, 31, 10, @p0, 1, 600, '2024-01-01 00:00:00')", iFund)
+        Next
+        Executar("UPDATE ESCALACAO_PROFISSIONAL SET QTD_FALTA = 5, IND_DESQUALIFICADO = 1 WHERE COD_PROFISSIONAL_FILIADO = 31")
+        frm.CarregarAcoes(1)
+        Dim dgv As DataGridView = C(frm, "dvgAcoes")
+        Dim oLinha = dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Nom_Fundamento").Value).Contains("BANCO"))
+        dgv.CurrentCell = oLinha.Cells("Nom_Fundamento")
+        Clica(frm, Nothing, "Yes", , Sub() frm.GetType().GetMethod("dvgAcoes_CellContentClick", Flags).Invoke(frm, {dgv, New DataGridViewCellEventArgs(CType(C(frm, "btnDeletarAcao"), DataGridViewColumn).Index, oLinha.Index)}))
+        Assert.Equal(4L, Executar("SELECT COUNT(*) FROM ACAO_JOGO WHERE COD_PROFISSIONAL_FILIADO = 31"))
+        Assert.Equal(True, Executar("SELECT IND_DESQUALIFICADO FROM ESCALACAO_PROFISSIONAL WHERE COD_PROFISSIONAL_FILIADO = 31"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub TitularesGanhamOTempoDoPeriodoAoTrocarDePeriodo()
         Dim frm = AbreJogo()
         Define(frm, "timeLeft", 0)
