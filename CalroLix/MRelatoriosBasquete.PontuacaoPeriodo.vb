@@ -18,7 +18,7 @@ Partial Public Module MRelatoriosBasquete
 
         Dim row = out.NewRow
         ' Each distinct NUMETAPA, in ascending order, picks which columns its points go to. Values
-        ' 1 to 4 use the numbered columns and any higher value goes to the extra-time columns.
+        ' 1 to 4 use the numbered columns and any higher value adds into the extra-time columns.
         For Each p In From AJ In objAJ.GetDetail(String.Empty) Order By AJ.NUMETAPA Select AJ.NUMETAPA Distinct
             ' Home points add up QTDPONTO for this period's actions of team A's athletes (an own goal,
             ' fundamento 53, counts for the other side); shoot-out kicks are left out.
@@ -51,8 +51,8 @@ Partial Public Module MRelatoriosBasquete
                 Ea += IIf(IsNothing(ptEC), 0, ptEC)
                 Ei += IIf(IsNothing(ptEV), 0, ptEV)
             Else
-                row("EquipeCasaPE") = IIf(IsNothing(ptEC), 0, ptEC)
-                row("EquipeVisitantePE") = IIf(IsNothing(ptEV), 0, ptEV)
+                row("EquipeCasaPE") = If(IsDBNull(row("EquipeCasaPE")), 0, row("EquipeCasaPE")) + IIf(IsNothing(ptEC), 0, ptEC)
+                row("EquipeVisitantePE") = If(IsDBNull(row("EquipeVisitantePE")), 0, row("EquipeVisitantePE")) + IIf(IsNothing(ptEV), 0, ptEV)
             End If
         Next
         row("EquipeCasaT") = Ea

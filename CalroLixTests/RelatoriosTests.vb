@@ -95,6 +95,13 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub PontosDeDuasProrrogacoesSomamNaColunaExtra()
+        CriaJogo(1, FundBasquete, Acao(2, 1, 1, 0, 30), Acao(3, 2, 1, 0, 40), Acao(2, 2, 3, 0, 50), "UPDATE ACAO_JOGO SET NUM_ETAPA = NUM_ETAPA + 4")
+        Dim pp As DataRow = MRelatoriosBasquete.montarPontuacaoPeriodo().Rows(0)
+        Assert.Equal({5, 2}, {CInt(pp("EquipeCasaPE")), CInt(pp("EquipeVisitantePE"))})
+    End Sub
+
+    <Fact>
     Public Sub SumulaDeFutebolEFutebol7TrazemEscalacaoSubstituicoesArbitrosEFaltas()
         CriaJogo(7, "INSERT OR IGNORE INTO FUNDAMENTO (COD_FUNDAMENTO, NOM_FUNDAMENTO, SGL_FUNDAMENTO, IND_FALTA, IND_PONTO, QTD_PONTO) VALUES (82, 'GOL', 'G', 0, 1, 1), (83, 'FALTA INDIVIDUAL', 'FI', 1, 0, 0), (84, 'FALTA COLETIVA', 'FC', 1, 0, 0)",
                  Acao(82, 1, 3, 20, 125), Acao(83, 2, 1, 10, 200), Acao(84, 2, 0, 10, 210),
