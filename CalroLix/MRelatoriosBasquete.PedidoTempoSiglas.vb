@@ -90,9 +90,9 @@ Partial Public Module MRelatoriosBasquete
         C.GetDetail(T.CODCOMPETICAO)
         Dim linha As DataRow = tabela.NewRow()
 
-        ' Only the first four lineup entries are read. CODEQUIPEA entries fill NrA then NrA2, and
+        ' Only the first four libero lineup entries are read. CODEQUIPEA entries fill NrA then NrA2, and
         ' any other team fills NrB then NrB2, so extra entries for a team are dropped.
-        Dim Jogadores = From jog In EJ.GetDetail() Where jog.CODJOGO = T.PKCODJOGO Take 4 Select jog.NUMCAMISA, jog.CODTIME
+        Dim Jogadores = From jog In EJ.GetDetail() Where jog.CODJOGO = T.PKCODJOGO And jog.INDLIBERO Take 4 Select jog.NUMCAMISA, jog.CODTIME
 
         For i As Integer = 0 To Jogadores.Count - 1
             If Jogadores(i).CODTIME = T.CODEQUIPEA Then

@@ -102,6 +102,13 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub ControleDoLiberoTrazOsNumerosDosLiberos()
+        CriaJogo(4, "UPDATE ESCALACAO_JOGO SET IND_LIBERO = 1 WHERE COD_ATLETA IN (2, 4)")
+        Dim r As DataRow = MRelatoriosBasquete.montaSiglasSetsLibero().Rows(0)
+        Assert.Equal({"5", "8"}, {CStr(r("NrA")), CStr(r("NrB"))})
+    End Sub
+
+    <Fact>
     Public Sub SumulaDeFutebolEFutebol7TrazemEscalacaoSubstituicoesArbitrosEFaltas()
         CriaJogo(7, "INSERT OR IGNORE INTO FUNDAMENTO (COD_FUNDAMENTO, NOM_FUNDAMENTO, SGL_FUNDAMENTO, IND_FALTA, IND_PONTO, QTD_PONTO) VALUES (82, 'GOL', 'G', 0, 1, 1), (83, 'FALTA INDIVIDUAL', 'FI', 1, 0, 0), (84, 'FALTA COLETIVA', 'FC', 1, 0, 0)",
                  Acao(82, 1, 3, 20, 125), Acao(83, 2, 1, 10, 200), Acao(84, 2, 0, 10, 210),
