@@ -25,9 +25,9 @@ Partial Public Class frmInputVlb
             csSub.GetDetail(iCodSubstituicao)
             csAtl.GetDetail(csSub.CODATLETAENTRADA)
             ltd.GetDetail(csAtl.CODFILIADO)
-            ' The team is found through the entering athlete's affiliate. The first team of that
-            ' affiliate is used, and an affiliate with no team makes cosa(0) throw.
-            cosa = From Ti In csTime.GetDetail(String.Empty) Where Ti.CODFILIADO = ltd.PKCODFILIADO Select Ti.PKCODTIME
+            ' The team is the entering athlete's team in this game's line-up; an athlete with no
+            ' line-up row makes cosa(0) throw.
+            cosa = From EJ In csEJ.GetDetail(String.Empty) Where EJ.CODJOGO = csJog.PKCODJOGO And EJ.CODATLETA = csSub.CODATLETAENTRADA Select EJ.CODTIME
             csTime.GetDetail(cosa(0))
 
             lJoga = csEJ.GetDetail("cod_jogo = " & csJog.PKCODJOGO & _

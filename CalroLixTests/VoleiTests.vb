@@ -703,6 +703,23 @@ Public Class VoleiTests
     End Class
 
     <Fact>
+    Public Sub DesfazerSubstituicaoDoTimeCertoDoMesmoClube()
+        Dim f = Abrir()
+        Dim iB = MGlobal.__Parametros.CodEquipeB
+        ' Both teams belong to the home team's club: the visitor's undone substitution is the visitor's.
+        Dim iClube = CInt(GameDb.Executar("select COD_FILIADO from TIME where COD_TIME = @p0", MGlobal.__Parametros.CodEquipeA))
+        GameDb.Executar("update TIME set COD_FILIADO = @p0", iClube)
+        GameDb.Executar("update ATLETA set COD_FILIADO = @p0", iClube)
+        Dim aAntes = Posicoes(f, "V")
+        Campo(f, "iCodAtletaSelecionado", Atleta(iB, 2)) : Campo(f, "iCodReservaSelecionado", Atleta(iB, 7))
+        Chamar(f, "Substituicao", iB, False)
+        Chamar(f, "DesfazerSubstituicao", New csSubstituicao().GetDetail("").Single().PKCODSUBSTITUICAO)
+        Assert.Equal(aAntes, Posicoes(f, "V"))
+        Assert.True(New csEscalacaojogo().GetDetail("").Single(Function(EJ) EJ.CODATLETA = Atleta(iB, 2)).INDTITULAR)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub LiberoEmQuadraComACorDeLibero()
         Dim f = Abrir()
         Dim oCampo = GetType(frmInputVlb).Assembly.GetType("CalroLix.My.Resources.Resources").GetField("resourceMan", BindingFlags.Static Or BindingFlags.NonPublic)
