@@ -96,12 +96,13 @@ Partial Public Class frmInputVlb
             If reader_ent(0).INDLIBERO = False And reader_sai(0).INDLIBERO = False Then ' SE NAO FOR LIBERO
 
                 ' Regular substitution. When this set already has a substitution whose outgoing
-                ' athlete of this team wears the leaving athlete's shirt, only that outgoing athlete may enter.
+                ' athlete of this team wears the leaving athlete's shirt (a libero
+                ' replacement is no substitution), only that outgoing athlete may enter.
                 ' Otherwise only the per-set count limit applies.
                 Dim reader_subs = obj_Substituicao.GetDetail().Join(obj_EscalacaoJogo.GetDetail(),
                                                                         Function(SU As GALRANIA.Dados.csSubstituicaoFields) SU.CODATLETASAIDA,
                                                                         Function(EJ As GALRANIA.Dados.csEscalacaojogoFields) EJ.CODATLETA,
-                                                                        Function(SU As GALRANIA.Dados.csSubstituicaoFields, EJ As GALRANIA.Dados.csEscalacaojogoFields) New With {SU, EJ}).Where(Function(b) b.SU.NUMETAPA = iNumEtapa And b.EJ.CODTIME = iCodTime And b.EJ.NUMCAMISA = reader_ent(0).NUMCAMISA).Select(Function(b) b.SU.CODATLETASAIDA)
+                                                                        Function(SU As GALRANIA.Dados.csSubstituicaoFields, EJ As GALRANIA.Dados.csEscalacaojogoFields) New With {SU, EJ}).Where(Function(b) b.SU.NUMETAPA = iNumEtapa And b.EJ.CODTIME = iCodTime And b.EJ.NUMCAMISA = reader_ent(0).NUMCAMISA And Not obj_EscalacaoJogo.GetDetail().Any(Function(L) L.CODATLETA = b.SU.CODATLETAENTRADA And L.INDLIBERO)).Select(Function(b) b.SU.CODATLETASAIDA)
 
                 If reader_subs.Count > 0 Then
                     If reader_subs(0) <> obj_ent_atleta_sub.PKCODATLETA Then

@@ -486,6 +486,21 @@ Public Class VoleiTests
     End Sub
 
     <Fact>
+    Public Sub SubstituicaoDepoisDaIdaEVoltaDoLibero()
+        Dim f = Abrir()
+        Dim iB = MGlobal.__Parametros.CodEquipeB
+        ' The libero replaces shirt 6 and leaves for it; then 6 may still go out for 7.
+        Campo(f, "iCodAtletaSelecionado", Atleta(iB, 6)) : Campo(f, "iCodReservaSelecionado", Atleta(iB, 14))
+        Chamar(f, "Substituicao", iB, False)
+        Campo(f, "iCodAtletaSelecionado", Atleta(iB, 14)) : Campo(f, "iCodReservaSelecionado", Atleta(iB, 6))
+        Chamar(f, "Substituicao", iB, False)
+        Campo(f, "iCodAtletaSelecionado", Atleta(iB, 6)) : Campo(f, "iCodReservaSelecionado", Atleta(iB, 7))
+        Assert.Empty(ComMensagens(Sub() Chamar(f, "Substituicao", iB, False)))
+        Assert.EndsWith(": 1", Texto(f, "btnSubstituicoesVisitante"))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub SubstituicaoDoLadoDireitoOferecidaDepoisDeOutra()
         Dim f = Abrir()
         Campo(f, "iCodAtletaSelecionado", Atleta(MGlobal.__Parametros.CodEquipeA, 2))
