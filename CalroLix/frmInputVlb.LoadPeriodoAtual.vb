@@ -12,6 +12,8 @@ Partial Public Class frmInputVlb
     Private Sub frmInput_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             AddHandler TimerJogo.Elapsed, AddressOf TimerJogo_Tick
+            ' The countdown stops with the screen, or its ticks on the closed screen show errors.
+            AddHandler Me.FormClosed, Sub() TimerJogo.Stop()
             Dim sArquivo As String
             ' When run from bin\Debug, the file sits in the folder above bin, not beside the
             ' executable.

@@ -699,9 +699,9 @@ Public Class VoleiTests
         Assert.Contains(lMsg, Function(s) s.Contains("Não há substitutos"))
         Dim oPonto = Acoes(48).Single()
         Assert.Equal({MGlobal.__Parametros.CodEquipeA, 25, 0}, {oPonto.CODTIME, oPonto.QTDPLACAREQUIPEA, oPonto.QTDPLACAREQUIPEB})
-        ' The break between sets is counting down: stopped before closing, or its ticks on the closed screen show errors.
-        CType(GetType(frmInputVlb).GetField("TimerJogo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Timers.Timer).Stop()
+        ' The break between sets is counting down: closing the screen stops it.
         f.Close()
+        Assert.False(CType(GetType(frmInputVlb).GetField("TimerJogo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Timers.Timer).Enabled)
     End Sub
 
     ''' <summary>Records the names of the images the program asks for.</summary>
