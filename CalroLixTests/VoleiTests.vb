@@ -46,7 +46,7 @@ Public Class VoleiTests
         End With
         ' The screen keeps the set in BaseDirectory & "Tempo_Jogo_<cod>.xml" (the test host's BaseDirectory has no final "/").
         File.Delete(AppDomain.CurrentDomain.BaseDirectory & "Tempo_Jogo_" & oJogo.PKCODJOGO & ".xml")
-        ' A closed screen's countdown (System.Timers.Timer) keeps running: the previous test's one is stopped.
+        ' A screen that a failed test left open keeps its countdown (System.Timers.Timer) running: the previous test's one is stopped.
         If fAnterior IsNot Nothing Then CType(GetType(frmInputVlb).GetField("TimerJogo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fAnterior), Timers.Timer).Stop()
         Dim f As New frmInputVlb("Azul", "Branco", "Amarelo", "Vermelho")
         fAnterior = f
